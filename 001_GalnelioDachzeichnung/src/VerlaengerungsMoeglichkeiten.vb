@@ -1,0 +1,10 @@
+''' <summary>
+''' unbekannt is 0, so an uninitialised field reads as unbekannt rather than NichtMoeglich.
+''' </summary>
+Public Enum VerlaengerungsMoeglichkeiten
+	unbekannt
+	NichtMoeglich
+	LinksOderOben
+	RechtsOderUnten
+	Beide
+End Enum

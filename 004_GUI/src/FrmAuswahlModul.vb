@@ -1,0 +1,14 @@
+Imports Galnelio.Artikel
+
+Partial Class FrmAuswahlModul
+    Inherits Galnelio.Forms.FrmBase
+
+    ''' <summary>
+    ''' Callback signature that receives a whole list of modules.
+    ''' </summary>
+    Public Delegate Sub schreibeWerte(p_PVModule As List(Of PVModul))
+    ''' <summary>
+    ''' Callback signature that receives a single module.
+    ''' </summary>
+    Public Delegate Sub selektierePVModul(p_PVModule As PVModul)
+End Class

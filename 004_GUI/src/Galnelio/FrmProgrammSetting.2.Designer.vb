@@ -1,0 +1,73 @@
+Namespace Galnelio
+Partial Class FrmProgrammSetting
+    Inherits Galnelio.FrmBase
+
+    Friend WithEvents pStandort As Controls.Panel
+    Friend WithEvents labStandortStandardTitel As Controls.LabelLanguage
+    Friend WithEvents pAllgemein As Controls.Panel
+    Friend WithEvents cbUsePathDB As Controls.CheckBoxLanguage
+    Friend WithEvents labPfadDB As Controls.LabelLanguage
+    Friend WithEvents tbPfadDB As Controls.TextBox
+    Friend WithEvents buPfadauswahlzuPfadDB As Controls.ButtonLanguage
+    Friend WithEvents labDefaulteinheitensystem As Controls.LabelLanguage
+    Friend WithEvents comboEinheitensysteme As Controls.ComboBox
+    Friend WithEvents labDefaultSprache As Controls.LabelLanguage
+    Friend WithEvents labAllgemeinesTitel As Controls.LabelLanguage
+    Friend WithEvents comboCultureInfos As Controls.ComboBox
+    Friend WithEvents labPfadProjektdateien As Controls.LabelLanguage
+    Friend WithEvents tbPfadProjektdateien As Controls.TextBox
+    Friend WithEvents buPfadauswahlzuProjektdateien As Controls.ButtonLanguage
+    Friend WithEvents labPfadStuecklistenexport As Controls.LabelLanguage
+    Friend WithEvents chkAusdruckSW As Controls.CheckBoxLanguage
+    Friend WithEvents comboKundenArtikelnummern As Controls.ComboBox
+    Friend WithEvents cbKundenArtikelnummern As Controls.CheckBoxLanguage
+    Friend WithEvents pStueckliste As Galnelio.Controls.Panel
+    Friend WithEvents labStuecklisteSettingSpalte7 As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labStuecklisteSettingSpalte5Und6 As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labStuecklisteSettingSpalte3Und4 As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labStuecklisteSettingSpalte1Und2 As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labStuecklisteSettingSeperator As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labStuecklisteSetting As Galnelio.Controls.LabelLanguage
+    Friend WithEvents comboStuecklisteSeperator As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte1 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte2 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte3 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte4 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte5 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte6 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents comboStuecklisteSpalte7 As Galnelio.Controls.ComboBoxLanguage
+    Friend WithEvents pAuslegung As Galnelio.Controls.Panel
+    Friend WithEvents cbModulvarianzVerwenden As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents cmbFilterWaehlen As Galnelio.Controls.ComboBoxLanguageSelfTranslatedClass
+    Friend WithEvents labArtdesFilters As Galnelio.Controls.LabelLanguage
+    Friend WithEvents cbArtdesFilters As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAuslegungsalternativenErtrag As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents cbBenutzeUserModulTemperatur As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents cbBenutzeUserAuslegungsverhaeltnis As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents cbMaxPhasenSchieflastBeachten As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents tbMaxSchieflast As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents cbBenutzeUserMaxSchieflast As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents tbSpannungsabfall_Maximal As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents pDachzeichnung As Galnelio.Controls.Panel
+    Friend WithEvents picTexturBenutzerSchraegdach As Galnelio.Controls.PictureBox
+    Friend WithEvents picTexturBenutzerFlachdach As Galnelio.Controls.PictureBox
+    Friend WithEvents buBenTexFlachDurchsuchen As Galnelio.Controls.ButtonLanguage
+    Friend WithEvents buBenTexFlachDelete As Galnelio.Controls.ButtonLanguage
+    Friend WithEvents buBenTexSchraegDelete As Galnelio.Controls.ButtonLanguage
+    Friend WithEvents buBenTexSchraegDurchsuchen As Galnelio.Controls.ButtonLanguage
+    Friend WithEvents picFlachdach As Galnelio.Controls.PictureBox
+    Friend WithEvents chkTexturVerwendenFlachdach As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents labDarstellungFlachdachTitel As Galnelio.Controls.LabelLanguage
+    Friend WithEvents picSchraegdach As Galnelio.Controls.PictureBox
+    Friend WithEvents chkTexturVerwendenSchraegdach As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents labDarstellungSchraegdachTitel As Galnelio.Controls.LabelLanguage
+    Friend WithEvents labWartungsgangTitel As Galnelio.Controls.LabelLanguage
+    Friend WithEvents tbDachzeichnungWartungsgangXAbstandBeginnenNach_m As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents tbDachzeichnungWartungsgangYAbstandBeginnenNach_m As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents tbDachzeichnungWartungsgangBreiteX_m As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents tbDachzeichnungWartungsgangBreiteY_m As Galnelio.Controls.TextBoxDescValueUnitLanguage
+    Friend WithEvents cbDachzeichnungWartungGangXAktiv As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents cbDachzeichnungWartungGangYAktiv As Galnelio.Controls.CheckBoxLanguage
+    Friend WithEvents pVerschattung As Galnelio.Controls.Panel
+End Class
+End Namespace

@@ -1,0 +1,7 @@
+Namespace Galnelio
+Partial Class UserGestellsystemCalnovia
+    Inherits Galnelio.UserControl
+    Implements Galnelio.IUserGestellsystemTyp
+
+End Class
+End Namespace

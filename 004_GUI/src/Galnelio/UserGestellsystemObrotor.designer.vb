@@ -1,0 +1,6 @@
+Namespace Galnelio
+Partial Class UserGestellsystemObrotor
+    Inherits Galnelio.UserControl
+
+End Class
+End Namespace

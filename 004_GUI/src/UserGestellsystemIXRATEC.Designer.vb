@@ -1,0 +1,5 @@
+Partial Class UserGestellsystemIXRATEC
+    Inherits Galnelio.UserControl
+    Implements Galnelio.IUserGestellsystemTyp
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class UserVerbrauch
+    Inherits Galnelio.UserControl
+    Implements Galnelio.Navigation.IControlUserMainFrame, Galnelio.Controls.IReloadable
+
+End Class

@@ -1,0 +1,43 @@
+Namespace Mach1
+''' <summary>
+''' Holds no state; getBereich is shared and depends only on its two arguments.
+''' </summary>
+Friend Class Bereich
+
+  ''' <summary>
+  ''' Bestimmt den Disponierbaren bereich wenn 2 Reihenbereiche und 2 Spaltenbereiche Zusammengestezt Werden
+  ''' </summary>
+  ''' <param name="p_Reihenbreich">Der Zugehörige Reihenbereich</param>
+  ''' <param name="p_Spaltenbereich">Der Zugehörige Spaltenbereich</param>
+  ''' <returns>Der Disponierbare Bereich</returns>
+  Shared Function getBereich(p_Reihenbreich As ReihenBereich, p_Spaltenbereich As SpaltenBereich) As BereichKombiniert
+    ' Left unassigned on purpose: a pairing outside the nine below, such as an undefined enum
+    ' value, keeps the default, the BereichKombiniert value 0.
+    Dim l_Reihebereich2 As BereichKombiniert
+    ' Row zone N, M or S paired with column eins, zwei or drei gives the member named by the row
+    ' letter plus the column digit, for example M with zwei gives M2.
+    If p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
+      l_Reihebereich2 = BereichKombiniert.N1
+    ElseIf p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
+      l_Reihebereich2 = BereichKombiniert.N2
+    ElseIf p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
+      l_Reihebereich2 = BereichKombiniert.N3
+    ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
+      l_Reihebereich2 = BereichKombiniert.M1
+    ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
+      l_Reihebereich2 = BereichKombiniert.M2
+    ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
+      l_Reihebereich2 = BereichKombiniert.M3
+    ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
+      l_Reihebereich2 = BereichKombiniert.S1
+    ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
+      l_Reihebereich2 = BereichKombiniert.S2
+    ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
+      l_Reihebereich2 = BereichKombiniert.S3
+    End If
+    Return l_Reihebereich2
+  End Function
+
+
+End Class
+End Namespace

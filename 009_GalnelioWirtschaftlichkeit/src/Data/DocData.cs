@@ -1,0 +1,66 @@
+using System;
+using Galnelio.Wirtschaftlichkeit.datacontracts;
+using System.Xml;
+using Galnelio.Wirtschaftlichkeit.models;
+using Galnelio.Wirtschaftlichkeit.Drawer;
+using Galnelio.Helper.XmlExtensions;
+using Galnelio.Wirtschaftlichkeit.Exception;
+using Galnelio.Wirtschaftlichkeit.Util;
+
+namespace Galnelio.Wirtschaftlichkeit.Data
+{
+    public abstract class DocData
+    {
+        private DocData parent;
+
+        public abstract bool IsModified { get; }
+
+        public DocData Parent
+        {
+            get { return parent; }
+        }
+
+        /// <summary>
+        /// Walks up the parent chain to the root; only a root that is itself a Document ends the
+        /// walk, otherwise it throws.
+        /// </summary>
+        public Document Doc
+        {
+            get
+            {
+                if (parent == null)
+                {
+                    // The cast goes through object first so the type test is allowed from this
+                    // abstract base class.
+                    if ((object)this is Document)
+                    {
+                        return (Document)(object)this;
+                    }
+                    throw new global::System.Exception("DocData ohne Document");
+                }
+                return parent.Doc;
+            }
+        }
+
+        /// <summary>
+        /// Passing null makes this object a root, which is valid only if it is a Document.
+        /// </summary>
+        public DocData(DocData parent)
+        {
+            this.parent = parent;
+        }
+
+        /// <summary>
+        /// Change notices go to the owning Document, so this throws when no Document is found up
+        /// the chain.
+        /// </summary>
+        protected virtual bool DataChanged()
+        {
+            return Doc.DocumentChanged(this);
+        }
+
+        public abstract void Write(XmlWriter p_Writer);
+
+        public abstract void Read(XmlReader reader);
+    }
+}

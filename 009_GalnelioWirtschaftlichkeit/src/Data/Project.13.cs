@@ -1,0 +1,492 @@
+using System;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using System.Xml.Schema;
+using Galnelio.Contracts;
+using Galnelio.Helper;
+using Galnelio.Practices.Attributes;
+using Galnelio.Practices.Extensions.OfficeServices;
+using Galnelio.Wirtschaftlichkeit.enums;
+using Galnelio.Wirtschaftlichkeit.models;
+
+namespace Galnelio.Wirtschaftlichkeit.Data
+{
+    public partial class Project : Document
+    {
+        #region Methods
+
+        /// <summary>
+        /// Der Gros-Cashflow des Direktverbrauchs
+        /// </summary>
+        /// <param name="year"></param>
+        /// <returns></returns>
+        public decimal GrossCashFlowLiqDirektverbrauch(int year)
+        {
+            // Only year 0 starts with the negative gross investment. Later years start at zero, so
+            // the investment is counted exactly once.
+            decimal brutto;
+            if (year == 0)
+            {
+                brutto = -InvestmentCostsGrossDirektverbrauch();
+            }
+            else
+            {
+                brutto = 0;
+            }
+
+            // Negative years and years after LastYear yield no cash flow. Credit and VAT payments
+            // are then not deducted either.
+            if (year < 0)
+            {
+                return 0;
+            }
+
+            if (year <= LastYear)
+            {
+                brutto = brutto
+                         + IncomeFuerEinspeisungBeiEigennutzung(year)
+                         + Direktverbauch(year)
+                         - RunningCostsLiq(year)
+                         - BetriebskostenEigenverbrauch(year)
+                         + VermiedeneStrombezugskosten(year)
+                         - get_EEGUmLAgeAbzuege(year)
+                         + ErloeseDirektvermarktung(year);
+
+            }
+            else
+            {
+                return 0;
+            }
+
+            // Each credit's payment for the year is deducted after the operating result, in credit
+            // index order.
+            for (int i = 0; i < CreditCount; i++)
+            {
+                brutto = brutto - CreditPayment(i, year);
+            }
+
+            brutto = brutto - VatPayment(year);
+
+            return brutto;
+        }
+
+        /// <summary>
+        /// Berechnung, ab welchem Jahr ein Eigenstromverbrauch sinnvoll ist
+        /// </summary>
+        /// <returns></returns>
+        public int EigenstromnutzungSinvoll()
+        {
+            // Searches from year 0 and stops at the first year whose profit per kWh is not
+            // negative. The year LastYear itself is not checked.
+            for (int i = 0; i < LastYear; i++)
+            {
+                if ((GewinnVerlustEigennutzungProKWH(i) >= 0))
+                {
+                    return i;
+                }
+            }
+
+            // int.MaxValue signals that self-consumption never pays off within the horizon.
+            return int.MaxValue;
+        }
+
+        /// <summary>
+        /// Gibt die Investitionskosten des Direktverbrauchs zurück basierend auf der gesetzten SteuerRechnung
+        /// </summary>
+        /// <returns></returns>
+        public decimal InvestmentCostsDirektverbrauch()
+        {
+            // Only Tax.Netto selects the net costs. Every other tax setting uses the gross costs.
+            if (Tax == Tax.Netto)
+            {
+                return InvestmentCostsNetDirektverbrauch();
+            }
+
+            return InvestmentCostsGrossDirektverbrauch();
+        }
+
+        /// <summary>
+        /// Berechnet aus den Investitionskosten und den einmaligen Kosten den gesamten Netto Preis der Anlagen
+        /// </summary>
+        /// <returns></returns>
+        public decimal InvestmentCostsNetDirektverbrauch()
+        {
+            // An unknown cost type leaves the base at 0, so only the one-off costs of direct
+            // consumption remain.
+            decimal kosten = 0;
+
+            switch (Installation.InvestmentCosts.CostType)
+            {
+                case InvestmentCostType.Total:
+                    kosten = Installation.InvestmentCosts.CostNet;
+                    break;
+                case InvestmentCostType.Detailed:
+                    // The discount is subtracted from the sum of all detailed cost items.
+                    kosten = Installation.InvestmentCosts.ModuleCostNet
+                             + Installation.InvestmentCosts.InverterCostNet
+                             + Installation.InvestmentCosts.MountingCostNet
+                             + Installation.InvestmentCosts.PVPlanningCostNet
+                             + Installation.InvestmentCosts.PVSetupCostNet
+                             + Installation.InvestmentCosts.ElectricalWorkCostNet
+                             - Installation.InvestmentCosts.DiscountNet;
+                    break;
+            }
+
+            return kosten + EinmaligeKostenDirektverbrauch();
+        }
+        /// <summary>
+        /// Gibt die laufenden Kosten des Direktverbrauchs für das Jahr zurück
+        /// </summary>
+        /// <returns></returns>
+        public decimal RunningCostsLiqDirektverbrauch(int year)
+        {
+            // Percentage running costs skip the range checks and the monthly proration below, so
+            // they are returned for any year.
+            if (Installation.RunningCosts.Type == RunningCostsType.Percentage)
+            {
+                return RunningCosts(year) + BetriebskostenEigenverbrauch(year);
+            }
+
+            if (year < 0)
+            {
+                return 0;
+            }
+
+            if (year > LastYear)
+            {
+                return 0;
+            }
+
+            decimal einmaligeKosten = Installation.RunningCosts.Netzanschluss
+                                      + Installation.RunningCosts.Inbetriebnahme;
+
+            decimal kosten = Installation.RunningCosts.WartungUndInstandhaltung
+                             + Installation.RunningCosts.KaufmaennischeBetriebsfuehrung
+                             + Installation.RunningCosts.EntgeldFuerSonstigeLeistungen
+                             + Installation.RunningCosts.Pacht
+                             + Installation.RunningCosts.VersicherungenFuerDenBetrieb
+                             + BetriebskostenEigenverbrauch(year);
+
+            if (year == 0)
+            {
+                // Year 0 covers only the months from the starting month onwards. Example: with
+                // MonthBegin() = 10, this is einmaligeKosten * 3 / 12.
+                return einmaligeKosten * (13 - MonthBegin()) / 12;
+            }
+
+            if (year == 1)
+            {
+                // In year 1 the one-off costs are charged in full, while the yearly costs are
+                // prorated with the same factor as year 0.
+                return einmaligeKosten + kosten * (13 - MonthBegin()) / 12;
+            }
+
+            if (year == LastYear)
+            {
+                // The last year carries only the months up to MonthEnd(). Example: with MonthEnd()
+                // = 6, half of the yearly costs.
+                return kosten * MonthEnd() / 12;
+            }
+
+            // Years between the first and the last use the regular yearly running costs plus the
+            // operating costs of self-consumption.
+            return RunningCosts(year) + BetriebskostenEigenverbrauch(year);
+        }
+
+        /// <summary>
+        /// Berechnung der Einspeise- bzw. Zusatzleistungsvergütungen
+        /// </summary>
+        /// <param name="EigenverbrauchKleiner30kWp">Indirekter Eigenverbrauch bis 30 kWp</param>
+        /// <param name="EigenverbrauchGroeßer30Kleiner100kWp">Indirekter Eigenverbrauch 30 - 100 kWp</param>
+        /// <param name="EigenverbrauchGroeßer100Kleiner500kWp">Indirekter Eigenverbrauch 100 - 500 kWp</param>
+        /// <param name="EigenverbrauchGroeßer500kWp">Indirekter Eigenverbrauch über 500 kWp</param>
+        /// <returns></returns>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        private decimal BerechneVerguetung(decimal EigenverbrauchKleiner30kWp, decimal EigenverbrauchGroeßer30Kleiner100kWp, decimal EigenverbrauchGroeßer100Kleiner500kWp, decimal EigenverbrauchGroeßer500kWp)
+        {
+            decimal result;
+            if (this.installation.AnlagenLeistungInKWp > 500)
+            {
+                // Weighted average tariff over the size bands, each band weighted by the kWp it
+                // covers: 30 kWp, 70 kWp, 400 kWp, and the rest above 500. Example for 600 kWp:
+                // (30*a + 70*b + 400*c + 100*d) / 600.
+                result = ((decimal)30 * EigenverbrauchKleiner30kWp + (decimal)70 * EigenverbrauchGroeßer30Kleiner100kWp
+                    + 400 * EigenverbrauchGroeßer100Kleiner500kWp + (this.installation.AnlagenLeistungInKWp - 500) * EigenverbrauchGroeßer500kWp)
+                    / this.installation.AnlagenLeistungInKWp;
+            }
+            else if (this.installation.AnlagenLeistungInKWp > 100)
+            {
+                // Between 100 and 500 kWp only the part above 100 kWp is weighted with the third
+                // band. Example for 200 kWp: (30*a + 70*b + 100*c) / 200.
+                result = ((decimal)30 * EigenverbrauchKleiner30kWp + 70 * EigenverbrauchGroeßer30Kleiner100kWp
+                    + (this.installation.AnlagenLeistungInKWp - 100) * EigenverbrauchGroeßer100Kleiner500kWp) / this.installation.AnlagenLeistungInKWp;
+            }
+            else if (this.installation.AnlagenLeistungInKWp > 30)
+            {
+                // Example for 50 kWp with bands a and b: (30*a + 20*b) / 50. The divisor here and
+                // above is always greater than 30, so it is never zero.
+                result = ((decimal)30 * EigenverbrauchKleiner30kWp
+                    + (this.installation.AnlagenLeistungInKWp - 30) * EigenverbrauchGroeßer30Kleiner100kWp) / this.installation.AnlagenLeistungInKWp;
+            }
+            else
+            {
+                // Up to and including 30 kWp the whole installation falls into the first band, so
+                // no weighting is needed.
+                result = EigenverbrauchKleiner30kWp;
+            }
+            return result;
+        }
+
+        /// <summary>
+        /// Berechnung des Bausparers
+        /// </summary>
+        /// <param name="creditNum">Fallnummer</param>
+        /// <param name="year">Das entsprechende Jahr</param>
+        /// <returns>Summe des zu überweisenden Betrags</returns>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public decimal BausparerAnsparung(int creditNum, int year)
+        {
+            // The payment is only taken when a building-savings amount is set and the credit
+            // condition is of type Bausparer. Otherwise the result is 0.
+            var credit = (Credit)Financing.GetCredit(creditNum);
+            if (credit != null)
+            {
+                if (credit.BausparVertragSummeNetWithTaxAndFee != null)
+                {
+                    if (credit.CreditCondition != null)
+                    {
+                        if (credit.CreditCondition.Type == CreditConditionTyp.Bausparer)
+                        {
+                            return credit.Payment(year, MonthBegin());
+                        }
+                    }
+                }
+            }
+
+            return 0;
+        }
+
+        /// <summary>
+        /// Berechnung des Amortisationsjahr der Zusatzinvestition
+        /// </summary>
+        /// <returns></returns>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public int ZusatzinvestAmortisationsJahr()
+        {
+            // The amount to be recovered starts from the expected feed-in tariff: the yearly list
+            // when additional investments exist, otherwise the per-kWp tariff once per kWp.
+            decimal quothe = 0;
+
+            if (this.Eigenstromnutzung.Zusatzinvestitionen != null && this.Eigenstromnutzung.Zusatzinvestitionen.Count > 0)
+            {
+                for (int i = 0; i < this.Eigenstromnutzung.EnergieEinspeiseverguetungInFolgejahren.Count; i++)
+                {
+                    quothe = quothe + (decimal)this.Eigenstromnutzung.EnergieEinspeiseverguetungInFolgejahren[i];
+                }
+            }
+            else
+            {
+                // The loop runs once per kWp. A fractional AnzahlKWp therefore adds one more full
+                // per-kWp amount, for example 5 times at 4.2.
+                for (int i = 0; i < this.installation.AnzahlKWp; i++)
+                {
+                    quothe = quothe + this.Eigenstromnutzung.EnegieEinspeiseverguetungJeKWp;
+                }
+            }
+
+            quothe = quothe + this.Eigenstromnutzung.AbschlagNachErsterEinspeisung;
+
+            for (var jahr = 1; jahr < 100; jahr++)
+            {
+                // Each year the avoided purchase costs and the direct consumption reduce the open
+                // amount, and the levy deductions increase it.
+                quothe = quothe - this.VermiedeneStrombezugskosten(jahr);
+                quothe = quothe + this.get_EEGUmLAgeAbzuege(jahr);
+                quothe = quothe - this.Direktverbauch(jahr);
+
+                // Returns the first year in which the open amount is fully recovered, which is at
+                // least 1.
+                if (quothe <= 0)
+                {
+                    return jahr;
+                }
+            }
+            // 100 means no payback within 99 years.
+            return 100;
+        }
+        /// <summary>
+        /// Berechnung der Direktvermarktungsquote
+        /// </summary>
+        /// <param name="p_Year"></param>
+        /// <returns>Die Prozentuale Direktvermarktungsquote</returns>	
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public decimal DirektvermarktungsQuote(int p_Year)
+        {
+            // Island installations of this type have no direct marketing at all.
+            if (installation.Type == InstallationType.Inselanlagen_September2014)
+            {
+                return 0;
+            }
+
+            if (p_Year <= 0)
+            {
+                return 0;
+            }
+
+            if (p_Year > LastYear)
+            {
+                return 0;
+            }
+
+            // The yearly values are only used when the list holds at least p_Year entries. Because
+            // the list is indexed with p_Year itself, the highest year reads one entry past the
+            // count check.
+            if (Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach != null
+                && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count > 0
+                && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count >= p_Year)
+            {
+                var einspeiseQuote = MaxEinspeiseQuote(p_Year);
+
+                // The monthly share only enters the profile when MonatlicheVerteilung is set,
+                // otherwise 0 is passed.
+                var jahresProfil =
+                    (IProzentualeVerteilungDerProduziertenEnergie)
+                    ProzentualeVerteilungDerProduziertenEnergie.Instance(einspeiseQuote,
+                                                                         Eigenstromnutzung.MonatlicheVerteilung
+                                                                             ? (double)
+                                                                               Eigenstromnutzung.
+                                                                                   DirektvermarktungbisWieVielJahreDanach[p_Year]
+                                                                             : 0,
+                                                                         (double)
+                                                                         Eigenstromnutzung.
+                                                                             MaxDirektverbrauchsQuoteInProzent);
+
+                // The profile returns a percentage, and the division by 100 turns it into a
+                // fraction. EinspeiseQuote, in contrast, returns percent.
+                return (decimal)jahresProfil.MaximaleEinstromquote / 100;
+            }
+
+            // Without yearly values the winter half-year share of the seasonal distribution is
+            // used instead.
+            var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
+
+            var profil =
+                (IProzentualeVerteilungDerProduziertenEnergie)
+                ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
+                                                                     Eigenstromnutzung.MonatlicheVerteilung
+                                                                         ? (double)
+                                                                           Eigenstromnutzung.
+                                                                               ProzentualeVerteilungDerEnergieinDenJahreszeiten
+                                                                               .Winterhalfjahr
+                                                                         : 0,
+                                                                     (double)
+                                                                     Eigenstromnutzung.
+                                                                         MaxDirektverbrauchsQuoteInProzent);
+
+            return (decimal)profil.MaximaleEinstromquote / 100;
+        }
+
+        /// <summary>
+        /// berechnet die max. Einspeisequote
+        /// </summary>
+        /// <param name="p_Year"></param>
+        /// <returns>
+        /// <see cref="double"/>
+        /// </returns>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        private double MaxEinspeiseQuote(int p_Year)
+        {
+            // The simulated maximum only applies to self-consumption installations up to year 21.
+            // It is called with a zero-based year, so p_Year 1 becomes 0.
+            if (this.Installation.Eigenverbrauch && p_Year <= 21)
+            {
+                return StromverbrauchsWirtschaftlichkeitSimulation.MaxEinspeiseQuote(
+                    (double)this.Installation.AnlagenLeistungInKWp, this.Installation.Year,
+                    this.Installation.Neigung, p_Year - 1, Settings.Project.DegradationProJahrDirektverbrauch);
+            }
+
+            // Otherwise the full production can be fed in, which is 100 percent.
+            return 100;
+        }
+
+        /// <summary>
+        /// Berechnung Einspeisequote
+        /// </summary>
+        /// <param name="p_Year"></param>
+        /// <returns>EInspeiseQuote für das jeweilige Jahr</returns>
+        [MethodImpl(MethodImplOptions.NoInlining)]
+        public decimal EinspeiseQuote(int p_Year)
+        {
+            if (p_Year <= 0)
+            {
+                return 0;
+            }
+
+            if (p_Year <= LastYear)
+            {
+                bool jahresWerteVorhanden = Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach != null
+                                            && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count > 0
+                                            && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count >= p_Year;
+
+                // Calendar year = installation year + p_Year. From 2014 on the quota comes from
+                // the distribution profile, before that from a simple complement.
+                if (p_Year + Installation.Year >= 2014)
+                {
+                    if (jahresWerteVorhanden)
+                    {
+                        var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
+
+                        var profil =
+                            (IProzentualeVerteilungDerProduziertenEnergie)
+                            ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
+                                                                                 Eigenstromnutzung.MonatlicheVerteilung
+                                                                                     ? (double)
+                                                                                       Eigenstromnutzung.
+                                                                                           DirektvermarktungbisWieVielJahreDanach[p_Year]
+                                                                                     : 0,
+                                                                                 (double)
+                                                                                 Eigenstromnutzung.
+                                                                                     MaxDirektverbrauchsQuoteInProzent);
+
+                        // Unlike DirektvermarktungsQuote, the minimum quota is returned here as a
+                        // percentage, not divided by 100.
+                        return (decimal)profil.MinimaleEinstromquote;
+                    }
+                    else
+                    {
+                        var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
+
+                        var profil =
+                            (IProzentualeVerteilungDerProduziertenEnergie)
+                            ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
+                                                                                 Eigenstromnutzung.MonatlicheVerteilung
+                                                                                     ? (double)
+                                                                                       Eigenstromnutzung.
+                                                                                           ProzentualeVerteilungDerEnergieinDenJahreszeiten
+                                                                                           .Winterhalfjahr
+                                                                                     : 0,
+                                                                                 (double)
+                                                                                 Eigenstromnutzung.
+                                                                                     MaxDirektverbrauchsQuoteInProzent);
+
+                        return (decimal)profil.MinimaleEinstromquote;
+                    }
+                }
+                else
+                {
+                    if (jahresWerteVorhanden)
+                    {
+                        // Before 2014 the feed-in quota is whatever the direct-marketing share
+                        // leaves over, in percent. Example: 30 gives 70.
+                        return 100 - (decimal)Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach[p_Year];
+                    }
+
+                    return 100 - Eigenstromnutzung.MaxDirektverbrauchsQuoteInProzent;
+                }
+            }
+
+            return 0;
+        }
+        #endregion
+    }
+}

@@ -1,0 +1,6 @@
+namespace Galnelio.Wirtschaftlichkeit.Data
+{
+	public partial class Project
+	{
+	}
+}

@@ -1,0 +1,289 @@
+using System;
+using System.Runtime.CompilerServices;
+using Galnelio.Wirtschaftlichkeit.Data;
+
+namespace Galnelio.Wirtschaftlichkeit.Table;
+
+public class ResultPlan : Plan
+{
+	private int m_Rows;
+
+	public override string Title
+	{
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		get
+		{
+			return StringTable.GetString("wirtschaftlichkeit_1111");
+		}
+	}
+
+	public override string Info
+	{
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		get
+		{
+			string result = string.Empty;
+			if (YearStep == 1)
+			{
+				result = result + StringTable.GetString("berechnung_185") + " " + StringTable.GetString("berechnung_186");
+			}
+			else
+			{
+				result = result + StringTable.GetString("berechnung_185") + " " + string.Format(StringTable.GetString("berechnung_187"), YearStep);
+			}
+			if (Project.Eigenstromnutzung.Direktverbrauch)
+			{
+				result = result + Environment.NewLine + StringTable.GetString("berechnung_188");
+			}
+			// Installations from August 2014 onward get an extra note.
+			if (Project.Installation.Year > 2014 || (Project.Installation.Year == 2014 && Project.Installation.Month > 7))
+			{
+				result = result + Environment.NewLine + StringTable.GetString("berechnung_216");
+			}
+			return result;
+		}
+	}
+
+	public override string InfoWithEEGInfo
+	{
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		get
+		{
+			string result = Info;
+			// April 2012 is the boundary: from then on one note is appended, earlier installations
+			// get the other.
+			if (Project.Installation.Year > 2012 || (Project.Installation.Year == 2012 && Project.Installation.Month >= 4))
+			{
+				result = result + Environment.NewLine + StringTable.GetString("berechnung_217");
+			}
+			else
+			{
+				result = result + Environment.NewLine + StringTable.GetString("berechnung_215");
+			}
+			return result;
+		}
+	}
+
+	public override int Rows
+	{
+		[MethodImpl(MethodImplOptions.NoInlining)]
+		get
+		{
+			return m_Rows;
+		}
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	private int CalcRows()
+	{
+		if (Project == null)
+		{
+			return 0;
+		}
+		int num = 0;
+		// The base of 16 counts the rows CalculatePlan always writes, one per credit is added;
+		// every optional row below must match a conditional write in CalculatePlan or the array is
+		// too short or has null rows.
+		num += 16 + Project.CreditCount;
+		if (Project.HasResidual())
+		{
+			num++;
+		}
+		if (Project.HasRepairReserve())
+		{
+			num++;
+		}
+		if (Project.HasDeconstruction())
+		{
+			num++;
+		}
+		if (Project.HasTaxBusiness())
+		{
+			num++;
+		}
+		// The three self-consumption rows are counted together, matching the three rows written as
+		// a block in CalculatePlan.
+		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			num += 3;
+		}
+		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			num++;
+		}
+		return num;
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	public override Credit getToolTipCredit(int p_row)
+	{
+		// The first credit interest row sits at index 7 plus one for each of residual, repair
+		// reserve and deconstruction; this only matches CalculatePlan when neither the
+		// self-consumption block nor the direct marketing row is shown.
+		int num = 7;
+		if (Project.HasResidual())
+		{
+			num++;
+		}
+		if (Project.HasRepairReserve())
+		{
+			num++;
+		}
+		if (Project.HasDeconstruction())
+		{
+			num++;
+		}
+		if (Project.CreditCount <= 0)
+		{
+			return null;
+		}
+		// A table with no rows beyond the offset has no credit rows to map, so the loop would find
+		// nothing valid.
+		if (m_Rows <= num)
+		{
+			return null;
+		}
+		for (int i = 0; i < Project.CreditCount; i++)
+		{
+			// Example: with residual and repair reserve shown the offset is 9, so row 9 maps to
+			// credit 0 and row 10 to credit 1.
+			if (i + num == p_row)
+			{
+				return Project.GetCredit(i);
+			}
+		}
+		return null;
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	protected override void CalculatePlan()
+	{
+		int num = 0;
+		if (Project == null)
+		{
+			return;
+		}
+		// Rows must be counted before the array is allocated; the writes below follow the same
+		// conditions in the same order.
+		m_Rows = CalcRows();
+		data = new CellData[m_Rows][];
+		data[num++] = CalcYear();
+		data[num++] = CalcPeriod();
+		data[num++] = CalcIncome();
+		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			data[num++] = CalcErloeseEigenstromnutzung();
+			data[num++] = CalcEntnahmeStromBewertet();
+			data[num++] = CalcEegUmlage();
+		}
+		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			data[num++] = CalcErloeseDirektvermarktung();
+		}
+		if (Project.HasResidual())
+		{
+			data[num++] = CalcResidual();
+		}
+		data[num++] = CalcIncomeForTax();
+		data[num++] = EmptyRow();
+		data[num++] = CalcRunningCosts();
+		if (Project.HasRepairReserve())
+		{
+			data[num++] = CalcRepairReserve();
+		}
+		if (Project.HasDeconstruction())
+		{
+			data[num++] = CalcDeconstruction();
+		}
+		for (int i = 0; i < Project.CreditCount; i++)
+		{
+			data[num++] = CalcCreditInterest(i);
+		}
+		data[num++] = CalcDepreciation();
+		data[num++] = CalcSpecialDepreciation();
+		data[num++] = CalcExpensesForTax();
+		data[num++] = EmptyRow();
+		if (Project.HasTaxBusiness())
+		{
+			data[num++] = CalcTaxBusiness();
+		}
+		data[num++] = CalcBalanceAfterTax();
+		data[num++] = EmptyRow();
+		data[num++] = CalcTaxIncomePer();
+		data[num++] = CalcTaxIncome();
+		data[num++] = EmptyRow();
+		data[num++] = CalcTaxPayment();
+		// Runs after every row is filled so that the ignored years are dropped from all rows
+		// alike.
+		removeIgnoredYears();
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	protected override CellData[] CalcExpensesForTax()
+	{
+		int num = 1;
+		CellData[] array = new CellData[Columns];
+		string str = (array[0].str = StringTable.GetString("wirtschaftlichkeit_1022"));
+		array[0].cellType = CellType.Sum;
+		array[0].valueType = ValueType.String;
+		array[0].caption = true;
+		for (num = 1; num < Columns; num++)
+		{
+			int year = GetYear(num - 1);
+			array[num].cellType = CellType.Sum;
+			array[num].caption = false;
+			array[num].valueType = ValueType.Currency;
+			// Expenses are stored positive by the project and negated so they show as outflows.
+			array[num].val = -Project.ExpensesForTax_ResultPlan(year);
+		}
+		return array;
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	protected override CellData[] CalcCreditInterest(int credit)
+	{
+		CellData[] array = new CellData[Columns];
+		string str = Project.GetCreditName(credit);
+		// An unnamed credit is labelled by its one-based position, so credit 0 reads as 1.
+		if (str != "")
+		{
+			array[0].str = StringTable.GetString("wirtschaftlichkeit_123") + " " + str + " " + StringTable.GetString("wirtschaftlichkeit_1008");
+		}
+		else
+		{
+			array[0].str = StringTable.GetString("wirtschaftlichkeit_123") + " " + (credit + 1);
+		}
+		array[0].cellType = CellType.Negative;
+		array[0].valueType = ValueType.String;
+		array[0].caption = true;
+		for (int i = 1; i < Columns; i++)
+		{
+			int year = GetYear(i - 1);
+			array[i].cellType = CellType.Negative;
+			array[i].caption = false;
+			array[i].valueType = ValueType.Currency;
+			array[i].val = -Project.CreditInterest_ResultPlan(credit, year);
+		}
+		return array;
+	}
+
+	[MethodImpl(MethodImplOptions.NoInlining)]
+	protected override CellData[] CalcBalanceAfterTax()
+	{
+		int num = 1;
+		CellData[] array = new CellData[Columns];
+		array[0].str = StringTable.GetString("wirtschaftlichkeit_1023");
+		array[0].cellType = CellType.Sum;
+		array[0].valueType = ValueType.String;
+		array[0].caption = true;
+		for (num = 1; num < Columns; num++)
+		{
+			int year = GetYear(num - 1);
+			array[num].cellType = CellType.Sum;
+			array[num].caption = false;
+			array[num].valueType = ValueType.Currency;
+			array[num].val = Project.BalanceAfterTax(year);
+		}
+		return array;
+	}
+}

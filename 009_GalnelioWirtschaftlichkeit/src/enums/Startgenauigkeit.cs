@@ -1,0 +1,12 @@
+namespace Galnelio.Wirtschaftlichkeit.enums {
+    /// <summary>
+    /// Startgenauigkeit der Vergütung
+    /// </summary>
+    public enum Startgenauigkeit {
+        /// <summary>
+        /// Funding starts with the commissioning year or on the exact day.
+        /// </summary>
+        Inbetriebnahmejahr,
+        Tagesgenau
+    }
+}
