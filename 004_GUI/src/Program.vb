@@ -1,0 +1,13 @@
+''' <summary>
+''' The program's start: creates the main window and runs it.
+''' </summary>
+Module Program
+
+    <STAThread()>
+    Sub Main()
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+        Application.Run(New FrmMain())
+    End Sub
+
+End Module
