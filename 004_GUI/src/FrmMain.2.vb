@@ -952,12 +952,52 @@ Partial Class FrmMain
         NavWizard.Size = New Size(178, 30)
         NavWizard.TabIndex = 7
         '
+        'ErgMonitor
+        '
+        ErgMonitor.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        ErgMonitor.Location = New Point(706, 80)
+        ErgMonitor.Name = "ErgMonitor"
+        ErgMonitor.Size = New Size(178, 200)
+        '
+        'Quicktip1
+        '
+        Quicktip1.Anchor = AnchorStyles.Top Or AnchorStyles.Right
+        Quicktip1.Location = New Point(706, 290)
+        Quicktip1.Name = "Quicktip1"
+        Quicktip1.Size = New Size(178, 200)
+        '
+        'PanelBegrüßung
+        '
+        PanelBegrüßung.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        PanelBegrüßung.Controls.Add(PVObjektPosition1)
+        PanelBegrüßung.Location = New Point(180, 0)
+        PanelBegrüßung.Name = "PanelBegrüßung"
+        PanelBegrüßung.Size = New Size(526, 507)
+        '
+        'PanelArbeitsplatz
+        '
+        PanelArbeitsplatz.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        PanelArbeitsplatz.Controls.AddRange(New Control() {NavMainFrame, NavHelpFrame, NavWizard, PanelBegrüßung, ErgMonitor, Quicktip1})
+        PanelArbeitsplatz.Location = New Point(0, 121)
+        PanelArbeitsplatz.Name = "PanelArbeitsplatz"
+        PanelArbeitsplatz.Size = New Size(884, 507)
+        '
+        'RegisterkartenScrollable1
+        '
+        RegisterkartenScrollable1.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
+        RegisterkartenScrollable1.Location = New Point(0, 22)
+        RegisterkartenScrollable1.Name = "RegisterkartenScrollable1"
+        RegisterkartenScrollable1.Size = New Size(884, 62)
+        '
         'FrmMain
         '
         AutoScaleDimensions = New SizeF(7.0F, 15.0F)
         AutoScaleMode = AutoScaleMode.Font
         AutoValidate = AutoValidate.EnableAllowFocusChange
+        ClientSize = New Size(884, 650)
+        Controls.AddRange(New Control() {NavSubNav, NavQuickNav, NavHistory, RegisterkartenScrollable1, PanelArbeitsplatz, StatusStripMain, MenuStripMain})
         Icon = CType(resources.GetObject("$this.Icon"), Icon)
+        MainMenuStrip = MenuStripMain
         MenuStripMain.ResumeLayout(False)
         MenuStripMain.PerformLayout()
         StatusStripMain.ResumeLayout(False)
