@@ -26,6 +26,14 @@ Public Class FarbskalaLegende
         ' Setting Maximum afterwards corrects it: 0 and 90 give 45°.
         Maximum = 90
     End Sub
+
+    ''' <summary>
+    ''' Prepares the legend before InitializeComponent adds the bar and the labels: every change
+    ''' of Minimum or Maximum repaints them, so the control paints double-buffered.
+    ''' </summary>
+    Private Shared Sub PrepareInitialization(ByVal p_Legende As FarbskalaLegende)
+        p_Legende.SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
+    End Sub
     ''' <summary>
     ''' This hides the base property rather than overriding it. A caller holding a UserControl
     ''' reference changes only the base control, not these children.

@@ -30,6 +30,7 @@ Namespace Sonnenstandsalgorithmus
     ''' </summary>
     Public Sub New()
       MyBase.New()
+      m_TextKey = Me.GetType().Name
     End Sub
 
 #Region "compare these 2 object returning .."
@@ -101,7 +102,7 @@ Namespace Sonnenstandsalgorithmus
     ''' <returns>an instance of the desired algorithmus</returns>
     ''' <remarks></remarks>
     Public Shared Function CreateInstanceFromXML(p_reader As Xml.XmlReader) As Sonnenstandsalgorithmus
-      Return SonnenstandsalgorithmusEnum.SUNAE
+      Return XMLtoSonnenstandsalgorithmus(p_reader)
     End Function
 
 #Region " string representation "
@@ -308,7 +309,7 @@ Namespace Sonnenstandsalgorithmus
       Select Case sSonnenstandsalgorithmusWirklich
         Case "Galnelio.Verschattung.Sonnenstandsalgorithmus.DIN5034Teil2"
           Return SonnenstandsalgorithmusEnum.DIN5034TEIL2
-        Case "Galnelio.Verschattung.Sonnenstandsalgorithmus.SOLPOS"
+        Case "Galnelio.Verschattung.Sonnenstandsalgorithmus.SolPos"
           Return SonnenstandsalgorithmusEnum.SOLPOS
         Case "Galnelio.Verschattung.Sonnenstandsalgorithmus.SUNAE"
           Return SonnenstandsalgorithmusEnum.SUNAE
