@@ -34,6 +34,7 @@ Public Class FarbskalaLegende
     Private Shared Sub PrepareInitialization(ByVal p_Legende As FarbskalaLegende)
         p_Legende.SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint, True)
     End Sub
+
     ''' <summary>
     ''' This hides the base property rather than overriding it. A caller holding a UserControl
     ''' reference changes only the base control, not these children.
