@@ -10,11 +10,11 @@ namespace Galnelio.Contracts.adapter
     /// Reads one translation from the reader's current node into an IMehrsprachlichkeit and returns
     /// warnings and errors as prefixed messages instead of throwing.
     /// </summary>
-    public class WerteAusXmlReaderLesen
+    public static class WerteAusXmlReaderLesen
     {
         public const string c_PreFixWarning = "Warning:";
         public const string c_PreFixError = "Error:";
-        public static List<string> ReadMehrsprachlichkeitFromXmlReader(XmlReader p_XmlReader, IMehrsprachlichkeit p_Mehrsprachlichkeit)
+        public static List<string> ReadMehrsprachlichkeitFromXmlReader(this XmlReader p_XmlReader, IMehrsprachlichkeit p_Mehrsprachlichkeit)
         {
             if (p_XmlReader == null)
             {

@@ -1,0 +1,112 @@
+namespace Galnelio.Practices
+{
+    using System;
+    using System.Collections.Generic;
+    using System.Drawing;
+    using System.Windows.Forms;
+
+    /// <summary>
+    /// Basisformular mit den Schaltflächen Speichern, Übernehmen und Abbrechen. Auf Wunsch merkt es sich
+    /// Position und Größe je Formularname und stellt sie beim nächsten Öffnen wieder her.
+    /// </summary>
+    public class FrmBase : Form
+    {
+        #region Felder
+
+        private static readonly Dictionary<string, Rectangle> s_GemerkteBereiche = new Dictionary<string, Rectangle>();
+
+        protected Button BtnSpeichern;
+
+        protected Button BtnUebernehmen;
+
+        protected Button BtnAbbrechen;
+
+        #endregion
+
+        public FrmBase()
+        {
+            this.BtnSpeichern = new Button { Name = "BtnSpeichern", Text = "Speichern" };
+            this.BtnUebernehmen = new Button { Name = "BtnUebernehmen", Text = "Übernehmen" };
+            this.BtnAbbrechen = new Button { Name = "BtnAbbrechen", Text = "Abbrechen" };
+            this.BtnSpeichern.Click += this.OnBtnSpeichernClick;
+            this.BtnUebernehmen.Click += this.OnBtnUebernehmenClick;
+            this.BtnAbbrechen.Click += this.OnBtnAbbrechenClick;
+            this.Controls.AddRange(new Control[] { this.BtnSpeichern, this.BtnUebernehmen, this.BtnAbbrechen });
+            this.AcceptButton = this.BtnSpeichern;
+            this.CancelButton = this.BtnAbbrechen;
+        }
+
+        #region Eigenschaften
+
+        /// <summary>
+        /// Soll die Position des Formulars beim nächsten Öffnen wiederhergestellt werden?
+        /// </summary>
+        public bool RememberPosition { get; set; }
+
+        /// <summary>
+        /// Soll die Größe des Formulars beim nächsten Öffnen wiederhergestellt werden?
+        /// </summary>
+        public bool RememberSize { get; set; }
+
+        #endregion
+
+        #region Methoden
+
+        /// <summary>
+        /// Übernimmt die Eingaben; Speichern und Übernehmen rufen dies auf.
+        /// </summary>
+        protected virtual void Speichern()
+        {
+        }
+
+        protected override void OnLoad(EventArgs e)
+        {
+            Rectangle bereich;
+            if (s_GemerkteBereiche.TryGetValue(this.Name, out bereich))
+            {
+                if (this.RememberPosition)
+                {
+                    this.StartPosition = FormStartPosition.Manual;
+                    this.Location = bereich.Location;
+                }
+
+                if (this.RememberSize)
+                {
+                    this.Size = bereich.Size;
+                }
+            }
+
+            base.OnLoad(e);
+        }
+
+        protected override void OnFormClosed(FormClosedEventArgs e)
+        {
+            if (this.RememberPosition || this.RememberSize)
+            {
+                s_GemerkteBereiche[this.Name] = this.WindowState == FormWindowState.Normal ? this.Bounds : this.RestoreBounds;
+            }
+
+            base.OnFormClosed(e);
+        }
+
+        private void OnBtnSpeichernClick(object p_Sender, EventArgs p_EventArgs)
+        {
+            this.Speichern();
+            this.DialogResult = DialogResult.OK;
+            this.Close();
+        }
+
+        private void OnBtnUebernehmenClick(object p_Sender, EventArgs p_EventArgs)
+        {
+            this.Speichern();
+        }
+
+        private void OnBtnAbbrechenClick(object p_Sender, EventArgs p_EventArgs)
+        {
+            this.DialogResult = DialogResult.Cancel;
+            this.Close();
+        }
+
+        #endregion
+    }
+}
