@@ -147,12 +147,22 @@ namespace Galnelio.Geometrie.Data
             // calculate intersection point y position)
             intersectPoint.Y = (deltaC*c - deltaA*deltaE)/denominator;
 
-            // The crossing lies on both segments only if it lies inside both bounding boxes. The
-            // limits of Rectangle.containsPoint therefore apply here.
-            if (inBoundingBox(intersectPoint) && pLine.inBoundingBox(intersectPoint))
+            // The crossing must lie inside both segments; touching at an end point does not count.
+            if (liesWithin(intersectPoint) && pLine.liesWithin(intersectPoint))
                 return true;
 
             return false;
+        }
+
+        /// <summary>
+        /// Determines whether a <see cref="Point">Point</see> of the line through the current <see cref = "Line" >Line</see> lies between its end points
+        /// </summary>
+        private bool liesWithin(Point p)
+        {
+            const double tol = 0.0001;
+            if (EndPoint.X - StartPoint.X > tol)
+                return p.X > StartPoint.X + tol && p.X < EndPoint.X - tol;
+            return p.Y > Math.Min(StartPoint.Y, EndPoint.Y) + tol && p.Y < Math.Max(StartPoint.Y, EndPoint.Y) - tol;
         }
 
         /// <summary>
