@@ -79,7 +79,10 @@ namespace Galnelio.Practices.asynch
             m_TimerRuntime.Elapsed += delegate
             {
                 m_TimerRuntime.Stop();
-                StoppeAlleBackgroundWorker(BackgroundWorkerGroupStatus.StoppedByTimer);
+                if (this.IsBusy)
+                {
+                    StoppeAlleBackgroundWorker(BackgroundWorkerGroupStatus.StoppedByTimer);
+                }
             };
         }
 
@@ -122,12 +125,13 @@ namespace Galnelio.Practices.asynch
 
                         if (m_DoWorkSeriell)
                         {
-                            this.m_IndexBackgroundWorker++;
+                            // Nach einem Stopp wird kein weiterer BackgroundWorker gestartet.
+                            this.m_IndexBackgroundWorker = Status == BackgroundWorkerGroupStatus.Running ? this.m_IndexBackgroundWorker + 1 : m_BackgroundWorkers.Count;
                             if (this.m_IndexBackgroundWorker < m_BackgroundWorkers.Count)
                             {
                                 m_BackgroundWorkers[m_IndexBackgroundWorker].RunWorkerAsync(m_ArgumentForDoWork);
                             }
-                            else
+                            else if (Status == BackgroundWorkerGroupStatus.Running)
                             {
                                 Status = BackgroundWorkerGroupStatus.Finished;
                             }
@@ -155,6 +159,7 @@ namespace Galnelio.Practices.asynch
         /// <param name="p_ArgumentForDoWork"></param>
         public void Start(object p_ArgumentForDoWork)
         {
+            Status = BackgroundWorkerGroupStatus.Running;
             if (m_DoWorkSeriell)
             {
                 this.m_IndexBackgroundWorker = 0;
@@ -168,7 +173,6 @@ namespace Galnelio.Practices.asynch
                     bgw.RunWorkerAsync(p_ArgumentForDoWork);
                 }
             }
-            Status = BackgroundWorkerGroupStatus.Running;
 
             if (m_TimerRuntime != null)
             {
