@@ -170,7 +170,7 @@ namespace Galnelio.Practices.diagramme
 
                 DrawBarChart(ref graphics, p_Arr12PositiveMonatsWerte.ToArray(), (int)intLeftWidth, intPosMinYAch, p_ColorBalken, intnXscaleBar, intBarWidth, floatFaktor);
 
-                p_FontAchsenbeschriftung.Dispose();
+                graphics.Dispose();
                 pen.Dispose();
                 penSkalierung.Dispose();
                 brush.Dispose();

@@ -81,10 +81,10 @@ namespace Galnelio.Practices.testing
                                                             // tag, so no extra Read is needed before the loop
                                                             // looks at the next node.
                                                             string intermediatePath = reader.ReadElementString();
-                                                            // Item1 and the message always come from the last
-                                                            // IntermediateOutputPath found in the file. Item2
-                                                            // counts the ones after the first, so Debug and
-                                                            // Release both setting it give 1.
+                                                            // A wrong IntermediateOutputPath keeps the file failed
+                                                            // with its message; otherwise the last one found
+                                                            // gives the message. Item2 counts the ones after the
+                                                            // first, so Debug and Release both setting it give 1.
                                                             if (result.ContainsKey(visualStudioProjektDatei))
                                                             {
                                                                 result[visualStudioProjektDatei] =
@@ -93,6 +93,8 @@ namespace Galnelio.Practices.testing
                                                                                                        "Das Projekt " + visualStudioProjektDatei + " mit der Konfiguration " +
                                                                                                        (propertyGroupCondition) +
                                                                                                        " hatte nicht den richtigen IntermediateOutputPath gesetzt " + p_IntermediateOutputPath + ", sondern " + intermediatePath + "!")
+                                                                        : !result[visualStudioProjektDatei].Item1
+                                                                        ? new Tuple<bool, int, string>(false, result[visualStudioProjektDatei].Item2 + 1, result[visualStudioProjektDatei].Item3)
                                                                         : new Tuple<bool, int, string>(true, result[visualStudioProjektDatei].Item2 + 1,
                                                                                                        "Das Projekt " + visualStudioProjektDatei + " mit der Konfiguration " +
                                                                                                        (propertyGroupCondition) + " hatte den richtigen IntermediateOutputPath gesetzt.");
