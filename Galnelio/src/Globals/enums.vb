@@ -62,9 +62,9 @@ Namespace Galnelio.Globals
         End Enum
 
         ''' <summary>
-        ''' Values follow position: Text = 0 up to Postleitzahl = 16. ZahlNachStellen6 is 5, so the
-        ''' number does not equal the decimal places. Inserting a member shifts every later value
-        ''' wherever a mask is kept as a number.
+        ''' Values follow position: Text = 0 up to Postleitzahl = 16, then NichtDefiniert (None) = 17.
+        ''' ZahlNachStellen6 is 5, so the number does not equal the decimal places. Inserting a member
+        ''' shifts every later value wherever a mask is kept as a number.
         ''' </summary>
         Public Enum Maske
             Text
@@ -85,6 +85,10 @@ Namespace Galnelio.Globals
             EmailAdresse
             KommunikationsNummer
             Postleitzahl
+
+            ''' <summary>No mask: what is typed stays as it is.</summary>
+            NichtDefiniert
+            None = NichtDefiniert
 
         End Enum
 
