@@ -32,8 +32,6 @@ namespace Galnelio.Practices
             this.BtnUebernehmen.Click += this.OnBtnUebernehmenClick;
             this.BtnAbbrechen.Click += this.OnBtnAbbrechenClick;
             this.Controls.AddRange(new Control[] { this.BtnSpeichern, this.BtnUebernehmen, this.BtnAbbrechen });
-            this.AcceptButton = this.BtnSpeichern;
-            this.CancelButton = this.BtnAbbrechen;
         }
 
         #region Eigenschaften
