@@ -7,8 +7,8 @@ Namespace Galnelio.Forms
     ''' scrolls with MakeScrollable). In the main area the list of records (pnlListe), the editing
     ''' of one record (pnlBearbeiten) and where a record is used (pnlVerwendung) lie on top of each
     ''' other, the list shown first; btnBack returns to it and btnClose closes the editor. The
-    ''' further controls are made when an editor first names them; btnSave and btnDatabaseSave
-    ''' are one button.
+    ''' further controls (groups, buttons, the bar behind cancel and save) are made when an editor
+    ''' first names them; btnSave and btnDatabaseSave are one button.
     ''' </summary>
     Public Class FrmDatabase
         Inherits System.Windows.Forms.Form
@@ -21,6 +21,12 @@ Namespace Galnelio.Forms
         Private m_pnlBearbeiten As System.Windows.Forms.Panel
         Private m_pnlVerwendung As System.Windows.Forms.Panel
         Private m_tlpControl As TableLayoutPanel
+        Private m_grpAllgemein As GroupBoxLanguage
+        Private m_grpBenutzer As GroupBoxLanguage
+        Private m_grpServer As GroupBoxLanguage
+        Private m_grpModulverteilerCreate As GroupBoxLanguage
+        Private m_toHidePanel As System.Windows.Forms.Panel
+        Private m_grpCancelSave As Label
         Private m_btnSave As ButtonLanguage
         Private m_btnBack As ButtonLanguage
         Private m_btnClose As ButtonLanguage
@@ -74,10 +80,48 @@ Namespace Galnelio.Forms
         Protected ReadOnly Property tlpControl As TableLayoutPanel
             Get
                 If m_tlpControl Is Nothing Then
-                    m_tlpControl = New TableLayoutPanel() With {.Name = "tlpControl", .AutoSize = True}
-                    m_pnlMain.Controls.Add(m_tlpControl)
+                    Teil(m_tlpControl, "tlpControl", m_pnlMain).AutoSizeMode = AutoSizeMode.GrowAndShrink
+                    m_tlpControl.AutoSize = True
                 End If
                 Return m_tlpControl
+            End Get
+        End Property
+
+        Protected ReadOnly Property grpAllgemein As GroupBoxLanguage
+            Get
+                Return Teil(m_grpAllgemein, "grpAllgemein", m_pnlMain)
+            End Get
+        End Property
+
+        Protected ReadOnly Property grpBenutzer As GroupBoxLanguage
+            Get
+                Return Teil(m_grpBenutzer, "grpBenutzer", m_pnlMain)
+            End Get
+        End Property
+
+        Protected ReadOnly Property grpServer As GroupBoxLanguage
+            Get
+                Return Teil(m_grpServer, "grpServer", m_pnlMain)
+            End Get
+        End Property
+
+        Protected ReadOnly Property grpModulverteilerCreate As GroupBoxLanguage
+            Get
+                Return Teil(m_grpModulverteilerCreate, "grpModulverteilerCreate", m_pnlMain)
+            End Get
+        End Property
+
+        ''' <summary>A part of the main area that an editor hides and shows.</summary>
+        Protected ReadOnly Property toHidePanel As System.Windows.Forms.Panel
+            Get
+                Return Teil(m_toHidePanel, "toHidePanel", m_pnlMain)
+            End Get
+        End Property
+
+        ''' <summary>The bar in the header behind the cancel and save buttons.</summary>
+        Protected ReadOnly Property grpCancelSave As Label
+            Get
+                Return Teil(m_grpCancelSave, "grpCancelSave", m_pnlHeader)
             End Get
         End Property
 
@@ -129,9 +173,16 @@ Namespace Galnelio.Forms
         End Sub
 
         Private Function Bereich(ByRef p_Feld As System.Windows.Forms.Panel, ByVal p_Name As String, ByVal p_Sichtbar As Boolean) As System.Windows.Forms.Panel
+            If p_Feld Is Nothing Then Teil(p_Feld, p_Name, m_pnlMain).Visible = p_Sichtbar
+            Return p_Feld
+        End Function
+
+        ''' <summary>p_Feld, made the first time, the size of p_In's client area, and put into p_In.</summary>
+        Private Function Teil(Of T As {Control, New})(ByRef p_Feld As T, ByVal p_Name As String, ByVal p_In As Control) As T
             If p_Feld Is Nothing Then
-                p_Feld = New System.Windows.Forms.Panel() With {.Name = p_Name, .Size = m_pnlMain.ClientSize, .Visible = p_Sichtbar}
-                m_pnlMain.Controls.Add(p_Feld)
+                p_Feld = New T() With {.Name = p_Name, .Size = p_In.ClientSize}
+                p_In.Controls.Add(p_Feld)
+                p_Feld.BringToFront()
             End If
             Return p_Feld
         End Function
