@@ -1,5 +1,6 @@
 Imports System.Drawing
 Imports System.Globalization
+Imports System.Linq
 Imports System.Windows.Forms
 Imports Galnelio.Controls
 Imports Galnelio.Globals.Enums
@@ -96,6 +97,79 @@ Public Class ControlsTests
             Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DatabaseEditorShowsTheListFirstReturnsToItAndCloses()
+        Using editor As New Editor()
+            editor.Show()
+            Assert.True(editor.Liste.Visible)
+            editor.Bearbeite()
+            Assert.Equal({False, True}, {editor.Liste.Visible, editor.Bearbeitung.Visible})
+            editor.Zurueck.PerformClick()
+            Assert.Equal({True, False}, {editor.Liste.Visible, editor.Bearbeitung.Visible})
+            editor.Schliessen.PerformClick()
+            Assert.False(editor.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListViewSortsByTheClickedColumnAsNumbersThenTheOtherWayRound()
+        Using liste As New Liste()
+            liste.View = View.Details
+            liste.Columns.Add("Name")
+            liste.Columns.Add("Leistung")
+            For Each zeile As String() In {New String() {"B", "10"}, New String() {"A", "9"}, New String() {"C", "100"}}
+                liste.Items.Add(New ListViewItem(zeile))
+            Next
+            liste.Sortable = True
+            liste.CreateControl()
+            liste.Klicke(1)
+            Assert.Equal({"A", "B", "C"}, liste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+            liste.Klicke(1)
+            Assert.Equal({"C", "B", "A"}, liste.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>A database editor that opens its editing area as an editor's own button would.</summary>
+    Private Class Editor
+        Inherits FrmDatabase
+
+        Public ReadOnly Property Liste As Control
+            Get
+                Return pnlListe
+            End Get
+        End Property
+
+        Public ReadOnly Property Bearbeitung As Control
+            Get
+                Return pnlBearbeiten
+            End Get
+        End Property
+
+        Public ReadOnly Property Zurueck As System.Windows.Forms.Button
+            Get
+                Return btnBack
+            End Get
+        End Property
+
+        Public ReadOnly Property Schliessen As System.Windows.Forms.Button
+            Get
+                Return btnClose
+            End Get
+        End Property
+
+        Public Sub Bearbeite()
+            Zeige(pnlBearbeiten)
+        End Sub
+    End Class
+
+    Private Class Liste
+        Inherits Galnelio.Controls.ListView
+
+        Public Sub Klicke(ByVal p_Spalte As Integer)
+            OnColumnClick(New ColumnClickEventArgs(p_Spalte))
+        End Sub
+    End Class
 
     ''' <summary>A dialog on the program's base form that, once shown, clicks OK or, under its other name, cancel.</summary>
     Private Class Dialog
