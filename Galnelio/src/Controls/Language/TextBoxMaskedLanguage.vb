@@ -34,7 +34,7 @@ Namespace Galnelio.Controls
             End Get
             Set(ByVal value As Maske)
                 m_Maske = value
-                If IstZahl() AndAlso Text <> "" Then Me.Value = Me.Value
+                If IstZahl() AndAlso Zahl().HasValue Then Me.Value = Zahl().Value
             End Set
         End Property
 
@@ -79,10 +79,7 @@ Namespace Galnelio.Controls
         ''' <summary>The number in the field; 0 where it holds none.</summary>
         Public Property Value As Decimal
             Get
-                Dim text As String = Me.Text
-                If Not String.IsNullOrEmpty(Unit) Then text = text.Replace(Unit, "")
-                Dim zahl As Decimal? = LiesZahl(text.Trim(), FormatProvider)
-                Return If(zahl.HasValue, zahl.Value, 0D)
+                Return If(Zahl(), 0D)
             End Get
             Set(ByVal value As Decimal)
                 If EmptyIfZero AndAlso value = 0D Then
@@ -94,6 +91,11 @@ Namespace Galnelio.Controls
                 End If
             End Set
         End Property
+
+        ''' <summary>The number in the text without its unit; Nothing where there is none.</summary>
+        Private Function Zahl() As Decimal?
+            Return LiesZahl(If(String.IsNullOrEmpty(Unit), Text, Text.Replace(Unit, "")).Trim(), FormatProvider)
+        End Function
 
         Private Function IstZahl() As Boolean
             Return Nachkommastellen(m_Maske) >= 0
@@ -114,7 +116,6 @@ Namespace Galnelio.Controls
             ElseIf IstZahl() AndAlso Text.Trim() <> "" Then
                 Dim zahl As Decimal = Value
                 If CheckRange Then zahl = System.Math.Min(System.Math.Max(zahl, Minimum), Maximum)
-                If PositiveOnly Then zahl = System.Math.Abs(zahl)
                 If RoundValue OrElse zahl <> Value Then Value = zahl
             End If
             MyBase.OnValidating(e)

@@ -12,14 +12,14 @@ Namespace Galnelio.Controls
 
         Private m_UnitConverter As UnitConverterCollection.UnitConverterEnum = UnitConverterCollection.UnitConverterEnum.Unbekannt
 
-        ''' <summary>The kind of unit of the value; the unit shown is that kind's.</summary>
+        ''' <summary>The kind of unit of the value; the unit shown is that kind's, where the kind has one.</summary>
         Public Property UnitConverter As UnitConverterCollection.UnitConverterEnum
             Get
                 Return m_UnitConverter
             End Get
             Set(ByVal value As UnitConverterCollection.UnitConverterEnum)
                 m_UnitConverter = value
-                TextUnit = UnitConverterCollection.getEinheit(value)
+                If UnitConverterCollection.getEinheit(value) <> "" Then TextUnit = UnitConverterCollection.getEinheit(value)
             End Set
         End Property
 
