@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 Partial Public Class Farbskala
-    Inherits UserControl
+    Inherits System.Windows.Forms.UserControl
 
     Public Const MinimumSunHeight As Double = 0
     Public Const MaximumSunHeight As Double = 90
