@@ -21,6 +21,26 @@ Namespace Galnelio.Helper
             Return rad * 180.0 / PI
         End Function
 
+        Public Shared Function Abs(ByVal value As Single) As Single
+            Return System.Math.Abs(value)
+        End Function
+
+        Public Shared Function Abs(ByVal value As Double) As Double
+            Return System.Math.Abs(value)
+        End Function
+
+        Public Shared Function Abs(ByVal value As Decimal) As Decimal
+            Return System.Math.Abs(value)
+        End Function
+
+        Public Shared Function Round(ByVal value As Double, ByVal digits As Integer) As Double
+            Return System.Math.Round(value, digits)
+        End Function
+
+        Public Shared Function Round(ByVal value As Decimal, ByVal digits As Integer) As Decimal
+            Return System.Math.Round(value, digits)
+        End Function
+
     End Class
 
 End Namespace
