@@ -1,0 +1,10 @@
+Namespace Galnelio.Typ
+
+    ''' <summary>
+    ''' Roof covering, as a typed value.
+    ''' </summary>
+    Public Class Dacheindeckung
+        Inherits Base
+    End Class
+
+End Namespace
