@@ -34,6 +34,7 @@ Public Class HelperTests
     Public Sub EnumsAreReadByNameAndUnknownNamesRefused()
         Assert.Equal(DayOfWeek.Friday, Galnelio.Helper.Enum.getEnumFromName(GetType(DayOfWeek), "Friday"))
         Assert.Equal("Monday", Galnelio.Helper.Enum.getEnumName(GetType(DayOfWeek), DayOfWeek.Monday))
+        Assert.Equal(DayOfWeek.Sunday, Galnelio.Helper.Enum.getEnumFromName(GetType(DayOfWeek), Nothing))
         Assert.Throws(Of ArgumentException)(Function() Galnelio.Helper.Enum.getEnumFromName(GetType(DayOfWeek), "Feiertag"))
     End Sub
 
@@ -72,9 +73,9 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub FirstYearRunsFromTheStartMonthToTheEndOfTheYear()
-        Assert.Equal(61, EndOfYearWorker.GetTwelweWithAdditionalDaysDay(New With {.Year = 2023, .Month = 11}))
-        Assert.Equal(366, EndOfYearWorker.GetTwelweWithAdditionalDaysDay(New With {.Year = 2024, .Month = 1}))
+    Public Sub TwelveMonthsCountTheLeapDayTheyHold()
+        Assert.Equal(365, EndOfYearWorker.GetTwelweWithAdditionalDaysDay(New With {.Year = 2024, .Month = 3}))
+        Assert.Equal(366, EndOfYearWorker.GetTwelweWithAdditionalDaysDay(New With {.Year = 2023, .Month = 11}))
     End Sub
 
 End Class

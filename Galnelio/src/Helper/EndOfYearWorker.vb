@@ -1,22 +1,18 @@
 Namespace Galnelio.Helper
 
-    ''' <summary>
-    ''' Day counts up to the end of a year.
-    ''' </summary>
     Public NotInheritable Class EndOfYearWorker
 
         Private Sub New()
         End Sub
 
         ''' <summary>
-        ''' Days that an installation runs in its first year: from the first day of its start month
-        ''' (Month, Year) to 31 December, both included. The installation is bound late, as this
-        ''' library does not know its class.
+        ''' Days of the first twelve months of operation of a plant, from the first of its month of
+        ''' commissioning (the plant's Year and Month) on: 365, or 366 where they hold a 29 February.
+        ''' The plant is bound late, as this library does not know its class.
         ''' </summary>
         Public Shared Function GetTwelweWithAdditionalDaysDay(ByVal p_Installation As Object) As Integer
-            Dim Jahr As Integer = CInt(p_Installation.Year)
-            Dim Start As New Date(Jahr, CInt(p_Installation.Month), 1)
-            Return CInt((New Date(Jahr, 12, 31) - Start).TotalDays) + 1
+            Dim Start As New Date(CInt(p_Installation.Year), CInt(p_Installation.Month), 1)
+            Return CInt((Start.AddMonths(12) - Start).TotalDays)
         End Function
 
     End Class
