@@ -37,7 +37,7 @@ Namespace Galnelio.Typ
 
         ''' <summary>
         ''' Reads the element the reader stands on, an empty one too, and leaves the reader after it.
-        ''' Child elements go to ReadXmlSelect; those it does not know are skipped.
+        ''' Child elements other than TextKey are skipped.
         ''' </summary>
         Public Overridable Sub ReadXml(ByVal reader As XmlReader) Implements IXmlSerializable.ReadXml
             If reader.IsEmptyElement Then
@@ -48,25 +48,16 @@ Namespace Galnelio.Typ
             Dim name As String = reader.LocalName
             reader.ReadStartElement(name)
             While Not (reader.LocalName = name And reader.NodeType = XmlNodeType.EndElement)
-                If reader.NodeType = XmlNodeType.Element Then
-                    If Not ReadXmlSelect(reader) Then reader.Skip()
+                If reader.NodeType = XmlNodeType.Element AndAlso reader.LocalName = "TextKey" Then
+                    m_TextKey = reader.ReadElementString()
+                ElseIf reader.NodeType = XmlNodeType.Element Then
+                    reader.Skip()
                 ElseIf Not reader.Read() Then
                     Return
                 End If
             End While
             reader.ReadEndElement()
         End Sub
-
-        ''' <summary>
-        ''' Reads one child element and returns True, or returns False for a name it does not know.
-        ''' </summary>
-        Protected Overridable Function ReadXmlSelect(ByVal reader As XmlReader) As Boolean
-            If reader.LocalName = "TextKey" Then
-                m_TextKey = reader.ReadElementString()
-                Return True
-            End If
-            Return False
-        End Function
 
         ''' <summary>
         ''' Writes the child elements only; the enclosing element is the caller's.
