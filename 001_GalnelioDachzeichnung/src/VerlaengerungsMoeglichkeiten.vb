@@ -7,4 +7,16 @@ Public Enum VerlaengerungsMoeglichkeiten
 	LinksOderOben
 	RechtsOderUnten
 	Beide
+	undefiniert
+	NichtMöglich
+	linksErlaubt
+	linksLeidlichGeht
+	rechtsLeidlichGeht
+	oberhalbErlaubt
+	oberhalbLeidlichGeht
+	unterhalbLeidlichGeht
+	keine
+	wegenModul
+	wegenDachkonstruktion
+	wegenDachkonstruktionkeine
 End Enum

@@ -2,6 +2,9 @@ Public Enum enumArtDerSchiene
 	Querschiene
 	Mittelquerschiene
 	Grundschiene
+	Bodenschiene
+	Modulsicherung
+	Stuetze
 	''' <summary>
 	''' Unbekannt is -1, so an unset field holds Querschiene (0), not Unbekannt.
 	''' </summary>

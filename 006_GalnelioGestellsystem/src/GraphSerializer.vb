@@ -188,7 +188,7 @@ Friend Module GraphSerializer
         Next
 
         ' Sparren - Vektoren
-        For Each Sparrenvektor As Dachzeichnungselemente.RafterPoint In data.ListeBefestigungsMittel
+        For Each Sparrenvektor As Galnelio.Dachzeichnung.Data.RafterPoint In data.ListeBefestigungsMittel
             For Each vektorpunkt As PointF In Sparrenvektor.ListeEckpunkteVonLinksUnten_m
                 ' PointF holds Single coordinates. They are wrapped in PunktGSys so the rafter
                 ' points enter the same range as the other shapes.
@@ -454,7 +454,7 @@ Friend Module GraphSerializer
 
         ' Sparren/Dachhaken Eintragen
         nr = 0
-        For Each sparren As Dachzeichnungselemente.RafterPoint In data.ListeBefestigungsMittel
+        For Each sparren As Galnelio.Dachzeichnung.Data.RafterPoint In data.ListeBefestigungsMittel
 
             series += 1
             nr += 1

@@ -10,6 +10,25 @@ Partial Public Class Dachzeichnung
     Public Property ID() As Integer
 
     Public Overridable Property PVModul() As [Interface].Zeichnung.IPVModul
+
+    ''' <summary>
+    ''' Breite der Dachkonstruktion (Sparren, Pfetten) [cm]
+    ''' </summary>
+    Public Property BreiteDachkonstruktion_cm As Decimal
+
+    Public Property ListePVModule As New List(Of PVModul)
+    Public Property ListeSchienen As New List(Of Rail)
+    Public Property ListeRafterPoints As New List(Of RafterPoint)
+    ''' <summary>
+    ''' Umriss des Daches, siehe erzeugeDachEckpunkte
+    ''' </summary>
+    Public Property ListeRoofPoints As New List(Of RoofPoint)
+    Public Property ListeDachobjekte As New List(Of Dachobjekt)
+    Public Property ListeShadows As New List(Of Shadow)
+    Public Property ListeModulfields As New List(Of Modulfield)
+    Public Property ListeDachkonstruktionen As New List(Of Dachkonstruktion)
+    Public Property ListeBuegel As New List(Of Buegel)
+    Public Property ListeVerblechungen As New List(Of Verblechung)
 #End Region
 
     ''' <summary>

@@ -695,6 +695,150 @@ Partial Public Class Dachzeichnung
         Return ModulMitMinYPosUndMaxXPos
     End Function
 
+    ''' <summary>
+    ''' Abstand der beiden Punkte [m]
+    ''' </summary>
+    Private Shared Function berechenAbstandZwischenZweiPunkten(ByVal p_Punkt1 As PointF, ByVal p_Punkt2 As PointF) As Single
+        Return CSng(Math.Sqrt((p_Punkt2.X - p_Punkt1.X) ^ 2 + (p_Punkt2.Y - p_Punkt1.Y) ^ 2))
+    End Function
+
+    ''' <summary>
+    ''' Nearest free module below in the same column, as getModulUnterhalb.
+    ''' </summary>
+    Private Shared Function getModulUnterhalbDasNochNichImStrangIst(ByVal p_AusgangsModulPunkt As PointF, ByVal p_Module As List(Of PVModul)) As PVModul
+        Return getModulUnterhalb(p_AusgangsModulPunkt, p_Module)
+    End Function
+
+    ''' <summary>
+    ''' Nearest free module above in the same column, as getModulOberhalb.
+    ''' </summary>
+    Private Shared Function getModulOberhalbsNochNichImStrangIst(ByVal p_AusgangsModulPunkt As PointF, ByVal p_Module As List(Of PVModul)) As PVModul
+        Return getModulOberhalb(p_AusgangsModulPunkt, p_Module)
+    End Function
+
+    ''' <summary>
+    ''' Nearest free module right of the point in the same row, if that row is no higher than
+    ''' p_MaxYPos, or Nothing.
+    ''' </summary>
+    Private Shared Function getModulRechtsDanebenMitMaxYPosDasNichtImStrangIst(ByVal p_AusgangsModulPunkt As PointF, ByVal p_MaxYPos As Single, ByVal p_Module As List(Of PVModul)) As PVModul
+        Return getNaechstesFreiesModul(p_AusgangsModulPunkt, p_Module, Function(p As PointF) p.X > p_AusgangsModulPunkt.X AndAlso p.Y = p_AusgangsModulPunkt.Y AndAlso p.Y <= p_MaxYPos)
+    End Function
+
+    ''' <summary>
+    ''' Nearest free module left of the point in the same row, if that row is no higher than
+    ''' p_MaxYPos, or Nothing.
+    ''' </summary>
+    Private Shared Function getModulLinksDanebenMitMaxYPosDasNichtVerschlatenIst(ByVal p_AusgangsModulPunkt As PointF, ByVal p_MaxYPos As Single, ByVal p_Module As List(Of PVModul)) As PVModul
+        Return getNaechstesFreiesModul(p_AusgangsModulPunkt, p_Module, Function(p As PointF) p.X < p_AusgangsModulPunkt.X AndAlso p.Y = p_AusgangsModulPunkt.Y AndAlso p.Y <= p_MaxYPos)
+    End Function
+
+    ''' <summary>
+    ''' Nearest free module other than p_Modul, anywhere on the roof, or Nothing.
+    ''' </summary>
+    Private Shared Function getNaechstesNichtBlindmodulDasInKeinemStrangIst(ByVal p_Modul As Object, ByVal p_Module As List(Of PVModul)) As PVModul
+        Dim ausgangsPunkt As PointF = DirectCast(p_Modul, Item).getLinkeUntereEckeBezogenAufUntenLinks_m
+        Return getNaechstesFreiesModul(ausgangsPunkt, p_Module, Function(p As PointF) p <> ausgangsPunkt)
+    End Function
+
+    ''' <summary>
+    ''' Free module nearest to the point among those whose lower left corner passes p_Bedingung.
+    ''' On equal distance the first in list order is kept.
+    ''' </summary>
+    Private Shared Function getNaechstesFreiesModul(ByVal p_AusgangsModulPunkt As PointF, ByVal p_Module As List(Of PVModul), ByVal p_Bedingung As Func(Of PointF, Boolean)) As PVModul
+        Dim naechstesModul As PVModul = Nothing
+        Dim kleinsterAbstand As Single = Single.MaxValue
+        For Each pruefmodul As PVModul In p_Module
+            Dim punkt As PointF = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m
+            If Not pruefmodul.IstStrangverschaltet AndAlso p_Bedingung(punkt) AndAlso berechenAbstandZwischenZweiPunkten(p_AusgangsModulPunkt, punkt) < kleinsterAbstand Then
+                kleinsterAbstand = berechenAbstandZwischenZweiPunkten(p_AusgangsModulPunkt, punkt)
+                naechstesModul = pruefmodul
+            End If
+        Next
+        Return naechstesModul
+    End Function
+
+    ''' <summary>
+    ''' First free module: with p_VonLinks the leftmost (the lowest of those), otherwise the lowest
+    ''' (the leftmost of those). Nothing when every module is wired.
+    ''' </summary>
+    Private Shared Function getErstesNichtBlindmodulDasInKeinemStrangIst(ByVal p_VonLinks As Boolean, ByVal p_Module As List(Of PVModul)) As PVModul
+        Dim erstesModul As PVModul = Nothing
+        Dim erstePos As PointF
+        For Each pruefmodul As PVModul In p_Module
+            If pruefmodul.IstStrangverschaltet Then Continue For
+            Dim punkt As PointF = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m
+            If erstesModul Is Nothing OrElse
+                (p_VonLinks AndAlso (punkt.X < erstePos.X OrElse (punkt.X = erstePos.X AndAlso punkt.Y < erstePos.Y))) OrElse
+                (Not p_VonLinks AndAlso (punkt.Y < erstePos.Y OrElse (punkt.Y = erstePos.Y AndAlso punkt.X < erstePos.X))) Then
+                erstesModul = pruefmodul
+                erstePos = punkt
+            End If
+        Next
+        Return erstesModul
+    End Function
+
+    ''' <summary>
+    ''' Counterpart of getNextModulOberhalbInAbhaengigkeitVonLage for a module below. It applies
+    ''' when the row of p_ModulUnterhalb has free modules left and right of it at even spacing. The
+    ''' string then moves to the leftmost or rightmost free module of that row: first the one whose
+    ''' module above carries p_StrangNummerFortlaufend, else for a new string the nearer end in X.
+    ''' In every other case p_ModulUnterhalb itself is returned.
+    ''' </summary>
+    Private Shared Function getNextModulUnterhalbInAbhaengigkeitVonLage(ByVal p_ModulUnterhalb As Object, ByVal p_StrangNummerFortlaufend As Integer, ByVal p_NeuerStrang As Boolean, ByVal p_Module As List(Of PVModul)) As PVModul
+        Dim LinkeUntereEckeAusgangsModul As PointF = DirectCast(p_ModulUnterhalb, Item).getLinkeUntereEckeBezogenAufUntenLinks_m
+        Dim ModulRechts As PVModul = getModulRechtsDaneben(LinkeUntereEckeAusgangsModul, p_Module)
+        Dim ModulLinks As PVModul = getModulLinksDaneben(LinkeUntereEckeAusgangsModul, p_Module)
+
+        If ModulRechts IsNot Nothing AndAlso ModulRechts.IstStrangverschaltet = False AndAlso ModulLinks IsNot Nothing AndAlso
+            Math.Abs(ModulRechts.getLinkeUntereEckeBezogenAufUntenLinks_m.X - LinkeUntereEckeAusgangsModul.X - (LinkeUntereEckeAusgangsModul.X - ModulLinks.getLinkeUntereEckeBezogenAufUntenLinks_m.X)) < 0.1 Then
+
+            Dim ModulMitMinXPos As PVModul = Nothing
+            Dim ModulMitMaxXPos As PVModul = Nothing
+            For Each pruefmodul As PVModul In p_Module
+                Dim punkt As PointF = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m
+                If punkt.Y = LinkeUntereEckeAusgangsModul.Y AndAlso pruefmodul.IstStrangverschaltet = False Then
+                    If ModulMitMinXPos Is Nothing OrElse punkt.X < ModulMitMinXPos.getLinkeUntereEckeBezogenAufUntenLinks_m.X Then ModulMitMinXPos = pruefmodul
+                    If ModulMitMaxXPos Is Nothing OrElse punkt.X > ModulMitMaxXPos.getLinkeUntereEckeBezogenAufUntenLinks_m.X Then ModulMitMaxXPos = pruefmodul
+                End If
+            Next
+
+            For Each randModul As PVModul In {ModulMitMinXPos, ModulMitMaxXPos}
+                Dim modulOberhalb As PVModul = getModulOberhalb(randModul.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module)
+                If modulOberhalb IsNot Nothing AndAlso modulOberhalb.StrangNummerFortlaufend = p_StrangNummerFortlaufend Then Return randModul
+            Next
+
+            If p_NeuerStrang Then
+                If (LinkeUntereEckeAusgangsModul.X - ModulMitMinXPos.getLinkeUntereEckeBezogenAufUntenLinks_m.X) < (ModulMitMaxXPos.getLinkeUntereEckeBezogenAufUntenLinks_m.X - LinkeUntereEckeAusgangsModul.X) Then
+                    Return ModulMitMinXPos
+                End If
+                Return ModulMitMaxXPos
+            End If
+        End If
+        Return DirectCast(p_ModulUnterhalb, PVModul)
+    End Function
+
+    ''' <summary>
+    ''' p_Anzahl well distinguishable colours, one per string, spread over the colour circle.
+    ''' </summary>
+    Private Shared Function berechneFarben(ByVal p_Anzahl As Integer) As List(Of Color)
+        Dim farben As New List(Of Color)
+        For i As Integer = 0 To p_Anzahl - 1
+            Dim h As Double = 6.0 * i / p_Anzahl
+            Dim sektor As Integer = CInt(Math.Floor(h))
+            Dim steigend As Integer = CInt(255 * (h - sektor))
+            Dim fallend As Integer = 255 - steigend
+            Select Case sektor
+                Case 0 : farben.Add(Color.FromArgb(255, steigend, 0))
+                Case 1 : farben.Add(Color.FromArgb(fallend, 255, 0))
+                Case 2 : farben.Add(Color.FromArgb(0, 255, steigend))
+                Case 3 : farben.Add(Color.FromArgb(0, fallend, 255))
+                Case 4 : farben.Add(Color.FromArgb(steigend, 0, 255))
+                Case Else : farben.Add(Color.FromArgb(255, 0, fallend))
+            End Select
+        Next
+        Return farben
+    End Function
+
 #End Region
 
 #End Region

@@ -4,7 +4,7 @@ Namespace GSysDatas
 ''' list is held in metres, so every step between the two multiplies or divides by 1000.
 ''' </summary>
 Public Class GesamtSchieneGSys
-    Inherits Galnelio.Gestellsystem.Dachzeichnungselemente.Rail
+    Inherits Galnelio.Dachzeichnung.Data.Rail
     Private m_Startpunkt_mm As PunktGSys
     Private m_Endpunkt_mm As PunktGSys
     Private m_Zugehoerigkeit_InProzent As Decimal

@@ -156,9 +156,9 @@ Namespace Global.Galnelio.Zeichnung.Helper
             Dim Counter As Boolean = False
             Dim found As Boolean = False
             Dim addedIndex As New ArrayList
-            For Each objList1 As Dachzeichnung.Data.Item In p_list1
+            For Each objList1 As Dachzeichnung.Data.Modulfield In p_list1
                 found = False
-                For Each objList2 As Dachzeichnung.Data.Item In p_list2
+                For Each objList2 As Dachzeichnung.Data.Modulfield In p_list2
                     If Not addedIndex.IndexOf(objList2) >= 0 AndAlso Dachzeichnung.Data.Modulfield.Equals(objList1, objList2) Then
                         found = True
                         addedIndex.Add(objList2)

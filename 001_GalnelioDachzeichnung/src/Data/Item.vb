@@ -3,7 +3,7 @@ Option Strict On
 Imports System.Xml.Serialization
 Imports System.Xml
 
-Namespace Dachzeichnungselemente
+Namespace Data
     ''' <summary>
     ''' Base of all roof drawing elements: ID, name and corner points in metres. XML reading
     ''' dispatches child elements by name through the overridable ReadXmlSelect.
@@ -98,9 +98,9 @@ Namespace Dachzeichnungselemente
 #Region "Methoden"
 
         ''' <summary>
-        ''' Vergleicht die zwei Dachzeichnungselemente.Item
+        ''' Vergleicht die zwei Item
         ''' </summary>
-        Public Overloads Shared Function Equals(p_ObjA As Dachzeichnungselemente.Item, p_ObjB As Dachzeichnungselemente.Item) As Boolean
+        Public Overloads Shared Function Equals(p_ObjA As Item, p_ObjB As Item) As Boolean
             ' Two Nothing values are equal, and exactly one Nothing is unequal. Selected is not
             ' compared.
             If p_ObjA Is Nothing And p_ObjB Is Nothing Then
@@ -123,13 +123,13 @@ Namespace Dachzeichnungselemente
             Return True
         End Function
 
-        Public Overloads Function Equals(p_obj As Dachzeichnungselemente.Item) As Boolean Implements IEquatable(Of Dachzeichnungselemente.Item).Equals
-            Return Dachzeichnungselemente.Item.Equals(Me, p_obj)
+        Public Overloads Function Equals(p_obj As Item) As Boolean Implements IEquatable(Of Item).Equals
+            Return Item.Equals(Me, p_obj)
         End Function
 
-        Public Function Copy() As Dachzeichnungselemente.Item
+        Public Function Copy() As Item
             ' The copy shares the corner list instance with this item, and Selected is not copied.
-            Return New Dachzeichnungselemente.Item(m_ID, m_Name, m_listeEckpunkteVonLinksUnten_m, Me.ItemMitBildDarstellen)
+            Return New Item(m_ID, m_Name, m_listeEckpunkteVonLinksUnten_m, Me.ItemMitBildDarstellen)
         End Function
 
         ''' <summary>
@@ -140,18 +140,18 @@ Namespace Dachzeichnungselemente
             ' Nothing at all is copied, not even ID and Name, when the target is not an Item or
             ' this item has no corner list. ItemMitBildDarstellen and Selected are never copied
             ' here.
-            If (Not TypeOf r_obj Is Dachzeichnungselemente.Item) Then Return
+            If (Not TypeOf r_obj Is Item) Then Return
             If ListeEckpunkteVonLinksUnten_m Is Nothing Then
                 Return
             End If
 
-            CType(r_obj, Dachzeichnungselemente.Item).ID = ID
-            CType(r_obj, Dachzeichnungselemente.Item).Name = Name
+            CType(r_obj, Item).ID = ID
+            CType(r_obj, Item).Name = Name
 
-            If ListeEckpunkteVonLinksUnten_m IsNot Nothing Then CType(r_obj, Dachzeichnungselemente.Item).ListeEckpunkteVonLinksUnten_m = New List(Of PointF)
+            If ListeEckpunkteVonLinksUnten_m IsNot Nothing Then CType(r_obj, Item).ListeEckpunkteVonLinksUnten_m = New List(Of PointF)
 
             For Each punkt As PointF In ListeEckpunkteVonLinksUnten_m
-                CType(r_obj, Dachzeichnungselemente.Item).ListeEckpunkteVonLinksUnten_m.Add(punkt)
+                CType(r_obj, Item).ListeEckpunkteVonLinksUnten_m.Add(punkt)
             Next
         End Sub
 

@@ -1,3 +1,4 @@
+Namespace Galnelio.Typ
 ''' <summary>
 ''' An unset field holds Links (0). The order runs left, top, right, bottom.
 ''' </summary>
@@ -7,3 +8,4 @@ Public Enum Richtung
 	Rechts
 	Unten
 End Enum
+End Namespace

@@ -3,7 +3,7 @@ Option Strict On
 Imports System.Xml.Serialization
 Imports System.Xml
 
-Namespace Dachzeichnungselemente
+Namespace Data
     ''' <summary>
     ''' Point on a roof drawing held as a single corner point, linked by ModulfeldId, RafterId and
     ''' RoofbeamId.
@@ -187,7 +187,7 @@ Namespace Dachzeichnungselemente
         Public Overloads Shared Function equals(objA As RafterPoint, objB As RafterPoint) As Boolean
             ' Only base Item fields are compared. The three IDs and Selected do not affect
             ' equality.
-            If Not Dachzeichnungselemente.Item.Equals(CType(objA, Dachzeichnungselemente.Item), CType(objB, Dachzeichnungselemente.Item)) Then Return False
+            If Not Item.Equals(CType(objA, Item), CType(objB, Item)) Then Return False
 
             Return True
         End Function

@@ -3,7 +3,7 @@ Option Strict On
 Imports System.Xml.Serialization
 Imports System.Xml
 
-Namespace Dachzeichnungselemente
+Namespace Data
     ''' <summary>
     ''' Mounting rail on a roof drawing. Corner points are in metres from the lower left. Size,
     ''' orientation and centre line all come from their bounding box.
@@ -79,8 +79,8 @@ Namespace Dachzeichnungselemente
                 Return False
             End If
 
-            If TypeOf p_Obj Is Dachzeichnungselemente.Rail Then
-                Return equals(Me, CType(p_Obj, Dachzeichnungselemente.Rail))
+            If TypeOf p_Obj Is Rail Then
+                Return equals(Me, CType(p_Obj, Rail))
             End If
 
             Return False
@@ -89,7 +89,7 @@ Namespace Dachzeichnungselemente
         ''' <summary>
         ''' Only compares the coordinate values
         ''' </summary>
-        Public Shared Function EqualsCoordsOnly(rail1 As Dachzeichnungselemente.Rail, rail2 As Rail) As Boolean
+        Public Shared Function EqualsCoordsOnly(rail1 As Rail, rail2 As Rail) As Boolean
             If rail1 Is Nothing AndAlso rail2 Is Nothing Then Return True
 
             If rail1 Is Nothing AndAlso rail2 IsNot Nothing Then Return False
@@ -112,16 +112,16 @@ Namespace Dachzeichnungselemente
         ''' <summary>
         ''' Vergleicht die zwei Rails
         ''' </summary>
-        Public Overloads Shared Function equals(objA As Dachzeichnungselemente.Rail, objB As Dachzeichnungselemente.Rail) As Boolean
+        Public Overloads Shared Function equals(objA As Rail, objB As Rail) As Boolean
             ' Only the base Item fields are compared. ModulfeldIDList, ArtDerSchiene and this
             ' class's Selected do not affect the result.
-            If Not Dachzeichnungselemente.Item.Equals(CType(objA, Dachzeichnungselemente.Item), CType(objB, Dachzeichnungselemente.Item)) Then Return False
+            If Not Item.Equals(CType(objA, Item), CType(objB, Item)) Then Return False
 
             Return True
         End Function
 
         Public Shadows Function Copy() As Rail
-            Dim newObj As New Dachzeichnungselemente.Rail
+            Dim newObj As New Rail
             CopyTo(CObj(newObj))
             ' The copy and the original share one ModulfeldIDList instance. CopyTo has already put
             ' the corner points into a new list.
@@ -154,60 +154,6 @@ Namespace Dachzeichnungselemente
             Return gp
         End Function
 
-        ''' <summary>
-        ''' Centre line along the long side of the bounding box. Example: x from 1.00 to 1.04 and y
-        ''' from 0 to 3 give a vertical line at x = 1.02, running from y = 0 to y = 3.
-        ''' </summary>
-        Public Function toLine() As GSysDatas.Line
-            Dim maxPoint_m As GSysDatas.PunktGSys
-            Dim minPoint_m As GSysDatas.PunktGSys
-
-            minPoint_m = getMinPoint_m()
-            maxPoint_m = getMaxPoint_m()
-
-            'Zeichne Senkrechte Linie
-            If IstVertikal() Then
-                Return New GSysDatas.Line(New GSysDatas.PunktGSys((minPoint_m.X + maxPoint_m.X) / 2, minPoint_m.Y), New GSysDatas.PunktGSys((minPoint_m.X + maxPoint_m.X) / 2, maxPoint_m.Y))
-            End If
-
-            'Zeichne Waagerechte Linie
-            If istHorizontal() Then
-                Return New GSysDatas.Line(New GSysDatas.PunktGSys(minPoint_m.X, (minPoint_m.Y + maxPoint_m.Y) / 2), New GSysDatas.PunktGSys(maxPoint_m.X, (minPoint_m.Y + maxPoint_m.Y) / 2))
-            End If
-
-            ' Reached when width equals height, including a rail with no corner points. The result
-            ' is a zero-length line at the origin.
-            Return New GSysDatas.Line(New GSysDatas.PunktGSys(0, 0), New GSysDatas.PunktGSys(0, 0))
-
-        End Function
-
-        Public Function getMinPoint_m() As GSysDatas.PunktGSys
-            Dim minPointSoFar As GSysDatas.PunktGSys
-
-            ' With no corner points, both coordinates stay at Decimal.MaxValue. Each comparison
-            ' runs on Single values.
-            minPointSoFar = New GSysDatas.PunktGSys(Decimal.MaxValue, Decimal.MaxValue)
-            For Each pointBreamEnde In ListeEckpunkteVonLinksUnten_m
-                minPointSoFar.X = CDec(Math.Min(minPointSoFar.X, CType(pointBreamEnde.X, Single)))
-                minPointSoFar.Y = CDec(Math.Min(minPointSoFar.Y, CType(pointBreamEnde.Y, Single)))
-            Next
-
-            Return minPointSoFar
-        End Function
-
-        Public Function getMaxPoint_m() As GSysDatas.PunktGSys
-            Dim maxPointSoFar As GSysDatas.PunktGSys
-
-            ' With no corner points, both coordinates stay at Decimal.MinValue.
-            maxPointSoFar = New GSysDatas.PunktGSys(Decimal.MinValue, Decimal.MinValue)
-            For Each pointBreamEnde In ListeEckpunkteVonLinksUnten_m
-                maxPointSoFar.X = CDec(Math.Max(maxPointSoFar.X, CType(pointBreamEnde.X, Single)))
-                maxPointSoFar.Y = CDec(Math.Max(maxPointSoFar.Y, CType(pointBreamEnde.Y, Single)))
-            Next
-
-            Return maxPointSoFar
-        End Function
-
         Public Function istHorizontal() As Boolean
             ' When width equals height, the rail counts as neither horizontal nor vertical.
             If GetGraphicsPath_mm().GetBounds().Width > GetGraphicsPath_mm().GetBounds().Height Then Return True
@@ -232,43 +178,6 @@ Namespace Dachzeichnungselemente
             Dim newListeEckpunkteVonLinksUnten_m As New List(Of PointF)
             For Each Point As PointF In ListeEckpunkteVonLinksUnten_m
                 newListeEckpunkteVonLinksUnten_m.Add(New PointF(Point.X + Convert.ToSingle(p_x_offset_m), Point.Y + Convert.ToSingle(p_y_offset_m)))
-            Next
-            ListeEckpunkteVonLinksUnten_m = newListeEckpunkteVonLinksUnten_m
-        End Sub
-
-        Public Sub verlaengerVertikaleSchiene(p_verlaengerung_m As Decimal)
-            If (ListeEckpunkteVonLinksUnten_m Is Nothing OrElse ListeEckpunkteVonLinksUnten_m.Count = 0) Then Return
-
-            Dim newListeEckpunkteVonLinksUnten_m As New List(Of PointF)
-            Dim minY As Decimal
-            minY = Me.getMinPoint_m.Y
-            For Each Point As PointF In ListeEckpunkteVonLinksUnten_m
-                ' Only corners lying exactly on the lowest Y are shifted. Example: y values 0 and
-                ' 3 with 0.5 become 0.5 and 3. Equal points get the same shift, so a closing point
-                ' equal to the first stays equal.
-                If Point.Y = minY Then
-                    newListeEckpunkteVonLinksUnten_m.Add(New PointF(Point.X, Point.Y + Convert.ToSingle(p_verlaengerung_m)))
-                Else
-                    newListeEckpunkteVonLinksUnten_m.Add(Point)
-                End If
-            Next
-            ListeEckpunkteVonLinksUnten_m = newListeEckpunkteVonLinksUnten_m
-        End Sub
-
-        Public Sub verlaengerHorizontaleSchiene(p_verlaengerung_m As Decimal)
-            If (ListeEckpunkteVonLinksUnten_m Is Nothing OrElse ListeEckpunkteVonLinksUnten_m.Count = 0) Then Return
-
-            Dim newListeEckpunkteVonLinksUnten_m As New List(Of PointF)
-            Dim maxX As Decimal
-            maxX = Me.getMaxPoint_m.X
-            For Each Point As PointF In ListeEckpunkteVonLinksUnten_m
-                ' Only corners lying exactly on the greatest X are shifted. Example: x values 0
-                ' and 2 with 0.5 become 0 and 2.5.
-                If Point.X = maxX Then
-                    newListeEckpunkteVonLinksUnten_m.Add(New PointF(Point.X + Convert.ToSingle(p_verlaengerung_m), Point.Y))
-                Else
-                    newListeEckpunkteVonLinksUnten_m.Add(Point)
-                End If
             Next
             ListeEckpunkteVonLinksUnten_m = newListeEckpunkteVonLinksUnten_m
         End Sub

@@ -1,0 +1,154 @@
+Imports System.Drawing
+Imports System.IO
+Imports System.Xml
+Imports Galnelio.Dachzeichnung
+Imports Galnelio.Dachzeichnung.Data
+Imports Galnelio.Interface.Strangverschaltung
+Imports Xunit
+
+Public Class DachzeichnungTests
+
+    Private Shared Function Rechteck(ByVal x As Single, ByVal y As Single, ByVal breite As Single, ByVal hoehe As Single) As List(Of PointF)
+        Return New List(Of PointF) From {New PointF(x, y), New PointF(x + breite, y), New PointF(x + breite, y + hoehe), New PointF(x, y + hoehe), New PointF(x, y)}
+    End Function
+
+    Private Shared Function Modul(ByVal id As Integer, ByVal x As Single, ByVal y As Single) As PVModul
+        Return New PVModul With {.ID = id, .ListeEckpunkteVonLinksUnten_m = Rechteck(x, y, 1.65F, 1.0F)}
+    End Function
+
+    <Fact>
+    Public Sub XmlRoundTripKeepsModulesRailsAndRoofPoints()
+        Dim zeichnung As New Dachzeichnung With {.ID = 7, .BreiteDachkonstruktion_cm = 8D}
+        zeichnung.erzeugeDachEckpunkte(Galnelio.Typ.Dachart.Rechteck, 10000D, 5000D)
+        Dim modul1 As PVModul = Modul(1, 0.5F, 0.5F)
+        modul1.setStrangverschaltung(Color.Red.ToArgb(), 1, "WR 1", 0, 0, 0, Galnelio.Typ.Richtung.Links)
+        zeichnung.ListePVModule.Add(modul1)
+        zeichnung.ListePVModule.Add(Modul(2, 2.17F, 0.5F))
+        zeichnung.ListeSchienen.Add(New Rail With {.ID = 3, .ArtDerSchiene = enumArtDerSchiene.Bodenschiene, .ModulfeldIDList = New List(Of Integer) From {1}, .ListeEckpunkteVonLinksUnten_m = Rechteck(0.4F, 0.8F, 3.5F, 0.04F)})
+        zeichnung.ListeRafterPoints.Add(New RafterPoint(4, 1D, 0.82D, False) With {.RafterId = 2})
+        zeichnung.ListeModulfields.Add(New Modulfield With {.ID = 5, .ListeModulIDs = New List(Of Integer) From {1, 2}})
+        zeichnung.ListeDachobjekte.Add(New Dachobjekt With {.ID = 6, .Art = enumDisturbObjektType.KaminEckig, .ListeEckpunkteVonLinksUnten_m = Rechteck(8, 3, 0.5F, 0.5F)})
+
+        Dim text As New StringWriter()
+        Using writer As XmlWriter = XmlWriter.Create(text)
+            writer.WriteStartElement("Dachzeichnung")
+            zeichnung.WriteXml(writer)
+            writer.WriteEndElement()
+        End Using
+        Dim gelesen As New Dachzeichnung
+        Using reader As XmlReader = XmlReader.Create(New StringReader(text.ToString()))
+            reader.MoveToContent()
+            gelesen.ReadXml(reader)
+        End Using
+
+        Assert.True(Dachzeichnung.Equals(zeichnung, gelesen))
+        Assert.Equal(5, gelesen.ListeRoofPoints.Count)
+        Assert.Equal("WR 1", gelesen.ListePVModule(0).Wechselrichter)
+        Assert.Equal(enumArtDerSchiene.Bodenschiene, gelesen.ListeSchienen(0).ArtDerSchiene)
+        Assert.Equal(2, gelesen.ListeRafterPoints(0).RafterId)
+        Assert.Equal(New PointF(0.4F, 0.8F), gelesen.ListeSchienen(0).getLinkeUntereEckeBezogenAufUntenLinks_m)
+    End Sub
+
+    Public Shared ReadOnly Property Dacharten As TheoryData(Of Galnelio.Typ.Dachart, Boolean, Single())
+        Get
+            ' Sides in mm, then the expected corners in m (x, y, ...) from the lower left corner.
+            Return New TheoryData(Of Galnelio.Typ.Dachart, Boolean, Single()) From {
+                {Galnelio.Typ.Dachart.Rechteck, False, {10000, 5000, 0, 0, 0, 0, 0, 10, 0, 10, 5, 0, 5}},
+                {Galnelio.Typ.Dachart.Dreieck, False, {6000, 5000, 5000, 0, 0, 0, 0, 6, 0, 3, 4}},
+                {Galnelio.Typ.Dachart.Trapez, False, {10000, 4000, 3000, 0, 0, 0, 0, 10, 0, 7, 3, 3, 3}},
+                {Galnelio.Typ.Dachart.Trapez, False, {4000, 10000, 3000, 0, 0, 3, 0, 7, 0, 10, 3, 0, 3}},
+                {Galnelio.Typ.Dachart.Parallelogramm, False, {8000, 3000, 2000, 0, 0, 0, 0, 8, 0, 10, 3, 2, 3}},
+                {Galnelio.Typ.Dachart.Fuenfeck, False, {8000, 3000, 4000, 6000, 3000, 0, 0, 8, 0, 8, 3, 4, 6, 0, 3}},
+                {Galnelio.Typ.Dachart.Parallelogramm, True, {8000, 3000, 2000, 0, 0, 2, 0, 10, 0, 8, 3, 0, 3}}
+            }
+        End Get
+    End Property
+
+    <Theory, MemberData(NameOf(Dacharten))>
+    Public Sub RoofOutlineOfEachRoofType(ByVal dachart As Galnelio.Typ.Dachart, ByVal gespiegelt As Boolean, ByVal werte As Single())
+        Dim zeichnung As New Dachzeichnung
+        zeichnung.erzeugeDachEckpunkte(dachart, gespiegelt, CDec(werte(0)), CDec(werte(1)), CDec(werte(2)), CDec(werte(3)), CDec(werte(4)))
+
+        Dim ecken As Integer = (werte.Length - 5) \ 2
+        Assert.Equal(ecken + 1, zeichnung.ListeRoofPoints.Count)
+        For i As Integer = 0 To ecken
+            Dim punkt As PointF = zeichnung.ListeRoofPoints(i).getLinkeUntereEckeBezogenAufUntenLinks_m
+            Dim k As Integer = 5 + 2 * (i Mod ecken)
+            Assert.Equal(werte(k), punkt.X, 3)
+            Assert.Equal(werte(k + 1), punkt.Y, 3)
+        Next
+    End Sub
+
+    Private Class Klemme
+        Implements Anschlussklemme.IData
+        Public Property AnzahlStrings As Integer Implements Anschlussklemme.IData.AnzahlStrings
+        Public Property AnzahlModuleProString As Integer Implements Anschlussklemme.IData.AnzahlModuleProString
+        Public Property InterneVerschaltungsIndex As Integer Implements Anschlussklemme.IData.InterneVerschaltungsIndex
+    End Class
+
+    Private Class Verschaltung
+        Implements IVerschaltung, Anschlussklemmen.IData
+        Public Property Wechselrichter As String Implements IVerschaltung.Wechselrichter
+        Public Property Klemmen As New List(Of Anschlussklemme.IData)
+        Public ReadOnly Property Anschlussklemmen As Anschlussklemmen.IData Implements IVerschaltung.Anschlussklemmen
+            Get
+                Return Me
+            End Get
+        End Property
+        Private ReadOnly Property Liste As IEnumerable(Of Anschlussklemme.IData) Implements Anschlussklemmen.IData.Anschlussklemmen
+            Get
+                Return Klemmen
+            End Get
+        End Property
+    End Class
+
+    Private Class Kombination
+        Implements Galnelio.Interface.Strangverschaltung.Kombination.IData
+        Public Property Verschaltungen As New List(Of IVerschaltung)
+        Public ReadOnly Property AnzahlStraenge As Integer Implements Galnelio.Interface.Strangverschaltung.Kombination.IData.AnzahlStraenge
+            Get
+                Return Verschaltungen.Cast(Of Verschaltung).SelectMany(Function(v) v.Klemmen).Sum(Function(k) k.AnzahlStrings)
+            End Get
+        End Property
+        Private ReadOnly Property Liste As IEnumerable(Of IVerschaltung) Implements Galnelio.Interface.Strangverschaltung.Kombination.IData.Verschaltungen
+            Get
+                Return Verschaltungen
+            End Get
+        End Property
+    End Class
+
+    <Fact>
+    Public Sub StringWiringOfSmallModuleField()
+        ' Two inverters: the first with terminals of 2 and 0 strings, the second with 1 string.
+        Dim wr1 As New Verschaltung With {.Wechselrichter = "WR A"}
+        wr1.Klemmen.Add(New Klemme With {.AnzahlStrings = 2, .AnzahlModuleProString = 2})
+        wr1.Klemmen.Add(New Klemme With {.AnzahlStrings = 0, .AnzahlModuleProString = 2})
+        Dim wr2 As New Verschaltung With {.Wechselrichter = "WR B"}
+        wr2.Klemmen.Add(New Klemme With {.AnzahlStrings = 1, .AnzahlModuleProString = 2})
+        Dim kombination As New Kombination
+        kombination.Verschaltungen.AddRange({wr1, wr2})
+
+        Dim details = Dachzeichnung.erzeugeStrangVerschaltungKombinationsDetails(kombination)
+        Dim straenge As List(Of stangVerschaltungKombinationsDetailObjekt) = details(0)
+        Assert.Equal({1, 2, 3}, straenge.Select(Function(s) s.StrangFortlaufend))
+        Assert.Equal({0, 1, 0}, straenge.Select(Function(s) s.strangWr))
+        Assert.Equal({0, 0, 1}, straenge.Select(Function(s) s.wrNummer))
+        Assert.Equal(3, straenge.Select(Function(s) s.stangFarbe).Distinct().Count())
+
+        ' Two rows of three landscape modules, 2 cm apart, wired row by row from the bottom left.
+        Dim pvModule As New List(Of PVModul)
+        Dim id As Integer = 1
+        For Each y As Single In {1.02F, 0F}
+            For Each x As Single In {3.34F, 0F, 1.67F}
+                pvModule.Add(Modul(id, x, y))
+                id += 1
+            Next
+        Next
+        Dachzeichnung.strangVerschaltungSchreibeKombination(straenge, Galnelio.Typ.Richtung.Links, pvModule, 1650, 1000)
+
+        Dim strangJeModul = pvModule.OrderBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.Y).ThenBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.X).Select(Function(m) m.StrangNummerFortlaufend)
+        Assert.True(pvModule.All(Function(m) m.IstStrangverschaltet))
+        Assert.Equal({1, 1, 2, 3, 3, 2}, strangJeModul)
+    End Sub
+
+End Class
