@@ -20,3 +20,19 @@ Public Class CompareTests
     End Sub
 
 End Class
+
+Public Class StreckeTests
+
+    <Fact>
+    Public Sub BildeStreckenMergesOverlappingAndTouchingIntervals()
+        Dim strecken As New List(Of Galnelio.Dachzeichnung.Strecke) From {
+            New Galnelio.Dachzeichnung.Strecke(12, 14), New Galnelio.Dachzeichnung.Strecke(8, 3),
+            New Galnelio.Dachzeichnung.Strecke(0, 5), New Galnelio.Dachzeichnung.Strecke(8, 10), New Galnelio.Dachzeichnung.Strecke(1, 2)}
+
+        Dim ergebnis = Galnelio.Dachzeichnung.Strecke.bildeStrecken(strecken)
+
+        Assert.Equal({0.0, 12.0}, ergebnis.Select(Function(s) s.Start))
+        Assert.Equal({10.0, 2.0}, ergebnis.Select(Function(s) s.Laenge))
+    End Sub
+
+End Class
