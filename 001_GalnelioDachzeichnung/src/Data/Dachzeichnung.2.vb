@@ -16,6 +16,8 @@ Partial Public Class Dachzeichnung
     ''' </summary>
     Public Property BreiteDachkonstruktion_cm As Decimal
 
+    Public Property ListOfErrorTextKeys As List(Of String)
+
     Public Property ListePVModule As New List(Of PVModul)
     Public Property ListeSchienen As New List(Of Rail)
     Public Property ListeRafterPoints As New List(Of RafterPoint)

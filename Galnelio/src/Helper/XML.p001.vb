@@ -8,6 +8,15 @@ Namespace Galnelio.Helper
     Public Module XML
 
         ''' <summary>
+        ''' Reads a decimal number in invariant form, or gives p_Default for other text.
+        ''' </summary>
+        Public Function XMLStringToDecimal(ByVal p_Text As String, ByVal p_Default As Decimal) As Decimal
+            Dim wert As Decimal
+            If Decimal.TryParse(p_Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, wert) Then Return wert
+            Return p_Default
+        End Function
+
+        ''' <summary>
         ''' Reads a Boolean written as "True"/"False" (Boolean.ToString) or "true"/"false"/"1"/"0"
         ''' (XmlConvert).
         ''' </summary>
