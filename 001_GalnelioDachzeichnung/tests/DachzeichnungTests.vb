@@ -117,8 +117,7 @@ Public Class DachzeichnungTests
         End Property
     End Class
 
-    <Fact>
-    Public Sub StringWiringOfSmallModuleField()
+    Private Shared Function KombinationAusDreiStraengen() As Kombination
         ' Two inverters: the first with terminals of 2 and 0 strings, the second with 1 string.
         Dim wr1 As New Verschaltung With {.Wechselrichter = "WR A"}
         wr1.Klemmen.Add(New Klemme With {.AnzahlStrings = 2, .AnzahlModuleProString = 2})
@@ -127,28 +126,45 @@ Public Class DachzeichnungTests
         wr2.Klemmen.Add(New Klemme With {.AnzahlStrings = 1, .AnzahlModuleProString = 2})
         Dim kombination As New Kombination
         kombination.Verschaltungen.AddRange({wr1, wr2})
+        Return kombination
+    End Function
 
-        Dim details = Dachzeichnung.erzeugeStrangVerschaltungKombinationsDetails(kombination)
+    <Fact>
+    Public Sub StringWiringDetailsNumberStringsAcrossInverters()
+        Dim details = Dachzeichnung.erzeugeStrangVerschaltungKombinationsDetails(KombinationAusDreiStraengen())
+
         Dim straenge As List(Of stangVerschaltungKombinationsDetailObjekt) = details(0)
         Assert.Equal({1, 2, 3}, straenge.Select(Function(s) s.StrangFortlaufend))
         Assert.Equal({0, 1, 0}, straenge.Select(Function(s) s.strangWr))
         Assert.Equal({0, 0, 1}, straenge.Select(Function(s) s.wrNummer))
+        Assert.Equal({"WR A", "WR A", "WR B"}, straenge.Select(Function(s) s.wechselRichter))
         Assert.Equal(3, straenge.Select(Function(s) s.stangFarbe).Distinct().Count())
+    End Sub
 
-        ' Two rows of three landscape modules, 2 cm apart, wired row by row from the bottom left.
+    ''' <summary>
+    ''' Two rows of three landscape modules, 2 cm apart, in shuffled list order. The expected
+    ''' string numbers run bottom row left to right, then top row left to right.
+    ''' </summary>
+    <Theory>
+    <InlineData(Galnelio.Typ.Richtung.Links, New Integer() {1, 1, 2, 3, 3, 2})>
+    <InlineData(Galnelio.Typ.Richtung.Unten, New Integer() {1, 2, 3, 1, 2, 3})>
+    <InlineData(Galnelio.Typ.Richtung.Oben, New Integer() {1, 2, 3, 1, 2, 3})>
+    <InlineData(Galnelio.Typ.Richtung.Rechts, New Integer() {2, 3, 1, 2, 3, 1})>
+    Public Sub StringWiringOfSmallModuleField(ByVal richtung As Galnelio.Typ.Richtung, ByVal erwartet As Integer())
+        Dim straenge = Dachzeichnung.erzeugeStrangVerschaltungKombinationsDetails(KombinationAusDreiStraengen())(0)
         Dim pvModule As New List(Of PVModul)
-        Dim id As Integer = 1
         For Each y As Single In {1.02F, 0F}
             For Each x As Single In {3.34F, 0F, 1.67F}
-                pvModule.Add(Modul(id, x, y))
-                id += 1
+                pvModule.Add(Modul(pvModule.Count + 1, x, y))
             Next
         Next
-        Dachzeichnung.strangVerschaltungSchreibeKombination(straenge, Galnelio.Typ.Richtung.Links, pvModule, 1650, 1000)
 
-        Dim strangJeModul = pvModule.OrderBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.Y).ThenBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.X).Select(Function(m) m.StrangNummerFortlaufend)
-        Assert.True(pvModule.All(Function(m) m.IstStrangverschaltet))
-        Assert.Equal({1, 1, 2, 3, 3, 2}, strangJeModul)
+        Dachzeichnung.strangVerschaltungSchreibeKombination(straenge, richtung, pvModule, 1650, 1000)
+
+        Dim sortiert = pvModule.OrderBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.Y).ThenBy(Function(m) m.getLinkeUntereEckeBezogenAufUntenLinks_m.X).ToList()
+        Assert.Equal(erwartet, sortiert.Select(Function(m) m.StrangNummerFortlaufend))
+        ' Each string of two holds positions 0 and 1.
+        Assert.All(sortiert.GroupBy(Function(m) m.StrangNummerFortlaufend), Sub(g) Assert.Equal({0, 1}, g.Select(Function(m) m.IndexImStrang).OrderBy(Function(i) i)))
     End Sub
 
 End Class
