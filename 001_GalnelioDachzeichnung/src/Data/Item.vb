@@ -2,6 +2,7 @@ Option Strict On
 
 Imports System.Xml.Serialization
 Imports System.Xml
+Imports Dachzeichnungselemente = Galnelio.Dachzeichnung.Data
 
 Namespace Data
     ''' <summary>
@@ -98,9 +99,9 @@ Namespace Data
 #Region "Methoden"
 
         ''' <summary>
-        ''' Vergleicht die zwei Item
+        ''' Vergleicht die zwei Dachzeichnungselemente.Item
         ''' </summary>
-        Public Overloads Shared Function Equals(p_ObjA As Item, p_ObjB As Item) As Boolean
+        Public Overloads Shared Function Equals(p_ObjA As Dachzeichnungselemente.Item, p_ObjB As Dachzeichnungselemente.Item) As Boolean
             ' Two Nothing values are equal, and exactly one Nothing is unequal. Selected is not
             ' compared.
             If p_ObjA Is Nothing And p_ObjB Is Nothing Then
@@ -123,13 +124,13 @@ Namespace Data
             Return True
         End Function
 
-        Public Overloads Function Equals(p_obj As Item) As Boolean Implements IEquatable(Of Item).Equals
-            Return Item.Equals(Me, p_obj)
+        Public Overloads Function Equals(p_obj As Dachzeichnungselemente.Item) As Boolean Implements IEquatable(Of Dachzeichnungselemente.Item).Equals
+            Return Dachzeichnungselemente.Item.Equals(Me, p_obj)
         End Function
 
-        Public Function Copy() As Item
+        Public Function Copy() As Dachzeichnungselemente.Item
             ' The copy shares the corner list instance with this item, and Selected is not copied.
-            Return New Item(m_ID, m_Name, m_listeEckpunkteVonLinksUnten_m, Me.ItemMitBildDarstellen)
+            Return New Dachzeichnungselemente.Item(m_ID, m_Name, m_listeEckpunkteVonLinksUnten_m, Me.ItemMitBildDarstellen)
         End Function
 
         ''' <summary>
@@ -140,18 +141,18 @@ Namespace Data
             ' Nothing at all is copied, not even ID and Name, when the target is not an Item or
             ' this item has no corner list. ItemMitBildDarstellen and Selected are never copied
             ' here.
-            If (Not TypeOf r_obj Is Item) Then Return
+            If (Not TypeOf r_obj Is Dachzeichnungselemente.Item) Then Return
             If ListeEckpunkteVonLinksUnten_m Is Nothing Then
                 Return
             End If
 
-            CType(r_obj, Item).ID = ID
-            CType(r_obj, Item).Name = Name
+            CType(r_obj, Dachzeichnungselemente.Item).ID = ID
+            CType(r_obj, Dachzeichnungselemente.Item).Name = Name
 
-            If ListeEckpunkteVonLinksUnten_m IsNot Nothing Then CType(r_obj, Item).ListeEckpunkteVonLinksUnten_m = New List(Of PointF)
+            If ListeEckpunkteVonLinksUnten_m IsNot Nothing Then CType(r_obj, Dachzeichnungselemente.Item).ListeEckpunkteVonLinksUnten_m = New List(Of PointF)
 
             For Each punkt As PointF In ListeEckpunkteVonLinksUnten_m
-                CType(r_obj, Item).ListeEckpunkteVonLinksUnten_m.Add(punkt)
+                CType(r_obj, Dachzeichnungselemente.Item).ListeEckpunkteVonLinksUnten_m.Add(punkt)
             Next
         End Sub
 

@@ -2,6 +2,7 @@ Option Strict On
 
 Imports System.Xml.Serialization
 Imports System.Xml
+Imports Dachzeichnungselemente = Galnelio.Dachzeichnung.Data
 
 Namespace Data
     ''' <summary>
@@ -187,7 +188,7 @@ Namespace Data
         Public Overloads Shared Function equals(objA As RafterPoint, objB As RafterPoint) As Boolean
             ' Only base Item fields are compared. The three IDs and Selected do not affect
             ' equality.
-            If Not Item.Equals(CType(objA, Item), CType(objB, Item)) Then Return False
+            If Not Dachzeichnungselemente.Item.Equals(CType(objA, Dachzeichnungselemente.Item), CType(objB, Dachzeichnungselemente.Item)) Then Return False
 
             Return True
         End Function

@@ -2,6 +2,7 @@ Option Strict On
 
 Imports System.Xml.Serialization
 Imports System.Xml
+Imports Dachzeichnungselemente = Galnelio.Dachzeichnung.Data
 
 Namespace Data
     ''' <summary>
@@ -79,8 +80,8 @@ Namespace Data
                 Return False
             End If
 
-            If TypeOf p_Obj Is Rail Then
-                Return equals(Me, CType(p_Obj, Rail))
+            If TypeOf p_Obj Is Dachzeichnungselemente.Rail Then
+                Return equals(Me, CType(p_Obj, Dachzeichnungselemente.Rail))
             End If
 
             Return False
@@ -89,7 +90,7 @@ Namespace Data
         ''' <summary>
         ''' Only compares the coordinate values
         ''' </summary>
-        Public Shared Function EqualsCoordsOnly(rail1 As Rail, rail2 As Rail) As Boolean
+        Public Shared Function EqualsCoordsOnly(rail1 As Dachzeichnungselemente.Rail, rail2 As Rail) As Boolean
             If rail1 Is Nothing AndAlso rail2 Is Nothing Then Return True
 
             If rail1 Is Nothing AndAlso rail2 IsNot Nothing Then Return False
@@ -112,16 +113,16 @@ Namespace Data
         ''' <summary>
         ''' Vergleicht die zwei Rails
         ''' </summary>
-        Public Overloads Shared Function equals(objA As Rail, objB As Rail) As Boolean
+        Public Overloads Shared Function equals(objA As Dachzeichnungselemente.Rail, objB As Dachzeichnungselemente.Rail) As Boolean
             ' Only the base Item fields are compared. ModulfeldIDList, ArtDerSchiene and this
             ' class's Selected do not affect the result.
-            If Not Item.Equals(CType(objA, Item), CType(objB, Item)) Then Return False
+            If Not Dachzeichnungselemente.Item.Equals(CType(objA, Dachzeichnungselemente.Item), CType(objB, Dachzeichnungselemente.Item)) Then Return False
 
             Return True
         End Function
 
         Public Shadows Function Copy() As Rail
-            Dim newObj As New Rail
+            Dim newObj As New Dachzeichnungselemente.Rail
             CopyTo(CObj(newObj))
             ' The copy and the original share one ModulfeldIDList instance. CopyTo has already put
             ' the corner points into a new list.
