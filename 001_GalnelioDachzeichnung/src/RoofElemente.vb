@@ -30,7 +30,7 @@ Public Class RoofElemente
         End Get
         Set(value As Single)
             m_ScaleFactor = value
-            For Each element As Controls.DachElement In Controls
+            For Each element As Controls.DachElement In Controls.OfType(Of Controls.DachElement)()
                 element.ScaleFactor = value
             Next
             Invalidate()
