@@ -1,6 +1,6 @@
 Imports System.Drawing
 Imports System.IO
-Imports System.Xml
+Imports System.Xml.Serialization
 Imports Galnelio.Dachzeichnung
 Imports Galnelio.Dachzeichnung.Data
 Imports Galnelio.Interface.Strangverschaltung
@@ -29,17 +29,10 @@ Public Class DachzeichnungTests
         zeichnung.ListeModulfields.Add(New Modulfield With {.ID = 5, .ListeModulIDs = New List(Of Integer) From {1, 2}})
         zeichnung.ListeDachobjekte.Add(New Dachobjekt With {.ID = 6, .Art = enumDisturbObjektType.KaminEckig, .ListeEckpunkteVonLinksUnten_m = Rechteck(8, 3, 0.5F, 0.5F)})
 
+        Dim serializer As New XmlSerializer(GetType(Dachzeichnung))
         Dim text As New StringWriter()
-        Using writer As XmlWriter = XmlWriter.Create(text)
-            writer.WriteStartElement("Dachzeichnung")
-            zeichnung.WriteXml(writer)
-            writer.WriteEndElement()
-        End Using
-        Dim gelesen As New Dachzeichnung
-        Using reader As XmlReader = XmlReader.Create(New StringReader(text.ToString()))
-            reader.MoveToContent()
-            gelesen.ReadXml(reader)
-        End Using
+        serializer.Serialize(text, zeichnung)
+        Dim gelesen As Dachzeichnung = CType(serializer.Deserialize(New StringReader(text.ToString())), Dachzeichnung)
 
         Assert.True(Dachzeichnung.Equals(zeichnung, gelesen))
         Assert.Equal(5, gelesen.ListeRoofPoints.Count)
