@@ -29,6 +29,10 @@ Public Class UserRoofCompleteTests
             Assert.Equal({100.0F, 350.0F, 265.0F, 450.0F}, {links.Left_cm, links.Top_cm, links.Right_cm, links.Bottom_cm}.Select(Function(w) CSng(Math.Round(w, 3))))
             Assert.Equal({dachflaeche.PVModule(1)}, links.RechteNachbarn)
             Assert.False(links.hatOberenNachbar)
+            ' Rows count from the ridge: the third module is row 0, the first two row 1.
+            Assert.Equal({1, 1, 0}, dachflaeche.PVModule.Select(Function(m) m.Reihe))
+            Assert.Equal({0, 1, 0}, dachflaeche.PVModule.Select(Function(m) m.Spalte))
+            Assert.Equal(1, dachflaeche.Schienen(0).istInReihe)
             Assert.True(dachflaeche.Schienen(0).istHorizontal())
             Assert.Equal(New Rectangle(90, 416, 350, 4), dachflaeche.Schienen(0).Bounds)
         End Using

@@ -11,12 +11,18 @@ Namespace Controls
         Private m_ScaleFactor As Single
         Private m_Selected As Boolean
 
-        Protected Sub New(ByVal p_PositionInCM As PointF, ByVal p_ScaleFactor As Single, ByVal p_Groesse_cm As SizeF)
+        Protected Sub New(ByVal p_PositionInCM As PointF, ByVal p_ScaleFactor As Single, ByVal p_Groesse_cm As SizeF, Optional ByVal p_RoofElemente As RoofElemente = Nothing)
+            Dachflaeche = p_RoofElemente
             m_PositionInCM = p_PositionInCM
             m_ScaleFactor = p_ScaleFactor
             m_Groesse_cm = p_Groesse_cm
             aktualisiereBounds()
         End Sub
+
+        ''' <summary>
+        ''' The canvas whose modules make the rows, or Nothing
+        ''' </summary>
+        Protected ReadOnly Property Dachflaeche As RoofElemente
 
         Public Property PositionInCM As PointF
             Get
@@ -82,6 +88,31 @@ Namespace Controls
         Public ReadOnly Property Bottom_cm As Single
             Get
                 Return m_PositionInCM.Y + m_Groesse_cm.Height
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Mittelpunkt [cm]
+        ''' </summary>
+        Public ReadOnly Property M2 As PointF
+            Get
+                Return New PointF((Left_cm + Right_cm) / 2, (Top_cm + Bottom_cm) / 2)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Index of the module row of the canvas, counted from the top, whose middle lies nearest
+        ''' to the middle of this element; -1 without canvas or modules.
+        ''' </summary>
+        Public ReadOnly Property istInReihe As Integer
+            Get
+                If Dachflaeche Is Nothing Then Return -1
+                Dim reihenMitten As List(Of Single) = Dachflaeche.PVModule.GroupBy(Function(m) m.Top_cm).OrderBy(Function(g) g.Key).Select(Function(g) g.First().M2.Y).ToList()
+                Dim naechsteReihe As Integer = -1
+                For i As Integer = 0 To reihenMitten.Count - 1
+                    If naechsteReihe < 0 OrElse Math.Abs(reihenMitten(i) - M2.Y) < Math.Abs(reihenMitten(naechsteReihe) - M2.Y) Then naechsteReihe = i
+                Next
+                Return naechsteReihe
             End Get
         End Property
 

@@ -11,11 +11,8 @@ Namespace Controls
         ''' </summary>
         Private Const NachbarAbstand_cm As Single = 5
 
-        Private ReadOnly m_RoofElemente As RoofElemente
-
         Public Sub New(ByVal p_PositionInCM As PointF, ByVal p_ScaleFactor As Single, ByVal p_RoofElemente As RoofElemente, ByVal p_Groesse_cm As SizeF)
-            MyBase.New(p_PositionInCM, p_ScaleFactor, p_Groesse_cm)
-            m_RoofElemente = p_RoofElemente
+            MyBase.New(p_PositionInCM, p_ScaleFactor, p_Groesse_cm, p_RoofElemente)
         End Sub
 
         Public Property VerlaengernMoeglich As VerlaengerungsMoeglichkeiten
@@ -30,6 +27,52 @@ Namespace Controls
         ''' Hidden because it lies in shade, still counted as a neighbour.
         ''' </summary>
         Public Property BVerschattungAusblenden As Boolean
+
+        Public ReadOnly Property Position As PointF
+            Get
+                Return PositionInCM
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Row of the module on the canvas, counted from 0 at the top: modules with the same Top_cm
+        ''' form a row.
+        ''' </summary>
+        Public ReadOnly Property Reihe As Integer
+            Get
+                If Dachflaeche Is Nothing Then Return 0
+                Return Dachflaeche.PVModule.Select(Function(m) m.Top_cm).Distinct().Count(Function(top) top < Top_cm)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Column of the module on the canvas, counted from 0 at the left: modules with the same
+        ''' Left_cm form a column.
+        ''' </summary>
+        Public ReadOnly Property Spalte As Integer
+            Get
+                If Dachflaeche Is Nothing Then Return 0
+                Return Dachflaeche.PVModule.Select(Function(m) m.Left_cm).Distinct().Count(Function(left) left < Left_cm)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The same as Reihe: the line of modules that runs across.
+        ''' </summary>
+        Public ReadOnly Property ZeilenIndex As Integer
+            Get
+                Return Reihe
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The same as Spalte: the row of modules that runs up the roof.
+        ''' </summary>
+        Public ReadOnly Property ModulReihenIndex As Integer
+            Get
+                Return Spalte
+            End Get
+        End Property
 
         Public ReadOnly Property PosX As Single
             Get
@@ -106,8 +149,8 @@ Namespace Controls
         End Function
 
         Private Function sucheNachbarn(ByVal p_Bedingung As Func(Of PVModul, Boolean)) As List(Of PVModul)
-            If m_RoofElemente Is Nothing Then Return New List(Of PVModul)
-            Return m_RoofElemente.PVModule.Where(Function(m) m IsNot Me AndAlso p_Bedingung(m)).ToList()
+            If Dachflaeche Is Nothing Then Return New List(Of PVModul)
+            Return Dachflaeche.PVModule.Where(Function(m) m IsNot Me AndAlso p_Bedingung(m)).ToList()
         End Function
 
     End Class

@@ -6,7 +6,7 @@ Namespace Controls
         Inherits DachElement
 
         Public Sub New(ByVal p_PositionInCM As PointF, ByVal p_ScaleFactor As Single, ByVal p_RoofElemente As RoofElemente, ByVal p_Groesse_cm As SizeF, ByVal p_ModulfeldIDList As List(Of Integer), ByVal p_ArtDerSchiene As enumArtDerSchiene)
-            MyBase.New(p_PositionInCM, p_ScaleFactor, p_Groesse_cm)
+            MyBase.New(p_PositionInCM, p_ScaleFactor, p_Groesse_cm, p_RoofElemente)
             ModulfeldIDList = p_ModulfeldIDList
             ArtDerSchiene = p_ArtDerSchiene
         End Sub
