@@ -66,4 +66,13 @@ Public Class AssistentAusgabeSeriennummer
     End Set
   End Property : Private m_NextAssistentBase As AssistentBase
 
+  Public Property Seriennummer() As String
+    Get
+      Return Me.tbSeriennummer.Text
+    End Get
+    Set(ByVal value As String)
+      Me.tbSeriennummer.Text = value
+    End Set
+  End Property
+
 End Class

@@ -130,6 +130,13 @@ Public Class AssistentBase
         End Set
     End Property
 
+    ''' <summary>
+    ''' Beschreibung des Schritts im Designer
+    ''' </summary>
+    <System.ComponentModel.Category("Galnelio")> _
+    <System.ComponentModel.Browsable(True)> _
+    Public Property Beschreibung() As String
+
 #End Region
 
 End Class

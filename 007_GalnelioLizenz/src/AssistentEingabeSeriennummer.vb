@@ -21,6 +21,15 @@ Public Class AssistentEingabeSeriennummer
         End Set
     End Property
 
+    Public Property Seriennummer() As String
+        Get
+            Return Me.tbSeriennummer.Text
+        End Get
+        Set(ByVal value As String)
+            Me.tbSeriennummer.Text = value
+        End Set
+    End Property
+
 #End Region
 
 #Region "Seriennummer"

@@ -35,7 +35,7 @@ Public Class AssistentProxy
                     Me.tbProxyServerLoginBenutzername.Text = String.Empty
                     Me.tbProxyServerLoginPassort.Text = String.Empty
                 Else
-                    credential = proxyServer.Credentials.GetCredential(New Uri(""), "")
+                    credential = proxyServer.Credentials.GetCredential(proxyServer.Address, "")
 
                     If credential Is Nothing Then
                         Me.tbProxyServerLoginBenutzername.Text = String.Empty
@@ -86,6 +86,21 @@ Public Class AssistentProxy
         End Get
         Set(ByVal value As AssistentBase)
             m_NextAssistentBase = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Der eingestellte Proxy; ein Proxy mit Adresse füllt die Felder für den eigenen Proxy.
+    ''' </summary>
+    Public Property Proxy() As System.Net.WebProxy
+        Get
+            Return getProxyServer()
+        End Get
+        Set(ByVal value As System.Net.WebProxy)
+            If value Is Nothing OrElse value.Address Is Nothing Then Exit Property
+            Me.radioProxyEigener.Checked = True
+            Me.tbProxyServer.Text = value.Address.Host
+            Me.tbProxyPort.Text = value.Address.Port.ToString()
         End Set
     End Property
 

@@ -31,7 +31,7 @@ Partial Public Class AssistentStart
         ' Only Online is preselected, and only when a connection is found. Otherwise no option is
         ' checked unless one already was, and the wizard stays blocked until the user picks one.
         ' Setting Checked raises CheckedChanged only when the value actually changes.
-        Me.radioOnlineAktivierung.Checked = Galnelio.Web.ModWeb.InternetConnectionAvailableOverWinAPI()
+        Me.radioOnlineAktivierung.Checked = ModLizenz.InternetConnectionAvailableOverWinApi()
         Me.radioAktivierungscodeAnfordern.Text = p_funcGetText("Assistent_Start_Option_Anfordern")
         Me.radioAktivierungscodeEintragen.Text = p_funcGetText("Assistent_Start_Option_Manuell")
         Me.radioKeineSeriennummer.Text = p_funcGetText("Assistent_Start_Option_Keine_SN")

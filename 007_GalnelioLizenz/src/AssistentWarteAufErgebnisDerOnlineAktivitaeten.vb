@@ -195,7 +195,7 @@ Partial Public Class AssistentWarteAufErgebnisDerOnlineAktivitaeten
                     ' written to the console.
                     Try
                         File.Delete(m_frm.getLicenseFileName)
-                    Catch ex As Exception
+                    Catch ex As System.Exception
                         Call Console.WriteLine("File.Delete(" & m_frm.getLicenseFileName & ")")
                     End Try
                 ' A serial number that does not match the program name leaves the file untouched,
@@ -243,7 +243,7 @@ Partial Public Class AssistentWarteAufErgebnisDerOnlineAktivitaeten
                     ' already taken the licence back.
                     Try
                         File.Delete(m_frm.getLicenseFileName)
-                    Catch ex As Exception
+                    Catch ex As System.Exception
                         If m_funcGetText IsNot Nothing Then
                             m_LizenzDeaktivierenHeadline = m_funcGetText("Fehler beim Löschen der Lizenzdatei")
                         Else

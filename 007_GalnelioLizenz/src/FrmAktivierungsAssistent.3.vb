@@ -21,9 +21,7 @@ Partial Public Class FrmAktivierungsAssistent
 #Region "Getters und Setters"
     'HardwareIDs
     Public Sub initHardwareIDs()
-        Me.m_Motherboard = HardwareID.getMotherboardHardwareID()
-        Me.m_CPU = HardwareID.getCPUHardwareID()
-        Me.m_HDD1 = HardwareID.getHDDHardwareID()
+        ModSplashScreen.getHardwareIDs(Me.m_CPU, Me.m_Motherboard, Me.m_HDD1)
     End Sub
     Public Function getCPU() As String
         Return Me.m_CPU
@@ -120,27 +118,25 @@ Partial Public Class FrmAktivierungsAssistent
         RaiseEvent GoToWebShop(p_sender, p_e, Me.m_WebShopLink)
     End Sub
     ''' <summary>
-    ''' The storage folders, serial number and contact data are read at the moment the event is
+    ''' Product, serial number, contact data and hardware IDs are read at the moment the event is
     ''' raised. The init methods must be called first, or subscribers receive Nothing.
     ''' </summary>
     Friend Sub doSaveFaxToGetActivationCode(ByVal p_sender As Object, ByVal p_e As EventArgs, ByVal p_filenameAktivierungsFax As String, ByVal p_FaxVorlageAnzeigen As Boolean)
-        RaiseEvent SaveFaxToGetActivationCode(p_sender, p_e, p_filenameAktivierungsFax, p_FaxVorlageAnzeigen, Me.m_SpeicherortFuerDieFaxAktivierung, Me.m_SpeicherortFuerDieSerienNummer, _
-                                     Me.m_Seriennummer, Me.m_SeriennummerMuster, Me.m_Telefon, Me.m_TelefonnummerKostenHinweise, _
-                                     Me.m_Faxnummer, Me.m_Email)
+        RaiseEvent SaveFaxToGetActivationCode(p_sender, p_e, p_filenameAktivierungsFax, p_FaxVorlageAnzeigen, Me.tbProduktname.Text, Me.tbProduktversion.Text, _
+                                     Me.m_Seriennummer, Me.m_Faxnummer, Me.m_Email, Me.m_CPU, Me.m_Motherboard, Me.m_HDD1)
     End Sub
 
     '20120309 hinzugefügt
     Friend Sub doSendEmailToGetActivationCode(ByVal p_sender As Object, ByVal p_e As EventArgs)
-        RaiseEvent SendEmailToGetActivationCode(p_sender, p_e, Me.m_SpeicherortFuerDieFaxAktivierung, Me.m_SpeicherortFuerDieSerienNummer, _
-                                     Me.m_Seriennummer, Me.m_SeriennummerMuster, Me.m_Telefon, Me.m_TelefonnummerKostenHinweise, _
-                                     Me.m_Faxnummer, Me.m_Email)
+        RaiseEvent SendEmailToGetActivationCode(p_sender, p_e, Me.tbProduktname.Text, Me.tbProduktversion.Text, _
+                                     Me.m_Seriennummer, Me.m_Faxnummer, Me.m_Email, Me.m_CPU, Me.m_Motherboard, Me.m_HDD1)
     End Sub
     ''' <summary>
     ''' The license file name is built from the current serial-number folder when the event is
     ''' raised, not when the form is set up.
     ''' </summary>
     Friend Sub doStartOfflineActivation(ByVal p_sender As Object, ByVal p_e As EventArgs)
-        RaiseEvent StartOfflineActivation(p_sender, p_e, Me.getLicenseFileName(), Me.m_Aktivierungscode, Me.m_Seriennummer, Me.m_TelefonnummerKostenHinweise, Me.m_Faxnummer, Me.m_Email)
+        RaiseEvent StartOfflineActivation(p_sender, p_e, Me.getLicenseFileName(), Me.m_Aktivierungscode, Me.m_Seriennummer, Me.m_CPU, Me.m_Motherboard, Me.m_HDD1)
     End Sub
     'doWeiterTesten
     Friend Sub doWeiterTesten(ByVal p_sender As Object, ByVal p_e As EventArgs)
@@ -148,7 +144,7 @@ Partial Public Class FrmAktivierungsAssistent
     End Sub
     '20111128 neue Parameter
     Friend Sub doSaveSerienNummer(ByVal p_sender As Object, ByVal p_e As EventArgs, ByVal p_Seriennummer As String, ByVal p_SerienNummerSpeichern As Boolean)
-        RaiseEvent SaveSerienNummer(p_sender, p_e, Me.m_SpeicherortFuerDieSerienNummer, p_Seriennummer, p_SerienNummerSpeichern)
+        RaiseEvent SaveSerienNummer(p_sender, p_e, Me.m_SpeicherortFuerDieSerienNummer & "\" & Me.tbProduktname.Text & ".txt", p_Seriennummer, p_SerienNummerSpeichern)
     End Sub
 
     'Funktionen
@@ -158,9 +154,8 @@ Partial Public Class FrmAktivierungsAssistent
     '20111231 hinzugefügt
     Public Function getLicense() As Lizenz
         Dim l_LicenseFileName As String = Me.getLicenseFileName()
-        If Lizenz.exists(l_LicenseFileName) Then
-            Dim l_RetVal As Object = Lizenz.Deserialize(l_LicenseFileName)
-            Return l_RetVal
+        If IO.File.Exists(l_LicenseFileName) Then
+            Return Lizenz.fromFile(l_LicenseFileName)
         End If
         Return Nothing
     End Function
@@ -173,18 +168,18 @@ Partial Public Class FrmAktivierungsAssistent
         If l_lizenz Is Nothing OrElse Not Me.isLicenseValid() Then
             Return New Date(2010, 1, 1, 12, 0, 0)
         End If
-        Return l_lizenz.DateOfActivation
+        Return l_lizenz.AktualisierungsDatum
     End Function
 
     ''' <summary>
-    ''' Valid only if the license file exists, deserializes, and HardwareID accepts its serial
-    ''' number, hardware ID, license rule and end date together. The file is read again on every
+    ''' Valid only if the license file exists, can be read, and the offline check accepts its key,
+    ''' serial number and hardware IDs together. The file is read again on every
     ''' call, with nothing cached.
     ''' </summary>
     Public Function isLicenseValid() As Boolean
-        If Not Lizenz.exists(Me.getLicenseFileName()) Then Return False
+        If Not IO.File.Exists(Me.getLicenseFileName()) Then Return False
         Dim l_lizenz As Lizenz = Me.getLicense()
-        If l_lizenz IsNot Nothing AndAlso HardwareID.isLicenseStillValid(Me.getLicenseFileName, l_lizenz.Seriennummer, l_lizenz.HardwareID, l_lizenz.LizenzRegel, l_lizenz.LizenzGueltigBis) Then
+        If l_lizenz IsNot Nothing AndAlso l_lizenz.isValid() Then
             Return True
         Else
             Return False
@@ -201,23 +196,23 @@ Partial Public Class FrmAktivierungsAssistent
 #End Region
 
 #Region "Funktionen"
-    Private Sub FrmAktivierungsAssistent_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub FrmAktivierungsAssistent_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Never-ending demos close without asking. Otherwise any answer but Yes cancels the close.
         ' m_funcGetText must be set before this runs.
         If Not Me.m_isNeverEndingDemo AndAlso Not Me.isLicenseValid() Then
-            If showMsgBox(Me, Me.m_funcGetText(Language.CaptionID.NichtAktivieren), MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then
+            If showMsgBox(Me, Me.m_funcGetText("NichtAktivieren"), MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then
                 e.Cancel = True
             End If
         End If
     End Sub
-    Private Sub FrmAktivierungsAssistent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmAktivierungsAssistent_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.buZurueck.Enabled = False 'es gibt Startbedingungen, wo das doch noch möglich sein sollte
     End Sub
-    Private Sub buWeiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub buWeiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buWeiter.Click
         Me.doWeiter(e)
     End Sub
 
-    Private Sub buZurueck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub buZurueck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buZurueck.Click
         Me.doZurueck()
     End Sub
 

@@ -7,425 +7,393 @@ Partial Class FrmAktivierungsAssistent
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmAktivierungsAssistent))
-        Me.BTN_Form_Next = New System.Windows.Forms.Button()
-        Me.BTN_Form_Prev = New System.Windows.Forms.Button()
-        Me.GB_Lizenzdaten = New System.Windows.Forms.GroupBox()
-        Me.TXT_Zeile1 = New System.Windows.Forms.TextBox()
-        Me.LBL_Zeile1 = New System.Windows.Forms.Label()
-        Me.TXT_Zeile3 = New System.Windows.Forms.TextBox()
-        Me.TXT_Zeile2 = New System.Windows.Forms.TextBox()
-        Me.LBL_Zeile3 = New System.Windows.Forms.Label()
-        Me.LBL_Zeile2 = New System.Windows.Forms.Label()
-        Me.GB_Status = New System.Windows.Forms.GroupBox()
-        Me.TXT_Status = New System.Windows.Forms.TextBox()
-        Me.LBL_Status = New System.Windows.Forms.Label()
-        Me.TXT_Hinweis = New System.Windows.Forms.TextBox()
-        Me.GB_Hauptformular = New System.Windows.Forms.GroupBox()
-        Me.UC_ErgebnisOnlineDeaktivierung = New AssistentErgebnisOnlineDeaktivierung()
-        Me.UC_AusgabeSeriennummer = New AssistentAusgabeSeriennummer()
-        Me.UC_Proxy = New AssistentProxy()
-        Me.UC_Testzeitraum = New AssistentTestzeitraum()
-        Me.UC_OfflineAktivierungPerTelefon = New AssistentOfflineAktivierungPerTelefon()
-        Me.UC_AnforderungPerTelefon = New AssistentAnforderungPerTelefon()
-        Me.UC_AnforderungPerFax = New AssistentAnforderungPerFax()
-        Me.UC_AnforderungPerEmail = New AssistentAnforderungPerEmail()
-        Me.UC_AuswahlAnforderungsMethode = New AssistentAuswahlAnforderungsMethode()
-        Me.UC_ErgebnisOfflineAktivierung = New AssistentErgebnisOfflineAktivierung()
-        Me.UC_OfflineAktivierung = New AssistentOfflineAktivierung()
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten = New AssistentWarteAufErgebnisDerOnlineAktivitaeten()
-        Me.UC_Start = New AssistentStart()
-        Me.UC_EingabeSeriennummer = New AssistentEingabeSeriennummer()
-        Me.UC_ErgebnisOnlineAktivierung = New AssistentErgebnisOnlineAktivierung()
-        Me.UC_AnforderungErfolgreich = New AssistentAnforderungErfolgreich()
-        Me.UC_LizenzGueltig = New AssistentLizenzGueltig()
-        Me.LBL_Fusszeile = New System.Windows.Forms.Label()
-        Me.GB_Lizenzdaten.SuspendLayout()
-        Me.GB_Status.SuspendLayout()
-        Me.GB_Hauptformular.SuspendLayout()
+        Me.buWeiter = New System.Windows.Forms.Button()
+        Me.buZurueck = New System.Windows.Forms.Button()
+        Me.grpProduktinformation = New System.Windows.Forms.GroupBox()
+        Me.tbProduktfirma = New System.Windows.Forms.TextBox()
+        Me.labProduktfirma = New System.Windows.Forms.Label()
+        Me.tbProduktversion = New System.Windows.Forms.TextBox()
+        Me.tbProduktname = New System.Windows.Forms.TextBox()
+        Me.labProduktversion = New System.Windows.Forms.Label()
+        Me.labProduktname = New System.Windows.Forms.Label()
+        Me.grpHinweise = New System.Windows.Forms.GroupBox()
+        Me.tbRestlicheTageBisEndeTest = New System.Windows.Forms.TextBox()
+        Me.labRestlicheTageBisEndeTest = New System.Windows.Forms.Label()
+        Me.labHinweise = New System.Windows.Forms.TextBox()
+        Me.grpOptionen = New System.Windows.Forms.GroupBox()
+        Me.AssistentErgebnisOnlineDeaktivierung1 = New AssistentErgebnisOnlineDeaktivierung()
+        Me.AssistentAusgabeSeriennummer1 = New AssistentAusgabeSeriennummer()
+        Me.AssistentProxy1 = New AssistentProxy()
+        Me.AssistentTestzeitraum1 = New AssistentTestzeitraum()
+        Me.AssistentOfflineAktivierungPerTelefon1 = New AssistentOfflineAktivierungPerTelefon()
+        Me.AssistentAnforderungPerTelefon1 = New AssistentAnforderungPerTelefon()
+        Me.AssistentAnforderungPerFax1 = New AssistentAnforderungPerFax()
+        Me.AssistentAnforderungPerEmail1 = New AssistentAnforderungPerEmail()
+        Me.AssistentAuswahlAnforderungsMethode1 = New AssistentAuswahlAnforderungsMethode()
+        Me.AssistentErgebnisOfflineAktivierung1 = New AssistentErgebnisOfflineAktivierung()
+        Me.AssistentOfflineAktivierung1 = New AssistentOfflineAktivierung()
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1 = New AssistentWarteAufErgebnisDerOnlineAktivitaeten()
+        Me.AssistentStart1 = New AssistentStart()
+        Me.AssistentEingabeSeriennummer1 = New AssistentEingabeSeriennummer()
+        Me.AssistentErgebnisOnlineAktivierung1 = New AssistentErgebnisOnlineAktivierung()
+        Me.AssistentAnforderungErfolgreich1 = New AssistentAnforderungErfolgreich()
+        Me.AssistentLizenzGueltig1 = New AssistentLizenzGueltig()
+        Me.labAssemblyVersion = New System.Windows.Forms.Label()
+        Me.grpProduktinformation.SuspendLayout()
+        Me.grpHinweise.SuspendLayout()
+        Me.grpOptionen.SuspendLayout()
         Me.SuspendLayout()
         '
-        'BTN_Form_Next
+        'buWeiter
         '
-        Me.BTN_Form_Next.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BTN_Form_Next.Enabled = False
-        Me.BTN_Form_Next.Location = New System.Drawing.Point(822, 240)
-        Me.BTN_Form_Next.Name = "BTN_Form_Next"
-        Me.BTN_Form_Next.Size = New System.Drawing.Size(100, 23)
-        Me.BTN_Form_Next.TabIndex = 8
-        Me.BTN_Form_Next.Text = ""
-        Me.BTN_Form_Next.UseVisualStyleBackColor = True
+        Me.buWeiter.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.buWeiter.Enabled = False
+        Me.buWeiter.Location = New System.Drawing.Point(822, 240)
+        Me.buWeiter.Name = "buWeiter"
+        Me.buWeiter.Size = New System.Drawing.Size(100, 23)
+        Me.buWeiter.TabIndex = 8
+        Me.buWeiter.Text = ""
+        Me.buWeiter.UseVisualStyleBackColor = True
         '
-        'BTN_Form_Prev
+        'buZurueck
         '
-        Me.BTN_Form_Prev.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BTN_Form_Prev.Enabled = False
-        Me.BTN_Form_Prev.Location = New System.Drawing.Point(716, 240)
-        Me.BTN_Form_Prev.Name = "BTN_Form_Prev"
-        Me.BTN_Form_Prev.Size = New System.Drawing.Size(100, 23)
-        Me.BTN_Form_Prev.TabIndex = 9
-        Me.BTN_Form_Prev.Text = ""
-        Me.BTN_Form_Prev.UseVisualStyleBackColor = True
+        Me.buZurueck.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.buZurueck.Enabled = False
+        Me.buZurueck.Location = New System.Drawing.Point(716, 240)
+        Me.buZurueck.Name = "buZurueck"
+        Me.buZurueck.Size = New System.Drawing.Size(100, 23)
+        Me.buZurueck.TabIndex = 9
+        Me.buZurueck.Text = ""
+        Me.buZurueck.UseVisualStyleBackColor = True
         '
-        'GB_Lizenzdaten
+        'grpProduktinformation
         '
-        Me.GB_Lizenzdaten.Controls.Add(Me.TXT_Zeile1)
-        Me.GB_Lizenzdaten.Controls.Add(Me.LBL_Zeile1)
-        Me.GB_Lizenzdaten.Controls.Add(Me.TXT_Zeile3)
-        Me.GB_Lizenzdaten.Controls.Add(Me.TXT_Zeile2)
-        Me.GB_Lizenzdaten.Controls.Add(Me.LBL_Zeile3)
-        Me.GB_Lizenzdaten.Controls.Add(Me.LBL_Zeile2)
-        Me.GB_Lizenzdaten.Location = New System.Drawing.Point(16, 16)
-        Me.GB_Lizenzdaten.Name = "GB_Lizenzdaten"
-        Me.GB_Lizenzdaten.Size = New System.Drawing.Size(450, 100)
-        Me.GB_Lizenzdaten.TabIndex = 21
-        Me.GB_Lizenzdaten.TabStop = False
-        Me.GB_Lizenzdaten.Text = ""
+        Me.grpProduktinformation.Controls.Add(Me.tbProduktfirma)
+        Me.grpProduktinformation.Controls.Add(Me.labProduktfirma)
+        Me.grpProduktinformation.Controls.Add(Me.tbProduktversion)
+        Me.grpProduktinformation.Controls.Add(Me.tbProduktname)
+        Me.grpProduktinformation.Controls.Add(Me.labProduktversion)
+        Me.grpProduktinformation.Controls.Add(Me.labProduktname)
+        Me.grpProduktinformation.Location = New System.Drawing.Point(16, 16)
+        Me.grpProduktinformation.Name = "grpProduktinformation"
+        Me.grpProduktinformation.Size = New System.Drawing.Size(450, 100)
+        Me.grpProduktinformation.TabIndex = 21
+        Me.grpProduktinformation.TabStop = False
+        Me.grpProduktinformation.Text = ""
         '
-        'TXT_Zeile1
+        'tbProduktfirma
         '
-        Me.TXT_Zeile1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.tbProduktfirma.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TXT_Zeile1.Location = New System.Drawing.Point(160, 20)
-        Me.TXT_Zeile1.Name = "TXT_Zeile1"
-        Me.TXT_Zeile1.ReadOnly = True
-        Me.TXT_Zeile1.Size = New System.Drawing.Size(280, 20)
-        Me.TXT_Zeile1.TabIndex = 7
+        Me.tbProduktfirma.Location = New System.Drawing.Point(160, 20)
+        Me.tbProduktfirma.Name = "tbProduktfirma"
+        Me.tbProduktfirma.ReadOnly = True
+        Me.tbProduktfirma.Size = New System.Drawing.Size(280, 20)
+        Me.tbProduktfirma.TabIndex = 7
         '
-        'LBL_Zeile1
+        'labProduktfirma
         '
-        Me.LBL_Zeile1.Location = New System.Drawing.Point(12, 20)
-        Me.LBL_Zeile1.Margin = New System.Windows.Forms.Padding(8)
-        Me.LBL_Zeile1.Name = "LBL_Zeile1"
-        Me.LBL_Zeile1.Size = New System.Drawing.Size(140, 20)
-        Me.LBL_Zeile1.TabIndex = 6
-        Me.LBL_Zeile1.Text = ""
-        Me.LBL_Zeile1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.labProduktfirma.Location = New System.Drawing.Point(12, 20)
+        Me.labProduktfirma.Margin = New System.Windows.Forms.Padding(8)
+        Me.labProduktfirma.Name = "labProduktfirma"
+        Me.labProduktfirma.Size = New System.Drawing.Size(140, 20)
+        Me.labProduktfirma.TabIndex = 6
+        Me.labProduktfirma.Text = ""
+        Me.labProduktfirma.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'TXT_Zeile3
+        'tbProduktversion
         '
-        Me.TXT_Zeile3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.tbProduktversion.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TXT_Zeile3.Location = New System.Drawing.Point(161, 72)
-        Me.TXT_Zeile3.Name = "TXT_Zeile3"
-        Me.TXT_Zeile3.ReadOnly = True
-        Me.TXT_Zeile3.Size = New System.Drawing.Size(279, 20)
-        Me.TXT_Zeile3.TabIndex = 5
+        Me.tbProduktversion.Location = New System.Drawing.Point(161, 72)
+        Me.tbProduktversion.Name = "tbProduktversion"
+        Me.tbProduktversion.ReadOnly = True
+        Me.tbProduktversion.Size = New System.Drawing.Size(279, 20)
+        Me.tbProduktversion.TabIndex = 5
         '
-        'TXT_Zeile2
+        'tbProduktname
         '
-        Me.TXT_Zeile2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.tbProduktname.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TXT_Zeile2.Location = New System.Drawing.Point(161, 46)
-        Me.TXT_Zeile2.Name = "TXT_Zeile2"
-        Me.TXT_Zeile2.ReadOnly = True
-        Me.TXT_Zeile2.Size = New System.Drawing.Size(279, 20)
-        Me.TXT_Zeile2.TabIndex = 4
+        Me.tbProduktname.Location = New System.Drawing.Point(161, 46)
+        Me.tbProduktname.Name = "tbProduktname"
+        Me.tbProduktname.ReadOnly = True
+        Me.tbProduktname.Size = New System.Drawing.Size(279, 20)
+        Me.tbProduktname.TabIndex = 4
         '
-        'LBL_Zeile3
+        'labProduktversion
         '
-        Me.LBL_Zeile3.Location = New System.Drawing.Point(12, 72)
-        Me.LBL_Zeile3.Name = "LBL_Zeile3"
-        Me.LBL_Zeile3.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.LBL_Zeile3.Size = New System.Drawing.Size(140, 20)
-        Me.LBL_Zeile3.TabIndex = 2
-        Me.LBL_Zeile3.Text = ""
-        Me.LBL_Zeile3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.labProduktversion.Location = New System.Drawing.Point(12, 72)
+        Me.labProduktversion.Name = "labProduktversion"
+        Me.labProduktversion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.labProduktversion.Size = New System.Drawing.Size(140, 20)
+        Me.labProduktversion.TabIndex = 2
+        Me.labProduktversion.Text = ""
+        Me.labProduktversion.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'LBL_Zeile2
+        'labProduktname
         '
-        Me.LBL_Zeile2.Location = New System.Drawing.Point(12, 46)
-        Me.LBL_Zeile2.Name = "LBL_Zeile2"
-        Me.LBL_Zeile2.Size = New System.Drawing.Size(140, 20)
-        Me.LBL_Zeile2.TabIndex = 1
-        Me.LBL_Zeile2.Text = ""
-        Me.LBL_Zeile2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.labProduktname.Location = New System.Drawing.Point(12, 46)
+        Me.labProduktname.Name = "labProduktname"
+        Me.labProduktname.Size = New System.Drawing.Size(140, 20)
+        Me.labProduktname.TabIndex = 1
+        Me.labProduktname.Text = ""
+        Me.labProduktname.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'GB_Status
+        'grpHinweise
         '
-        Me.GB_Status.Controls.Add(Me.TXT_Status)
-        Me.GB_Status.Controls.Add(Me.LBL_Status)
-        Me.GB_Status.Controls.Add(Me.TXT_Hinweis)
-        Me.GB_Status.Location = New System.Drawing.Point(16, 128)
-        Me.GB_Status.Margin = New System.Windows.Forms.Padding(8)
-        Me.GB_Status.Name = "GB_Status"
-        Me.GB_Status.Size = New System.Drawing.Size(450, 100)
-        Me.GB_Status.TabIndex = 25
-        Me.GB_Status.TabStop = False
-        Me.GB_Status.Text = ""
+        Me.grpHinweise.Controls.Add(Me.tbRestlicheTageBisEndeTest)
+        Me.grpHinweise.Controls.Add(Me.labRestlicheTageBisEndeTest)
+        Me.grpHinweise.Controls.Add(Me.labHinweise)
+        Me.grpHinweise.Location = New System.Drawing.Point(16, 128)
+        Me.grpHinweise.Margin = New System.Windows.Forms.Padding(8)
+        Me.grpHinweise.Name = "grpHinweise"
+        Me.grpHinweise.Size = New System.Drawing.Size(450, 100)
+        Me.grpHinweise.TabIndex = 25
+        Me.grpHinweise.TabStop = False
+        Me.grpHinweise.Text = ""
         '
-        'TXT_Status
+        'tbRestlicheTageBisEndeTest
         '
-        Me.TXT_Status.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.tbRestlicheTageBisEndeTest.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TXT_Status.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TXT_Status.ForeColor = System.Drawing.Color.Red
-        Me.TXT_Status.Location = New System.Drawing.Point(373, 66)
-        Me.TXT_Status.Name = "TXT_Status"
-        Me.TXT_Status.ReadOnly = True
-        Me.TXT_Status.Size = New System.Drawing.Size(66, 20)
-        Me.TXT_Status.TabIndex = 12
-        Me.TXT_Status.Text = ""
-        Me.TXT_Status.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.tbRestlicheTageBisEndeTest.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbRestlicheTageBisEndeTest.ForeColor = System.Drawing.Color.Red
+        Me.tbRestlicheTageBisEndeTest.Location = New System.Drawing.Point(373, 66)
+        Me.tbRestlicheTageBisEndeTest.Name = "tbRestlicheTageBisEndeTest"
+        Me.tbRestlicheTageBisEndeTest.ReadOnly = True
+        Me.tbRestlicheTageBisEndeTest.Size = New System.Drawing.Size(66, 20)
+        Me.tbRestlicheTageBisEndeTest.TabIndex = 12
+        Me.tbRestlicheTageBisEndeTest.Text = ""
+        Me.tbRestlicheTageBisEndeTest.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'LBL_Status
+        'labRestlicheTageBisEndeTest
         '
-        Me.LBL_Status.ForeColor = System.Drawing.Color.Red
-        Me.LBL_Status.Location = New System.Drawing.Point(11, 66)
-        Me.LBL_Status.Name = "LBL_Status"
-        Me.LBL_Status.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.LBL_Status.Size = New System.Drawing.Size(356, 20)
-        Me.LBL_Status.TabIndex = 11
-        Me.LBL_Status.Text = ""
-        Me.LBL_Status.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.labRestlicheTageBisEndeTest.ForeColor = System.Drawing.Color.Red
+        Me.labRestlicheTageBisEndeTest.Location = New System.Drawing.Point(11, 66)
+        Me.labRestlicheTageBisEndeTest.Name = "labRestlicheTageBisEndeTest"
+        Me.labRestlicheTageBisEndeTest.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.labRestlicheTageBisEndeTest.Size = New System.Drawing.Size(356, 20)
+        Me.labRestlicheTageBisEndeTest.TabIndex = 11
+        Me.labRestlicheTageBisEndeTest.Text = ""
+        Me.labRestlicheTageBisEndeTest.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'TXT_Hinweis
+        'labHinweise
         '
-        Me.TXT_Hinweis.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.labHinweise.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TXT_Hinweis.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.TXT_Hinweis.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TXT_Hinweis.Location = New System.Drawing.Point(12, 20)
-        Me.TXT_Hinweis.Multiline = True
-        Me.TXT_Hinweis.Name = "TXT_Hinweis"
-        Me.TXT_Hinweis.ReadOnly = True
-        Me.TXT_Hinweis.Size = New System.Drawing.Size(428, 74)
-        Me.TXT_Hinweis.TabIndex = 9
-        Me.TXT_Hinweis.Text = resources.GetString("TXT_Hinweis.Text")
+        Me.labHinweise.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.labHinweise.Font = New System.Drawing.Font("", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labHinweise.Location = New System.Drawing.Point(12, 20)
+        Me.labHinweise.Multiline = True
+        Me.labHinweise.Name = "labHinweise"
+        Me.labHinweise.ReadOnly = True
+        Me.labHinweise.Size = New System.Drawing.Size(428, 74)
+        Me.labHinweise.TabIndex = 9
+        Me.labHinweise.Text = resources.GetString("labHinweise.Text")
         '
-        'GB_Hauptformular
+        'grpOptionen
         '
-        Me.GB_Hauptformular.Controls.Add(Me.UC_ErgebnisOnlineDeaktivierung)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AusgabeSeriennummer)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_Proxy)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_Testzeitraum)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_OfflineAktivierungPerTelefon)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AnforderungPerTelefon)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AnforderungPerFax)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AnforderungPerEmail)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AuswahlAnforderungsMethode)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_ErgebnisOfflineAktivierung)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_OfflineAktivierung)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_WarteAufErgebnisDerOnlineAktivitaeten)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_Start)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_EingabeSeriennummer)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_ErgebnisOnlineAktivierung)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_AnforderungErfolgreich)
-        Me.GB_Hauptformular.Controls.Add(Me.UC_LizenzGueltig)
-        Me.GB_Hauptformular.Location = New System.Drawing.Point(477, 16)
-        Me.GB_Hauptformular.Margin = New System.Windows.Forms.Padding(8)
-        Me.GB_Hauptformular.Name = "GB_Hauptformular"
-        Me.GB_Hauptformular.Size = New System.Drawing.Size(445, 212)
-        Me.GB_Hauptformular.TabIndex = 26
-        Me.GB_Hauptformular.TabStop = False
-        Me.GB_Hauptformular.Text = ""
+        Me.grpOptionen.Controls.Add(Me.AssistentErgebnisOnlineDeaktivierung1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAusgabeSeriennummer1)
+        Me.grpOptionen.Controls.Add(Me.AssistentProxy1)
+        Me.grpOptionen.Controls.Add(Me.AssistentTestzeitraum1)
+        Me.grpOptionen.Controls.Add(Me.AssistentOfflineAktivierungPerTelefon1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAnforderungPerTelefon1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAnforderungPerFax1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAnforderungPerEmail1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAuswahlAnforderungsMethode1)
+        Me.grpOptionen.Controls.Add(Me.AssistentErgebnisOfflineAktivierung1)
+        Me.grpOptionen.Controls.Add(Me.AssistentOfflineAktivierung1)
+        Me.grpOptionen.Controls.Add(Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1)
+        Me.grpOptionen.Controls.Add(Me.AssistentStart1)
+        Me.grpOptionen.Controls.Add(Me.AssistentEingabeSeriennummer1)
+        Me.grpOptionen.Controls.Add(Me.AssistentErgebnisOnlineAktivierung1)
+        Me.grpOptionen.Controls.Add(Me.AssistentAnforderungErfolgreich1)
+        Me.grpOptionen.Controls.Add(Me.AssistentLizenzGueltig1)
+        Me.grpOptionen.Location = New System.Drawing.Point(477, 16)
+        Me.grpOptionen.Margin = New System.Windows.Forms.Padding(8)
+        Me.grpOptionen.Name = "grpOptionen"
+        Me.grpOptionen.Size = New System.Drawing.Size(445, 212)
+        Me.grpOptionen.TabIndex = 26
+        Me.grpOptionen.TabStop = False
+        Me.grpOptionen.Text = ""
         '
-        'UC_ErgebnisOnlineDeaktivierung
+        'AssistentErgebnisOnlineDeaktivierung1
         '
-        Me.UC_ErgebnisOnlineDeaktivierung.Beschreibung = ""
-        Me.UC_ErgebnisOnlineDeaktivierung.Location = New System.Drawing.Point(8, 20)
-        Me.UC_ErgebnisOnlineDeaktivierung.Name = "UC_ErgebnisOnlineDeaktivierung"
-        Me.UC_ErgebnisOnlineDeaktivierung.Size = New System.Drawing.Size(430, 190)
-        Me.UC_ErgebnisOnlineDeaktivierung.TabIndex = 18
+        Me.AssistentErgebnisOnlineDeaktivierung1.Beschreibung = ""
+        Me.AssistentErgebnisOnlineDeaktivierung1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentErgebnisOnlineDeaktivierung1.Name = "AssistentErgebnisOnlineDeaktivierung1"
+        Me.AssistentErgebnisOnlineDeaktivierung1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentErgebnisOnlineDeaktivierung1.TabIndex = 18
         '
-        'UC_AusgabeSeriennummer
+        'AssistentAusgabeSeriennummer1
         '
-        Me.UC_AusgabeSeriennummer.Beschreibung = ""
-        Me.UC_AusgabeSeriennummer.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AusgabeSeriennummer.Name = "UC_AusgabeSeriennummer"
-        Me.UC_AusgabeSeriennummer.Seriennummer = Nothing
-        Me.UC_AusgabeSeriennummer.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AusgabeSeriennummer.TabIndex = 17
+        Me.AssistentAusgabeSeriennummer1.Beschreibung = ""
+        Me.AssistentAusgabeSeriennummer1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAusgabeSeriennummer1.Name = "AssistentAusgabeSeriennummer1"
+        Me.AssistentAusgabeSeriennummer1.Seriennummer = Nothing
+        Me.AssistentAusgabeSeriennummer1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAusgabeSeriennummer1.TabIndex = 17
         '
-        'UC_Proxy
+        'AssistentProxy1
         '
-        Me.UC_Proxy.Beschreibung = ""
-        Me.UC_Proxy.Location = New System.Drawing.Point(8, 20)
-        Me.UC_Proxy.Name = "UC_Proxy"
-        Me.UC_Proxy.Proxy = Nothing
-        Me.UC_Proxy.Size = New System.Drawing.Size(430, 190)
-        Me.UC_Proxy.TabIndex = 13
+        Me.AssistentProxy1.Beschreibung = ""
+        Me.AssistentProxy1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentProxy1.Name = "AssistentProxy1"
+        Me.AssistentProxy1.Proxy = Nothing
+        Me.AssistentProxy1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentProxy1.TabIndex = 13
         '
-        'UC_Testzeitraum
+        'AssistentTestzeitraum1
         '
-        Me.UC_Testzeitraum.Beschreibung = ""
-        Me.UC_Testzeitraum.Location = New System.Drawing.Point(8, 20)
-        Me.UC_Testzeitraum.Name = "UC_Testzeitraum"
-        Me.UC_Testzeitraum.Size = New System.Drawing.Size(430, 190)
-        Me.UC_Testzeitraum.TabIndex = 12
+        Me.AssistentTestzeitraum1.Beschreibung = ""
+        Me.AssistentTestzeitraum1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentTestzeitraum1.Name = "AssistentTestzeitraum1"
+        Me.AssistentTestzeitraum1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentTestzeitraum1.TabIndex = 12
         '
-        'UC_OfflineAktivierungPerTelefon
+        'AssistentOfflineAktivierungPerTelefon1
         '
-        Me.UC_OfflineAktivierungPerTelefon.Beschreibung = ""
-        Me.UC_OfflineAktivierungPerTelefon.Location = New System.Drawing.Point(8, 20)
-        Me.UC_OfflineAktivierungPerTelefon.Name = "UC_OfflineAktivierungPerTelefon"
-        Me.UC_OfflineAktivierungPerTelefon.Size = New System.Drawing.Size(430, 190)
-        Me.UC_OfflineAktivierungPerTelefon.TabIndex = 11
+        Me.AssistentOfflineAktivierungPerTelefon1.Beschreibung = ""
+        Me.AssistentOfflineAktivierungPerTelefon1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentOfflineAktivierungPerTelefon1.Name = "AssistentOfflineAktivierungPerTelefon1"
+        Me.AssistentOfflineAktivierungPerTelefon1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentOfflineAktivierungPerTelefon1.TabIndex = 11
         '
-        'UC_AnforderungPerTelefon
+        'AssistentAnforderungPerTelefon1
         '
-        Me.UC_AnforderungPerTelefon.Beschreibung = ""
-        Me.UC_AnforderungPerTelefon.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AnforderungPerTelefon.Name = "UC_AnforderungPerTelefon"
-        Me.UC_AnforderungPerTelefon.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AnforderungPerTelefon.TabIndex = 10
+        Me.AssistentAnforderungPerTelefon1.Beschreibung = ""
+        Me.AssistentAnforderungPerTelefon1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAnforderungPerTelefon1.Name = "AssistentAnforderungPerTelefon1"
+        Me.AssistentAnforderungPerTelefon1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAnforderungPerTelefon1.TabIndex = 10
         '
-        'UC_AnforderungPerFax
+        'AssistentAnforderungPerFax1
         '
-        Me.UC_AnforderungPerFax.Beschreibung = ""
-        Me.UC_AnforderungPerFax.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AnforderungPerFax.Name = "UC_AnforderungPerFax"
-        Me.UC_AnforderungPerFax.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AnforderungPerFax.TabIndex = 9
+        Me.AssistentAnforderungPerFax1.Beschreibung = ""
+        Me.AssistentAnforderungPerFax1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAnforderungPerFax1.Name = "AssistentAnforderungPerFax1"
+        Me.AssistentAnforderungPerFax1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAnforderungPerFax1.TabIndex = 9
         '
-        'UC_AnforderungPerEmail
+        'AssistentAnforderungPerEmail1
         '
-        Me.UC_AnforderungPerEmail.Beschreibung = ""
-        Me.UC_AnforderungPerEmail.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AnforderungPerEmail.Name = "UC_AnforderungPerEmail"
-        Me.UC_AnforderungPerEmail.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AnforderungPerEmail.TabIndex = 8
+        Me.AssistentAnforderungPerEmail1.Beschreibung = ""
+        Me.AssistentAnforderungPerEmail1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAnforderungPerEmail1.Name = "AssistentAnforderungPerEmail1"
+        Me.AssistentAnforderungPerEmail1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAnforderungPerEmail1.TabIndex = 8
         '
-        'UC_AuswahlAnforderungsMethode
+        'AssistentAuswahlAnforderungsMethode1
         '
-        Me.UC_AuswahlAnforderungsMethode.Beschreibung = ""
-        Me.UC_AuswahlAnforderungsMethode.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AuswahlAnforderungsMethode.Name = "UC_AuswahlAnforderungsMethode"
-        Me.UC_AuswahlAnforderungsMethode.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AuswahlAnforderungsMethode.TabIndex = 7
+        Me.AssistentAuswahlAnforderungsMethode1.Beschreibung = ""
+        Me.AssistentAuswahlAnforderungsMethode1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAuswahlAnforderungsMethode1.Name = "AssistentAuswahlAnforderungsMethode1"
+        Me.AssistentAuswahlAnforderungsMethode1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAuswahlAnforderungsMethode1.TabIndex = 7
         '
-        'UC_ErgebnisOfflineAktivierung
+        'AssistentErgebnisOfflineAktivierung1
         '
-        Me.UC_ErgebnisOfflineAktivierung.Beschreibung = ""
-        Me.UC_ErgebnisOfflineAktivierung.Location = New System.Drawing.Point(8, 20)
-        Me.UC_ErgebnisOfflineAktivierung.Name = "UC_ErgebnisOfflineAktivierung"
-        Me.UC_ErgebnisOfflineAktivierung.Size = New System.Drawing.Size(430, 190)
-        Me.UC_ErgebnisOfflineAktivierung.TabIndex = 6
+        Me.AssistentErgebnisOfflineAktivierung1.Beschreibung = ""
+        Me.AssistentErgebnisOfflineAktivierung1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentErgebnisOfflineAktivierung1.Name = "AssistentErgebnisOfflineAktivierung1"
+        Me.AssistentErgebnisOfflineAktivierung1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentErgebnisOfflineAktivierung1.TabIndex = 6
         '
-        'UC_OfflineAktivierung
+        'AssistentOfflineAktivierung1
         '
-        Me.UC_OfflineAktivierung.Beschreibung = ""
-        Me.UC_OfflineAktivierung.Location = New System.Drawing.Point(8, 20)
-        Me.UC_OfflineAktivierung.Name = "UC_OfflineAktivierung"
-        Me.UC_OfflineAktivierung.Size = New System.Drawing.Size(430, 190)
-        Me.UC_OfflineAktivierung.TabIndex = 5
+        Me.AssistentOfflineAktivierung1.Beschreibung = ""
+        Me.AssistentOfflineAktivierung1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentOfflineAktivierung1.Name = "AssistentOfflineAktivierung1"
+        Me.AssistentOfflineAktivierung1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentOfflineAktivierung1.TabIndex = 5
         '
-        'UC_WarteAufErgebnisDerOnlineAktivitaeten
+        'AssistentWarteAufErgebnisDerOnlineAktivitaeten1
         '
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.ArtDerOnlineAktivitaet = AssistentWarteAufErgebnisDerOnlineAktivitaeten.enumArtDerOnlineAktivitaet.Unbekannt
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.Beschreibung = ""
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.Location = New System.Drawing.Point(8, 20)
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.Name = "UC_WarteAufErgebnisDerOnlineAktivitaeten"
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.Size = New System.Drawing.Size(430, 190)
-        Me.UC_WarteAufErgebnisDerOnlineAktivitaeten.TabIndex = 4
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.ArtDerOnlineAktivitaet = AssistentWarteAufErgebnisDerOnlineAktivitaeten.enumArtDerOnlineAktivitaet.Unbekannt
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.Beschreibung = ""
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.Name = "AssistentWarteAufErgebnisDerOnlineAktivitaeten1"
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.TabIndex = 4
         '
-        'UC_Start
+        'AssistentStart1
         '
-        Me.UC_Start.Beschreibung = ""
-        Me.UC_Start.Location = New System.Drawing.Point(8, 20)
-        Me.UC_Start.Name = "UC_Start"
-        Me.UC_Start.Size = New System.Drawing.Size(430, 190)
-        Me.UC_Start.TabIndex = 2
+        Me.AssistentStart1.Beschreibung = ""
+        Me.AssistentStart1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentStart1.Name = "AssistentStart1"
+        Me.AssistentStart1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentStart1.TabIndex = 2
         '
-        'UC_EingabeSeriennummer
+        'AssistentEingabeSeriennummer1
         '
-        Me.UC_EingabeSeriennummer.Beschreibung = ""
-        Me.UC_EingabeSeriennummer.Location = New System.Drawing.Point(8, 20)
-        Me.UC_EingabeSeriennummer.Name = "UC_EingabeSeriennummer"
-        Me.UC_EingabeSeriennummer.Seriennummer = Nothing
-        Me.UC_EingabeSeriennummer.Size = New System.Drawing.Size(430, 190)
-        Me.UC_EingabeSeriennummer.TabIndex = 3
+        Me.AssistentEingabeSeriennummer1.Beschreibung = ""
+        Me.AssistentEingabeSeriennummer1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentEingabeSeriennummer1.Name = "AssistentEingabeSeriennummer1"
+        Me.AssistentEingabeSeriennummer1.Seriennummer = Nothing
+        Me.AssistentEingabeSeriennummer1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentEingabeSeriennummer1.TabIndex = 3
         '
-        'UC_ErgebnisOnlineAktivierung
+        'AssistentErgebnisOnlineAktivierung1
         '
-        Me.UC_ErgebnisOnlineAktivierung.Beschreibung = ""
-        Me.UC_ErgebnisOnlineAktivierung.Location = New System.Drawing.Point(8, 20)
-        Me.UC_ErgebnisOnlineAktivierung.Name = "UC_ErgebnisOnlineAktivierung"
-        Me.UC_ErgebnisOnlineAktivierung.Size = New System.Drawing.Size(430, 190)
-        Me.UC_ErgebnisOnlineAktivierung.TabIndex = 16
+        Me.AssistentErgebnisOnlineAktivierung1.Beschreibung = ""
+        Me.AssistentErgebnisOnlineAktivierung1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentErgebnisOnlineAktivierung1.Name = "AssistentErgebnisOnlineAktivierung1"
+        Me.AssistentErgebnisOnlineAktivierung1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentErgebnisOnlineAktivierung1.TabIndex = 16
         '
-        'UC_AnforderungErfolgreich
+        'AssistentAnforderungErfolgreich1
         '
-        Me.UC_AnforderungErfolgreich.Beschreibung = ""
-        Me.UC_AnforderungErfolgreich.Location = New System.Drawing.Point(8, 20)
-        Me.UC_AnforderungErfolgreich.Name = "UC_AnforderungErfolgreich"
-        Me.UC_AnforderungErfolgreich.Size = New System.Drawing.Size(430, 190)
-        Me.UC_AnforderungErfolgreich.TabIndex = 15
+        Me.AssistentAnforderungErfolgreich1.Beschreibung = ""
+        Me.AssistentAnforderungErfolgreich1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentAnforderungErfolgreich1.Name = "AssistentAnforderungErfolgreich1"
+        Me.AssistentAnforderungErfolgreich1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentAnforderungErfolgreich1.TabIndex = 15
         '
-        'UC_LizenzGueltig
+        'AssistentLizenzGueltig1
         '
-        Me.UC_LizenzGueltig.Beschreibung = ""
-        Me.UC_LizenzGueltig.Location = New System.Drawing.Point(8, 20)
-        Me.UC_LizenzGueltig.Name = "UC_LizenzGueltig"
-        Me.UC_LizenzGueltig.Size = New System.Drawing.Size(430, 190)
-        Me.UC_LizenzGueltig.TabIndex = 14
+        Me.AssistentLizenzGueltig1.Beschreibung = ""
+        Me.AssistentLizenzGueltig1.Location = New System.Drawing.Point(8, 20)
+        Me.AssistentLizenzGueltig1.Name = "AssistentLizenzGueltig1"
+        Me.AssistentLizenzGueltig1.Size = New System.Drawing.Size(430, 190)
+        Me.AssistentLizenzGueltig1.TabIndex = 14
         '
-        'LBL_Fusszeile
+        'labAssemblyVersion
         '
-        Me.LBL_Fusszeile.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.LBL_Fusszeile.Font = New System.Drawing.Font("", 7.0!)
-        Me.LBL_Fusszeile.Location = New System.Drawing.Point(25, 240)
-        Me.LBL_Fusszeile.Name = "LBL_Fusszeile"
-        Me.LBL_Fusszeile.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.LBL_Fusszeile.Size = New System.Drawing.Size(431, 20)
-        Me.LBL_Fusszeile.TabIndex = 8
-        Me.LBL_Fusszeile.Text = ""
-        Me.LBL_Fusszeile.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.labAssemblyVersion.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.labAssemblyVersion.Font = New System.Drawing.Font("", 7.0!)
+        Me.labAssemblyVersion.Location = New System.Drawing.Point(25, 240)
+        Me.labAssemblyVersion.Name = "labAssemblyVersion"
+        Me.labAssemblyVersion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.labAssemblyVersion.Size = New System.Drawing.Size(431, 20)
+        Me.labAssemblyVersion.TabIndex = 8
+        Me.labAssemblyVersion.Text = ""
+        Me.labAssemblyVersion.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'FrmAktivierungsAssistent
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(930, 269)
-        Me.Controls.Add(Me.LBL_Fusszeile)
-        Me.Controls.Add(Me.GB_Hauptformular)
-        Me.Controls.Add(Me.GB_Status)
-        Me.Controls.Add(Me.GB_Lizenzdaten)
-        Me.Controls.Add(Me.BTN_Form_Prev)
-        Me.Controls.Add(Me.BTN_Form_Next)
+        Me.Controls.Add(Me.labAssemblyVersion)
+        Me.Controls.Add(Me.grpOptionen)
+        Me.Controls.Add(Me.grpHinweise)
+        Me.Controls.Add(Me.grpProduktinformation)
+        Me.Controls.Add(Me.buZurueck)
+        Me.Controls.Add(Me.buWeiter)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Name = "FrmAktivierungsAssistent"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "FrmAktivierungsAssistent"
-        Me.GB_Lizenzdaten.ResumeLayout(False)
-        Me.GB_Lizenzdaten.PerformLayout()
-        Me.GB_Status.ResumeLayout(False)
-        Me.GB_Status.PerformLayout()
-        Me.GB_Hauptformular.ResumeLayout(False)
+        Me.grpProduktinformation.ResumeLayout(False)
+        Me.grpProduktinformation.PerformLayout()
+        Me.grpHinweise.ResumeLayout(False)
+        Me.grpHinweise.PerformLayout()
+        Me.grpOptionen.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents BTN_Form_Next As System.Windows.Forms.Button
-    Friend WithEvents BTN_Form_Prev As System.Windows.Forms.Button
-    Friend WithEvents GB_Lizenzdaten As System.Windows.Forms.GroupBox
-    Friend WithEvents TXT_Zeile1 As System.Windows.Forms.TextBox
-    Friend WithEvents LBL_Zeile1 As System.Windows.Forms.Label
-    Friend WithEvents TXT_Zeile3 As System.Windows.Forms.TextBox
-    Friend WithEvents TXT_Zeile2 As System.Windows.Forms.TextBox
-    Friend WithEvents LBL_Zeile3 As System.Windows.Forms.Label
-    Friend WithEvents LBL_Zeile2 As System.Windows.Forms.Label
-    Friend WithEvents GB_Status As System.Windows.Forms.GroupBox
-    Friend WithEvents TXT_Status As System.Windows.Forms.TextBox
-    Friend WithEvents LBL_Status As System.Windows.Forms.Label
-    Friend WithEvents TXT_Hinweis As System.Windows.Forms.TextBox
-    Friend WithEvents GB_Hauptformular As System.Windows.Forms.GroupBox
-    Friend WithEvents UC_ErgebnisOnlineDeaktivierung As AssistentErgebnisOnlineDeaktivierung
-    Friend WithEvents UC_AusgabeSeriennummer As AssistentAusgabeSeriennummer
-    Friend WithEvents UC_Proxy As AssistentProxy
-    Friend WithEvents UC_Testzeitraum As AssistentTestzeitraum
-    Friend WithEvents UC_OfflineAktivierungPerTelefon As AssistentOfflineAktivierungPerTelefon
-    Friend WithEvents UC_AnforderungPerTelefon As AssistentAnforderungPerTelefon
-    Friend WithEvents UC_AnforderungPerFax As AssistentAnforderungPerFax
-    Friend WithEvents UC_AnforderungPerEmail As AssistentAnforderungPerEmail
-    Friend WithEvents UC_AuswahlAnforderungsMethode As AssistentAuswahlAnforderungsMethode
-    Friend WithEvents UC_ErgebnisOfflineAktivierung As AssistentErgebnisOfflineAktivierung
-    Friend WithEvents UC_OfflineAktivierung As AssistentOfflineAktivierung
-    Friend WithEvents UC_WarteAufErgebnisDerOnlineAktivitaeten As AssistentWarteAufErgebnisDerOnlineAktivitaeten
-    Friend WithEvents UC_Start As AssistentStart
-    Friend WithEvents UC_EingabeSeriennummer As AssistentEingabeSeriennummer
-    Friend WithEvents UC_ErgebnisOnlineAktivierung As AssistentErgebnisOnlineAktivierung
-    Friend WithEvents UC_AnforderungErfolgreich As AssistentAnforderungErfolgreich
-    Friend WithEvents UC_LizenzGueltig As AssistentLizenzGueltig
-    Friend WithEvents LBL_Fusszeile As System.Windows.Forms.Label
 End Class

@@ -57,11 +57,8 @@ Partial Public Class FrmAktivierungsAssistent
 #Region " Properties "
 
 
-    ' aktuelles Formular, Dialog Element, das zurzeit dargestellt wird
-    Friend WithEvents m_currentAssistentBase As Global.AssistentBase
-
     ' Verlauf der Assistenten im Aktivierungsdialog 
-    Private m_verlaufAssistentBase As List(Of Global.AssistentBase)
+    Private m_verlaufAssistentBase As List(Of AssistentBase)
 
     ' Delegate Message Box
     Private m_funcMsgBox As ModSplashScreen.delegateMsgBox

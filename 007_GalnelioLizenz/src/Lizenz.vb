@@ -100,7 +100,7 @@ Partial Public Class Lizenz
                 End If
             Loop
             reader.ReadEndElement()
-        Catch ex As Exception
+        Catch ex As System.Exception
         End Try
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class Lizenz
         Try
             m_ser.saveEncryptCompressFile(Me.toXMLmemoryStream, p_pathAndFilename, m_ser.Encoding)
             Return True
-        Catch ex As Exception
+        Catch ex As System.Exception
             Return False
         End Try
     End Function
@@ -333,7 +333,7 @@ Partial Public Class Lizenz
             Else
                 Return Nothing
             End If
-        Catch ex As Exception
+        Catch ex As System.Exception
             Console.WriteLine("" & ex.Message & vbNewLine & ex.StackTrace)
             Return Nothing
         End Try
@@ -373,7 +373,7 @@ Partial Public Class Lizenz
                 fromFile = Nothing
             End If
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             Console.WriteLine("" & ex.Message & vbNewLine & ex.StackTrace)
             Return Nothing
         End Try
@@ -434,7 +434,7 @@ Partial Public Class Lizenz
             result.ReadXml(reader)
             reader.Close()
             Return result
-        Catch ex As Exception
+        Catch ex As System.Exception
             Console.WriteLine("Lizenz Objekt nicht erkannt")
             Return Nothing
         Finally

@@ -153,7 +153,7 @@ Public Module ModFrmAktivierungsAssistent
                 line = file.ReadLine
             End While
             file.Close()
-        Catch ex As Exception
+        Catch ex As System.Exception
         End Try
         ' The culture actually loaded, after any fallback to de-DE or de-CH, is returned. getText
         ' uses it for upper-casing keys.
@@ -294,7 +294,7 @@ Public Module ModFrmAktivierungsAssistent
                 ' Opens the file with the application associated with its extension. A failure
                 ' only shows a message, and the file stays written.
                 Process.Start(p_filenameAktivierungsFax)
-            Catch ex As Exception
+            Catch ex As System.Exception
                 ' The sender must be a Form here, otherwise DirectCast throws inside the Catch.
                 ModMsgBox.showMsgBox(DirectCast(p_sender, Windows.Forms.Form), getText("Kann den Fax Drucker nicht aufrufen!"), MsgBoxStyle.Critical, "")
             End Try
@@ -314,7 +314,7 @@ Public Module ModFrmAktivierungsAssistent
 
         Try
             Process.Start(String.Format(strFormat, strTo, strSubject, strBody))
-        Catch ex As Exception
+        Catch ex As System.Exception
             ModMsgBox.showMsgBox(DirectCast(p_sender, Windows.Forms.Form), getText("Email kann nicht gesendet werden!"), MsgBoxStyle.Critical, "")
         End Try
 

@@ -35,7 +35,7 @@ Public Module ModHardwareID
             Next
         Catch comEx As COMException
             Return "UNKNOWN"
-        Catch ex As Exception
+        Catch ex As System.Exception
             Return "UNKNOWN"
         End Try
 
@@ -52,7 +52,7 @@ Public Module ModHardwareID
             Next
         Catch comEx As COMException
             Return "UNKNOWN"
-        Catch ex As Exception
+        Catch ex As System.Exception
             Return "UNKNOWN"
         End Try
 
@@ -60,19 +60,19 @@ Public Module ModHardwareID
     End Function
 
     Public Function getLogicalDiskVolumeSerialNumber() As String
-        Dim oSearcher As New ManagementObjectSearcher("select VolumeSerialNumber from Win32_LogicalDisk")
+        Dim oSearcher As New ManagementObjectSearcher("select VolumeSerialNumber, DriveType from Win32_LogicalDisk")
 
         Try
             ' Returns at the first disk passing the type check, or an empty string if none
             ' does.
             For Each oObject As ManagementObject In oSearcher.[Get]()
-                If CInt(oObject.GetPropertyValue("DriveType")) = 12 Then
+                If CInt(oObject.GetPropertyValue("DriveType")) = 3 Then
                     Return DirectCast(convertIDs(CStr(oObject.GetPropertyValue("VolumeSerialNumber"))), String)
                 End If
             Next
         Catch comEx As COMException
             Return "UNKNOWN"
-        Catch ex As Exception
+        Catch ex As System.Exception
             Return "UNKNOWN"
         End Try
 

@@ -141,6 +141,11 @@ Public Module ModLizenz
         ''' Die Produktversion des abzufragenden Produktes ist höher, als die für die Seriennummer freigeschaltete Produktversion.
         ''' </summary>
         ProgrammVersionZuHoch = 10
+
+        ''' <summary>
+        ''' Die Seriennummer ist auf dem Lizenzserver gesperrt (siehe LockedLicense)
+        ''' </summary>
+        SeriennummerGesperrt = 8
     End Enum
 
     ''' <summary>
@@ -204,6 +209,14 @@ Public Module ModLizenz
     ''' <remarks></remarks>
     Public Function InternetConnectionAvailableOverWinApi() As Boolean
         Return InternetGetConnectedState(Nothing, 0)
+    End Function
+
+    ''' <summary>
+    ''' The URL with the address of the setting LizenzServer in place of the server that the URL
+    ''' constants name.
+    ''' </summary>
+    Private Function lizenzServerUrl(ByVal p_Url As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(p_Url, "^(https?://)?license\.example", My.Settings.LizenzServer)
     End Function
 
     ''' <summary>
@@ -290,7 +303,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterHardwareID3Festplatte, p_HDD1)
         ht.Add(Lizenz.UrlParameterProduktName, p_ProduktName)
         ht.Add(Lizenz.UrlParameterProduktVersion, p_ProduktVersion)
-        urlGetLicenseParameter = ModWeb.getUrl(UrlGetLicense, ht)
+        urlGetLicenseParameter = ModWeb.getUrl(lizenzServerUrl(UrlGetLicense), ht)
 
         Try
             ' Only WebException is turned into ServerFehler. Any other exception from the request
@@ -331,7 +344,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterHardwareID2Prozessor, p_CPU)
         ht.Add(Lizenz.UrlParameterHardwareID1Motherboard, p_Motherboard)
         ht.Add(Lizenz.UrlParameterHardwareID3Festplatte, p_HDD1)
-        urlGetLicenseParameter = ModWeb.getUrl(UrlGetLicense, ht)
+        urlGetLicenseParameter = ModWeb.getUrl(lizenzServerUrl(UrlGetLicense), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(urlGetLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -459,7 +472,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterHardwareID3Festplatte, p_HDD1)
         ht.Add(Lizenz.UrlParameterProduktName, p_ProduktName)
         ht.Add(Lizenz.UrlParameterProduktVersion, p_ProduktVersion)
-        urlCheckLicenseParameter = ModWeb.getUrl(p_UrlCheckLicenseWithoutParameter, ht)
+        urlCheckLicenseParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlCheckLicenseWithoutParameter), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(urlCheckLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -511,7 +524,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterHardwareID2Prozessor, p_CPU)
         ht.Add(Lizenz.UrlParameterHardwareID1Motherboard, p_Motherboard)
         ht.Add(Lizenz.UrlParameterHardwareID3Festplatte, p_HDD1)
-        urlCheckLicenseParameter = ModWeb.getUrl(UrlCheckLicense, ht)
+        urlCheckLicenseParameter = ModWeb.getUrl(lizenzServerUrl(UrlCheckLicense), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(urlCheckLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -603,7 +616,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterProduktName, p_ProduktName)
         ht.Add(Lizenz.UrlParameterProduktVersion, p_ProduktVersion)
 
-        urlReturnLicenseParameter = ModWeb.getUrl(UrlReturnLicense, ht)
+        urlReturnLicenseParameter = ModWeb.getUrl(lizenzServerUrl(UrlReturnLicense), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(urlReturnLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -636,7 +649,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterAssemblyVersion, getAssembly())
         ht.Add(Lizenz.UrlParameterLicenseKey, p_Key)
         ht.Add(Lizenz.UrlParameterSeriennummer, p_Seriennummer)
-        urlReturnLicenseParameter = ModWeb.getUrl(UrlReturnLicense, ht)
+        urlReturnLicenseParameter = ModWeb.getUrl(lizenzServerUrl(UrlReturnLicense), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(urlReturnLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -688,7 +701,7 @@ Public Module ModLizenz
         Dim mm2, hh, SS As Integer
         Dim dateUrlGetTimeParameter As String
         Dim dateResponse As DateTime
-        dateUrlGetTimeParameter = ModWeb.getUrl(p_UrlGetTimeWithoutParameter, Nothing)
+        dateUrlGetTimeParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlGetTimeWithoutParameter), Nothing)
         ' This request has no WebException handler, unlike the other queries. A failed request
         ' reaches the caller, including aquireLicense with a file name, which calls getTime.
         strResponse = ModWeb.getHTTPResponse(dateUrlGetTimeParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, False)
@@ -768,7 +781,7 @@ Public Module ModLizenz
         ht = New Hashtable
         ht.Add(Lizenz.UrlParameterSeriennummer, p_Seriennummer)
         ht.Add(Lizenz.UrlParameterProduktName, p_SoftwareName)
-        strUrlLevelLicenseParameter = ModWeb.getUrl(p_UrlLevelLicenseWithoutParameter, ht)
+        strUrlLevelLicenseParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlLevelLicenseWithoutParameter), ht)
         Try
             strResponse = ModWeb.getHTTPResponse(strUrlLevelLicenseParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
         Catch ex As System.Net.WebException
@@ -816,7 +829,7 @@ Public Module ModLizenz
         ht = New Hashtable
         ht.Add(Lizenz.UrlParameterSeriennummer, p_Seriennummer)
         ht.Add(Lizenz.UrlParameterProduktName, p_SoftwareName)
-        strUrlUpdateSubscriptionOfLicenseWithParameter = ModWeb.getUrl(p_UrlUpdateSubscriptionOfLicenseWithoutParameter, ht)
+        strUrlUpdateSubscriptionOfLicenseWithParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlUpdateSubscriptionOfLicenseWithoutParameter), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(strUrlUpdateSubscriptionOfLicenseWithParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -843,7 +856,7 @@ Public Module ModLizenz
         ht = New Hashtable
         ht.Add(Lizenz.UrlParameterSeriennummer, p_Seriennummer)
         ht.Add(Lizenz.UrlParameterProduktName, p_SoftwareName)
-        strUrlMaxVersionOfLicenseWithParameter = ModWeb.getUrl(p_UrlMaxVersionOfLicenseWithoutParameter, ht)
+        strUrlMaxVersionOfLicenseWithParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlMaxVersionOfLicenseWithoutParameter), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(strUrlMaxVersionOfLicenseWithParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)
@@ -905,7 +918,7 @@ Public Module ModLizenz
         ht.Add(Lizenz.UrlParameterSeriennummer, p_Seriennummer)
         ht.Add(Lizenz.UrlParameterProduktName, p_ProduktName)
         ht.Add(Lizenz.UrlParameterProduktVersion, p_ProduktVersion)
-        strUrlLockedLicenseWithParameter = ModWeb.getUrl(p_UrlLockedLicenseWithoutParameter, ht)
+        strUrlLockedLicenseWithParameter = ModWeb.getUrl(lizenzServerUrl(p_UrlLockedLicenseWithoutParameter), ht)
 
         Try
             strResponse = ModWeb.getHTTPResponse(strUrlLockedLicenseWithParameter, p_Proxy, Nothing, Nothing, False, "", "", 0, True)

@@ -21,11 +21,12 @@ Public Module ModMain
                         System.Console.Out.WriteLine(Seriennummer)
                         MsgBox(Seriennummer)
                         Console.WriteLine(Seriennummer)
-                    Catch ex As Exception
+                    Catch ex As System.Exception
                         Dim msg As String
                         msg = "Ladefehler der Abfragedatei /" & p_Args(1) & "/ : " & ex.Message
                         Console.WriteLine(msg)
                     End Try
+                    Exit Sub
                 End If
 
                 ' The request below reads indexes 1 to 4 unconditionally, so fewer than five
@@ -90,7 +91,7 @@ Public Module ModMain
             p_writetoLog = TryCast(IIf(lizenzgueltig, "Lizenz aquiriert", "Lizenz konnte nicht aquirieren werden"), String)
             Console.WriteLine(p_writetoLog)
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             Dim msg As String
 
             ' Errors only go to the console; Main returns normally.

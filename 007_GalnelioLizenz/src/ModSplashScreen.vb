@@ -118,7 +118,7 @@ Public Module ModSplashScreen
       If (LockedState = stateLockedLicense.SeriennummerGesperrt) Then
         Try
           IO.File.Delete(p_funcGetLicenseFileName())
-        Catch ex As Exception
+        Catch ex As System.Exception
           ' Merke, wenn einen etwaigen Fehler, ebenso als eine ungültige Lizenz
           Console.WriteLine("")
         End Try
@@ -166,7 +166,7 @@ Public Module ModSplashScreen
                 ' Man soll auch hier das Aktivierungsskript starten.
                 Call p_subShowFrmAktivierungsAssistent()
               End If
-            Catch ex As Exception
+            Catch ex As System.Exception
             End Try
 
         End Select
@@ -264,7 +264,7 @@ Public Module ModSplashScreen
 
       ' Without a connection no server call is made. The licence from the file is kept unchanged
       ' and State becomes ServerFehler.
-      If (ModWeb.InternetConnectionAvailableOverWinAPI()) Then
+      If (ModLizenz.InternetConnectionAvailableOverWinApi()) Then
 
         ' The lock query uses the serial number, name and version as stored in the file, before
         ' setSoftware replaces name and version.
@@ -274,7 +274,7 @@ Public Module ModSplashScreen
             ' Any delete error is swallowed. A blocked serial number always ends in
             ' LicenseNotValid, whether or not the file could be removed.
             IO.File.Delete(p_funcGetLicenseFileName())
-          Catch ex As Exception
+          Catch ex As System.Exception
             ' Merke, wenn einen etwaigen Fehler, ebenso als eine ungültige Lizenz
             Console.WriteLine("")
           End Try
@@ -380,7 +380,7 @@ Public Module ModSplashScreen
                 ' Man soll auch hier das Aktivierungsskript starten.
                 Call p_subShowFrmAktivierungsAssistent()
               End If
-            Catch ex As Exception
+            Catch ex As System.Exception
             End Try
 
         End Select

@@ -32,5 +32,5 @@ Partial Class FrmAktivierungsAssistent
     Friend WithEvents labProduktname As System.Windows.Forms.Label
     Friend WithEvents tbRestlicheTageBisEndeTest As System.Windows.Forms.TextBox
     Friend WithEvents labRestlicheTageBisEndeTest As System.Windows.Forms.Label
-    Friend WithEvents labHinweise As System.Windows.Forms.Label
+    Friend WithEvents labHinweise As System.Windows.Forms.TextBox
 End Class

@@ -10,6 +10,11 @@ Namespace Galnelio.Web
     Public Module ModWeb
 
         ''' <summary>
+        ''' Zeilenende in Texten
+        ''' </summary>
+        Public Const eol As String = vbCrLf
+
+        ''' <summary>
         ''' Puts each parameter into the template: a [name] placeholder of the same name is replaced,
         ''' a parameter without placeholder is appended as name=value. Values are URL-encoded,
         ''' placeholders left without a value become empty, and a template without scheme gets http://.
