@@ -43,6 +43,20 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        '''<summary>
+        '''  Adresse des Lizenzservers (ersetzt den Server der URL-Konstanten in ModLizenz)
+        '''</summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8780")> _
+        Public Property LizenzServer() As String
+            Get
+                Return CType(Me("LizenzServer"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("LizenzServer") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

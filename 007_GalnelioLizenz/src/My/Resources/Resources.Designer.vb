@@ -54,5 +54,76 @@ Namespace My.Resources
                 Return CType(obj, System.Drawing.Icon)
             End Get
         End Property
+        Friend ReadOnly Property UI_Ergebnis_Headline() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_Headline", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Server_Message() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Server_Message", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part1() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part1", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part2() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part2", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part3() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part3", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part4() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part4", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part5() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part5", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part6() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part6", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part7() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part7", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part8() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part8", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part9() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part9", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UI_Ergebnis_ResultText_Part14() As String
+            Get
+                Return ResourceManager.GetString("UI_Ergebnis_ResultText_Part14", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
