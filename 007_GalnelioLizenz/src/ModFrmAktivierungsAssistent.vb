@@ -115,7 +115,7 @@ Public Module ModFrmAktivierungsAssistent
             If p_CultureInfo.ToString = New CultureInfo("fr-FR").ToString Or p_CultureInfo.ToString = New CultureInfo("it-CH").ToString Then
                 p_CultureInfo = New CultureInfo("de-DE")
             End If
-            If p_CultureInfo.ToString = New CultureInfo("gsw-CH").ToString Then
+            If p_CultureInfo.ToString = "gsw-CH" Then
                 p_CultureInfo = New CultureInfo("de-CH")
             End If
             If m_DicLanguageItems Is Nothing Then
