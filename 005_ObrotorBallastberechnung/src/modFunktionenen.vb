@@ -15,12 +15,12 @@ Public Module modFunktionenen
     End Function
 
     ''' <summary>
-    ''' Only zones A and S1 with a left or right neighbour qualify; there any negative wind load or
+    ''' Only zones N1 and S1 with a left or right neighbour qualify; there any negative wind load or
     ''' one above 0.8 counts, but exactly 0.8 does not.
     ''' </summary>
     Public Function istVerstaerkt(p_bereich As BereichKombiniert, p_WerteBereich As WerteBereich, p_hatNachbarLinksRechts As Boolean, p_windlast As Double) As Boolean
 
-        If (p_bereich = BereichKombiniert.A OrElse p_bereich = BereichKombiniert.S1) AndAlso p_hatNachbarLinksRechts Then
+        If (p_bereich = BereichKombiniert.N1 OrElse p_bereich = BereichKombiniert.S1) AndAlso p_hatNachbarLinksRechts Then
             If p_windlast > 0.8 OrElse p_windlast < 0 Then
                 Return True
             End If

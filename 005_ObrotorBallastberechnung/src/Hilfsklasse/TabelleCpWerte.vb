@@ -57,17 +57,17 @@ Partial Public Class TabelleCpWerte
     ''' </summary>
     Public Function getZeilenAlsString() As String
         Dim results As String = ""
-        ' The format is the name, then the row count, then each row. Every part, including the
-        ' last row, is followed by this separator.
-        Dim trennzeichen As String = Chr(1044)
+        ' The format is the name, then the row count, then each row, joined by the separator
+        ' that getKlasseAusString splits on.
+        Dim trennzeichen As String = "\"
         'Name der Zeile
         results = Me.Name & trennzeichen
         'Anzahl der Zeilen
-        results = results & Me.Zeilen.Count & trennzeichen
+        results = results & Me.Zeilen.Count
 
         ' Rows come out in ascending row-number order because of the SortedList key.
         For Each zeile As TabellenZeileCpWerte In Me.Zeilen.Values
-            results = results & zeile.getZeileAlsString & trennzeichen
+            results = results & trennzeichen & zeile.getZeileAlsString
         Next
 
         Return results

@@ -137,8 +137,8 @@ Partial Public Class TabellenZeileCpWerte
     Public Function getZeileAlsString() As String
         Dim results As String = ""
         ' The format is the name, the row number and the five values, which makes seven parts.
-        ' Unlike the table format, no separator follows the last value.
-        Dim trennzeichen As String = Chr(1050)
+        ' No separator follows the last value.
+        Dim trennzeichen As String = "@"
 
         'Name der Zeile
         results = Me.Name & trennzeichen

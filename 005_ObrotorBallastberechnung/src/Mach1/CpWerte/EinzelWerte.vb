@@ -161,7 +161,7 @@ Public Class EinzelWerte
     ''' Maps a combined zone to its property. A zone not listed leaves the Double at 0 and returns
     ''' 0.
     ''' </summary>
-    Public ReadOnly Property cp_Wert(ByVal p_Bereich As BereichKombiniert) As Double
+    Default Public ReadOnly Property cp_Wert(ByVal p_Bereich As BereichKombiniert) As Double
         Get
             Dim mCpWert As Double
 

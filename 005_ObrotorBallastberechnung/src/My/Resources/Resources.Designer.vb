@@ -43,5 +43,143 @@ Namespace My.Resources
                 Resources.resourceCulture = value
             End Set
         End Property
+        
+        Friend ReadOnly Property Resource_EigenschaftName_TextKey() As String
+            Get
+                Return ResourceManager.GetString("Resource_EigenschaftName_TextKey", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Resource_EigenschaftName_ArtikelVersionsNummer() As String
+            Get
+                Return ResourceManager.GetString("Resource_EigenschaftName_ArtikelVersionsNummer", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Typ_Text_ArtikelVersionOBROTOR_VERSION13() As String
+            Get
+                Return ResourceManager.GetString("Typ_Text_ArtikelVersionOBROTOR_VERSION13", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Typ_Text_ArtikelVersionOBROTOR_VERSION14() As String
+            Get
+                Return ResourceManager.GetString("Typ_Text_ArtikelVersionOBROTOR_VERSION14", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Ausgabe_Version14EinteiligCShort() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Ausgabe_Version14EinteiligCShort", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Ausgabe_Version14ZweiteiligCShort() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Ausgabe_Version14ZweiteiligCShort", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Ausgabe_Version13CZweiteilig() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Ausgabe_Version13CZweiteilig", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Artikeltyp_Rueckwand() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Artikeltyp_Rueckwand", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Artikeltyp_Blechaufhaenger() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Artikeltyp_Blechaufhaenger", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property Schluessel_Artikeltyp_ReihenVerbinder() As String
+            Get
+                Return ResourceManager.GetString("Schluessel_Artikeltyp_ReihenVerbinder", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWBereich1ModulMit() As String
+            Get
+                Return ResourceManager.GetString("ZWBereich1ModulMit", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWBereich2ModulMit() As String
+            Get
+                Return ResourceManager.GetString("ZWBereich2ModulMit", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWBereich2() As String
+            Get
+                Return ResourceManager.GetString("ZWBereich2", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWBereich3Ausgeben() As String
+            Get
+                Return ResourceManager.GetString("ZWBereich3Ausgeben", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWBereich4ModulMit() As String
+            Get
+                Return ResourceManager.GetString("ZWBereich4ModulMit", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWSpalte1Zusaetzlich() As String
+            Get
+                Return ResourceManager.GetString("ZWSpalte1Zusaetzlich", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWSpalte2Zusaetzlich() As String
+            Get
+                Return ResourceManager.GetString("ZWSpalte2Zusaetzlich", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWSpalte3Zusaetzlich() As String
+            Get
+                Return ResourceManager.GetString("ZWSpalte3Zusaetzlich", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWSpalte4Zusaetzlich() As String
+            Get
+                Return ResourceManager.GetString("ZWSpalte4Zusaetzlich", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWSpalte5Zusaetzlich() As String
+            Get
+                Return ResourceManager.GetString("ZWSpalte5Zusaetzlich", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWTitelRzwa() As String
+            Get
+                Return ResourceManager.GetString("ZWTitelRzwa", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWTitelRiwa() As String
+            Get
+                Return ResourceManager.GetString("ZWTitelRiwa", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ZWTitelRjwa() As String
+            Get
+                Return ResourceManager.GetString("ZWTitelRjwa", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
