@@ -1316,7 +1316,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, getKorrigiertenBlockwerte(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, False, False)), getFarbe(BereichKombiniert.O1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, getKorrigiertenBlockwerte(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, False, False)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, getKorrigiertenBlockwerte(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O3, False, False)), getFarbe(BereichKombiniert.O3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, getKorrigiertenBlockwerte(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O2, False, True)), getFarbe(BereichKombiniert.O2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, getKorrigiertenBlockwerte(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, False, True)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, getKorrigiertenBlockwerte(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, False, True)), getFarbe(BereichKombiniert.O1)))
         dictionary.Add(zeile.Zeile, zeile)
 
