@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Collections;
 using System.Windows.Forms;
-using Galnelio.Internationalisation;
 
 namespace Galnelio.Wirtschaftlichkeit
 {

@@ -4,7 +4,6 @@ using System.Collections;
 using System.Text;
 using System.Xml;
 using System.Windows.Forms;
-using Galnelio.Wirtschaftlichkeit.Gui;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
 {

@@ -2,10 +2,7 @@ using System;
 using Galnelio.Wirtschaftlichkeit.datacontracts;
 using System.Xml;
 using Galnelio.Wirtschaftlichkeit.models;
-using Galnelio.Wirtschaftlichkeit.Drawer;
 using Galnelio.Helper.XmlExtensions;
-using Galnelio.Wirtschaftlichkeit.Exception;
-using Galnelio.Wirtschaftlichkeit.Util;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
 {

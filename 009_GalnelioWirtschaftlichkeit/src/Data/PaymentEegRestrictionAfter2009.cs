@@ -3,7 +3,6 @@ using System.Security.Cryptography;
 using Galnelio.Wirtschaftlichkeit.Konverter;
 using Galnelio.Wirtschaftlichkeit.Konverter.Typ;
 using Galnelio.Wirtschaftlichkeit.enums;
-using Galnelio.Wirtschaftlichkeit.Konverter.Common;
 using Galnelio.Wirtschaftlichkeit.models;
 
 namespace Galnelio.Wirtschaftlichkeit.Data {

@@ -1,5 +1,3 @@
-using Galnelio.Contracts.Helper.InternerZinsfuss;
-using Galnelio.Contracts.Model;
 using System;
 
 namespace Galnelio.Wirtschaftlichkeit.Data

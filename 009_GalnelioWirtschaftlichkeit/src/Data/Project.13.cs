@@ -4,8 +4,6 @@ using System.Windows.Forms;
 using System.Xml.Schema;
 using Galnelio.Contracts;
 using Galnelio.Helper;
-using Galnelio.Practices.Attributes;
-using Galnelio.Practices.Extensions.OfficeServices;
 using Galnelio.Wirtschaftlichkeit.enums;
 using Galnelio.Wirtschaftlichkeit.models;
 

@@ -4,7 +4,6 @@ using System.Collections;
 using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 using Galnelio.Wirtschaftlichkeit.Helper;
-using Galnelio.Contracts.Wirtschaftlichkeit;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
 {

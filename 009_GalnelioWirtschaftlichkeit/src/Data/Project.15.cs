@@ -2,15 +2,11 @@
 
 using System;
 using System.Runtime.CompilerServices;
-using Galnelio.Communication.Data.Message;
 using Galnelio.Contracts;
-using Galnelio.Contracts.Message;
-using Galnelio.Contracts.Parameter;
 using Galnelio.Helper;
 using Galnelio.Wirtschaftlichkeit.models;
 using Galnelio.Wirtschaftlichkeit.Mod;
 using Galnelio.Wirtschaftlichkeit.services;
-using Galnelio.Wirtschaftlichkeit.services.credits;
 
 #endregion
 

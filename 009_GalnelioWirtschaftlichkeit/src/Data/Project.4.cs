@@ -1,7 +1,6 @@
 using System;
 using System.Runtime.CompilerServices;
 using Galnelio.Contracts;
-using Galnelio.Contracts.Wirtschaftlichkeit;
 using Galnelio.Helper;
 
 namespace Galnelio.Wirtschaftlichkeit.Data

@@ -1,7 +1,6 @@
 using Galnelio.Wirtschaftlichkeit.Helper;
 using Galnelio.Wirtschaftlichkeit.Properties;
 using System.Windows.Forms;
-using Galnelio.Wirtschaftlichkeit.Forms.Controls;
 
 
 namespace Galnelio.Wirtschaftlichkeit.Data

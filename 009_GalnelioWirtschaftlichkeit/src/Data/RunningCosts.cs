@@ -5,7 +5,6 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     using System.Runtime.CompilerServices;
     using System.Collections;
     using Galnelio.Contracts;
-    using Galnelio.Wirtschaftlichkeit.Resources;
 
     /// <summary>
     /// Running costs of one investment. Decimal amounts are kept alongside three integer-keyed

@@ -1,4 +1,3 @@
-using Galnelio.Wirtschaftlichkeit.Strings;
 using Galnelio.Helper;
 
 namespace Galnelio.Wirtschaftlichkeit.Data

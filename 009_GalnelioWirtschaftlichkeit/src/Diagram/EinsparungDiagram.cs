@@ -4,9 +4,6 @@ using System.Text;
 using System.Windows.Forms;
 using Galnelio.Contracts;
 using Galnelio.Wirtschaftlichkeit.Diagram;
-using Galnelio.Wirtschaftlichkeit.Diagram.Dialogs;
-using Galnelio.Wirtschaftlichkeit.Forms;
-using Galnelio.Wirtschaftlichkeit.Practices.Forms;
 using Galnelio.Wirtschaftlichkeit.Helper;
 
 #endregion

@@ -2,9 +2,6 @@
 
 using System.Text;
 using Galnelio.Wirtschaftlichkeit.Diagram;
-using Galnelio.Wirtschaftlichkeit.Diagram.Dialogs;
-using Galnelio.Wirtschaftlichkeit.Forms;
-using Galnelio.Wirtschaftlichkeit.Practices.Forms;
 using Galnelio.Wirtschaftlichkeit.Helper;
 
 #endregion

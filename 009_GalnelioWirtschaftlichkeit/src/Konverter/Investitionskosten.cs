@@ -1,5 +1,4 @@
 namespace Galnelio.Wirtschaftlichkeit.Konverter {
-    using Helper;
     using System;
     using System.Xml;
     using System.Xml.Serialization;

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Globalization;
 using System.Text;
 using Galnelio.Wirtschaftlichkeit.Data;
-using Galnelio.Wirtschaftlichkeit.Forms;
 using Galnelio.Wirtschaftlichkeit.Controls;
 
 namespace Galnelio.Wirtschaftlichkeit.Overview

@@ -1,11 +1,7 @@
 using System;
 using System.Text;
-using Galnelio.Wirtschaftlichkeit.Util;
-using Galnelio.Wirtschaftlichkeit.I18N;
 using Galnelio.Wirtschaftlichkeit.Data;
 
-using Galnelio.Wirtschaftlichkeit.Data.Financial;
-using Galnelio.Wirtschaftlichkeit.Exceptions;
 
 namespace Galnelio.Wirtschaftlichkeit.Table
 {

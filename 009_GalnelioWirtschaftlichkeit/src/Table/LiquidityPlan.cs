@@ -3,7 +3,6 @@ using System.Text;
 using Galnelio.Contracts;
 using Galnelio.Practices;
 using Galnelio.Wirtschaftlichkeit.Data;
-using Helper;
 using System.Runtime.CompilerServices;
 
 namespace Galnelio.Wirtschaftlichkeit.Table

@@ -3,7 +3,6 @@ using System.Text;
 using System.Drawing;
 using System.Drawing.Printing;
 using System.Globalization;
-using Galnelio.Wirtschaftlichkeit.Contracts;
 using System.Runtime.CompilerServices;
 
 namespace Galnelio.Wirtschaftlichkeit.Table

@@ -4,8 +4,6 @@ using System.Linq;
 using System.Windows.Forms;
 using Galnelio.Practices;
 using Galnelio.Contracts.datacontracts;
-using Galnelio.Contracts.enums;
-using Galnelio.Wirtschaftlichkeit.Dataaccess;
 using Galnelio.Wirtschaftlichkeit.enums;
 using Galnelio.Helper;
 using System.Security.Cryptography;

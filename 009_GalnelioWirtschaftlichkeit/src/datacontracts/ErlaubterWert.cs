@@ -1,8 +1,6 @@
 using Galnelio.Contracts.datacontracts;
 using Galnelio.Contracts.models;
-using Galnelio.Contracts.enums;
 using Galnelio.Wirtschaftlichkeit.models;
-using Galnelio.Wirtschaftlichkeit.Dataaccess;
 using Galnelio.Wirtschaftlichkeit.enums;
 
 namespace Galnelio.Wirtschaftlichkeit.datacontracts{

@@ -24,7 +24,7 @@ namespace Galnelio.Wirtschaftlichkeit.services {
             /// </summary>
             public static EinspeiseverguetungByteTransformation Singleton { get { return s_Singleton ?? (s_Singleton = new EinspeiseverguetungByteTransformation()); } }
             private EinspeiseverguetungByteTransformation() : base(
-                s_SchluesselPlatzhalter
+                s_SchluesselPlatzhalter, s_SchluesselPlatzhalter
                 ) { }
 
             [MethodImpl(MethodImplOptions.NoInlining)]
