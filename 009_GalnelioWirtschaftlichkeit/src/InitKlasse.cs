@@ -43,5 +43,31 @@ namespace Galnelio.Wirtschaftlichkeit
         public abstract delegateGetText GetText();
         
         public abstract List<string> GetPrefix();
+
+        static readonly TextLookup s_Dictionary = new TextLookup();
+
+        /// <summary>
+        /// The program's texts, looked up through GetText of the active subclass; null while no
+        /// subclass has been created.
+        /// </summary>
+        public static TextLookup dictionary
+        {
+            get { return s_Init == null ? null : s_Dictionary; }
+        }
+
+        /// <summary>
+        /// Gives the text for a key, or the key itself when the program has no text for it.
+        /// </summary>
+        public class TextLookup
+        {
+            public string this[string p_Key]
+            {
+                get
+                {
+                    string text = s_Init.GetText()(p_Key);
+                    return string.IsNullOrEmpty(text) ? p_Key : text;
+                }
+            }
+        }
     }
 }

@@ -53,7 +53,7 @@ namespace Galnelio.Wirtschaftlichkeit
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
         public StringTable()
 		{
-			if(Practices.Prefix==null)
+			if(InitKlasse.Init == null || InitKlasse.Init.GetPrefix() == null)
 			{
 				// Five language slots are allocated, but only slot 0 is filled here; GetString
 				// reads only slot 0.
@@ -75,11 +75,11 @@ namespace Galnelio.Wirtschaftlichkeit
 
             if (InitKlasse.dictionary != null)
             {
-                if (InitKlasse.GetPrefix() != null)
+                if (InitKlasse.Init.GetPrefix() != null)
                 {
-                    if (InitKlasse.GetPrefix().Count !=0)
+                    if (InitKlasse.Init.GetPrefix().Count !=0)
                     {
-                        foreach (var item in InitKlasse.GetPrefix())
+                        foreach (var item in InitKlasse.Init.GetPrefix())
                         {
                             // The first prefix whose lookup returns something other than the
                             // prefixed key itself wins; if none does, val keeps the last prefixed

@@ -253,6 +253,22 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			base.Dispose( disposing );
 		}
 
+		public DiagramControl()
+		{
+			InitializeComponent();
+			liquidityDia = new LiquidityDiagram();
+			cashFlowDia = new CashFlowDiagram();
+			creditDia = new CreditDiagram();
+			depreciationDia = new DepreciationDiagram();
+			taxDia = new TaxDiagram();
+			fixedCapDia = new FixedCapitalDiagram();
+			direktVerbrDia = new DirektverbrauchDiagram();
+			einsparungDia = new EinsparungDiagram();
+			diagramData = liquidityDia;
+			diagram = DiagramFactory.CreateStdDiagram();
+			InitializeComponent2();
+		}
+
 		#region Vom Komponenten-Designer generierter Code
 		/// <summary>
 		/// Erforderliche Methode für die Designerunterstützung. 

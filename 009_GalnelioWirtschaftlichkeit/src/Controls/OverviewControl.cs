@@ -45,6 +45,21 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 		private Project project;
 
 
+		public OverviewControl()
+		{
+			overviewShort = new OverviewShort();
+			overviewLong = new OverviewLong();
+			overviewMedium = new OverviewMedium();
+			overviewWelroNo = new OverviewWelroNo();
+			overviewLorsatix = new OverviewLorsatix();
+			overviewS = OverviewFactory.CreateStdOverview(700, 100, 50);
+			overviewL = OverviewFactory.CreateStdOverview(700, 100, 50);
+			overviewM = OverviewFactory.CreateStdOverview(700, 100, 50);
+			m_overviewLorsatix = OverviewFactory.CreateStdOverview(700, 100, 50);
+			m_overviewWelroNo = OverviewFactory.CreateStdOverview(700, 100, 50);
+			BackColor = Color.White;
+		}
+
 		public override string Title
 		{
 			get	{ return StringTable.GetString(ResourceKeys.OverviewTitle); }

@@ -306,7 +306,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
             {
                 toolTip.ToolTipTitle = StringTable.GetString("sTab_BausparerInfo");
             }
-            else if (credit.Condition.ConditionTyp == CreditConditionTyp.Credit)
+            else if (credit.Condition.ConditionTyp == CreditConditionTyp.Kredit)
             {
                 toolTip.ToolTipTitle = StringTable.GetString("sTab_CreditInfo");
             }
@@ -476,6 +476,17 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			}
 			base.Dispose( disposing );
 		}
+		public TableControl()
+		{
+			InitializeComponent();
+			tableBlue = TableFactory.CreateStandardTable(InitKlasse.Init.FarbeFinanzplan());
+			tableOrange = TableFactory.CreateStandardTable(InitKlasse.Init.FarbeErfolgsrechnung());
+			tablePurple = TableFactory.CreateStandardTable(InitKlasse.Init.FarbeLiquiditaetsplan());
+			table = tableBlue;
+			tableData = financePlan;
+			InitializeComponent2();
+		}
+
 		#region Vom Designer generierter Code
 		
 		private void InitializeComponent()

@@ -33,6 +33,24 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		private bool _isDemo = false;
 		#endregion // Membervariablen
 
+		public void WriteOut(XmlWriter p_Writer)
+		{
+			WriteOut(p_Writer, XmlTag.IDENTITY);
+		}
+
+		public void ReadStart(XmlReader reader)
+		{
+			ReadStart(reader, XmlTag.IDENTITY);
+		}
+
+		public Address(DocData parent, bool isDemo)
+			: base(parent)
+		{
+			this._isDemo = isDemo;
+			this.name = this.firmenname = this.firstName = this.street = this.zip = this.city = this.country = string.Empty;
+			this.phoneNumber = this.eMail = this.internet = this.fax = this.logoFileName = string.Empty;
+		}
+
 		#region Eigenschaften
 
 		/// <summary>

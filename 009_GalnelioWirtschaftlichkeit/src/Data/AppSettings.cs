@@ -186,6 +186,29 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			return peg.PaymentEigenstromverbrauch;
 		}
 		
+		/// <summary>
+		/// The settings with their folders, read from the user's settings file where there is one.
+		/// </summary>
+		public AppSettings(bool isDemo) {
+			this._isDemo = isDemo;
+			this.helpFile = "Wirtschaftlichkeit.chm";
+			this.projectDir = "Wirtschaftlichkeit";
+			this.fileExt = ".xml";
+			this.user = new Address(this, isDemo);
+			this.credConManager = new CredConManager(this);
+			this.paymentEegApplication = new PaymentEeg(this);
+			this.paymentEegUser = new PaymentEeg(this);
+			this.vat = 19m;
+			this.minDeprDuration = 20;
+			this.monthProfit = new decimal[] { 0.036m, 0.065m, 0.119m, 0.124m, 0.124m, 0.119m, 0.098m, 0.093m, 0.072m, 0.065m, 0.057m, 0.059m };
+			this.directory = getAndCreateUserDirectory();
+			this.directoryHelp = getAndCreateHelpDirectory();
+			this.directoryUserData = getAndCreateUserDirectoryProject();
+			if (File.Exists(this.directory + Path.DirectorySeparatorChar + fileName))
+				ReadFromFile();
+			this.isModified = false;
+		}
+
 		public Address User {
 			// In demo mode every call returns a fresh address filled with demo data, so changes to
 			// the returned object are never stored.

@@ -15,6 +15,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class CredConManager : DocData
     {
+        public CredConManager(DocData parent)
+            : base(parent)
+        {
+        }
+
         #region Member
 
         /// <summary>

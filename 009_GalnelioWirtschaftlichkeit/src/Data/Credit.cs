@@ -103,6 +103,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			: base(parent)
 		{
 		}
+
+		public Credit(DocData parent, Credit credit)
+			: base(parent)
+		{
+			this.condition = credit.condition;
+			this.variant = credit.variant;
+			this.amount = credit.amount;
+			this.year = credit.year;
+		}
 		#endregion
 
 		#region Methoden
@@ -664,7 +673,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			// Outside the credit's term the remaining debt is 0. Condition types other than the
 			// two handled here always give 0.
-			if (this.condition.ConditionTyp == CreditConditionTyp.Annuitaet)
+			if (this.condition.ConditionTyp == CreditConditionTyp.Kredit)
 			{
 				if (year > this.year + this.Condition.GetVariant(0).Period + this.Condition.GetVariant(1).Period)
 				{

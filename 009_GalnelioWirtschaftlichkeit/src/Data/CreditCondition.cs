@@ -9,6 +9,39 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 {
 	public class CreditCondition : DocData
 	{
+		public CreditCondition(DocData parent)
+			: base(parent)
+		{
+			variants = new ArrayList();
+			date = DateTime.Now;
+		}
+
+		public CreditCondition(DocData parent, CreditCondition condition)
+			: this(parent, condition, condition.name)
+		{
+		}
+
+		public CreditCondition(DocData parent, CreditCondition condition, string name)
+			: base(parent)
+		{
+			this.name = name;
+			payout = condition.payout;
+			amortMethod = condition.amortMethod;
+			amortFreq = condition.amortFreq;
+			preAmort = condition.preAmort;
+			hasInterestInc = condition.hasInterestInc;
+			interestInc = condition.interestInc;
+			description = condition.description;
+			date = condition.date;
+			conditionTyp = condition.conditionTyp;
+			ansparanteil = condition.ansparanteil;
+			projektspezifisch = condition.projektspezifisch;
+			programCredit = condition.programCredit;
+			variants = new ArrayList();
+			foreach (CreditVariant variant in condition.variants)
+				variants.Add(new CreditVariant(this, variant));
+		}
+
 		#region Fields
 		private bool isModified;
 		private string name;

@@ -12,6 +12,22 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class CreditVariant : DocData
     {
+        public CreditVariant(DocData parent)
+            : base(parent)
+        {
+        }
+
+        public CreditVariant(DocData parent, CreditVariant variant)
+            : base(parent)
+        {
+            name = variant.name;
+            period = variant.period;
+            periodAmortisationFree = variant.periodAmortisationFree;
+            interestBinding = variant.interestBinding;
+            interest = variant.interest;
+            guthabenzins = variant.guthabenzins;
+        }
+
         bool isModified = false;
         
         string name;
@@ -220,7 +236,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     // Any element other than the six written by Write aborts the load, so a new
                     // field needs a matching branch here before files containing it can be read.
-                    throw new XmlException(String.Format(StringTable.Instance.GetString("Element '{0}' wird erwartet!"), reader.Name));
+                    throw new XmlException(String.Format(StringTable.GetString("Element '{0}' wird erwartet!"), reader.Name));
                 }
             };
             // Read assigns the fields directly rather than through the setters, so loading raises

@@ -2,7 +2,6 @@ using System;
 using Galnelio.Wirtschaftlichkeit.datacontracts;
 using System.Xml;
 using Galnelio.Wirtschaftlichkeit.models;
-using Galnelio.Helper.XmlExtensions;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
 {
@@ -47,6 +46,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             this.parent = parent;
         }
 
+        protected DocData()
+            : this(null)
+        {
+        }
+
         /// <summary>
         /// Change notices go to the owning Document, so this throws when no Document is found up
         /// the chain.
@@ -59,5 +63,26 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public abstract void Write(XmlWriter p_Writer);
 
         public abstract void Read(XmlReader reader);
+
+        /// <summary>
+        /// Writes this part as one section of the project file (Project.WriteToFile).
+        /// </summary>
+        protected void WriteOut(XmlWriter p_Writer, string p_Tag)
+        {
+            p_Writer.WriteStartElement(p_Tag);
+            Write(p_Writer);
+            p_Writer.WriteEndElement();
+        }
+
+        /// <summary>
+        /// Reads a section of the project file up to its end element; the start element is read
+        /// here unless the caller has read it.
+        /// </summary>
+        protected void ReadStart(XmlReader reader, string p_Tag)
+        {
+            if (reader.IsStartElement(p_Tag))
+                reader.ReadStartElement(p_Tag);
+            Read(reader);
+        }
     }
 }

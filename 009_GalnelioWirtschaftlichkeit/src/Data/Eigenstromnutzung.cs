@@ -11,6 +11,22 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 	/// </summary>
 	public class Eigenstromnutzung: DocData
 	{
+		public void WriteOut(XmlWriter p_Writer)
+		{
+			WriteOut(p_Writer, XmlTag.ENERGYUSAGE);
+		}
+
+		public void ReadStart(XmlReader reader)
+		{
+			ReadStart(reader, XmlTag.ENERGYUSAGE);
+		}
+
+		public Eigenstromnutzung(DocData parent)
+			: base(parent)
+		{
+			m_EEGUmlage_CtProkWhDetail = new Hashtable();
+		}
+
 		#region Felder
 		/// <summary>
 		/// True: PV-Anlage mit Eigenstromnutzung true, False: ohne Eigenstromnutzung,

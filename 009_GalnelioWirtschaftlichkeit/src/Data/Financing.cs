@@ -13,6 +13,24 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class Financing : DocData
     {
+        public void WriteOut(XmlWriter p_Writer)
+        {
+        	WriteOut(p_Writer, XmlTag.FINANCING);
+        }
+
+        public void ReadStart(XmlReader reader)
+        {
+        	ReadStart(reader, XmlTag.FINANCING);
+        }
+
+        public Financing(DocData parent)
+            : base(parent)
+        {
+            credits = new ArrayList();
+            interestDetail = new Hashtable();
+            creditInterestDetail = new Hashtable();
+        }
+
 
         #region Felder
 

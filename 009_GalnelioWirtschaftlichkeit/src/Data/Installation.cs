@@ -141,6 +141,30 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
         }
 
+        /// <summary>
+        /// Legt eine neue Instanz der Installation-Klasse mit ihren Detailtabellen und Kosten an.
+        /// </summary>
+        public void WriteOut(XmlWriter p_Writer)
+        {
+        	WriteOut(p_Writer, XmlTag.INSTALATION);
+        }
+
+        public void ReadStart(XmlReader reader)
+        {
+        	ReadStart(reader, XmlTag.INSTALATION);
+        }
+
+        public Installation(DocData parent)
+            : base(parent)
+        {
+            profitDetail = new Hashtable();
+            paymentDetail = new Hashtable();
+            powerlossDetail = new Hashtable();
+            paymentAfterEegDetails = new Hashtable();
+            investmentCosts = new InvestmentCosts(this);
+            runningCosts = new RunningCosts(this);
+        }
+
         #endregion constructor
 
         #region properties

@@ -23,6 +23,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </remarks>
 	public class InvestmentCosts : DocData	
 	{
+		public InvestmentCosts(DocData parent)
+			: base(parent)
+		{
+		}
+
 		#region Members
 
 		private bool isModified;
@@ -426,7 +431,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				p_Writer.WriteString( XmlConvert.ToString( total ) );
 				p_Writer.WriteEndElement();
 			}
-			else if( type == InvestmentCostType.Detail )
+			else if( type == InvestmentCostType.Detailed )
 			{
 				p_Writer.WriteStartElement( StringTable.GetString( 9794 ) );
 				p_Writer.WriteString( XmlConvert.ToString( generator ) );

@@ -9,6 +9,12 @@ using Galnelio.Wirtschaftlichkeit.services;
 
 namespace Galnelio.Wirtschaftlichkeit.Data{
 	public class PaymentEeg:DocData{
+		public PaymentEeg(DocData parent)
+			: base(parent)
+		{
+			initYears();
+		}
+
 		private Hashtable	years;
         /// <summary>
         /// The month keys are strings and share the Hashtable with the int year keys, so one table

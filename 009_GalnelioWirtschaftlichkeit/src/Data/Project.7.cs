@@ -88,7 +88,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			Credit credit = (Credit)Financing [creditNum];
 			if (credit == null || credit.TermCount == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Annuitaet) {
+			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
 				if (credit.Condition.Typ == CreditConditionTyp.Bausparer)
 					return credit.Amortisation(year, MonthBegin());
 				return 0;
@@ -119,7 +119,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			Credit credit = (Credit)Financing [creditNum];
 			if (credit == null || credit.TermCount == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Annuitaet) {
+			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
 				if (credit.Condition.Typ != CreditConditionTyp.Bausparer)
 					return 0;
 				decimal result1 = 0;
@@ -167,7 +167,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			Credit credit = (Credit)Financing [creditNum];
 			if (credit == null || credit.TermCount == null || credit.Condition == null)
 				return new decimal(0);
-			if (credit.Condition.Typ != CreditConditionTyp.Annuitaet) {
+			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
 				if (credit.Condition.Typ != CreditConditionTyp.Bausparer)
 					return new decimal(0);
 				return Math.Abs(credit.Interest(year, MonthBegin()));
@@ -205,7 +205,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			Credit credit = (Credit)Financing [creditNum];
 			if (credit == null || credit.TermCount == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Annuitaet) {
+			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
 				if (credit.Condition.Typ == CreditConditionTyp.Bausparer)
 					return credit.ResidualDebt(year, MonthBegin());
 				return 0;

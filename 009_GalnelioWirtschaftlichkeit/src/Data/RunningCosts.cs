@@ -13,6 +13,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class RunningCosts : DocData
     {
+        public RunningCosts(DocData parent)
+            : base(parent)
+        {
+            annualIncreaseDetail = new Hashtable();
+            totalCostsDetail = new Hashtable();
+            repairReserveDetail = new Hashtable();
+        }
+
         private bool isModified;
         private decimal annualIncrease;
         private Hashtable annualIncreaseDetail;

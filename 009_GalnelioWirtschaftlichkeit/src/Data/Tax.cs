@@ -116,6 +116,22 @@ namespace Galnelio.Wirtschaftlichkeit.Data {
 		public Tax() {
 		}
 
+		public void WriteOut(XmlWriter p_Writer)
+		{
+			WriteOut(p_Writer, XmlTag.TAXDEBIT);
+		}
+
+		public void ReadStart(XmlReader reader)
+		{
+			ReadStart(reader, XmlTag.TAXDEBIT);
+		}
+
+		public Tax(DocData parent)
+			: base(parent) {
+			this.incomeTaxDetail = new Hashtable();
+			this.specDeprDivision = new decimal[5];
+		}
+
 		public bool HasTax {
 			get {
 				return hasTax;

@@ -6,7 +6,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
   /// Chart data for one credit of the project: three stacked blocks per year plus one line for the
   /// remaining debt.
   /// </summary>
-  public class CreditDiagram : Diagram.ProjectDiagramData
+  public class CreditDiagram : ProjectDiagramData
   {
     /// <summary>
     /// Gibt den zu verwendenden Kredit an

@@ -6,7 +6,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
   /// Chart data for the project's depreciation: regular and special depreciation as stacked blocks
   /// per year, with one line from ResidualValue.
   /// </summary>
-  public class DepreciationDiagram : Diagram.ProjectDiagramData
+  public class DepreciationDiagram : ProjectDiagramData
   {
 
     public DepreciationDiagram()

@@ -543,10 +543,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             int _index;
             if (_strCtKey == null)
                 return false;
-            // The name-to-index map is built once and kept in the shared Global.dm. Each number
+            // The name-to-index map is built once and kept in the shared g.dm. Each number
             // here must match its case in the switch below.
-            if (Global.dm == null)
-                Global.dm = new System.Collections.Generic.Dictionary<string, int>(21){
+            if (g.dm == null)
+                g.dm = new System.Collections.Generic.Dictionary<string, int>(21){
                     {"Direktverbrauch", 0},
                     {"DirektverbrauchJahr", 1},
                     {"KostenArtNetzbezug", 2},
@@ -569,7 +569,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     {"PreissteigerungDirektvermarktung", 19},
                     {"DirektvermarktungsQuote", 20}
                 };
-            if (!Global.dm.TryGetValue(_strCtKey, out _index))
+            if (!g.dm.TryGetValue(_strCtKey, out _index))
                 return false;
             switch (_index)
             {

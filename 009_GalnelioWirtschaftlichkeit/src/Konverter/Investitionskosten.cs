@@ -1,5 +1,6 @@
 namespace Galnelio.Wirtschaftlichkeit.Konverter {
     using System;
+    using Galnelio.Wirtschaftlichkeit.Helper;
     using System.Xml;
     using System.Xml.Serialization;
 

@@ -18,6 +18,15 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 		public string Caption { get { return caption; } }
 		public string Val { get { return val; } }
 		public string Unit { get { return unit; } }
+
+		public OverviewValue(string caption, string val) : this(caption, val, string.Empty) { }
+
+		public OverviewValue(string caption, string val, string unit)
+		{
+			this.caption = caption;
+			this.val = val;
+			this.unit = unit;
+		}
 	}
 
 	public class OverviewInfo : OverviewItem
@@ -27,6 +36,14 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 
 		public bool Small { get { return small; } }
 		public string Info { get { return info; } }
+
+		public OverviewInfo(string info) : this(info, false) { }
+
+		public OverviewInfo(string info, bool small)
+		{
+			this.info = info;
+			this.small = small;
+		}
 	}
 
 	/// <summary>
@@ -44,6 +61,20 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 		public int Columns { get { return this.columns; } }
 		public string Title { get { return this.title; } }
 		public int ItemCount { get { return this.items.Count; } }
+
+		public OverviewBlock(string title) : this(title, true) { }
+
+		public OverviewBlock(string title, bool newColumn) : this(title, newColumn, 1) { }
+
+		public OverviewBlock(string title, int columns) : this(title, true, columns) { }
+
+		private OverviewBlock(string title, bool newColumn, int columns)
+		{
+			this.title = title;
+			this.newColumn = newColumn;
+			this.columns = columns;
+			this.items = new ArrayList();
+		}
 
 		public void AddItem(OverviewItem item) { this.items.Add(item); }
 

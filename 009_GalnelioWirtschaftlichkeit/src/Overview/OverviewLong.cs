@@ -1,7 +1,6 @@
 using System;
 using System.Collections;
 using System.Windows.Forms;
-using Galnelio.Helper.Localization;
 using Galnelio.Wirtschaftlichkeit.Controls;
 using Galnelio.Wirtschaftlichkeit.Data;
 

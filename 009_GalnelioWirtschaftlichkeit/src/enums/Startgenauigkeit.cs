@@ -7,6 +7,7 @@ namespace Galnelio.Wirtschaftlichkeit.enums {
         /// Funding starts with the commissioning year or on the exact day.
         /// </summary>
         Inbetriebnahmejahr,
-        Tagesgenau
+        Tagesgenau,
+        MonatGenau
     }
 }

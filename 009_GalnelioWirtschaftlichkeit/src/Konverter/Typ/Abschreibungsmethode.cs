@@ -107,7 +107,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
 			if (strElement == "TextKey")
 				TextKey = p_reader.ReadElementString();
 			else if (strElement == "Typ")
-				Typ = (DepreciationType)p_reader.ReadElementString().ToInt32();
+				Typ = (DepreciationType)XML.ToInt32(p_reader.ReadElementString());
 			else
 				return false;
 

@@ -108,7 +108,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
 			if (strElement == "TextKey")
 				TextKey = p_reader.ReadElementString();
 			else if (strElement == "Typ")
-				Typ = (InstallationType)p_reader.ReadElementString().ToInt32();
+				Typ = (InstallationType)XML.ToInt32(p_reader.ReadElementString());
 			else
 				return false;
 

@@ -19,7 +19,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
 		static Steuerzahler()
 		{
 			Einzelperson = new Steuerzahler(R.Key.Key19846, CustomerType.Person);
-			Koerperschaft = new Steuerzahler(R.Key.Key19882, CustomerType.Person);
+			Koerperschaft = new Steuerzahler(R.Key.Key19882, CustomerType.Company);
 		}
 
 		/// <summary>

@@ -152,7 +152,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
         static Tilgungsart()
         {
             Annuitaet = new Tilgungsart("TILGUNG_Annuitaet", AmortisationMethod.Annuity);
-            Rate = new Tilgungsart("TILGUNG_Rate", AmortisationMethod.Annuity);
+            Rate = new Tilgungsart("TILGUNG_Rate", AmortisationMethod.Retainage);
         }
     }
 }
