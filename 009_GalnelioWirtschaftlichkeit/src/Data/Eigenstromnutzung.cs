@@ -11,6 +11,23 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 	/// </summary>
 	public class Eigenstromnutzung: DocData
 	{
+		/// <summary>
+		/// Yearly index of the grid power price (first entry the price, then rates in percent).
+		/// </summary>
+		public Hashtable EEGCommonIndex { get; } = new Hashtable();
+
+		/// <summary>
+		/// Additional investments for self-consumption and the feed-in tariffs of the later years
+		/// they are recovered from.
+		/// </summary>
+		public ArrayList Zusatzinvestitionen { get; } = new ArrayList();
+
+		public ArrayList EnergieEinspeiseverguetungInFolgejahren { get; } = new ArrayList();
+
+		public decimal EnegieEinspeiseverguetungJeKWp { get; set; }
+
+		public decimal AbschlagNachErsterEinspeisung { get; set; }
+
 		public void WriteOut(XmlWriter p_Writer)
 		{
 			WriteOut(p_Writer, XmlTag.ENERGYUSAGE);

@@ -513,7 +513,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// The type is parsed case-insensitively from its enum name, as written with
 				// ToString. An unknown name makes Enum.Parse throw.
 				if( reader.IsStartElement( StringTable.GetString( 9248 ) ) )
-					type = (InvestmentCostType)Enum.Parse( typeof(InvestmentCostType), reader.ReadElementString( StringTable.GetString( 9248 ) ), true );
+					type = (InvestmentCostType)System.Enum.Parse( typeof(InvestmentCostType), reader.ReadElementString( StringTable.GetString( 9248 ) ), true );
 
 				else if( reader.IsStartElement( StringTable.GetString( 9780 ) ) )
 					total = XmlConvert.ToDecimal( reader.ReadElementString( StringTable.GetString( 9780 ) ) );

@@ -19,7 +19,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns></returns>
         public decimal IrrSimulation()
         {
-            decimal i = this.Financing.Zinssatz;
+            decimal i = this.Financing.Interest;
             bool found = false;
 
             // Search direction: a positive balance in the last year pushes the rate up, a negative
@@ -135,7 +135,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 #region Achtung doppelte Berechnung
                 int count = (int)Duration();
 
-                if (Installation != null && Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.PvDuration)
+                if (Installation != null && Installation.DurationType == DurationType.Years)
                 {
                     if (MonthBegin() == 1)
                         count = (int)Duration();
@@ -146,7 +146,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                 // Installation is dereferenced here without the null check above, so a null
                 // Installation falls into the outer catch and yields the fallback value.
-                if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                if (Installation.DurationType == DurationType.EegDuration)
                 {
                     count = count + 1;
                 }
@@ -179,7 +179,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     try
                     {
-                        result = (new decimal(-1) * Balance2(0)).InternerZinsfuss(werte, 0.000000000001m);
+                        result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * Balance2(0), werte, 0.000000000001m);
                     }
                     catch (Exception)
                     {
@@ -204,7 +204,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
-                    if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                    if (Installation.DurationType == DurationType.EegDuration)
                     {
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
@@ -228,7 +228,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                     // The scaled first year is added to the opening balance and dropped from the
                     // series, so the rate is found again over count - 1 values.
-                    result = (new decimal(-1) * ((Balance2(0) + firstYear))).InternerZinsfuss(newWerte, 0.000000000001m);
+                    result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * ((Balance2(0) + firstYear)), newWerte, 0.000000000001m);
 
                 }
             }
@@ -257,7 +257,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 #region Achtung doppelte Berechnung
                 int count = (int)Duration();
 
-                if (Installation != null && Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.PvDuration)
+                if (Installation != null && Installation.DurationType == DurationType.Years)
                 {
                     if (MonthBegin() == 1)
                         count = (int)Duration();
@@ -266,7 +266,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 }
                 #endregion
 
-                if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                if (Installation.DurationType == DurationType.EegDuration)
                 {
                     count = count + 1;
                 }
@@ -294,7 +294,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     try
                     {
-                        result = (new decimal(-1) * Balance2Direktverbrauch(0)).InternerZinsfuss(werte, 0.000000000001m);
+                        result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * Balance2Direktverbrauch(0), werte, 0.000000000001m);
                     }
                     catch (Exception)
                     {
@@ -311,7 +311,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
-                    if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                    if (Installation.DurationType == DurationType.EegDuration)
                     {
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
@@ -331,7 +331,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                         newWerte[count - 2] = werte[count - 1];
                     }
-                    result = (new decimal(-1) * ((Balance2Direktverbrauch(0) + firstYear))).InternerZinsfuss(newWerte, 0.000000000001m);
+                    result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * ((Balance2Direktverbrauch(0) + firstYear)), newWerte, 0.000000000001m);
 
                 }
             }
@@ -384,11 +384,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 coin = get_PaymentZuschlag_FuerEEGUmlageUndEigenverbrauch(year);
                 kurs = (DirektverbauchsQuote(year) / 100) * Production(year) * (Payment(year) + coin);
-                // VAT is added on top of the value only when the levy is not waived. Example: a
+                // VAT is added on top of the value only when input tax is deducted. Example: a
                 // value of 100 at a VAT rate of 19 becomes 119.
-                if (!eigenstromnutzung.Umlagebefreiung)
+                if (eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Ja)
                 {
-                    kurs = kurs + ((kurs / 100) * tax.MwSt);
+                    kurs = kurs + ((kurs / 100) * tax.VAT);
                 }
                 return kurs;
             }

@@ -12,8 +12,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		[MethodImpl(MethodImplOptions.NoInlining)]
 		public decimal VerguetungFuerEigennutzungProkWh()
 		{
-			var year = this.installation.Jahr;
-			var month = this.installation.Monat;
+			var year = this.installation.Year;
+			var month = this.installation.Month;
 			decimal verguetungBis30Prozent;
 			decimal verguetungUeber30Prozent;
 
@@ -22,7 +22,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				case 2009:
 					// In 2009 and the first half of 2010 there is one flat rate and only up to 30
 					// kWp, with no split by direct-use share.
-					if (this.installation.PeakPower <= 30)
+					if (this.installation.Size <= 30)
 					{
 						return 0.2501m;
 					}
@@ -30,7 +30,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				case 2010:
 					if (month <= 6)
 					{
-						if (this.installation.PeakPower <= 30)
+						if (this.installation.Size <= 30)
 						{
 							return 0.2276m;
 						}
@@ -39,12 +39,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 					if (month < 10)
 					{
 						// Installations above 500 kWp get no self-use tariff from mid-2010 on.
-						if (this.installation.PeakPower > 500)
+						if (this.installation.Size > 500)
 						{
 							return 0;
 						}
 						verguetungBis30Prozent = Math.Max(BerechneVerguetung(0.1767m, 0.1601m, 0.1427m, 0m), 0m);
-						if (this.Eigenstromnutzung.ProzentualerDirektverbrauch <= 30)
+						if (this.Eigenstromnutzung.DirektverbrauchsQuote <= 30)
 						{
 							return verguetungBis30Prozent;
 						}
@@ -52,12 +52,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 					}
 					else
 					{
-						if (this.installation.PeakPower > 500)
+						if (this.installation.Size > 500)
 						{
 							return 0;
 						}
 						verguetungBis30Prozent = Math.Max(BerechneVerguetung(0.1665m, 0.1504m, 0.1335m, 0m), 0m);
-						if (this.Eigenstromnutzung.ProzentualerDirektverbrauch <= 30)
+						if (this.Eigenstromnutzung.DirektverbrauchsQuote <= 30)
 						{
 							return verguetungBis30Prozent;
 						}
@@ -65,12 +65,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 					}
 					break;
 				case 2011:
-					if (this.installation.PeakPower > 500)
+					if (this.installation.Size > 500)
 					{
 						return 0;
 					}
 					verguetungBis30Prozent = Math.Max(BerechneVerguetung(0.1236m, 0.1096m, 0.0949m, 0m), 0m);
-					if (this.Eigenstromnutzung.ProzentualerDirektverbrauch <= 30)
+					if (this.Eigenstromnutzung.DirektverbrauchsQuote <= 30)
 					{
 						return verguetungBis30Prozent;
 					}
@@ -82,12 +82,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 					{
 						return 0;
 					}
-					if (this.installation.PeakPower > 500)
+					if (this.installation.Size > 500)
 					{
 						return 0;
 					}
 					verguetungBis30Prozent = Math.Max(BerechneVerguetung(0.0805m, 0.0685m, 0.056m, 0m), 0m);
-					if (this.Eigenstromnutzung.ProzentualerDirektverbrauch <= 30)
+					if (this.Eigenstromnutzung.DirektverbrauchsQuote <= 30)
 					{
 						return verguetungBis30Prozent;
 					}
@@ -102,8 +102,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			// 10*0.2205)/40 = 0.1876. The divisor is above 30 whenever this line is reached, so it
 			// is never zero.
 			return (30 * verguetungBis30Prozent
-				+ (this.Eigenstromnutzung.ProzentualerDirektverbrauch - 30) * verguetungUeber30Prozent)
-				/ this.Eigenstromnutzung.ProzentualerDirektverbrauch;
+				+ (this.Eigenstromnutzung.DirektverbrauchsQuote - 30) * verguetungUeber30Prozent)
+				/ this.Eigenstromnutzung.DirektverbrauchsQuote;
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
@@ -122,32 +122,32 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			if (p_Year > LastYear)
 				return 0;
 
-			if (!eigenstromnutzung.Aktiv)
+			if (!eigenstromnutzung.Direktverbrauch)
 				return 0;
 
 			// Own use starts only after the gap between its first year and the installation year;
 			// years up to that gap report zero.
-			if (p_Year <= this.Eigenstromnutzung.BeginnEigenstromnutzung - this.Installation.Jahr)
+			if (p_Year <= this.Eigenstromnutzung.DirektverbrauchJahr - this.Installation.Year)
 				return 0;
 
 			IProzentualeVerteilungDerProduziertenEnergie result; 
 
 			// A per-year list is used only when it holds at least p_Year entries; it is indexed by
 			// p_Year directly, so entry 0 is never read.
-			if (eigenstromnutzung.DirektverbrauchProJahr != null
-				&& eigenstromnutzung.DirektverbrauchProJahr.Count > 0
-				&& eigenstromnutzung.DirektverbrauchProJahr.Count >= p_Year)
+			if (eigenstromnutzung.DirektverbrauchDetail != null
+				&& eigenstromnutzung.DirektverbrauchDetail.Count > 0
+				&& eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
 			{
 				double maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
-				result = (IProzentualeVerteilungDerProduziertenEnergie)ProzentualeVerteilungFactory.Instance.Create(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchProJahr[p_Year], (double)eigenstromnutzung.ProzentualerDirektverbrauchNachjahr2);
+				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchDetail[p_Year], (double)eigenstromnutzung.DirektvermarktungsQuote);
 			}
 			else
 			{
 				double maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
-				result = (IProzentualeVerteilungDerProduziertenEnergie)ProzentualeVerteilungFactory.Instance.Create(maxEinspeiseQuote, (double)eigenstromnutzung.ProzentualerDirektverbrauch, (double)eigenstromnutzung.ProzentualerDirektverbrauchNachjahr2);
+				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchsQuote, (double)eigenstromnutzung.DirektvermarktungsQuote);
 			}
 
-			return (decimal)(double)result.Direktverbauch;
+			return (decimal)(double)result.EigenverbrauchInProzent;
 
 		}
 
@@ -212,9 +212,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			// the year-0 balance.
 			decimal interest = CalculativeInterest(AccountBalanceDirektverbrauch(year - 1), year);
 			if (year == 1)
-				return interest * (13 - this.Installation.Monat) / 12;
+				return interest * (13 - this.Installation.Month) / 12;
 			// The last year is cut to MonthEnd()/12 unless the installation started in January.
-			if (year == LastYear && this.Installation.Monat != 1)
+			if (year == LastYear && this.Installation.Month != 1)
 				return interest * MonthEnd() / 12;
 			return interest;
 		}

@@ -74,7 +74,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 return 0.0m;
             }
-            else if (this.installation.NominalPowerToCalculateEEGValue == 0.0m || this.Payment(year) == 0.0m)
+            else if (this.installation.Size == 0.0m || this.Payment(year) == 0.0m)
             {
                 return 0.0m;
             }
@@ -95,23 +95,23 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns>the payment surcharge</returns>
         public decimal get_PaymentZuschlag_FuerEEGUmlageUndEigenverbrauch(int year)
         {
-            if (installation.NominalPowerToCalculateEEGValue == 0.0m)
+            if (installation.Size == 0.0m)
             {
                 return 0.0m;
             }
-            else if (installation.InstallationType == InstallationType.Inselanlagen_September2014)
+            else if (installation.Type == InstallationType.Inselanlagen_September2014)
             {
                 return 0.0m;
             }
 
-            return (decimal)PayPayment(
-                (double)installation.NominalPowerToCalculateEEGValue,
-                installation.StartYear,
-                installation.MarketIntegrationModelStartYear,
-                installation.StartYear + year - 1,
-                eigenstromnutzung.OwnerOfTheSystemPaysFullUmlage == EnumJaNein.Ja,
-                (double)installation.EEGSystembeteiligungZumStichtag,
-                (double)(eigenstromnutzung.NetEEGUmlage / 100));
+            return (decimal)Mod.EEG_Umlage.get_EEG_Umlage_ZuschlagAufVerguertung_EuroProkWh(
+                (double)installation.Size,
+                installation.Year,
+                installation.Month,
+                installation.Year + year - 1,
+                eigenstromnutzung.PersonenIdentitaet == EnumJaNein.Ja,
+                (double)installation.Profit,
+                (double)(this.DirektverbauchsQuote(year) / 100));
         }
 
         /// <summary>
@@ -122,10 +122,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal GewinnVerlustEigennutzungProKWH(int year)
         {
             decimal payment = 0.0m;
-            // The result is only non-zero for years after Eigenstromnutzung.Duration, measured
+            // The result is only non-zero for years after Eigenstromnutzung.DirektverbrauchJahr, measured
             // from StartYear. The same boundary gates VermiedeneStrombezugskosten and
             // BetriebskostenEigenverbrauch.
-            if (year > 0 && year <= this.LastYear && year > (this.Eigenstromnutzung.Duration - this.Installation.StartYear))
+            if (year > 0 && year <= this.LastYear && year > (this.Eigenstromnutzung.DirektverbrauchJahr - this.Installation.Year))
             {
                 payment = this.get_PaymentZuschlag_FuerEEGUmlageUndEigenverbrauch(year);
                 // The own-use remuneration per kWh is added only up to year 21 and drops to zero
@@ -152,17 +152,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return 0.0m;
             }
 
-            result = this.eigenstromnutzung.Index;
-
-            if (this.Eigenstromnutzung.Duration < this.installation.StartYear)
-            {
-                this.Eigenstromnutzung.GetPowerSave(this.installation.StartYear);
-            }
+            result = this.eigenstromnutzung.KostenNetzbezugsstrom / 100;
 
             // limit is the number of calculation years that still fall inside
-            // Eigenstromnutzung.Duration. While year is at or below it, or when Duration lies
+            // Eigenstromnutzung.DirektverbrauchJahr. While year is at or below it, or when Duration lies
             // before StartYear, the unescalated base index is returned.
-            int limit = this.Eigenstromnutzung.Duration - this.installation.StartYear;
+            int limit = this.Eigenstromnutzung.DirektverbrauchJahr - this.installation.Year;
             if (year <= limit || limit < 0)
             {
                 return result;
@@ -197,7 +192,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             for (int index = limit; index < year - 1; index++)
             {
-                result = (result * (100 + this.eigenstromnutzung.YearlyRateChange)) / 100;
+                result = (result * (100 + this.eigenstromnutzung.PreissteigerungNetzbezugsstrom)) / 100;
             }
 
             return result;
@@ -244,41 +239,41 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 result = 0.0m;
             }
-            else if (year > (this.Eigenstromnutzung.Duration - this.Installation.StartYear))
+            else if (year > (this.Eigenstromnutzung.DirektverbrauchJahr - this.Installation.Year))
             {
                 try
                 {
                     // Commissioning years before 2012 get a separate sales tax treatment when
                     // SelfUseEnergyTax is Nein.
-                    if ((this.installation.StartYear + year) < 2012)
+                    if ((this.installation.Year + year) < 2012)
                     {
                         // If SelfUseEnergyTax is neither Ja nor Nein, result stays 0.
-                        if (this.Eigenstromnutzung.SelfUseEnergyTax == EnumJaNein.Ja)
+                        if (this.Eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Ja)
                         {
                             result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100;
                         }
-                        else if (this.Eigenstromnutzung.SelfUseEnergyTax == EnumJaNein.Nein)
+                        else if (this.Eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Nein)
                         {
                             if (this.Tax.PvContsSucceedsEgTax)
                             {
                                 // With PvContsSucceedsEgTax, the sales tax on the
                                 // UStBemessungsanteil share of the directly used energy is
                                 // deducted from the gross avoided costs.
-                                result = (this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.SalesTaxRate / 100))) - ((this.Tax.SalesTaxRate / 100) * this.UStBemessungsanteil(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100);
+                                result = (this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.VAT / 100))) - ((this.Tax.VAT / 100) * this.UStBemessungsanteil(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100);
                             }
                             else
                             {
-                                result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.SalesTaxRate / 100));
+                                result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.VAT / 100));
                             }
                         }
                     }
                     else
                     {
-                        if (this.Eigenstromnutzung.SelfUseEnergyTax == EnumJaNein.Nein)
+                        if (this.Eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Nein)
                         {
-                            result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.SalesTaxRate / 100));
+                            result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 * (1 + (this.Tax.VAT / 100));
                         }
-                        else if (this.Eigenstromnutzung.SelfUseEnergyTax == EnumJaNein.Ja)
+                        else if (this.Eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Ja)
                         {
                             result = this.KostenNetzbezugsStromProKWH(year) * this.Production(year) * this.DirektverbauchsQuote(year) / 100;
                         }
@@ -301,25 +296,25 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal get_EEGUmLAgeAbzuege(int year)
         {
             decimal result = 0;
-            if (this.installation.NominalPowerToCalculateEEGValue == 0.0m)
+            if (this.installation.Size == 0.0m)
             {
                 return 0.0m;
             }
-            else if (this.Installation.InstallationType == InstallationType.Inselanlagen_September2014)
+            else if (this.Installation.Type == InstallationType.Inselanlagen_September2014)
             {
                 return 0.0m;
             }
 
-            result = this.eigenstromnutzung.EEGUmlageShare;
+            result = this.eigenstromnutzung.EEGUmlage_CtProkWh;
             // An entry in EEGUmlageShareIndex for this year overrides the flat EEGUmlageShare.
-            if (this.eigenstromnutzung.EEGUmlageShareIndex != null && this.eigenstromnutzung.EEGUmlageShareIndex.Contains(year))
+            if (this.eigenstromnutzung.EEGUmlage_CtProkWhDetail != null && this.eigenstromnutzung.EEGUmlage_CtProkWhDetail.Contains(year))
             {
-                result = (decimal)this.eigenstromnutzung.EEGUmlageShareIndex[year];
+                result = (decimal)this.eigenstromnutzung.EEGUmlage_CtProkWhDetail[year];
             }
 
             // The result is divided by 100 twice, once for the percentage share and once for
             // DirektverbauchsQuote, which is also a percentage.
-            return result * (decimal)KWHPayment2EEGUmlage((double)this.installation.NominalPowerToCalculateEEGValue, this.installation.StartYear, this.installation.MarketIntegrationModelStartYear, this.installation.StartYear + year - 1, this.eigenstromnutzung.OwnerOfTheSystemPaysFullUmlage == EnumJaNein.Ja, (double)this.installation.EEGSystembeteiligungZumStichtag, (double)(this.eigenstromnutzung.NetEEGUmlage / 100)) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 / 100;
+            return result * (decimal)Mod.EEG_Umlage.get_EEG_Umlage_Faktor((double)this.installation.Size, this.installation.Year, this.installation.Month, this.installation.Year + year - 1, this.eigenstromnutzung.PersonenIdentitaet == EnumJaNein.Ja, (double)installation.Profit, (double)(this.DirektverbauchsQuote(year) / 100)) * this.Production(year) * this.DirektverbauchsQuote(year) / 100 / 100;
         }
 
         /// <summary>
@@ -330,27 +325,27 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal BetriebskostenEigenverbrauch(int year)
         {
             decimal payment = 0.0m;
-            if (year <= 0 || year > this.LastYear || !this.Eigenstromnutzung.WillBeUsed)
+            if (year <= 0 || year > this.LastYear || !this.Eigenstromnutzung.Direktverbrauch)
             {
                 return 0.0m;
             }
 
             // No own-consumption costs arise while the calendar year is still within
-            // Eigenstromnutzung.Duration.
-            if (this.Eigenstromnutzung.Duration >= year + this.Installation.StartYear)
+            // Eigenstromnutzung.DirektverbrauchJahr.
+            if (this.Eigenstromnutzung.DirektverbrauchJahr >= year + this.Installation.Year)
             {
                 return payment;
             }
 
-            if (this.Eigenstromnutzung.OwnPowerConsumationCostsIndex != null && this.Eigenstromnutzung.OwnPowerConsumationCostsIndex.Count != 0)
+            if (this.Eigenstromnutzung.RegelmaessigeKostenDetail != null && this.Eigenstromnutzung.RegelmaessigeKostenDetail.Count != 0)
             {
-                // A non-empty OwnPowerConsumationCostsIndex is read by calculation year and
-                // replaces the flat OwnPowerConsumationCosts.
-                payment = payment + (decimal)this.Eigenstromnutzung.OwnPowerConsumationCostsIndex[year];
+                // A non-empty RegelmaessigeKostenDetail is read by calculation year and
+                // replaces the flat RegelmaessigeKosten.
+                payment = payment + (decimal)this.Eigenstromnutzung.RegelmaessigeKostenDetail[year];
             }
             else
             {
-                payment = payment + this.Eigenstromnutzung.OwnPowerConsumationCosts;
+                payment = payment + this.Eigenstromnutzung.RegelmaessigeKosten;
             }
 
             return payment;
@@ -362,9 +357,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns>the costs</returns>
         public decimal EinmaligeKostenDirektverbrauch()
         {
-            if (this.Eigenstromnutzung.WillBeUsed)
+            if (this.Eigenstromnutzung.Direktverbrauch)
             {
-                return this.Eigenstromnutzung.Investcosts;
+                return this.Eigenstromnutzung.EinmaligeKosten;
             }
 
             return 0.0m;

@@ -94,8 +94,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns></returns>
         public decimal InvestmentCostsDirektverbrauch()
         {
-            // Only Tax.Netto selects the net costs. Every other tax setting uses the gross costs.
-            if (Tax == Tax.Netto)
+            // The net basis (VAT deductible) selects the net costs, otherwise the gross costs.
+            if (Tax.HasVAT)
             {
                 return InvestmentCostsNetDirektverbrauch();
             }
@@ -113,20 +113,20 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // consumption remain.
             decimal kosten = 0;
 
-            switch (Installation.InvestmentCosts.CostType)
+            switch (Installation.InvestmentCosts.Type)
             {
                 case InvestmentCostType.Total:
-                    kosten = Installation.InvestmentCosts.CostNet;
+                    kosten = Installation.InvestmentCosts.Total;
                     break;
                 case InvestmentCostType.Detailed:
                     // The discount is subtracted from the sum of all detailed cost items.
-                    kosten = Installation.InvestmentCosts.ModuleCostNet
-                             + Installation.InvestmentCosts.InverterCostNet
-                             + Installation.InvestmentCosts.MountingCostNet
-                             + Installation.InvestmentCosts.PVPlanningCostNet
-                             + Installation.InvestmentCosts.PVSetupCostNet
-                             + Installation.InvestmentCosts.ElectricalWorkCostNet
-                             - Installation.InvestmentCosts.DiscountNet;
+                    kosten = Installation.InvestmentCosts.Generator
+                             + Installation.InvestmentCosts.Inverter
+                             + Installation.InvestmentCosts.Connection
+                             + Installation.InvestmentCosts.Counter
+                             + Installation.InvestmentCosts.Installation
+                             + Installation.InvestmentCosts.Misc
+                             - Installation.InvestmentCosts.Subsidy;
                     break;
             }
 
@@ -156,13 +156,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             }
 
             decimal einmaligeKosten = Installation.RunningCosts.Netzanschluss
-                                      + Installation.RunningCosts.Inbetriebnahme;
+                                      + Installation.RunningCosts.Einrichtung;
 
-            decimal kosten = Installation.RunningCosts.WartungUndInstandhaltung
-                             + Installation.RunningCosts.KaufmaennischeBetriebsfuehrung
-                             + Installation.RunningCosts.EntgeldFuerSonstigeLeistungen
-                             + Installation.RunningCosts.Pacht
-                             + Installation.RunningCosts.VersicherungenFuerDenBetrieb
+            decimal kosten = Installation.RunningCosts.Service
+                             + Installation.RunningCosts.Administration
+                             + Installation.RunningCosts.Misc
+                             + Installation.RunningCosts.Rent
+                             + Installation.RunningCosts.Insurance
                              + BetriebskostenEigenverbrauch(year);
 
             if (year == 0)
@@ -203,28 +203,28 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         private decimal BerechneVerguetung(decimal EigenverbrauchKleiner30kWp, decimal EigenverbrauchGroeßer30Kleiner100kWp, decimal EigenverbrauchGroeßer100Kleiner500kWp, decimal EigenverbrauchGroeßer500kWp)
         {
             decimal result;
-            if (this.installation.AnlagenLeistungInKWp > 500)
+            if (this.installation.Size > 500)
             {
                 // Weighted average tariff over the size bands, each band weighted by the kWp it
                 // covers: 30 kWp, 70 kWp, 400 kWp, and the rest above 500. Example for 600 kWp:
                 // (30*a + 70*b + 400*c + 100*d) / 600.
                 result = ((decimal)30 * EigenverbrauchKleiner30kWp + (decimal)70 * EigenverbrauchGroeßer30Kleiner100kWp
-                    + 400 * EigenverbrauchGroeßer100Kleiner500kWp + (this.installation.AnlagenLeistungInKWp - 500) * EigenverbrauchGroeßer500kWp)
-                    / this.installation.AnlagenLeistungInKWp;
+                    + 400 * EigenverbrauchGroeßer100Kleiner500kWp + (this.installation.Size - 500) * EigenverbrauchGroeßer500kWp)
+                    / this.installation.Size;
             }
-            else if (this.installation.AnlagenLeistungInKWp > 100)
+            else if (this.installation.Size > 100)
             {
                 // Between 100 and 500 kWp only the part above 100 kWp is weighted with the third
                 // band. Example for 200 kWp: (30*a + 70*b + 100*c) / 200.
                 result = ((decimal)30 * EigenverbrauchKleiner30kWp + 70 * EigenverbrauchGroeßer30Kleiner100kWp
-                    + (this.installation.AnlagenLeistungInKWp - 100) * EigenverbrauchGroeßer100Kleiner500kWp) / this.installation.AnlagenLeistungInKWp;
+                    + (this.installation.Size - 100) * EigenverbrauchGroeßer100Kleiner500kWp) / this.installation.Size;
             }
-            else if (this.installation.AnlagenLeistungInKWp > 30)
+            else if (this.installation.Size > 30)
             {
                 // Example for 50 kWp with bands a and b: (30*a + 20*b) / 50. The divisor here and
                 // above is always greater than 30, so it is never zero.
                 result = ((decimal)30 * EigenverbrauchKleiner30kWp
-                    + (this.installation.AnlagenLeistungInKWp - 30) * EigenverbrauchGroeßer30Kleiner100kWp) / this.installation.AnlagenLeistungInKWp;
+                    + (this.installation.Size - 30) * EigenverbrauchGroeßer30Kleiner100kWp) / this.installation.Size;
             }
             else
             {
@@ -249,13 +249,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             var credit = (Credit)Financing.GetCredit(creditNum);
             if (credit != null)
             {
-                if (credit.BausparVertragSummeNetWithTaxAndFee != null)
+                if (credit.Amount != 0)
                 {
-                    if (credit.CreditCondition != null)
+                    if (credit.Condition != null)
                     {
-                        if (credit.CreditCondition.Type == CreditConditionTyp.Bausparer)
+                        if (credit.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
                         {
-                            return credit.Payment(year, MonthBegin());
+                            return credit.GetAnsparung(year, MonthBegin());
                         }
                     }
                 }
@@ -286,7 +286,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // The loop runs once per kWp. A fractional AnzahlKWp therefore adds one more full
                 // per-kWp amount, for example 5 times at 4.2.
-                for (int i = 0; i < this.installation.AnzahlKWp; i++)
+                for (int i = 0; i < this.installation.Size; i++)
                 {
                     quothe = quothe + this.Eigenstromnutzung.EnegieEinspeiseverguetungJeKWp;
                 }
@@ -339,29 +339,26 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // The yearly values are only used when the list holds at least p_Year entries. Because
             // the list is indexed with p_Year itself, the highest year reads one entry past the
             // count check.
-            if (Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach != null
-                && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count > 0
-                && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count >= p_Year)
+            if (Eigenstromnutzung.DirektverbrauchDetail != null
+                && Eigenstromnutzung.DirektverbrauchDetail.Count > 0
+                && Eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
             {
                 var einspeiseQuote = MaxEinspeiseQuote(p_Year);
 
                 // The monthly share only enters the profile when MonatlicheVerteilung is set,
                 // otherwise 0 is passed.
                 var jahresProfil =
-                    (IProzentualeVerteilungDerProduziertenEnergie)
-                    ProzentualeVerteilungDerProduziertenEnergie.Instance(einspeiseQuote,
-                                                                         Eigenstromnutzung.MonatlicheVerteilung
+                    services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(einspeiseQuote,
+                                                                         Eigenstromnutzung.Direktverbrauch
                                                                              ? (double)
-                                                                               Eigenstromnutzung.
-                                                                                   DirektvermarktungbisWieVielJahreDanach[p_Year]
+                                                                               Eigenstromnutzung.DirektverbrauchDetail[p_Year]
                                                                              : 0,
                                                                          (double)
-                                                                         Eigenstromnutzung.
-                                                                             MaxDirektverbrauchsQuoteInProzent);
+                                                                         Eigenstromnutzung.DirektvermarktungsQuote);
 
                 // The profile returns a percentage, and the division by 100 turns it into a
                 // fraction. EinspeiseQuote, in contrast, returns percent.
-                return (decimal)jahresProfil.MaximaleEinstromquote / 100;
+                return (decimal)jahresProfil.DirektvermarktungInProzent / 100;
             }
 
             // Without yearly values the winter half-year share of the seasonal distribution is
@@ -369,19 +366,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
 
             var profil =
-                (IProzentualeVerteilungDerProduziertenEnergie)
-                ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
-                                                                     Eigenstromnutzung.MonatlicheVerteilung
+                services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
+                                                                     Eigenstromnutzung.Direktverbrauch
                                                                          ? (double)
-                                                                           Eigenstromnutzung.
-                                                                               ProzentualeVerteilungDerEnergieinDenJahreszeiten
-                                                                               .Winterhalfjahr
+                                                                           Eigenstromnutzung.DirektverbrauchsQuote
                                                                          : 0,
                                                                      (double)
-                                                                     Eigenstromnutzung.
-                                                                         MaxDirektverbrauchsQuoteInProzent);
+                                                                     Eigenstromnutzung.DirektvermarktungsQuote);
 
-            return (decimal)profil.MaximaleEinstromquote / 100;
+            return (decimal)profil.DirektvermarktungInProzent / 100;
         }
 
         /// <summary>
@@ -394,13 +387,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         private double MaxEinspeiseQuote(int p_Year)
         {
-            // The simulated maximum only applies to self-consumption installations up to year 21.
+            // The legal maximum only applies to self-consumption installations up to year 21.
             // It is called with a zero-based year, so p_Year 1 becomes 0.
-            if (this.Installation.Eigenverbrauch && p_Year <= 21)
+            if (this.Eigenstromnutzung.Direktverbrauch && p_Year <= 21)
             {
-                return StromverbrauchsWirtschaftlichkeitSimulation.MaxEinspeiseQuote(
-                    (double)this.Installation.AnlagenLeistungInKWp, this.Installation.Year,
-                    this.Installation.Neigung, p_Year - 1, Settings.Project.DegradationProJahrDirektverbrauch);
+                return PaymentEeg.GetQuoteDerMaximalGesetzlichGefoerdertenEnergieFuerDeutschlandInProzent(
+                    (double)this.Installation.Size, this.Installation.Year,
+                    this.Installation.Month, p_Year - 1, (string)GetPfadEinspeiseverguetungsdatei(GetInitKlasse()));
             }
 
             // Otherwise the full production can be fed in, which is 100 percent.
@@ -422,9 +415,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             if (p_Year <= LastYear)
             {
-                bool jahresWerteVorhanden = Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach != null
-                                            && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count > 0
-                                            && Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach.Count >= p_Year;
+                bool jahresWerteVorhanden = Eigenstromnutzung.DirektverbrauchDetail != null
+                                            && Eigenstromnutzung.DirektverbrauchDetail.Count > 0
+                                            && Eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year;
 
                 // Calendar year = installation year + p_Year. From 2014 on the quota comes from
                 // the distribution profile, before that from a simple complement.
@@ -435,39 +428,32 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
 
                         var profil =
-                            (IProzentualeVerteilungDerProduziertenEnergie)
-                            ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
-                                                                                 Eigenstromnutzung.MonatlicheVerteilung
+                            services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
+                                                                                 Eigenstromnutzung.Direktverbrauch
                                                                                      ? (double)
-                                                                                       Eigenstromnutzung.
-                                                                                           DirektvermarktungbisWieVielJahreDanach[p_Year]
+                                                                                       Eigenstromnutzung.DirektverbrauchDetail[p_Year]
                                                                                      : 0,
                                                                                  (double)
-                                                                                 Eigenstromnutzung.
-                                                                                     MaxDirektverbrauchsQuoteInProzent);
+                                                                                 Eigenstromnutzung.DirektvermarktungsQuote);
 
                         // Unlike DirektvermarktungsQuote, the minimum quota is returned here as a
                         // percentage, not divided by 100.
-                        return (decimal)profil.MinimaleEinstromquote;
+                        return (decimal)profil.NetzeinspeisungInProzent;
                     }
                     else
                     {
                         var maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
 
                         var profil =
-                            (IProzentualeVerteilungDerProduziertenEnergie)
-                            ProzentualeVerteilungDerProduziertenEnergie.Instance(maxEinspeiseQuote,
-                                                                                 Eigenstromnutzung.MonatlicheVerteilung
+                            services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
+                                                                                 Eigenstromnutzung.Direktverbrauch
                                                                                      ? (double)
-                                                                                       Eigenstromnutzung.
-                                                                                           ProzentualeVerteilungDerEnergieinDenJahreszeiten
-                                                                                           .Winterhalfjahr
+                                                                                       Eigenstromnutzung.DirektverbrauchsQuote
                                                                                      : 0,
                                                                                  (double)
-                                                                                 Eigenstromnutzung.
-                                                                                     MaxDirektverbrauchsQuoteInProzent);
+                                                                                 Eigenstromnutzung.DirektvermarktungsQuote);
 
-                        return (decimal)profil.MinimaleEinstromquote;
+                        return (decimal)profil.NetzeinspeisungInProzent;
                     }
                 }
                 else
@@ -476,10 +462,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     {
                         // Before 2014 the feed-in quota is whatever the direct-marketing share
                         // leaves over, in percent. Example: 30 gives 70.
-                        return 100 - (decimal)Eigenstromnutzung.DirektvermarktungbisWieVielJahreDanach[p_Year];
+                        return 100 - (decimal)Eigenstromnutzung.DirektverbrauchDetail[p_Year];
                     }
 
-                    return 100 - Eigenstromnutzung.MaxDirektverbrauchsQuoteInProzent;
+                    return 100 - Eigenstromnutzung.DirektvermarktungsQuote;
                 }
             }
 

@@ -26,6 +26,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			this.isModified = false;
 		}
 
+		// The income tax labels per language (StrEn: English).
+		private const int StrEn = 0;
+		private static readonly string[] StrTaxIncomePerPerson = { "Income tax" };
+		private static readonly string[] StrTaxIncomePerCompany = { "Corporation tax" };
+
 		/// <summary>
 		/// The title of the project's window, set from its file name.
 		/// </summary>

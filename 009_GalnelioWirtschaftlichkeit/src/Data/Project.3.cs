@@ -165,13 +165,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                 default:
                     {
-                        // A non-positive month count is recalculated before use, so this getter
+                        // A non-positive duration is set to one year before use, so this getter
                         // can modify Installation.
-                        if (this.Installation.Months <= 0)
+                        if (this.Installation.Duration <= 0)
                         {
-                            this.Installation.CalculateMonths(1);
+                            this.Installation.Duration = 1;
                         }
-                        return (decimal)this.Installation.Months;
+                        return (decimal)this.Installation.Duration;
                     }
 
             }
@@ -179,7 +179,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public int MonthBegin()
         {
-            return this.Installation.BuildingJan1;
+            return this.Installation.Month;
         }
 
         public int MonthEnd()
@@ -191,7 +191,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     { return (int)12; }
                 default:
                     {
-                        return (int)this.Installation.BuildingJan1 - 1;
+                        return (int)this.Installation.Month - 1;
                     }
             }
         }
@@ -205,13 +205,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // gives 1.02² = 1.0404 in year 3.
             for (int i = 2; i <= year; i++)
             {
-                if (installation.OperatingCosts.IncreasePerYear.ContainsKey(i))
+                if (installation.RunningCosts.AnnualIncreaseDetail.ContainsKey(i))
                 {
-                    r *= (1 + (decimal)installation.OperatingCosts.IncreasePerYear[i] / 100);
+                    r *= (1 + (decimal)installation.RunningCosts.AnnualIncreaseDetail[i] / 100);
                 }
                 else
                 {
-                    r *= (1 + (decimal)installation.OperatingCosts.AnnualIncrease / 100);
+                    r *= (1 + (decimal)installation.RunningCosts.AnnualIncrease / 100);
                 }
             }
 
@@ -220,7 +220,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public bool HasDetailedRunCosts()
         {
-            return installation.OperatingCosts.RunningCostsType == RunningCostsType.Detailed && installation.OperatingCosts.CostsPerYear.Count != 0;
+            return installation.RunningCosts.Type == RunningCostsType.Detailed && installation.RunningCosts.TotalCostsDetail.Count != 0;
 
         }
 
@@ -229,33 +229,33 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             decimal running = 0;
 
-            switch (installation.OperatingCosts.RunningCostsType)
+            switch (installation.RunningCosts.Type)
             {
                 case RunningCostsType.Detailed:
                     {
-                        running = (decimal)installation.OperatingCosts.FixedAnnualOperatingCost
-                            + (decimal)installation.OperatingCosts.FixedCostIncreaseByInflation
-                            + (decimal)installation.OperatingCosts.AnnualExpenses
-                            + (decimal)installation.OperatingCosts.ContinuousLoss
-                            + (decimal)installation.OperatingCosts.PowerCost;
+                        running = (decimal)installation.RunningCosts.Repair
+                            + (decimal)installation.RunningCosts.Service
+                            + (decimal)installation.RunningCosts.Counter
+                            + (decimal)installation.RunningCosts.Administration
+                            + (decimal)installation.RunningCosts.Misc;
 
 
                         // Without input-tax deduction the VAT-bearing items are raised to gross;
                         // maintenance and insurance added below are not taxed here.
-                        if (!tax.Vorsteuerabzug)
+                        if (!tax.HasVAT)
                         {
-                            running = GrossPrice(running, tax.Steuersatz);
+                            running = GrossPrice(running, tax.VAT);
                         }
 
 
                         running = running
-                            + ((decimal)installation.OperatingCosts.MaintenanceInput + (decimal)installation.OperatingCosts.InsuranceNet);
+                            + ((decimal)installation.RunningCosts.Rent + (decimal)installation.RunningCosts.Insurance);
 
                         // The average of the detailed cost list is added only on request, so
                         // callers using per-year values do not count it twice.
                         if (p_mitDurchschnittderBetirebskostenDetails)
                         {
-                            running = running + (decimal)installation.OperatingCosts.DetailsAverage;
+                            running = running + (decimal)installation.RunningCosts.TotalDurchschnitt();
                         }
 
                         return running;
@@ -264,7 +264,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     {
                         // Percentage model: PermanentCosts percent of the investment costs per
                         // year.
-                        return ((decimal)installation.OperatingCosts.PermanentCosts * this.InvestmentCosts() / 100);
+                        return ((decimal)installation.RunningCosts.Percentage * this.InvestmentCosts() / 100);
                     }
                 default:
                     { return 0; }
@@ -279,30 +279,30 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             decimal running = 0;
 
-            switch (installation.OperatingCosts.RunningCostsType)
+            switch (installation.RunningCosts.Type)
             {
                 case RunningCostsType.Detailed:
                     {
-                        running = (decimal)installation.OperatingCosts.FixedAnnualOperatingCost
-                            + (decimal)installation.OperatingCosts.FixedCostIncreaseByInflation
-                            + (decimal)installation.OperatingCosts.AnnualExpenses
-                            + (decimal)installation.OperatingCosts.ContinuousLoss
-                            + (decimal)installation.OperatingCosts.PowerCost;
+                        running = (decimal)installation.RunningCosts.Repair
+                            + (decimal)installation.RunningCosts.Service
+                            + (decimal)installation.RunningCosts.Counter
+                            + (decimal)installation.RunningCosts.Administration
+                            + (decimal)installation.RunningCosts.Misc;
 
 
                         running = running
-                            + ((decimal)installation.OperatingCosts.MaintenanceInput + (decimal)installation.OperatingCosts.InsuranceNet);
+                            + ((decimal)installation.RunningCosts.Rent + (decimal)installation.RunningCosts.Insurance);
 
                         if (p_mitDurchschnittderBetirebskostenDetails)
                         {
-                            running = running + (decimal)installation.OperatingCosts.DetailsAverage;
+                            running = running + (decimal)installation.RunningCosts.TotalDurchschnitt();
                         }
                         break;
 
                     }
                 case RunningCostsType.Percentage:
                     {
-                        return ((decimal)installation.OperatingCosts.PermanentCosts * this.InvestmentCostsNet() / 100);
+                        return ((decimal)installation.RunningCosts.Percentage * this.InvestmentCostsNet() / 100);
                     }
                 default:
                     { return 0; }
@@ -324,10 +324,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             // A per-year detailed cost entry replaces the computed value entirely and skips the
             // partial-year proration.
-            if (installation.OperatingCosts.RunningCostsType == RunningCostsType.Detailed
-                && installation.OperatingCosts.CostsPerYear.ContainsKey(year))
+            if (installation.RunningCosts.Type == RunningCostsType.Detailed
+                && installation.RunningCosts.TotalCostsDetail.ContainsKey(year))
             {
-                r = (decimal)installation.OperatingCosts.CostsPerYear[year];
+                r = (decimal)installation.RunningCosts.TotalCostsDetail[year];
                 return r * AnnualIncrease(year);
             }
 
@@ -340,7 +340,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 // factor 1.
                 return r * (13 - MonthBegin()) / 12;
             }
-            else if (year == LastYear && this.installation.BuildingJan1 != 1)
+            else if (year == LastYear && this.installation.Month != 1)
             {
                 r = r * ((decimal)MonthEnd() / 12);
             }

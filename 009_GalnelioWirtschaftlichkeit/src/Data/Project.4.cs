@@ -20,7 +20,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             // Under the percentage model, the year is handed straight to RunningCosts, so no
             // one-time costs, no VAT step and no first-year proration are applied here.
-            if (Installation.Betriebskosten.RunningCostsType == RunningCostsType.Percentage)
+            if (Installation.RunningCosts.Type == RunningCostsType.Percentage)
                 return RunningCosts(year);
 
             if (year < 0)
@@ -29,19 +29,19 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return 0;
 
             //Einmalige Kosten
-            decimal einmaligeKosten = Installation.Betriebskosten.Netzanschluss +
-                                      Installation.Betriebskosten.Einrichtung;
+            decimal einmaligeKosten = Installation.RunningCosts.Netzanschluss +
+                                      Installation.RunningCosts.Einrichtung;
 
             //Jährliche Kosten
-            decimal runningCosts = Installation.Betriebskosten.Versicherung +
-                                   Installation.Betriebskosten.Wartung +
-                                   Installation.Betriebskosten.Zaehlermiete +
-                                   Installation.Betriebskosten.Pacht +
-                                   Installation.Betriebskosten.Verwaltung;
+            decimal runningCosts = Installation.RunningCosts.Insurance +
+                                   Installation.RunningCosts.Service +
+                                   Installation.RunningCosts.Counter +
+                                   Installation.RunningCosts.Rent +
+                                   Installation.RunningCosts.Administration;
 
             //mit Mehrwertsteuer
-            if (!Tax.Na)
-                runningCosts = decimal.Multiply(runningCosts, Tax.MwStSatz);
+            if (!Tax.HasVAT)
+                runningCosts = decimal.Multiply(runningCosts, (1 + Tax.VAT / 100));
 
             //Jahr 0
             if (year == 0)
@@ -60,7 +60,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         public bool HasRepairReserve()
         {
-            return Installation.Betriebskosten.REPAIR_RESERVE > 0;
+            return Installation.RunningCosts.RepairReserve > 0;
         }
 
         /// <summary>
@@ -70,7 +70,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         public bool HasDetailedRepairRes()
         {
-            return Installation.Betriebskosten.REPAIR_RESERVE_YEAR_OFFSETS.Count != 0;
+            return Installation.RunningCosts.RepairReserveDetail.Count != 0;
         }
 
         /// <summary>
@@ -86,17 +86,17 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return 0;
 
             //Reparaturkosten nach Jahren
-            if (Installation.Betriebskosten.REPAIR_RESERVE_YEAR_OFFSETS.ContainsKey(year))
-                return (decimal)Installation.Betriebskosten.REPAIR_RESERVE_YEAR_OFFSETS[year];
+            if (Installation.RunningCosts.RepairReserveDetail.ContainsKey(year))
+                return (decimal)Installation.RunningCosts.RepairReserveDetail[year];
 
             //Erstes Jahr anteilig
             if (year == 1)
-                return Installation.Betriebskosten.REPAIR_RESERVE * (13m - MonthBegin()) / 12;
+                return Installation.RunningCosts.RepairReserve * (13m - MonthBegin()) / 12;
             //Letztes Jahr anteilig
             else if (year == LastYear)
-                return Installation.Betriebskosten.REPAIR_RESERVE * MonthEnd() / 12;
+                return Installation.RunningCosts.RepairReserve * MonthEnd() / 12;
 
-            return Installation.Betriebskosten.REPAIR_RESERVE;
+            return Installation.RunningCosts.RepairReserve;
         }
 
 
@@ -107,7 +107,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         public bool HasDetailedProfit()
         {
-            return Installation.ERLOES_BASIS_OFFSETS.Count != 0;
+            return Installation.ProfitDetail.Count != 0;
         }
 
         /// <summary>
@@ -148,50 +148,50 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             if (year > LastYear) return 0;
 
             //Ertrag des Jahres
-            if (Installation.ERLOES_BASIS_OFFSETS.Contains(year))
-                ertrag = (decimal)Installation.ERLOES_BASIS_OFFSETS[year];
+            if (Installation.ProfitDetail.Contains(year))
+                ertrag = (decimal)Installation.ProfitDetail[year];
             else
-                ertrag = Installation.SpezifischerErtrag;
+                ertrag = Installation.Profit;
 
             //Leistungnminderung
-            ArtLeistungsminderungTyp artLeistungsminderung = Installation.Art_Leistungsminderung;
+            ArtLeistungsminderungTyp artLeistungsminderung = Installation.ArtLeistungsminderung;
 
             switch (artLeistungsminderung)
             {
                 //keine Leistungsminderung
                 case ArtLeistungsminderungTyp.keine:
-                    production = ertrag * Installation.Leistung;
+                    production = ertrag * Installation.Size;
                     break;
                 //Leistungsminderung in Gesamt
                 case ArtLeistungsminderungTyp.gesamt:
                     // The total loss is spread evenly over Duration(), and year 1 has no loss. For
                     // example, Degradierung 20 with Duration 20 gives year 11 a factor of 1 - 20 *
                     // 10 / 100 / 20 = 0.9.
-                    production = ertrag * Installation.Leistung *
-                                 (1 - Installation.Degradierung * (year - 1) / 100 / Duration());
+                    production = ertrag * Installation.Size *
+                                 (1 - Installation.PowerLoss * (year - 1) / 100 / Duration());
                     break;
                 //Leistungsminderung per Anno
                 case ArtLeistungsminderungTyp.perAnno:
                     // An empty or null ratio list falls back to the compound formula below.
-                    if (installation.Ratio_Leistungsminderung != null && installation.Ratio_Leistungsminderung.Count != 0)
+                    if (installation.PowerLossDetail != null && installation.PowerLossDetail.Count != 0)
                     {
                         minderung = 0;
                         // Ratios 0 to year-1 are summed, so year 1 already includes ratio[0]. The
                         // list needs at least 'year' entries.
                         for (int i = 0; i < year; i++)
-                            minderung = minderung + Installation.Leistung * (decimal)installation.Ratio_Leistungsminderung[i] / 100;
+                            minderung = minderung + Installation.Size * (decimal)installation.PowerLossDetail[i] / 100;
 
                         // The remaining capacity is floored at zero, so large summed losses cannot
                         // make production negative.
-                        production = ertrag * Math.Max(Installation.Leistung - minderung, 0);
+                        production = ertrag * System.Math.Max(Installation.Size - minderung, 0);
                     }
                     else
                     {
                         // This compounds the loss yearly, with year 1 at exponent 0. For example,
                         // Degradierung 0.5 in year 3 gives 0.995^2 = 0.990025. The calculation
                         // runs through double, so decimal precision is not kept here.
-                        production = ertrag * Installation.Leistung *
-                                     (decimal)Math.Pow(1d - (double)Installation.Degradierung / 100d, year - 1d);
+                        production = ertrag * Installation.Size *
+                                     (decimal)System.Math.Pow(1d - (double)Installation.PowerLoss / 100d, year - 1d);
                     }
                     break;
             }
@@ -244,25 +244,25 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             if (year > LastYear) return 0;
 
             //Vergütung für bestimmtes Jahr
-            if (installation.PAYMENT_PER_YEAR != null && installation.PAYMENT_PER_YEAR.ContainsKey(year - 1))
+            if (installation.PaymentDetail != null && installation.PaymentDetail.ContainsKey(year - 1))
             {
                 // If parsing fails, payment stays 0, and Income then returns 0 for that year.
-                decimal.TryParse(installation.PAYMENT_PER_YEAR[year - 1].ToString(), out payment);
+                decimal.TryParse(installation.PaymentDetail[year - 1].ToString(), out payment);
                 return payment;
             }
 
             //Vergütung nach 21 Jahren
             if (year > 21)
             {
-                if (installation.PAYMENT_AFTER_EEG != null && installation.PAYMENT_AFTER_EEG.Count > 0 &&
-                    installation.PAYMENT_AFTER_EEG.ContainsKey(year))
-                    return (decimal)installation.PAYMENT_AFTER_EEG[year];
+                if (installation.PaymentAfterEegDetails != null && installation.PaymentAfterEegDetails.Count > 0 &&
+                    installation.PaymentAfterEegDetails.ContainsKey(year))
+                    return (decimal)installation.PaymentAfterEegDetails[year];
 
-                return Installation.AnschlussVerguetung;
+                return Installation.PaymentAfterEeg;
             }
 
             // Verguetungssatz applies to every year up to 21 that has no year-specific entry.
-            return Installation.Verguetungssatz;
+            return Installation.Payment;
         }
 
         /// <summary>
@@ -296,8 +296,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal AmountPerKWP()
         {
             // This guards against dividing by zero when no capacity is entered.
-            if (Installation.Leistung == 0) return 0;
-            else return InvestmentCosts() / Installation.Leistung;
+            if (Installation.Size == 0) return 0;
+            else return InvestmentCosts() / Installation.Size;
         }
         /// <summary>
         /// Kontoverlauf errechnen
@@ -325,7 +325,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             decimal result;
 
-            switch (Installation.Investition.InvestmentCostType)
+            switch (Installation.InvestmentCosts.Type)
             {
                 // An unknown or unset cost type counts as zero investment.
                 default:
@@ -334,16 +334,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 case InvestmentCostType.Detailed:
                     // The net figure deducts the subsidy but leaves out the one-time costs for
                     // direct consumption.
-                    result = Installation.Investition.PraemieModulKosten +
-                             Installation.Investition.PraemieInverterKosten +
-                             Installation.Investition.PraemieGestellKosten +
-                             Installation.Investition.PraemieSzvKosten +
-                             Installation.Investition.PraemieInstallationsKosten +
-                             Installation.Investition.PraemieQspKosten -
-                             Installation.Investition.Zuschuss;
+                    result = Installation.InvestmentCosts.Generator +
+                             Installation.InvestmentCosts.Inverter +
+                             Installation.InvestmentCosts.Connection +
+                             Installation.InvestmentCosts.Counter +
+                             Installation.InvestmentCosts.Installation +
+                             Installation.InvestmentCosts.Misc -
+                             Installation.InvestmentCosts.Subsidy;
                     break;
                 case InvestmentCostType.Total:
-                    result = Installation.Investition.COSTINVESTMENT;
+                    result = Installation.InvestmentCosts.Total;
                     break;
 
             }
@@ -359,30 +359,30 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             //Prämienkosten Netto
             decimal result;
 
-            switch (Installation.Investition.InvestmentCostType)
+            switch (Installation.InvestmentCosts.Type)
             {
                 default:
                     result = 0;
                     break;
                 case InvestmentCostType.Detailed:
-                    result = Installation.Investition.PraemieModulKosten +
-                             Installation.Investition.PraemieInverterKosten +
-                             Installation.Investition.PraemieGestellKosten +
-                             Installation.Investition.PraemieSzvKosten +
-                             Installation.Investition.PraemieInstallationsKosten +
+                    result = Installation.InvestmentCosts.Generator +
+                             Installation.InvestmentCosts.Inverter +
+                             Installation.InvestmentCosts.Connection +
+                             Installation.InvestmentCosts.Counter +
+                             Installation.InvestmentCosts.Installation +
                              EinmaligeKostenDirektverbrauch() +
-                             Installation.Investition.PraemieQspKosten;
+                             Installation.InvestmentCosts.Misc;
 
                     //Mehrwertsteuer
-                    result = decimal.Multiply(result, Tax.MwStSatz);
+                    result = decimal.Multiply(result, (1 + Tax.VAT / 100));
 
                     //Zuschuss abziehen
-                    result = result - Installation.Investition.Zuschuss;
+                    result = result - Installation.InvestmentCosts.Subsidy;
                     break;
                 case InvestmentCostType.Total:
                     // With the total cost type, the subsidy is not deducted and direct-consumption
                     // costs are not added.
-                    result = decimal.Multiply(Installation.Investition.COSTINVESTMENT, Tax.MwStSatz); //Diese geht voll in den Ansatz!
+                    result = decimal.Multiply(Installation.InvestmentCosts.Total, (1 + Tax.VAT / 100)); //Diese geht voll in den Ansatz!
                     break;
 
             }
@@ -401,7 +401,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             //Prämienkosten Netto
             decimal result;
 
-            switch (Installation.Investition.InvestmentCostType)
+            switch (Installation.InvestmentCosts.Type)
             {
                 default:
                     result = 0;
@@ -409,22 +409,22 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 case InvestmentCostType.Total:
                     // Unlike InvestmentCostsGross, the total type here also includes the one-time
                     // direct-consumption costs before VAT.
-                    result = decimal.Multiply(Installation.Investition.COSTINVESTMENT + EinmaligeKostenDirektverbrauch(), Tax.MwStSatz); //Diese geht voll in den Ansatz!
+                    result = decimal.Multiply(Installation.InvestmentCosts.Total + EinmaligeKostenDirektverbrauch(), (1 + Tax.VAT / 100)); //Diese geht voll in den Ansatz!
                     break;
                 case InvestmentCostType.Detailed:
-                    result = Installation.Investition.PraemieModulKosten +
-                             Installation.Investition.PraemieInverterKosten +
-                             Installation.Investition.PraemieGestellKosten +
-                             Installation.Investition.PraemieSzvKosten +
-                             Installation.Investition.PraemieInstallationsKosten +
+                    result = Installation.InvestmentCosts.Generator +
+                             Installation.InvestmentCosts.Inverter +
+                             Installation.InvestmentCosts.Connection +
+                             Installation.InvestmentCosts.Counter +
+                             Installation.InvestmentCosts.Installation +
                              EinmaligeKostenDirektverbrauch() +
-                             Installation.Investition.PraemieQspKosten;
+                             Installation.InvestmentCosts.Misc;
 
                     //Mehrwertsteuer
-                    result = decimal.Multiply(result, Tax.MwStSatz);
+                    result = decimal.Multiply(result, (1 + Tax.VAT / 100));
 
                     //Zuschuss abziehen
-                    result = result - Installation.Investition.Zuschuss;
+                    result = result - Installation.InvestmentCosts.Subsidy;
                     break;
 
             }
@@ -442,9 +442,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             // The subsidy is added back only for the detailed type, because only that type
             // deducted it. Total costs are returned unchanged.
-            if (Installation.Investition.InvestmentCostType == InvestmentCostType.Detailed)
+            if (Installation.InvestmentCosts.Type == InvestmentCostType.Detailed)
             {
-                return InvestmentCosts() + Installation.Investition.Zuschuss;
+                return InvestmentCosts() + Installation.InvestmentCosts.Subsidy;
             }
             else return InvestmentCosts();
         }
@@ -456,7 +456,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal InvestmentCosts()
         {
             //Wenn Netto Grundlage benutzt wird.
-            if (Tax.RR)
+            if (Tax.HasVAT)
             {
                 return InvestmentCostsNet();
             }

@@ -14,15 +14,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal InvestCostPerSize()
         {
             // A size of zero or less gives 0 instead of a division by zero.
-            if (Installation.KWP > 0)
-                return InvestCostsWithoutSub() / Installation.KWP;
+            if (Installation.Size > 0)
+                return InvestCostsWithoutSub() / Installation.Size;
             return 0;
         }
         
         [MethodImpl(MethodImplOptions.NoInlining)]
         public bool HasResidual()
         {
-            return Installation.EndOfLife.Residual > 0;
+            return Installation.InvestmentCosts.Residual > 0;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -31,7 +31,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // The residual value comes in only in the last project year and is 0 in every other
             // year.
             if (year == LastYear)
-                return Installation.EndOfLife.Residual;
+                return Installation.InvestmentCosts.Residual;
             else
                 return 0;
         }
@@ -42,8 +42,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // A collected deconstruction amount counts only when it is positive; the single
             // last-year amount counts only when it is positive.
             return
-                (Installation.EndOfLife.DeconstructionInFirstYear && Installation.EndOfLife.Deconstruction > 0) ||
-                (Installation.EndOfLife.DeconstructionInLastYears > 0);
+                (Installation.InvestmentCosts.WithReserve && Installation.InvestmentCosts.DeconstrReserve > 0) ||
+                (Installation.InvestmentCosts.Deconstruction > 0);
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -52,14 +52,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal value = 0;
             if (year <= 0 || year > LastYear)
                 return 0;
-            if (Installation.EndOfLife.DeconstructionInFirstYear)
+            if (Installation.InvestmentCosts.WithReserve)
             {
                 // The deconstruction costs fall into each of the collection years before the end
-                if (LastYear - year < Installation.EndOfLife.DeconstructionCollectionYears)
-                    value = -Installation.EndOfLife.Deconstruction;
+                if (LastYear - year < Installation.InvestmentCosts.Years)
+                    value = -Installation.InvestmentCosts.DeconstrReserve;
             }
             else if (year == LastYear)
-                value = -Installation.EndOfLife.DeconstructionInLastYears;
+                value = -Installation.InvestmentCosts.Deconstruction;
             return value;
         }
 
@@ -67,16 +67,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public int DeconstrYears()
         {
             // Without collection the costs fall into one year, the last one.
-            if (Installation.EndOfLife.DeconstructionInFirstYear) return Installation.EndOfLife.DeconstructionCollectionYears;
+            if (Installation.InvestmentCosts.WithReserve) return Installation.InvestmentCosts.Years;
             return 1;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public decimal Deconstruction()
         {
-            if (Installation.EndOfLife.DeconstructionInFirstYear)
-                return Installation.EndOfLife.Deconstruction;
-            return Installation.EndOfLife.DeconstructionInLastYears;
+            if (Installation.InvestmentCosts.WithReserve)
+                return Installation.InvestmentCosts.DeconstrReserve;
+            return Installation.InvestmentCosts.Deconstruction;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -102,7 +102,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
-                return Financing.Count;
+                return Financing.CreditCount;
             }
         }
 
@@ -114,7 +114,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal residual, amount = 0, res;
             int i;
 
-            if (!Tax.HasDepreciation || Tax.DepreciationYears == 0)
+            if (!Tax.HasTax || Tax.DepreciationDuration == 0)
             {
                 // Clearing both arrays makes Depreciation and ResidualValue return 0 rather than
                 // values left from earlier settings.
@@ -126,14 +126,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // Two extra slots: index 0 holds the opening balance and index DepreciationYears + 1
             // takes the pro-rated remainder of the first year, so valid years run from 0 to
             // DepreciationYears + 1.
-            residualValue = new decimal[Tax.DepreciationYears + 2];
-            depreciation = new decimal[Tax.DepreciationYears + 2];
+            residualValue = new decimal[Tax.DepreciationDuration + 2];
+            depreciation = new decimal[Tax.DepreciationDuration + 2];
 
             DepreciationType type = Tax.DepreciationType;
             switch (type)
             {
                 case DepreciationType.Linear:
-                    res = InvestmentCosts() / Tax.DepreciationYears;
+                    res = InvestmentCosts() / Tax.DepreciationDuration;
 
                     //array index 0 is for the starting balance, therefore set to zero
                     depreciation[0] = 0;
@@ -148,7 +148,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     // Years 2 to 5 keep the straight yearly amount; in year 6 it is replaced by a
                     // rate that spreads whatever book value is left over the remaining term,
                     // including the months of year 1 not yet depreciated.
-                    for (i = 2; i <= Tax.DepreciationYears; i++)
+                    for (i = 2; i <= Tax.DepreciationDuration; i++)
                     {
                         //after the fifth year the remaining book value is spread over the remaining period
                         if (i == 6)
@@ -164,7 +164,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                             decimal percent = 0;
                             if (InvestmentCosts() > 0)
                                 percent = remaining / (InvestmentCosts() / 100) /
-                                          (Tax.DepreciationYears - 5 + (MonthBegin() - 1) / 12.0M);
+                                          (Tax.DepreciationDuration - 5 + (MonthBegin() - 1) / 12.0M);
                             res = InvestmentCosts() * (percent / 100);
                         }
                         depreciation[i] = res;
@@ -172,12 +172,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
 
                     //the months of the first year not depreciated follow after the last year
-                    depreciation[Tax.DepreciationYears + 1] = res * (MonthBegin() - 1) / 12.0M;
-                    residualValue[Tax.DepreciationYears + 1] = 0;
+                    depreciation[Tax.DepreciationDuration + 1] = res * (MonthBegin() - 1) / 12.0M;
+                    residualValue[Tax.DepreciationDuration + 1] = 0;
                     break;
 
                 case DepreciationType.Declining:
-                    res = Tax.DepreciationRate / 100;
+                    res = Tax.Depreciation / 100;
 
                     depreciation[0] = 0;
                     residualValue[0] = InvestmentCosts();
@@ -188,7 +188,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     depreciation[1] = residual * res * (13 - MonthBegin()) / 12.0M;
                     residualValue[1] = residual - depreciation[1] - SpecialDepreciation(1);
 
-                    for (i = 2; i <= Tax.DepreciationYears; i++)
+                    for (i = 2; i <= Tax.DepreciationDuration; i++)
                     {
                         residual = residualValue[i - 1];
                         if (!linear)
@@ -197,7 +197,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                             // whole years plus the months of year 1 not yet depreciated; once it
                             // reaches the declining amount, the method switches and stays linear
                             // for good.
-                            amount = residual / (Tax.DepreciationYears - i + 1 + (MonthBegin() - 1) / 12.0M);
+                            amount = residual / (Tax.DepreciationDuration - i + 1 + (MonthBegin() - 1) / 12.0M);
                             if (amount >= residual * res)
                                 linear = true;
                         }
@@ -210,14 +210,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                     // Whatever book value is left after the last regular year is written off in
                     // the extra year, which brings the book value to zero.
-                    depreciation[Tax.DepreciationYears + 1] = residualValue[Tax.DepreciationYears];
-                    residualValue[Tax.DepreciationYears + 1] = 0;
+                    depreciation[Tax.DepreciationDuration + 1] = residualValue[Tax.DepreciationDuration];
+                    residualValue[Tax.DepreciationDuration + 1] = 0;
                     break;
 
                 default:
                     // Any other type books no depreciation, and the book value stays at the full
                     // cost; the extra year slot is left at zero.
-                    for (i = 0; i <= Tax.DepreciationYears; i++)
+                    for (i = 0; i <= Tax.DepreciationDuration; i++)
                     {
                         depreciation[i] = 0;
                         residualValue[i] = InvestmentCosts();
@@ -230,31 +230,31 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         public decimal SpecialDepreciation()
         {
-            if (!Tax.HasSpecialDepreciation)
+            if (!Tax.SpecialDepreciation)
                 return 0;
-            return this.InvestmentCosts() * Tax.SpecialDeprRate / 100;
+            return this.InvestmentCosts() * Tax.SpecDeprPer / 100;
         }
 
         /// Returns the special depreciation possible during the stated year
         [MethodImpl(MethodImplOptions.NoInlining)]
         public decimal SpecialDepreciation(int year)
         {
-            if (!Tax.HasDepreciation ||
-                                    !Tax.HasSpecialDepreciation ||
+            if (!Tax.HasTax ||
+                                    !Tax.SpecialDepreciation ||
                                     year <= 0 ||
-                                    year > Tax.DepreciationYears)
+                                    year > Tax.DepreciationDuration)
                 return 0M;
             // The project's total special depreciation is split across years by the rate stored
             // for each year, looked up by the zero-based year index.
-            return SpecialDepreciation() * Tax.GetSpecialDeprRate(year - 1) / 100M;
+            return SpecialDepreciation() * Tax.GetSpecDeprDivision(year - 1) / 100M;
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
         public decimal ResidualValue(int year)
         {
-            if (!Tax.HasDepreciation)
+            if (!Tax.HasTax)
                 return 0.0M;
-            if (year < 0 || year > Tax.DepreciationYears + 1)
+            if (year < 0 || year > Tax.DepreciationDuration + 1)
                 return 0.0M;
             // The arrays are built lazily on first access; if depreciation is turned off in the
             // tax data, they remain null and 0 is returned.
@@ -268,11 +268,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         [MethodImpl(MethodImplOptions.NoInlining)]
         public decimal Depreciation(int year)
         {
-            if (!Tax.HasDepreciation)
+            if (!Tax.HasTax)
                 return 0.0M;
             // Year 0 is the opening balance and has no depreciation, so only years 1 to
             // DepreciationYears + 1 return values.
-            if (year <= 0 || year > Tax.DepreciationYears + 1)
+            if (year <= 0 || year > Tax.DepreciationDuration + 1)
                 return 0.0M;
             if (depreciation == null)
                 CalcDepreciation();
@@ -298,15 +298,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal capital;
             int i;
 
-            // Own capital is what remains of the investment after subsidies and all credit sums,
+            // Own capital is what remains of the investment (net of its subsidy) after all credit sums,
             // and is never below zero.
-            capital = InvestmentCosts() - financing.SubsidiesTotal;
+            capital = InvestmentCosts();
 
             for (i = 0; i < CreditCount; i++)
             {
                 // Every financing entry is cast to Credit here; an entry of another type would
                 // give null and throw, unlike in IsConditionUsed, which skips such entries.
-                capital -= (financing[i] as Credit).CreditSum;
+                capital -= (financing.GetCredit(i) as Credit).Amount;
             }
             if (capital < 0)
                 capital = 0;
@@ -343,10 +343,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return false;
 
             //iterate over all credits
-            for (i = 0; i < Financing.Count; i++)
+            for (i = 0; i < Financing.CreditCount; i++)
             {
                 //get credit object
-                credit = Financing[i] as Credit;
+                credit = Financing.GetCredit(i) as Credit;
 
                 //is this credit object missing?
                 if (credit == null)
@@ -368,10 +368,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             Credit credit = null;
 
             //iterate over all credits
-            for (i = 0; i < Financing.Count; i++)
+            for (i = 0; i < Financing.CreditCount; i++)
             {
                 //get credit object
-                credit = Financing[i] as Credit;
+                credit = Financing.GetCredit(i) as Credit;
 
                 //is this credit object missing?
                 if (credit == null)

@@ -8,9 +8,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public Credit GetCredit(int creditNum)
         {
-            Credit credit = (Credit)Financing.GetCondition(creditNum);
+            Credit credit = (Credit)Financing.GetCredit(creditNum);
 
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return null;
 
             return credit;
@@ -18,23 +18,23 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public string GetCreditName(int creditNum)
         {
-            Credit credit = (Credit)Financing.GetCondition(creditNum);
+            Credit credit = (Credit)Financing.GetCredit(creditNum);
 
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return "";
 
             // Building-savings contracts show only the condition name; other kinds add the credit
             // name in brackets.
-            if (GetCredit(creditNum).Condition.Typ == CreditConditionTyp.Bausparer)
+            if (GetCredit(creditNum).Condition.ConditionTyp == CreditConditionTyp.Bausparer)
                 return credit.Condition.Name;
 
-            return credit.Condition.Name + " (" + credit.Credit.Name + ")";
+            return credit.Condition.Name + " (" + credit.Variant.Name + ")";
         }
 
 
         private decimal CreditNominalInterest(Credit credit, int yearCredit)
         {
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return 0;
 
             // Years outside the credit's term carry no interest.
@@ -43,16 +43,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             // The surcharge applies only when interest adjustment is on and the fixed-interest
             // period has passed.
-            if (!credit.Condition.InterestAdjustment || yearCredit <= credit.Credit.FixedInterestPeriod)
-                return credit.Credit.InterestRateNominal / 100;
+            if (!credit.Condition.HasInterestInc || yearCredit <= credit.Variant.InterestBinding)
+                return credit.Variant.Interest / 100;
 
-            return (credit.Credit.InterestRateNominal + credit.Condition.InterestSurcharge) / 100;
+            return (credit.Variant.Interest + credit.Condition.InterestInc) / 100;
         }
 
 
         private decimal CreditNominalInterest(int creditNum, int yearCredit)
         {
-            Credit credit = (Credit)Financing.GetCondition(creditNum);
+            Credit credit = (Credit)Financing.GetCredit(creditNum);
             if (null == credit)
                 return 0;
 
@@ -63,25 +63,25 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal CreditPayment(int creditNum, int year)
         {
             decimal payment = 0;
-            Credit credit = (Credit)Financing.GetCondition(creditNum);
+            Credit credit = (Credit)Financing.GetCredit(creditNum);
 
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return 0;
 
             if (year < 0 || year > LastYear)
                 return 0;
 
-            switch (credit.Condition.Typ)
+            switch (credit.Condition.ConditionTyp)
             {
                 case CreditConditionTyp.Kredit:
                     payment = CreditCosts(creditNum, year);
                     // In the payout year the payment is the credit amount instead of the costs.
-                    if (year == credit.PaymentYear)
+                    if (year == credit.Year)
                         payment = Common.Zero(credit.Amount);
                     break;
 
                 case CreditConditionTyp.Bausparer:
-                    payment = Common.Zero(credit.Payment(year, MonthBegin()));
+                    payment = Common.Zero(credit.GetBausparer(year, MonthBegin()));
                     break;
             }
 
@@ -102,50 +102,50 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             int i, fixedEnd, year, last;
             decimal interest = 0, interestAdjusted = 0, factor = 0, factorAdjusted = 0;
 
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return false;
 
             if (AmortisationMethod.Annuity != credit.Condition.AmortisationMethod)
                 return false;
 
-            last = Common.Int(credit.Credit.Duration / credit.Condition.Period);
+            last = Common.Int(credit.Variant.Period / credit.Condition.AmortisationFreq);
             // The arrays are indexed up to last, so the callers allocate last + 1 entries.
             if (amort.Length < last || resDebt.Length < last || last < 1)
                 return false;
 
             // Converts the yearly percentage into a rate per period, e.g. 4 % with a period of 0.5
             // years gives 0.02.
-            interest = credit.Credit.InterestRateNominal / 100 * credit.Condition.Period;
+            interest = credit.Variant.Interest / 100 * credit.Condition.AmortisationFreq;
             // The annuity runs only over the periods after the repayment-free time.
-            factor = Common.AnnuityFactor(interest, (credit.Credit.Duration - credit.Credit.RepaymentFreePeriod) / credit.Condition.Period);
+            factor = Annuity(interest, (credit.Variant.Period - credit.Variant.PeriodAmortisationFree) / credit.Condition.AmortisationFreq);
 
-            if (credit.Condition.InterestAdjustment)
+            if (credit.Condition.HasInterestInc)
             {
-                interestAdjusted = interest + credit.Condition.InterestSurcharge / 100 * credit.Condition.Period;
+                interestAdjusted = interest + credit.Condition.InterestInc / 100 * credit.Condition.AmortisationFreq;
                 // The adjusted annuity covers the periods after both the fixed-interest and the
                 // repayment-free time, whichever ends later.
-                factorAdjusted = Common.AnnuityFactor(interestAdjusted, (credit.Credit.Duration - Math.Max(credit.Credit.FixedInterestPeriod, credit.Credit.RepaymentFreePeriod)) / credit.Condition.Period);
+                factorAdjusted = Annuity(interestAdjusted, (credit.Variant.Period - Math.Max(credit.Variant.InterestBinding, credit.Variant.PeriodAmortisationFree)) / credit.Condition.AmortisationFreq);
             }
 
-            fixedEnd = Common.Int(credit.Credit.FixedInterestPeriod / credit.Condition.Period);
+            fixedEnd = Common.Int(credit.Variant.InterestBinding / credit.Condition.AmortisationFreq);
 
             amort[0] = 0;
             // Gross loan before the payout deduction, e.g. an amount of 9,500 at a payout rate of
             // 95 gives a starting debt of 10,000.
-            resDebt[0] = credit.Amount * 100 / credit.Condition.PayoutRate;
+            resDebt[0] = credit.Amount * 100 / credit.Condition.Payout;
 
             for (i = 1; i < last; i++)
             {
                 // First year covered by period i, counting from 1; with a period of 0.5, periods 1
                 // and 2 both fall into year 1.
-                year = (int)((i - 1) * (double)credit.Condition.Period) + 1;
+                year = (int)((i - 1) * (double)credit.Condition.AmortisationFreq) + 1;
 
-                if (year <= credit.Credit.RepaymentFreePeriod)
+                if (year <= credit.Variant.PeriodAmortisationFree)
                 {
                     amort[i] = 0;
                     resDebt[i] = resDebt[i - 1];
                 }
-                else if (credit.Condition.InterestAdjustment && year > credit.Credit.FixedInterestPeriod)
+                else if (credit.Condition.HasInterestInc && year > credit.Variant.InterestBinding)
                 {
                     // After the fixed-interest period the annuity is recomputed from the debt left
                     // at the end of that period (resDebt[fixedEnd]) at the surcharged rate, so the
@@ -158,7 +158,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     // Annuity phase: the constant payment is the factor times the gross loan;
                     // subtracting this period's interest on the previous debt leaves the repayment
                     // share.
-                    amort[i] = factor * credit.Amount * 100 / credit.Condition.PayoutRate - resDebt[i - 1] * interest;
+                    amort[i] = factor * credit.Amount * 100 / credit.Condition.Payout - resDebt[i - 1] * interest;
                     resDebt[i] = resDebt[i - 1] - amort[i];
                 }
             }
@@ -181,30 +181,30 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             int i, year, last;
             decimal periods;
 
-            if (credit == null || credit.Condition == null || credit.Credit == null)
+            if (credit == null || credit.Condition == null || credit.Variant == null)
                 return false;
 
             if (AmortisationMethod.Retainage != credit.Condition.AmortisationMethod)
                 return false;
 
-            last = Common.Int(credit.Credit.Duration / credit.Condition.Period);
+            last = Common.Int(credit.Variant.Period / credit.Condition.AmortisationFreq);
             if (amort.Length < last || resDebt.Length < last)
                 return false;
 
-            periods = (credit.Credit.Duration - credit.Credit.RepaymentFreePeriod) / credit.Condition.Period;
+            periods = (credit.Variant.Period - credit.Variant.PeriodAmortisationFree) / credit.Condition.AmortisationFreq;
 
             amort[0] = 0;
-            resDebt[0] = credit.Amount * 100 / credit.Condition.PayoutRate;
+            resDebt[0] = credit.Amount * 100 / credit.Condition.Payout;
 
             for (i = 1; i <= last; i++)
             {
-                year = (int)((i - 1) * (double)credit.Condition.Period) + 1;
+                year = (int)((i - 1) * (double)credit.Condition.AmortisationFreq) + 1;
 
-                if (year > credit.Credit.RepaymentFreePeriod)
+                if (year > credit.Variant.PeriodAmortisationFree)
                 {
                     // Retainage: equal repayment shares, the gross loan spread over the periods
                     // after the repayment-free time.
-                    amort[i] = credit.Amount * 100 / credit.Condition.PayoutRate / periods;
+                    amort[i] = credit.Amount * 100 / credit.Condition.Payout / periods;
                     resDebt[i] = resDebt[i - 1] - amort[i];
                 }
                 else
@@ -218,7 +218,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // The last entry is overwritten with the whole gross loan, which is due in one sum
                 // at the end.
-                amort[amort.Length - 1] = credit.Amount * 100 / credit.Condition.PayoutRate;
+                amort[amort.Length - 1] = credit.Amount * 100 / credit.Condition.Payout;
                 resDebt[amort.Length - 1] = resDebt[amort.Length - 2] - amort[amort.Length - 1];
             }
 
@@ -240,21 +240,21 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             for (i = 0; i < CreditCount; i++)
             {
-                credit = (Credit)Financing.GetCondition(i);
+                credit = (Credit)Financing.GetCredit(i);
 
-                if (credit == null || credit.Condition == null || credit.Credit == null)
+                if (credit == null || credit.Condition == null || credit.Variant == null)
                 {
                     creditAmortisation[i] = null;
                     creditResidualDebt[i] = null;
                     continue;
                 }
 
-                if (CreditConditionTyp.Kredit != credit.Condition.Typ)
+                if (CreditConditionTyp.Kredit != credit.Condition.ConditionTyp)
                     continue;
 
                 // Number of periods over the term; the schedule needs one extra entry for the
                 // start at index 0.
-                count = Common.Int(credit.Credit.Duration / credit.Condition.Period);
+                count = Common.Int(credit.Variant.Period / credit.Condition.AmortisationFreq);
                 creditAmortisation[i] = new decimal[count + 1];
                 creditResidualDebt[i] = new decimal[count + 1];
 

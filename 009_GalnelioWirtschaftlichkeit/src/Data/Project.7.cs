@@ -12,25 +12,25 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		{
 			if (credit == null)
 				return 0;
-			else if (credit.TermCount == null)
+			else if (credit.Variant == null)
 				return 0;
 			else if (credit.Condition == null)
 				return 0;
-			else if (year <= credit.YearBegin)
+			else if (year <= credit.Year)
 				return 0;
 			else if (year > CreditLastYear(credit))
 				return 0;
 			else {
-				int creditYear = year - credit.YearBegin;
-				// Installation.Year is used as a start month (1..12): 13 - month is the months
+				int creditYear = year - credit.Year;
+				// From the start month (1..12): 13 - month is the months
 				// left in the first year, divided by the period length in years. Example: month 4,
 				// quarterly (Period 0.25): 9 / 12 / 0.25 = 3 periods.
-				decimal periodStartS = (13 - this.Installation.Year) / 12.0m / credit.Condition.Period;
+				decimal periodStartS = (13 - this.Installation.Month) / 12.0m / credit.Condition.AmortisationFreq;
 				int periodStart = (int)Math.Ceiling(Decimal.ToDouble(periodStartS));
 				if (creditYear != 1) {
 					// From the second credit year on, each year adds 1 / Period whole periods to
 					// the first-year offset; year one always starts at period 1.
-					return ((int)(1 / credit.Condition.Period)) * (creditYear - 2) + periodStart;
+					return ((int)(1 / credit.Condition.AmortisationFreq)) * (creditYear - 2) + periodStart;
 				} else {
 					return 1;
 				}
@@ -41,39 +41,39 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		{
 			if (credit == null)
 				return 0;
-			if (credit.TermCount == null)
+			if (credit.Variant == null)
 				return 0;
 			if (credit.Condition == null)
 				return 0;
-			if (year <= credit.YearBegin)
+			if (year <= credit.Year)
 				return 0;
 			if (year > CreditLastYear(credit))
 				return 0;
 			// A start in month 1 means every year holds full periods and no extra partial year is
 			// appended.
-			if (Installation.Year == 1)
-				return (int)(1.0m / credit.Condition.Period);
-			if (year == credit.YearBegin + 1) {
+			if (Installation.Month == 1)
+				return (int)(1.0m / credit.Condition.AmortisationFreq);
+			if (year == credit.Year + 1) {
 				// First year gets only whole periods falling after the start month, so the value
 				// is floored; month 4 with monthly periods gives 9.
-				decimal periodCountS = (13 - this.Installation.Year) / 12.0m / credit.Condition.Period;
+				decimal periodCountS = (13 - this.Installation.Month) / 12.0m / credit.Condition.AmortisationFreq;
 				return (int)Math.Floor(Decimal.ToDouble(periodCountS));
 			}
 			if (year == CreditLastYear(credit)) {
 				// The last year takes the remaining months before the start month, rounded; month
 				// 4 with monthly periods gives 3, so first and last years together make one full
 				// year.
-				decimal periodCountS = (this.Installation.Year - 1) / 12.0m / credit.Condition.Period;
+				decimal periodCountS = (this.Installation.Month - 1) / 12.0m / credit.Condition.AmortisationFreq;
 				return (int)Math.Round(Decimal.ToDouble(periodCountS));
 			}
-			return (int)(1.0m / credit.Condition.Period);
+			return (int)(1.0m / credit.Condition.AmortisationFreq);
 		}
 
 		private int CreditLastYear(Credit credit)
 		{
 			// A start after month 1 spreads the term over one more calendar year to hold the
 			// trailing partial periods.
-			return credit.YearBegin + credit.TermCount.Value + (Installation.Year == 1 ? 0 : 1);
+			return credit.Year + credit.Variant.Period + (Installation.Month == 1 ? 0 : 1);
 		}
 
 		public decimal CreditCosts(int creditNum, int year)
@@ -85,12 +85,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		{
 			// Berechnet die Tilgung des Kredits für das gegebene Jahr
 
-			Credit credit = (Credit)Financing [creditNum];
-			if (credit == null || credit.TermCount == null || credit.Condition == null)
+			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
-				if (credit.Condition.Typ == CreditConditionTyp.Bausparer)
-					return credit.Amortisation(year, MonthBegin());
+			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
+				if (credit.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
+					return credit.GetTilgung(year, MonthBegin());
 				return 0;
 			}
 			// The tables are built lazily; a second check covers CalcCredits leaving this credit
@@ -116,16 +116,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public decimal CreditInterest_ResultPlan(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing [creditNum];
-			if (credit == null || credit.TermCount == null || credit.Condition == null)
+			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
-				if (credit.Condition.Typ != CreditConditionTyp.Bausparer)
+			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
+				if (credit.Condition.ConditionTyp != CreditConditionTyp.Bausparer)
 					return 0;
 				decimal result1 = 0;
-				result1 += credit.Interest(year, MonthBegin());
-				if (year == credit.YearBegin + 1)
-					result1 += credit.ValueAmount / credit.Condition.Payout * (100 - credit.Condition.Payout);
+				result1 += credit.GetZinsen(year, MonthBegin());
+				if (year == credit.Year + 1)
+					result1 += credit.Amount / credit.Condition.Payout * (100 - credit.Condition.Payout);
 				return result1;
 			}
 			if (creditResidualDebt == null || creditResidualDebt [creditNum] == null)
@@ -135,13 +135,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result = 0;
 			int periodCount = PeriodCount(credit, year);
 			int period = PeriodStart(credit, year);
-			int creditYear = year - credit.YearBegin - 1;
+			int creditYear = year - credit.Year - 1;
 			for (int i = 0; i < periodCount; i++, period++) {
 				if (period > creditResidualDebt [creditNum].Length || period <= 0)
 					break;
 				// In the final partial year, periods from the start month on use the next year's
 				// nominal rate.
-				if (creditYear == credit.TermCount.GetValueOrDefault() + credit.YearBegin && i >= MonthBegin() - 1) {
+				if (creditYear == credit.Variant.Period + credit.Year && i >= MonthBegin() - 1) {
 					// This variant reads the residual debt of the period before, hence the period
 					// - 1 index and the bound allowing period equal to the length.
 					result += creditResidualDebt [creditNum] [period - 1]
@@ -151,26 +151,26 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 						* CreditNominalInterest(creditNum, creditYear);
 				}
 			}
-			if (year == credit.YearBegin + 1) {
+			if (year == credit.Year + 1) {
 				// Disagio is the amount grossed up by the payout percentage minus the amount;
 				// Payout 96 on 10000 gives about 416.67.
-				decimal disagio = credit.ValueAmount / (credit.Condition.Payout / 100) - credit.ValueAmount;
+				decimal disagio = credit.Amount / (credit.Condition.Payout / 100) - credit.Amount;
 				// The summed per-period debt times rate is scaled by Period to turn an annual rate
 				// into a per-period charge.
-				return result * credit.Condition.Period + disagio;
+				return result * credit.Condition.AmortisationFreq + disagio;
 			}
-			return result * credit.Condition.Period;
+			return result * credit.Condition.AmortisationFreq;
 		}
 
 		public decimal CreditInterest(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing [creditNum];
-			if (credit == null || credit.TermCount == null || credit.Condition == null)
+			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return new decimal(0);
-			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
-				if (credit.Condition.Typ != CreditConditionTyp.Bausparer)
+			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
+				if (credit.Condition.ConditionTyp != CreditConditionTyp.Bausparer)
 					return new decimal(0);
-				return Math.Abs(credit.Interest(year, MonthBegin()));
+				return Math.Abs(credit.GetZinsen(year, MonthBegin()));
 			}
 			if (creditResidualDebt == null || creditResidualDebt [creditNum] == null)
 				CalcCredits();
@@ -179,11 +179,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result = 0;
 			int periodCount = PeriodCount(credit, year);
 			int period = PeriodStart(credit, year);
-			int creditYear = year - credit.YearBegin - 1;
+			int creditYear = year - credit.Year - 1;
 			for (int i = 0; i < periodCount; i++, period++) {
 				if (period >= creditResidualDebt [creditNum].Length || period < 0)
 					break;
-				if (creditYear == credit.TermCount.GetValueOrDefault() + credit.YearBegin && i >= MonthBegin() - 1) {
+				if (creditYear == credit.Variant.Period + credit.Year && i >= MonthBegin() - 1) {
 					result += creditResidualDebt [creditNum] [period]
 						* CreditNominalInterest(creditNum, creditYear + 1);
 				} else {
@@ -193,35 +193,35 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			}
 			// Here the disagio is booked in YearBegin itself, one year earlier than in
 			// CreditInterest_ResultPlan.
-			if (year == credit.YearBegin) {
-				decimal disagio = credit.ValueAmount / (credit.Condition.Payout / 100) - credit.ValueAmount;
-				return result * credit.Condition.Period + disagio;
+			if (year == credit.Year) {
+				decimal disagio = credit.Amount / (credit.Condition.Payout / 100) - credit.Amount;
+				return result * credit.Condition.AmortisationFreq + disagio;
 			}
-			return result * credit.Condition.Period;
+			return result * credit.Condition.AmortisationFreq;
 		}
 
 		public decimal CreditResidualDebt(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing [creditNum];
-			if (credit == null || credit.TermCount == null || credit.Condition == null)
+			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
-			if (credit.Condition.Typ != CreditConditionTyp.Kredit) {
-				if (credit.Condition.Typ == CreditConditionTyp.Bausparer)
-					return credit.ResidualDebt(year, MonthBegin());
+			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
+				if (credit.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
+					return credit.GetRestschuld(year, MonthBegin());
 				return 0;
 			}
 			if (creditResidualDebt == null || creditResidualDebt [creditNum] == null)
 				CalcCredits();
 			if (creditResidualDebt == null || creditResidualDebt [creditNum] == null)
 				return new decimal(0);
-			if (year < credit.YearBegin)
+			if (year < credit.Year)
 				return 0;
             if (year > CreditLastYear(credit)) {
                 return 0;
             }
             // Index 0 holds the full initial debt, returned for the begin year and when no period
             // applies.
-            if (year == credit.YearBegin) {
+            if (year == credit.Year) {
                 return creditResidualDebt [creditNum] [0];
             }
 			int period = PeriodStart(credit, year);
@@ -252,7 +252,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public bool HasTaxBusiness()
 		{
-			return (Tax != null && Tax.Type == CustomerType.Company);
+			return (Tax != null && Tax.CustomerType == CustomerType.Company);
 		}
 	}
 }

@@ -20,7 +20,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // the debit rate and others at the regular rate, for the whole span, even if
             // compounding would change the sign.
             decimal interest = 0;
-            InterestType interestType = InterestType.Regular;
+            InterestType interestType = InterestType.Credit;
             bool forward = startYear <= endYear;
             
             if (val < 0)
@@ -29,7 +29,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             }
             else
             {
-                interestType = InterestType.Regular;
+                interestType = InterestType.Credit;
             }
             
             // Both ends are inclusive in either direction. Discounting from LastYear back to 0
@@ -162,7 +162,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns>True if its a vat payment, otherwise false.</returns>
         public bool HasVatPayment()
         {
-            return this.tax.NeedVatRefund;
+            return this.tax.HasVAT;
         }
         
         /// <summary>
@@ -177,14 +177,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 return decimal.Zero;
             }
-            else if (year != 1 || !this.tax.NeedVatRefund)
+            else if (year != 1 || !this.tax.HasVAT)
             {
                 return decimal.Zero;
             }
             
             // The value is negative, so subtracting it in the cash flows adds the refund. Example:
             // net costs 100000 at 19% give -19000, and year 1 gains 19000.
-            return -this.InvestmentCostsNet() * this.Tax.VatPercent / 100;
+            return -this.InvestmentCostsNet() * this.Tax.VAT / 100;
         }
         
         /// <summary>
@@ -316,12 +316,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal result = 0;
             // The flag is shared project state and is changed for the whole loop. Keep the restore
             // below on every normal path, or later calculations will run without own consumption.
-            bool hasEigenstromnutzung = this.Eigenstromnutzung.Active;
+            bool hasEigenstromnutzung = this.Eigenstromnutzung.Direktverbrauch;
             
             // the feed-in tariff we will not receive, but need this for
             // our calculation so we have to avoid this by set 
             // "Eigenstrom Active" to false during the accumulation
-            this.Eigenstromnutzung.Active = false;
+            this.Eigenstromnutzung.Direktverbrauch = false;
             
             for (int i = 0; i <= year; i++)
             {
@@ -337,7 +337,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             }
             
             // restore the former state
-            this.Eigenstromnutzung.Active = hasEigenstromnutzung;
+            this.Eigenstromnutzung.Direktverbrauch = hasEigenstromnutzung;
             
             return result;
         }

@@ -28,7 +28,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             // The surcharge depends on the installation year and month, not on p_Year, so it is
             // the same in every year.
-            decimal direktverguetung = eigenstromnutzung.VERMARKTUNGSZUSCHLAG(Installation.Year, Installation.Month);
+            decimal direktverguetung = eigenstromnutzung.getDirektvermarktungsMarktPraemie(Installation.Year, Installation.Month);
 
             if (p_Year == 1)
             {
@@ -40,7 +40,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // Each pass raises the price by the yearly increase rate, given in percent. For
                 // example, 0.10 at 2 % becomes 0.10404 in year 3.
-                preis = preis * (eigenstromnutzung.ELECTRICITY_PRICE_INCREASE_RATE / 100 + 1);
+                preis = preis * (eigenstromnutzung.DirektvermarktungsPreisSteigerung / 100 + 1);
             }
 
             return preis + direktverguetung;

@@ -258,27 +258,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
 			get
             {
-                // For the EEG duration the years run from the EEG start; otherwise from the
-                // installation start. Example: start 2010, duration 20 gives 2029, the last of 20
-                // years counted inclusively.
-                if (this.Installation != null  && this.Installation.CurrentDuration == DurationType.EegDuration)
-                {
-                    // A duration of one year returns start + 1 rather than start, so the range
-                    // spans two years.
-                    if (this.Installation.EegDuration == 1)
-                        return this.Installation.EegStart.Year +(int) this.Installation.EegDuration;
-                    else
-                        return this.Installation.EegStart.Year +(int) this.Installation.EegDuration - 1;
-                }
-                else
-                {
-                    // The else branch dereferences Installation even when the null check here
-                    // fails, so Installation must be set before LastYear is read.
-                    if (this.Installation != null && this.Installation.Duration == 1)
-                        return this.Installation.Start.Year + (int)this.Installation.Duration;
-                    else
-                        return this.Installation.Start.Year + (int)this.Installation.Duration - 1;
-                }
+                // Years are counted from 1, the year of commissioning: the duration in years, and
+                // one more when the plant starts after January, so that the last year holds the
+                // remaining months. Example: start in April, duration 20 gives 21.
+                return (int)this.Duration() + (this.MonthBegin() == 1 ? 0 : 1);
             }
         }
 

@@ -303,6 +303,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         }
 
         /// <summary>
+        /// One-off costs of the grid connection, booked in the first year.
+        /// </summary>
+        public decimal Netzanschluss { get; set; }
+
+        /// <summary>
+        /// One-off costs of setting up (commissioning) the plant, booked in the first year.
+        /// </summary>
+        public decimal Einrichtung { get; set; }
+
+        /// <summary>
         /// Returns the arithmetic mean of the values in TotalCostsDetail, or 0 when the table is
         /// null or empty, so there is no division by zero. Example: entries 1200, 1500 and 1800
         /// give 4500 / 3 = 1500.

@@ -116,6 +116,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data {
 		public Tax() {
 		}
 
+		/// <summary>
+		/// Whether the sales tax on the share of directly used energy is deducted from the
+		/// avoided grid costs.
+		/// </summary>
+		public bool PvContsSucceedsEgTax { get; set; }
+
 		public void WriteOut(XmlWriter p_Writer)
 		{
 			WriteOut(p_Writer, XmlTag.TAXDEBIT);

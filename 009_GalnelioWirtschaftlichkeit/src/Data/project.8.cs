@@ -11,12 +11,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             // Only companies pay business tax, and only for operating years 1 to LastYear; year 0
             // is the investment year.
-            if ( this.Tax.IsTaxable && this.Tax.CustomerType == CustomerType.Company && year > 0 && year <= LastYear )
+            if ( this.Tax.HasTax && this.Tax.CustomerType == CustomerType.Company && year > 0 && year <= LastYear )
             {
                 // Combined business tax factor: base rate percent times the growth rate percent,
                 // e.g. 3.5 and 400 give 3.5 / 100 * 400 / 100 = 0.14.
                 decimal ertragssteuerprozent =
-                    ( this.Tax.TaxBusiness / 100 * this.Tax.GrowthTaxRate )
+                    ( this.Tax.BusinessTax / 100 * this.Tax.BusinessTax2 )
                     / 100;
                 // Divides by Inverse() of the combined rate, so the business tax is itself
                 // deductible from its own base; a zero rate makes this a 0/Inverse(0) case and
@@ -29,11 +29,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal TaxIncomePer(int year)
         {
             // A per-year entry in the percent list overrides the flat income tax percent.
-            if ( Tax.IncomeTaxPercentList.HasValue( year ) )
+            if ( Tax.IncomeTaxDetail.ContainsKey( year ) )
             {
-                return ( decimal ) Tax.IncomeTaxPercentList.Value( year );
+                return (decimal)Tax.IncomeTaxDetail[year];
             }
-            return Tax.IncomeTaxPercent;
+            return Tax.IncomeTax;
         }
 
         public string GetIncomeTaxName()
@@ -53,7 +53,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public decimal TaxIncome( int year )
         {
-            if ( Tax.IsTaxable
+            if ( Tax.HasTax
                 && year >= 1
                 && year <= LastYear )
             {
@@ -95,14 +95,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// </summary>
         public bool HasDetailedTax()
         {
-            return Tax.IsTaxable && Tax.IncomeTaxPercentList.RecordCount != 0;
+            return Tax.HasTax && Tax.IncomeTaxDetail.Count != 0;
         }
         /// <summary>
         /// if tax payment is part of this project
         /// </summary>
         public bool HasTaxPayment()
         {
-            return Tax.IsTaxable && Tax.IncomeTaxPercent != 0;
+            return Tax.HasTax && Tax.IncomeTax != 0;
         }
         /// <summary>
         /// Tax payment
@@ -193,14 +193,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public bool HasCreditInterest()
         {
-            return Financing.HasCreditInterest();
+            return Financing.HasCreditInterest;
         }
 
         public decimal Interest( InterestType type )
         {
             // The credit rate is used only when the financing defines a separate credit interest;
             // otherwise both types use the common rate.
-            if ( Financing.HasCreditInterest() && type == InterestType.Credit )
+            if ( Financing.HasCreditInterest && type == InterestType.Credit )
             {
                 return Financing.CreditInterest / 100m;
             }
@@ -216,19 +216,19 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // there.
             if ( year >= 0 && year <= LastYear )
             {
-                if ( Financing.HasCreditInterest() && type == InterestType.Credit )
+                if ( Financing.HasCreditInterest && type == InterestType.Credit )
                 {
-                    if ( Financing.CreditInterestList.HasValue( year ) )
+                    if ( Financing.CreditInterestDetail.ContainsKey( year ) )
                     {
-                        return ( decimal ) Financing.CreditInterestList.Value( year ) / 100;
+                        return ( decimal ) Financing.CreditInterestDetail[ year ] / 100;
                     }
                     return Financing.CreditInterest / 100m;
                 }
                 else
                 {
-                    if ( Financing.InterestList.HasValue( year ) )
+                    if ( Financing.InterestDetail.ContainsKey( year ) )
                     {
-                        return ( decimal ) Financing.InterestList.Value( year ) / 100;
+                        return ( decimal ) Financing.InterestDetail[ year ] / 100;
                     }
                     return Financing.Interest / 100m;
                 }
@@ -304,10 +304,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public bool HasAccountInterest()
         {
-            return ( Financing.HasCreditInterest()
-                    && ( Financing.CreditInterest != 0 || Financing.CreditInterestList.RecordCount != 0 ) )
+            return ( Financing.HasCreditInterest
+                    && ( Financing.CreditInterest != 0 || Financing.CreditInterestDetail.Count != 0 ) )
                 || Financing.Interest != 0
-                || Financing.InterestList.RecordCount != 0;
+                || Financing.InterestDetail.Count != 0;
         }
 
         public decimal AccountInterest( int year )
@@ -322,11 +322,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     // First year is prorated from the installation month: month 4 gives 13 - 4 =
                     // 9, i.e. 9/12 of a full year.
-                    return ( ( val * ( 13 - Installation.InstallationMonth ).Divider() ) / 12 );
+                    return ( ( val * ( 13 - Installation.Month ).Divider() ) / 12 );
                 }
                 // A last year that does not start in January is prorated by the months remaining
                 // up to the end month.
-                if ( year == LastYear && Installation.InstallationMonth != 1 )
+                if ( year == LastYear && Installation.Month != 1 )
                 {
                     return ( ( val * MonthEnd().Divider() ) / 12 );
                 }
@@ -411,7 +411,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                 // Operating costs of self consumption count only when self usage is active, which
                 // distinguishes this from ExpensesForTax.
-                if ( Eigenstromnutzung.IsSelfUsage )
+                if ( Eigenstromnutzung.Direktverbrauch )
                 {
                     expenses += BetriebskostenEigenverbrauch( year );
                 }

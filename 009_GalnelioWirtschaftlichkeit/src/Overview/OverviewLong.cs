@@ -447,7 +447,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
       // Absolute costs list each positive item on its own row. Percentage costs show one
       // percentage instead. Any other type shows neither, and the block goes straight to the
       // total.
-      if (Project.Installation.RunningCosts.Type == RunningCostsType.Absolute)
+      if (Project.Installation.RunningCosts.Type == RunningCostsType.Detailed)
       {
         value = Decimal2String(Project.Installation.RunningCosts.Repair, 2);
         if (!string.IsNullOrEmpty(value) && Project.Installation.RunningCosts.Repair > 0)

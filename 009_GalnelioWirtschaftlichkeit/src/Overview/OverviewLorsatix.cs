@@ -202,7 +202,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 
             // Itemised investment costs are listed only for the average cost type, and each only
             // when positive. The total line is always added.
-            if ( Project.Installation.InvestmentCosts.Type == InvestmentCostType.Average )
+            if ( Project.Installation.InvestmentCosts.Type == InvestmentCostType.Detailed )
             {
                 if ( Project.Installation.InvestmentCosts.Generator > 0 )
                 {
@@ -241,7 +241,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 
             // The average type lists each positive cost item. Any other type shows a single
             // percentage line instead.
-            if ( Project.Installation.RunningCosts.Type == RunningCostsType.Average )
+            if ( Project.Installation.RunningCosts.Type == RunningCostsType.Detailed )
             {
                 if ( Project.Installation.RunningCosts.Repair > 0 )
                 {

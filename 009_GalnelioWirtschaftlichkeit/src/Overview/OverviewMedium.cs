@@ -169,7 +169,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview {
 
             // With simple investment costs there is no subsidy line, which matches the investment
             // block leaving out its detail lines in that case.
-            if (Project.Installation.InvestmentCosts.Type != InvestmentCostType.SIMPLE_INVESTMENT_COSTS) {
+            if (Project.Installation.InvestmentCosts.Type != InvestmentCostType.Total) {
                 overviewBlock.AddItem(CreateSubsidy());
             }
 
@@ -205,7 +205,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview {
 
             // Simple investment costs show only the total. Otherwise each cost part appears only
             // when it is greater than zero, and the total always follows.
-            if (Project.Installation.InvestmentCosts.Type != InvestmentCostType.SIMPLE_INVESTMENT_COSTS) {
+            if (Project.Installation.InvestmentCosts.Type != InvestmentCostType.Total) {
                 // Modul
                 if (Project.Installation.InvestmentCosts.Generator > 0) {
                     overviewBlock.AddItem(CreateInvestGenerator());
@@ -252,7 +252,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview {
             overviewBlock.AddItem(CreateCostsTotal());
 
             // Prozentuale Kosten
-            if (Project.Installation.RunningCosts.Type == RunningCostsType.PERCENTAGE) {
+            if (Project.Installation.RunningCosts.Type == RunningCostsType.Percentage) {
                 overviewBlock.AddItem(CreateCostsPercentage());
             } else {
                 // Reparatur
