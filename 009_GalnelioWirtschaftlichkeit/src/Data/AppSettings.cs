@@ -187,7 +187,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		}
 		
 		/// <summary>
-		/// The settings with their folders, read from the user's settings file where there is one.
+		/// The settings with their defaults and folders; ReadFromFile reads the user's settings file.
 		/// </summary>
 		public AppSettings(bool isDemo) {
 			this._isDemo = isDemo;
@@ -204,8 +204,6 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			this.directory = getAndCreateUserDirectory();
 			this.directoryHelp = getAndCreateHelpDirectory();
 			this.directoryUserData = getAndCreateUserDirectoryProject();
-			if (File.Exists(this.directory + Path.DirectorySeparatorChar + fileName))
-				ReadFromFile();
 			this.isModified = false;
 		}
 

@@ -8,6 +8,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public abstract class Document : DocData
     {
+        protected Document()
+        {
+            controls = new ArrayList();
+        }
+
         /// <summary>
         /// Writes the document to file.
         /// </summary>

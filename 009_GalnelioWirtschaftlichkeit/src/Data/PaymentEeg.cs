@@ -55,8 +55,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data{
                 {
                     m_MeineEinspeiseverguetungsdatenRev = new Galnelio.Wirtschaftlichkeit.datacontracts.Einspeiseverguetungsdaten();
                     // Any exception from reading the file is swallowed here. Callers must handle a
-                    // null or incompletely filled data object.
-                    EinspeiseverguetungService.Instance.LeseXmlDateiDerEinspeiseverguetungEin(new FileInfo(m_EinspeiseVerguetungsDateiPfad), true, m_MeineEinspeiseverguetungsdatenRev);
+                    // null or incompletely filled data object. The file that ships with the
+                    // program is plain XML.
+                    EinspeiseverguetungService.Instance.LeseXmlDateiDerEinspeiseverguetungEin(new FileInfo(m_EinspeiseVerguetungsDateiPfad), false, m_MeineEinspeiseverguetungsdatenRev);
                 }
             }
             catch (Exception)
