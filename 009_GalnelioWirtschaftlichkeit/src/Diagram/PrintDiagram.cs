@@ -13,6 +13,17 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
         internal Rectangle rectDiagram;
         internal Rectangle rectLegend;
 
+        /// <summary>
+        /// The print layout: title across the top, the diagram on the left and the legend beside it.
+        /// </summary>
+        public PrintDiagram()
+        {
+            diagramSize = new Size(650, 400);
+            rectTitle = new RectangleF(0, 0, 650, 30);
+            rectDiagram = new Rectangle(60, 45, 400, 300);
+            rectLegend = new Rectangle(480, 45, 160, 300);
+        }
+
         #region vom Diagram ererbte Properties
 
         public override Size DiagramSize

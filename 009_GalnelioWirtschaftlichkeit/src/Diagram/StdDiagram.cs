@@ -36,6 +36,17 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 		internal Font fontUnit = new Font("Arial", 14);
 		#endregion
 
+		/// <summary>
+		/// The layout: title across the top, the diagram on the left and the legend beside it.
+		/// </summary>
+		public StdDiagram()
+		{
+			diagramSize = new Size(750, 450);
+			rectTitle = new RectangleF(0, 0, 750, 40);
+			rectDiagram = new Rectangle(70, 60, 460, 330);
+			rectLegend = new Rectangle(560, 60, 180, 330);
+		}
+
 		#region public Interface
 		public override Size DiagramSize
 		{
