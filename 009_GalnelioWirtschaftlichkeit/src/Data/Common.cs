@@ -16,11 +16,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         }
 
         /// <summary>
-        /// An amount, with what is less than a cent taken as zero.
+        /// Zero less a cash flow: an inflow as a payment and a payment as an inflow.
         /// </summary>
         internal static decimal Zero(decimal p_Value)
         {
-            return Math.Abs(p_Value) < 0.005m ? 0 : p_Value;
+            return 0 - p_Value;
         }
     }
 }

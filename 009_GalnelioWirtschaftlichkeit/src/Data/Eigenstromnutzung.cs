@@ -42,6 +42,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			: base(parent)
 		{
 			m_EEGUmlage_CtProkWhDetail = new Hashtable();
+			m_PreissteigerungDetail = new Hashtable();
+			m_DirektverbrauchDetail = new Hashtable();
+			m_RegelmaessigeKostenDetail = new Hashtable();
+			m_EinmaligeKostenDetail = new Hashtable();
 		}
 
 		#region Felder

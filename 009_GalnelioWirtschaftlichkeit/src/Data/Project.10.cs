@@ -197,11 +197,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     // The rate is treated as a percentage here, so 6 becomes 0.06.
                     decimal korrectPrivFrak = (result) / 100;
 
-                    // Math.Pow(x, -1) is the reciprocal 1/x of the rate share scaled to the months
-                    // in operation. Example: start in April gives correctYear 9/12 = 0.75; with
-                    // result 6 this is 1 / (0.06 * 0.75) = 22.2. A result of 0 makes x zero, and
-                    // the cast of the infinite double throws into the outer catch.
-                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                    // Math.Pow(x, -1) discounts by the rate share of the months in operation, 1 /
+                    // (1 + rate * share). Example: start in April gives correctYear 9/12 = 0.75;
+                    // with result 6 this is 1 / (1 + 0.06 * 0.75) = 0.957.
+                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
                     if (Installation.DurationType == DurationType.EegDuration)
@@ -209,7 +208,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
                     }
                     else
@@ -219,7 +218,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
 
                         // With the levy-period setting the last entry stays scaled; otherwise the
@@ -308,7 +307,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     decimal correctYear = ((13m - MonthBegin()) / 12m);
                     decimal korrectPrivFrak = (result) / 100;
 
-                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
                     if (Installation.DurationType == DurationType.EegDuration)
@@ -316,7 +315,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
                     }
                     else
@@ -326,7 +325,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
 
                         newWerte[count - 2] = werte[count - 1];

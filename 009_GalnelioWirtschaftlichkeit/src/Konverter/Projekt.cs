@@ -420,7 +420,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 
             	    decPayment = paymentObj.GetPayment(WirtProjektdaten.InbetriebnahmeJahr, WirtProjektdaten.InbetriebnahmeMonat, 
                             Galnelio.Wirtschaftlichkeit.Data.InstallationType.RoofInstallation,
-                            WirtProjektdaten.Anlagengroesse
+                            WirtProjektdaten.Anlagengroesse,
+                            InitKlasse.Init.GetPfadEinspeiseverguetungsdatei()
                             ) * new decimal(100);
                 }
             }
