@@ -5,7 +5,6 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     using System.Runtime.CompilerServices;
     using System.Collections;
     using Galnelio.Contracts;
-    using Galnelio.Wirtschaftlichkeit.Resources;
 
     /// <summary>
     /// Running costs of one investment. Decimal amounts are kept alongside three integer-keyed
@@ -14,6 +13,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class RunningCosts : DocData
     {
+        public RunningCosts(DocData parent)
+            : base(parent)
+        {
+            annualIncreaseDetail = new Hashtable();
+            totalCostsDetail = new Hashtable();
+            repairReserveDetail = new Hashtable();
+        }
+
         private bool isModified;
         private decimal annualIncrease;
         private Hashtable annualIncreaseDetail;
@@ -294,6 +301,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 this.DataChanged();
             }
         }
+
+        /// <summary>
+        /// One-off costs of the grid connection, booked in the first year.
+        /// </summary>
+        public decimal Netzanschluss { get; set; }
+
+        /// <summary>
+        /// One-off costs of setting up (commissioning) the plant, booked in the first year.
+        /// </summary>
+        public decimal Einrichtung { get; set; }
 
         /// <summary>
         /// Returns the arithmetic mean of the values in TotalCostsDetail, or 0 when the table is

@@ -1,6 +1,6 @@
 namespace Galnelio.Wirtschaftlichkeit.Konverter {
-    using Helper;
     using System;
+    using Galnelio.Wirtschaftlichkeit.Helper;
     using System.Xml;
     using System.Xml.Serialization;
 
