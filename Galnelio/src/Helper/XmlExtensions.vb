@@ -37,39 +37,4 @@ Namespace Galnelio.Helper
 
     End Module
 
-    ''' <summary>
-    ''' Enum values by name.
-    ''' </summary>
-    Public NotInheritable Class [Enum]
-
-        Private Sub New()
-        End Sub
-
-        ''' <summary>
-        ''' The value of the given enum type with the given name (case ignored); the type's zero
-        ''' value where the name is missing.
-        ''' </summary>
-        Public Shared Function getEnumFromName(ByVal p_Type As Type, ByVal p_Name As String) As Object
-            If String.IsNullOrEmpty(p_Name) Then Return System.Enum.ToObject(p_Type, 0)
-            Return System.Enum.Parse(p_Type, p_Name, True)
-        End Function
-
-    End Class
-
-    ''' <summary>
-    ''' Days of the first twelve months of operation of a plant, from the first of its month of
-    ''' commissioning (the plant's Year and Month) on.
-    ''' </summary>
-    Public NotInheritable Class EndOfYearWorker
-
-        Private Sub New()
-        End Sub
-
-        Public Shared Function GetTwelweWithAdditionalDaysDay(ByVal p_Installation As Object) As Integer
-            Dim start As New Date(CInt(p_Installation.Year), CInt(p_Installation.Month), 1)
-            Return CInt((start.AddMonths(12) - start).TotalDays)
-        End Function
-
-    End Class
-
 End Namespace
