@@ -4,12 +4,44 @@ using System.Collections;
 using System.Text;
 using System.Xml;
 using System.Windows.Forms;
-using Galnelio.Wirtschaftlichkeit.Gui;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
 {
 	public class CreditCondition : DocData
 	{
+		public CreditCondition(DocData parent)
+			: base(parent)
+		{
+			variants = new ArrayList();
+			date = DateTime.Now;
+		}
+
+		public CreditCondition(DocData parent, CreditCondition condition)
+			: this(parent, condition, condition.name)
+		{
+		}
+
+		public CreditCondition(DocData parent, CreditCondition condition, string name)
+			: base(parent)
+		{
+			this.name = name;
+			payout = condition.payout;
+			amortMethod = condition.amortMethod;
+			amortFreq = condition.amortFreq;
+			preAmort = condition.preAmort;
+			hasInterestInc = condition.hasInterestInc;
+			interestInc = condition.interestInc;
+			description = condition.description;
+			date = condition.date;
+			conditionTyp = condition.conditionTyp;
+			ansparanteil = condition.ansparanteil;
+			projektspezifisch = condition.projektspezifisch;
+			programCredit = condition.programCredit;
+			variants = new ArrayList();
+			foreach (CreditVariant variant in condition.variants)
+				variants.Add(new CreditVariant(this, variant));
+		}
+
 		#region Fields
 		private bool isModified;
 		private string name;
