@@ -1,5 +1,6 @@
+Namespace Galnelio
 Partial Class FrmWechselrichter
-    Inherits Galnelio.Forms.FrmDatabase
+    Inherits Galnelio.FrmDatabase
 
     Friend WithEvents buEdit As Galnelio.Controls.ButtonLanguage
     Friend WithEvents tb_CosPhi As Galnelio.Controls.TextBoxDescValueUnitLanguage
@@ -32,3 +33,4 @@ Partial Class FrmWechselrichter
     Friend WithEvents tb_Eta30_2 As Galnelio.Controls.TextBoxDescValueUnitLanguage
     Friend WithEvents tb_Eta20_2 As Galnelio.Controls.TextBoxDescValueUnitLanguage
 End Class
+End Namespace

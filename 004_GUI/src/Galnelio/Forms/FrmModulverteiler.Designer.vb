@@ -1,6 +1,5 @@
-Namespace Galnelio.Forms
 Partial Class FrmModulverteiler
-        Inherits Galnelio.Forms.FrmDatabase
+        Inherits FrmDatabase
 
     Friend WithEvents lvListeOverview As Galnelio.Controls.ListView
     Friend WithEvents comboDCAnschlussTyp As Galnelio.Controls.ComboBoxLanguageSelfTranslatedClass
@@ -35,4 +34,3 @@ Partial Class FrmModulverteiler
     Friend WithEvents lvListeImportExport As Galnelio.Controls.ListView
     Friend WithEvents buEditNichtEigeneModul As Galnelio.Controls.ButtonLanguage
 End Class
-End Namespace
