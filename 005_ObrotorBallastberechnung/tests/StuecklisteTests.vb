@@ -1,0 +1,64 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Linq
+Imports Obrotor.Ballastberechnung
+Imports Obrotor.Ballastberechnung.Hilfsklasse
+Imports Xunit
+
+Public Class StuecklisteTests
+
+    Private Shared ReadOnly Modul As New Modul(1650, 992, 35, 19)
+    Private Shared ReadOnly Zuordnungsdatei As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Artikelzuordnung.csv")
+
+    Private Shared Function Gestell() As Gestellsystem
+        Return New Gestellsystem(10, 1500, False, False, False, False, False, False, 0)
+    End Function
+
+    Private Shared Function Mach1Liste(p_Pfad As String, p_Optionen As ArtikelOption) As Dictionary(Of String, Double)
+        Dim stueckliste As New Mach1.Stueckliste(Gestell(), Modul, 0.5, p_Pfad, Nothing, 100, 10, 9, 0, 0, p_Optionen)
+        Return stueckliste.getArtikelliste(p_Optionen, False).ToDictionary(Function(e) e.Artikelnummer, Function(e) e.Anzahl)
+    End Function
+
+    ''' <summary>
+    ''' Artikel ohne Version gelten immer; von den Artikeln mit Version und Typ gilt nur die Zeile,
+    ''' deren Version die Artikeloption für diesen Typ wählt.
+    ''' </summary>
+    <Fact>
+    Public Sub Artikelliste_mit_und_ohne_Versionsfilter()
+        Dim vorgabe As Dictionary(Of String, Double) = Mach1Liste(Zuordnungsdatei, New ArtikelOption())
+        Assert.Equal(200, vorgabe("100014"))    ' DBT-Standard, 2 je Modul, ohne Version
+        Assert.Equal(7, vorgabe("100042"))      ' Bautenschutzmatte, aufgerundet
+        Assert.Equal(9, vorgabe("100016"))      ' Halter-Reihenverbinder-diagonal, Version 13
+        Assert.Equal(100, vorgabe("100024"))    ' RueckwandBlech10, Version 14 zweiteilig
+        Assert.False(vorgabe.ContainsKey("100017"))
+
+        Dim optionen As New ArtikelOption(ArtikelVersion.OBROTOR_ARTIKELOPTION_VERSION14, ArtikelVersion.OBROTOR_ARTIKELOPTION_VERSION13,
+                                          ArtikelVersion.OBROTOR_ARTIKELOPTION_VERSION13_zweiteilig, New ArtikelOption().Version_Aktivieren)
+        Dim gefiltert As Dictionary(Of String, Double) = Mach1Liste(Zuordnungsdatei, optionen)
+        Assert.Equal(9, gefiltert("100017"))
+        Assert.Equal(100, gefiltert("100025"))
+        Assert.False(gefiltert.ContainsKey("100016"))
+        Assert.False(gefiltert.ContainsKey("100024"))
+        Assert.Equal(200, gefiltert("100014"))
+
+        Dim fastWest As New Mach1FastWest.Stueckliste(Gestell(), Modul, 0.5, Zuordnungsdatei, Nothing, 100, 10, 9, 0, 0, optionen)
+        Dim fastWestListe = fastWest.getArtikelliste(optionen, False)
+        Assert.Equal(100, fastWestListe.Single(Function(e) e.Artikelnummer = "100046").Anzahl)   ' Leichtbau25_mm
+        Assert.Equal(55, fastWestListe.Single(Function(e) e.Artikelnummer = "100066").Anzahl)    ' Stützenkonsole, Vorgabe 0.5 je Modul und Reihe
+    End Sub
+
+    <Fact>
+    Public Sub Artikelliste_ohne_Artikel_in_der_Zuordnung()
+        Dim pfad As String = Path.GetTempFileName()
+        File.WriteAllText(pfad, "Artikelnummer;ArtikelNameAllgemein;AnzProModul;AnzProReihe;AnzProReihenVerbinder;AnzProSicherungsClip;AnzVerstaerkteModule" & vbLf &
+                                "7;DBT-Standard;2;1;0;0;0" & vbLf & vbLf & "8;85x65ab-Mrcbus-Inv700-p1;1;0;0;0;0" & vbLf)
+        Try
+            Dim liste As Dictionary(Of String, Double) = Mach1Liste(pfad, New ArtikelOption())
+            ' Nur DBT-Standard steht vor der Leerzeile; die übrigen Artikel fehlen und entfallen.
+            Assert.Equal(New Dictionary(Of String, Double) From {{"7", 210}}, liste)
+        Finally
+            File.Delete(pfad)
+        End Try
+    End Sub
+
+End Class
