@@ -26,7 +26,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// left in the first year, divided by the period length in years. Example: month 4,
 				// quarterly (Period 0.25): 9 / 12 / 0.25 = 3 periods.
 				decimal periodStartS = (13 - this.Installation.Month) / 12.0m / credit.Condition.AmortisationFreq;
-				int periodStart = (int)Math.Ceiling(Decimal.ToDouble(periodStartS));
+				// The second year starts after the whole periods of the first, see PeriodCount.
+				int periodStart = (int)Math.Floor(Decimal.ToDouble(periodStartS)) + 1;
 				if (creditYear != 1) {
 					// From the second credit year on, each year adds 1 / Period whole periods to
 					// the first-year offset; year one always starts at period 1.
@@ -101,9 +102,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				return 0;
 			decimal result = 0;
 
-			// Index 0 of the amortisation table is skipped, so the year's periods are read from
-			// PeriodStart + 1 on.
-			int periodStart = PeriodStart(credit, year) + 1;
+			// Index 0 of the amortisation table holds no repayment; period i repays entry i, so
+			// the year's periods are read from PeriodStart on.
+			int periodStart = PeriodStart(credit, year);
 			int periodCount = PeriodCount(credit, year);
 			for (int i = periodStart; i < creditAmortisation [creditNum].Length; i++) {
 				// Stops after this year's periods even when the table has more entries.
@@ -181,13 +182,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			int period = PeriodStart(credit, year);
 			int creditYear = year - credit.Year - 1;
 			for (int i = 0; i < periodCount; i++, period++) {
-				if (period >= creditResidualDebt [creditNum].Length || period < 0)
+				// Interest of a period is charged on the residual debt at its start, the entry of
+				// the period before.
+				if (period > creditResidualDebt [creditNum].Length || period <= 0)
 					break;
 				if (creditYear == credit.Variant.Period + credit.Year && i >= MonthBegin() - 1) {
-					result += creditResidualDebt [creditNum] [period]
+					result += creditResidualDebt [creditNum] [period - 1]
 						* CreditNominalInterest(creditNum, creditYear + 1);
 				} else {
-					result += creditResidualDebt [creditNum] [period]
+					result += creditResidualDebt [creditNum] [period - 1]
 						* CreditNominalInterest(creditNum, creditYear);
 				}
 			}

@@ -1,0 +1,365 @@
+using System;
+using System.Collections.Generic;
+using System.Drawing;
+using System.IO;
+using System.Xml;
+using Galnelio.Wirtschaftlichkeit;
+using Galnelio.Wirtschaftlichkeit.Data;
+using Galnelio.Wirtschaftlichkeit.datacontracts;
+using Galnelio.Wirtschaftlichkeit.enums;
+using Galnelio.Wirtschaftlichkeit.services;
+using Xunit;
+using K = Galnelio.Wirtschaftlichkeit.Konverter;
+
+namespace Galnelio.Wirtschaftlichkeit.Tests
+{
+    /// <summary>
+    /// The settings the program hands the part: the tariff file that ships beside the assembly.
+    /// </summary>
+    internal class TestInit : InitKlasse
+    {
+        internal static string Tarifdatei
+        {
+            get { return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Einspeiseverguetungsdaten.xml"); }
+        }
+
+        public override string GetPfadEinspeiseverguetungsdatei() { return Tarifdatei; }
+
+        public override delegateGetText GetText() { return key => key; }
+
+        public override List<string> GetPrefix() { return new List<string>(); }
+
+        /// <summary>
+        /// A program project: 10 kWp roof plant, 1000 kWh/kWp, no degradation, 10,000 EUR net
+        /// (19 % VAT, deductible), 0.10 EUR/kWh by hand for 21 years, 30 % income tax, linear
+        /// over 20 years; optionally a loan, 5 % over 10 years, paid yearly.
+        /// </summary>
+        internal static K.Projekt Projekt(int monat, decimal kredit)
+        {
+            new TestInit();
+            var projekt = new K.Projekt();
+            projekt.WirtProjektdaten = new K.Projektdaten(K.Typ.Anlagentyp.AufGebaeude, 10m, 1000, 0m, monat, 2013, 20,
+                0.10m, 0m, 0m, "Test", K.EinspeiseverguetungBerechnenAus.ManuelleEingabe, new K.Kontakt());
+            projekt.WirtProjektdaten.EinspeiseverguetungManuellCombo = 21;
+            projekt.WirtFinanzierung = new K.Finanzierung();
+            projekt.WirtFinanzierung.Investitionskosten.Berechnungsart = K.BerechnungInvestitionskosten.Pauschal;
+            projekt.WirtFinanzierung.Investitionskosten.GesamtsummePauschal = 10000m;
+            var steuer = projekt.WirtFinanzierung.Steuer;
+            steuer.UmsatzsteuerAbzug = true;
+            steuer.Steuersatz = 19m;
+            steuer.Ertragssteuer = true;
+            steuer.Abschreibungsdauer = 20;
+            steuer.EinkommenSteuersatz = 30m;
+            projekt.WirtFinanzierung.KreditListe = new List<K.Kredit>();
+            if (kredit > 0)
+            {
+                var kondition = new K.Kreditkondition();
+                kondition.Bezeichnung = "Bank";
+                kondition.Tilgungsfrequenz = K.Typ.Tilgungsfrequenz.Jaehrlich;
+                kondition.VariantenListe.Add(new K.Variante("10 Jahre", 10, 0, 10, 5m));
+                projekt.WirtFinanzierung.KreditListe.Add(new K.Kredit(kredit, kondition, 0, 0));
+            }
+            projekt.WirtBetriebskosten = new K.Betriebskosten();
+            return projekt;
+        }
+    }
+
+    public class EinspeiseverguetungTests
+    {
+        private static double Verguetung(DateTime inbetriebnahme, double kWp)
+        {
+            var daten = new Einspeiseverguetungsdaten();
+            EinspeiseverguetungService.Instance.LeseXmlDateiDerEinspeiseverguetungEin(new FileInfo(TestInit.Tarifdatei), false, daten);
+            return EinspeiseverguetungService.Instance.CalcGesetzlicheVerguetungNetzeinspeisungEurocentProkWh(
+                daten.Laender, new Land { Key = "BRD" }, inbetriebnahme, new Anlagentyp { Key = "Gebäude" }, kWp);
+        }
+
+        [Fact]
+        public void TariffOfAPlantBlendsTheBandsAcrossTheThreshold()
+        {
+            Assert.Equal(17.02, Verguetung(new DateTime(2013, 1, 1), 10), 2);
+            // 20 kWp: half at the band up to 10 kWp, half at the band up to 40 kWp.
+            Assert.Equal((10 * 17.02 + 10 * 16.14) / 20, Verguetung(new DateTime(2013, 1, 1), 20), 2);
+        }
+
+        [Fact]
+        public void FromTwentyFourteenTheTariffFallsHalfAPercentAMonth()
+        {
+            Assert.Equal(13.68 * (1 - 0.025), Verguetung(new DateTime(2014, 6, 1), 10), 2);
+        }
+
+        [Fact]
+        public void TheConverterTakesTheStatutoryTariffFromTheFile()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            Assert.Equal(17.02m, Math.Round(projekt.GetEinspeiseverguetungAufdach_ct_pro_kWh(), 2));
+        }
+    }
+
+    public class KreditTests
+    {
+        [Fact]
+        public void AnAnnuityLoanPaysEqualMonthlyInstalmentsDownToZero()
+        {
+            var werte = KreditService.Instance.BerechneAnnuitaetendarlehen(120000, 10, 3, 10, 3, 0);
+            Assert.Equal(120, werte.Annuitaet.Length);
+            Assert.Equal(1158.73, werte.Annuitaet[0], 2);
+            Assert.Equal(1158.73, werte.Annuitaet[119], 2);
+            Assert.Equal(0, werte.Restschuld[119], 2);
+        }
+
+        [Fact]
+        public void AnInstalmentLoanRepaysEqualSharesWithFallingInterest()
+        {
+            var werte = KreditService.Instance.BerechneRatenkredit(120000, 10, 3, 10, 3, 0, K.Typ.Tilgungsfrequenz.Monatlich);
+            Assert.Equal(1000, werte.TilgungsRaten[0], 2);
+            Assert.Equal(300, werte.Zinszahlung[0], 2);
+            Assert.True(werte.Zinszahlung[119] < werte.Zinszahlung[0]);
+            Assert.Equal(0, werte.Restschuld[119], 2);
+        }
+
+        [Fact]
+        public void AYearlyAnnuityLoanPaysOncePerYear()
+        {
+            var werte = KreditService.Instance.BerechneAnnuitaetendarlehen(100000, 10, 5, 10, 5, 0, K.Typ.Tilgungsfrequenz.Jaehrlich, 1);
+            var jahre = KreditService.Instance.KonvertiereMonatswerteInJahreswerte(werte.Annuitaet, 10, 10, 1);
+            Assert.Equal(12950.46, jahre[0], 2);
+        }
+    }
+
+    public class KennzahlenTests
+    {
+        private static readonly double[] Ueberschuss = new double[20];
+
+        static KennzahlenTests()
+        {
+            for (int i = 0; i < Ueberschuss.Length; i++)
+                Ueberschuss[i] = 9000;
+        }
+
+        [Fact]
+        public void KeyFiguresOfAKnownCashFlow()
+        {
+            var dienst = BetriebswirtschaftlicheKennzahlenService.Instance;
+            var start = new DateTime(2013, 1, 1);
+            Assert.Equal(6.39, dienst.CalcInternerZinsfuss(start, Startgenauigkeit.Inbetriebnahmejahr, 100000, Ueberschuss), 2);
+            // 9000 a year for 20 years at 4 %: 9000 * 13.590326 - 100000.
+            Assert.Equal(22312.94, dienst.CalcKapitalwert(start, 100000, Ueberschuss, 4), 2);
+            Assert.Equal(12, dienst.CalcDynamischeAmortisation(100000, Ueberschuss));
+        }
+    }
+
+    public class ProjectTests
+    {
+        [Fact]
+        public void ProductionIncomeTaxAndLiquidityOfAProjectWithoutCredit()
+        {
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            Assert.Equal(20, p.LastYear);
+            // The month profile of the first year sums to 1.031.
+            Assert.Equal(10310m, p.Production(1));
+            Assert.Equal(10000m, p.Production(2));
+            Assert.Equal(1031m, p.Income(1));
+            Assert.Equal(1000m, p.Income(2));
+            Assert.Equal(500m, p.Depreciation(1));
+            // (1031 - 500) * 30 %, paid in the following year.
+            Assert.Equal(159.30m, p.TaxIncome(1));
+            Assert.Equal(159.30m, p.TaxPayment(2));
+            // The gross investment goes out in year 0, the VAT comes back in year 1.
+            Assert.Equal(-11900m, p.Liquidity(0));
+            Assert.Equal(1031m + 1900m, p.Liquidity(1));
+            Assert.Equal(1000m - 159.30m, p.Liquidity(2));
+        }
+
+        [Fact]
+        public void CreditPayoutInterestAndRepaymentOfAProject()
+        {
+            var p = TestInit.Projekt(1, 5000m).GetDataProject(false);
+            Assert.Equal(-5000m, p.CreditPayment(0, 0));
+            Assert.Equal(-11900m + 5000m, p.Liquidity(0));
+            // Annuity 5000 * 0.05 / (1 - 1.05^-10) = 647.52; the first year's interest is 250.
+            Assert.Equal(647.52m, Math.Round(p.CreditPayment(0, 1), 2));
+            Assert.Equal(250m, Math.Round(p.CreditInterest(0, 1), 2));
+            Assert.Equal(397.52m, Math.Round(p.CreditAmortisation(0, 1), 2));
+            Assert.Equal(4602.48m, Math.Round(p.CreditResidualDebt(0, 1), 2));
+            Assert.Equal(230.12m, Math.Round(p.CreditInterest(0, 2), 2));
+            decimal getilgt = 0;
+            for (int jahr = 1; jahr <= 10; jahr++)
+                getilgt += p.CreditAmortisation(0, jahr);
+            Assert.Equal(5000m, Math.Round(getilgt, 2));
+            // Interest is deductible: (1031 - 500 - 250) * 30 %.
+            Assert.Equal(84.30m, p.TaxIncome(1));
+            Assert.Equal(1031m + 1900m - 647.52m, Math.Round(p.Liquidity(1), 2));
+        }
+
+        [Fact]
+        public void SelfConsumptionSplitsTheProduction()
+        {
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            p.Eigenstromnutzung.Direktverbrauch = true;
+            p.Eigenstromnutzung.DirektverbrauchJahr = 2013;
+            p.Eigenstromnutzung.DirektverbrauchsQuote = 30m;
+            p.Eigenstromnutzung.KostenNetzbezugsstrom = 25m;
+            p.Eigenstromnutzung.VStAbzugsberechtigt = EnumJaNein.Ja;
+            Assert.Equal(30m, p.DirektverbauchsQuote(2));
+            Assert.Equal(70m, p.EinspeiseQuote(2));
+            // 70 % of 10,000 kWh fed in at 0.10, 30 % used instead of grid power at 0.25.
+            Assert.Equal(700m, p.Income(2));
+            Assert.Equal(750m, p.VermiedeneStrombezugskosten(2));
+        }
+
+        [Fact]
+        public void KeyFiguresOfAProject()
+        {
+            var p = TestInit.Projekt(4, 0).GetDataProject(false);
+            Assert.Equal(21, p.LastYear);
+            decimal zinsfuss = p.GetInternerZinsfuss();
+            Assert.InRange(zinsfuss, 4m, 12m);
+            Assert.True(p.CapitalValue() > 0);
+            Assert.InRange(p.DynamicAmortisation(), 8m, 14m);
+        }
+    }
+
+    public class ProjektdateiTests
+    {
+        [Fact]
+        public void TheProgramsProjectXmlRoundTripsIntoTheSameEngineProject()
+        {
+            var projekt = TestInit.Projekt(4, 5000m);
+            var text = new StringWriter();
+            var writer = new XmlTextWriter(text);
+            writer.WriteStartElement("Wirtschaftlichkeit");
+            projekt.WriteXml(writer);
+            writer.WriteEndElement();
+            writer.Flush();
+
+            var gelesen = new K.Projekt();
+            var reader = new XmlTextReader(new StringReader(text.ToString()));
+            reader.MoveToContent();
+            gelesen.ReadXml(reader);
+
+            var a = projekt.GetDataProject(false);
+            var b = gelesen.GetDataProject(false);
+            Assert.Equal(a.Installation.Size, b.Installation.Size);
+            Assert.Equal(a.Tax.VAT, b.Tax.VAT);
+            Assert.Equal(a.Tax.IncomeTax, b.Tax.IncomeTax);
+            Assert.Equal(1, b.Financing.CreditCount);
+            Assert.Equal(a.Liquidity(3), b.Liquidity(3));
+        }
+
+        [Fact]
+        public void AnEngineProjectFileIsReadBackAsWritten()
+        {
+            var p = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            string datei = Path.Combine(Path.GetTempPath(), "p009-" + Guid.NewGuid() + ".xml");
+            try
+            {
+                p.FileName = datei;
+                p.WriteToFile();
+                var q = new Project(false, string.Empty, new AppSettings(false));
+                q.ReadFromFile(datei);
+                Assert.Equal(p.Installation.Size, q.Installation.Size);
+                Assert.Equal(p.Installation.Month, q.Installation.Month);
+                Assert.Equal(p.Tax.IncomeTax, q.Tax.IncomeTax);
+                Assert.Equal(p.Financing.CreditCount, q.Financing.CreditCount);
+                Assert.Equal(p.Liquidity(5), q.Liquidity(5));
+                Assert.Equal(p.GetInternerZinsfuss(), q.GetInternerZinsfuss());
+            }
+            finally
+            {
+                File.Delete(datei);
+            }
+        }
+
+        [Fact]
+        public void AProjectWritesAndReadsItselfAsOneElement()
+        {
+            var p = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            var text = new StringWriter();
+            var writer = new XmlTextWriter(text);
+            writer.WriteStartElement("Project");
+            p.Write(writer);
+            writer.WriteEndElement();
+            writer.Flush();
+
+            var q = new Project(false, string.Empty, new AppSettings(false));
+            var reader = new XmlTextReader(new StringReader(text.ToString()));
+            reader.WhitespaceHandling = WhitespaceHandling.None;
+            reader.MoveToContent();
+            reader.ReadStartElement("Project");
+            q.Read(reader);
+            Assert.Equal(p.Installation.Size, q.Installation.Size);
+            Assert.Equal(p.Liquidity(5), q.Liquidity(5));
+        }
+    }
+
+    public class DarstellungTests
+    {
+        private static int Gezeichnet(Bitmap bild)
+        {
+            int punkte = 0;
+            for (int x = 0; x < bild.Width; x += 3)
+                for (int y = 0; y < bild.Height; y += 3)
+                    if (bild.GetPixel(x, y).ToArgb() != Color.White.ToArgb())
+                        punkte++;
+            return punkte;
+        }
+
+        private static Bitmap Leer()
+        {
+            var bild = new Bitmap(900, 700);
+            using (var g = Graphics.FromImage(bild))
+                g.Clear(Color.White);
+            return bild;
+        }
+
+        [Fact]
+        public void ALiquidityPlanIsDrawnFromTheProject()
+        {
+            var p = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            var plan = Galnelio.Wirtschaftlichkeit.Table.LiquidityPlanFactory.CreateLiquidityPlan(Galnelio.Wirtschaftlichkeit.Table.TableColor.Purple);
+            plan.Project = p;
+            plan.YearEnd = p.LastYear;
+            // The last row is the account balance, the second column year 1.
+            Assert.Equal(Math.Round(p.AccountBalance(1), 2), Math.Round(plan.GetCellData(plan.Rows - 1, 2).val, 2));
+            var bild = Leer();
+            using (var g = Graphics.FromImage(bild))
+                Galnelio.Wirtschaftlichkeit.Table.TableFactory.CreateStandardTable(Galnelio.Wirtschaftlichkeit.Table.TableColor.Purple).PaintTable(g, new Point(0, 0), plan);
+            Assert.True(Gezeichnet(bild) > 1000);
+        }
+
+        [Fact]
+        public void ALiquidityDiagramIsDrawnFromTheProject()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Diagram.LiquidityDiagram();
+            daten.Project = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            var bild = Leer();
+            using (var g = Graphics.FromImage(bild))
+                Galnelio.Wirtschaftlichkeit.Diagram.DiagramFactory.CreateStdDiagram().PaintDiagram(g, new Point(0, 0), daten);
+            Assert.True(Gezeichnet(bild) > 1000);
+        }
+
+        [Fact]
+        public void TheFacadeShowsTheProgramsProjectInTheTableAndDiagramControls()
+        {
+            var projekt = TestInit.Projekt(4, 5000m);
+            Galnelio.Wirtschaftlichkeit.Konverter.ModWirtschaftlichkeit.PanelTabelleFuellen(projekt, false);
+            Galnelio.Wirtschaftlichkeit.Konverter.ModWirtschaftlichkeit.PanelDiagrammFuellen(projekt, false);
+            var tabelle = Galnelio.Wirtschaftlichkeit.Konverter.ModWirtschaftlichkeit.Tabelle;
+            Assert.Equal(projekt.GetDataProject(false).Liquidity(2), tabelle.Project.Liquidity(2));
+            tabelle.Size = new Size(800, 600);
+            var bild = Leer();
+            tabelle.DrawToBitmap(bild, new Rectangle(0, 0, 800, 600));
+            Assert.True(Gezeichnet(bild) > 1000);
+        }
+
+        [Fact]
+        public void AnOverviewListsTheProjectsKeyFigures()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Overview.OverviewShort();
+            daten.Project = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            daten.GenerateOverview();
+            Assert.True(daten.BlockCount(Galnelio.Wirtschaftlichkeit.Overview.OverviewSection.Main) > 0);
+        }
+    }
+}
