@@ -2,8 +2,9 @@ Option Strict On
 
 Imports System.Xml.Serialization
 Imports System.Xml
+Imports Dachzeichnungselemente = Galnelio.Dachzeichnung.Data
 
-Namespace Dachzeichnungselemente
+Namespace Data
     ''' <summary>
     ''' Point on a roof drawing held as a single corner point, linked by ModulfeldId, RafterId and
     ''' RoofbeamId.

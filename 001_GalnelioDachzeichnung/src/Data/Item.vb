@@ -2,8 +2,9 @@ Option Strict On
 
 Imports System.Xml.Serialization
 Imports System.Xml
+Imports Dachzeichnungselemente = Galnelio.Dachzeichnung.Data
 
-Namespace Dachzeichnungselemente
+Namespace Data
     ''' <summary>
     ''' Base of all roof drawing elements: ID, name and corner points in metres. XML reading
     ''' dispatches child elements by name through the overridable ReadXmlSelect.
