@@ -293,6 +293,38 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
     }
 
+    public class EinstellungenTests
+    {
+        [Fact]
+        public void TheCreditCatalogueKeepsTheProgramsConditionsInItsFile()
+        {
+            var einstellungen = new AppSettings(false);
+            var katalog = einstellungen.CredConManager;
+            var kondition = katalog.NewCondition();
+            kondition.Name = "Testbank " + Guid.NewGuid();
+            kondition.ProgramCredit = true;
+            kondition.ConditionTyp = CreditConditionTyp.Kredit;
+            kondition.Payout = 98m;
+            kondition.NewVariant();
+            kondition.GetVariant(0).Period = 15;
+            katalog.WriteToFile();
+
+            var gelesen = new AppSettings(false).CredConManager;
+            gelesen.ReadFromFile();
+            CreditCondition gefunden = null;
+            for (int i = 0; i < gelesen.ConditionCount; i++)
+                if (gelesen.GetCondition(i).Name == kondition.Name)
+                    gefunden = gelesen.GetCondition(i);
+            Assert.NotNull(gefunden);
+            Assert.Equal(98m, gefunden.Payout);
+            Assert.Equal(15, gefunden.GetVariant(0).Period);
+
+            // The catalogue is the user's own file: the test's condition goes again.
+            gelesen.DeleteCondition(gefunden);
+            gelesen.WriteToFile();
+        }
+    }
+
     public class DarstellungTests
     {
         private static int Gezeichnet(Bitmap bild)
