@@ -149,6 +149,45 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
     }
 
+    public class DiensteTests
+    {
+        [Fact]
+        public void TheProductionIsSplitIntoSelfUseFeedInAndDirectMarketing()
+        {
+            // At most 70 % may be fed in; 20 % is used by the owner; the rest is marketed.
+            var verteilung = MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(70, 20);
+            Assert.Equal(20, verteilung.EigenverbrauchInProzent, 6);
+            Assert.Equal(70, verteilung.NetzeinspeisungInProzent, 6);
+            Assert.Equal(10, verteilung.DirektvermarktungInProzent, 6);
+        }
+
+        [Fact]
+        public void CostsEscalateAndTheFirstYearWeighsItsMonths()
+        {
+            var kosten = KostenentwicklungService.Instance.CalcKostenentwicklung(100, 2, 3);
+            Assert.Equal(new[] { 100, 102, 104.04 }, kosten, new Toleranz());
+            var laufend = BetriebskostenService.Instance.CalcBetriebskosten(new Betriebskosten { KostenInEuro = 200, ProzentualeTeuerungProJahr = 10 }, 2);
+            Assert.Equal(new[] { 200, 220.0 }, laufend, new Toleranz());
+            var monate = new[] { 0.1, 0.1, 0.1, 0.1, 0.1, 0.1, 0.1, 0.1, 0.1, 0.05, 0.03, 0.02 };
+            Assert.Equal(0.2, MonatsgewichtungService.Instance.BerechneErtragsfaktorFuersInbetriebnahmejahr(9, monate), 6);
+        }
+
+        [Fact]
+        public void TheEegLevyOnSelfUseDependsOnDateAndOwner()
+        {
+            // Before August 2014, and for small plants, no levy; else 100 % without personal identity.
+            Assert.Equal(0, Galnelio.Wirtschaftlichkeit.Mod.EEG_Umlage.get_EEG_Umlage_Faktor(30, 2014, 7, 2015, true, 950, 0.3));
+            Assert.Equal(1, Galnelio.Wirtschaftlichkeit.Mod.EEG_Umlage.get_EEG_Umlage_Faktor(30, 2015, 1, 2015, false, 950, 0.3));
+            Assert.Equal(0.35, Galnelio.Wirtschaftlichkeit.Mod.EEG_Umlage.get_EEG_Umlage_Faktor(30, 2015, 1, 2016, true, 950, 0.3));
+        }
+
+        private class Toleranz : IEqualityComparer<double>
+        {
+            public bool Equals(double a, double b) { return Math.Abs(a - b) < 1e-6; }
+            public int GetHashCode(double a) { return 0; }
+        }
+    }
+
     public class ProjectTests
     {
         [Fact]
