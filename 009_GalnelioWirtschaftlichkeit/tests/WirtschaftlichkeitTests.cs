@@ -11,6 +11,9 @@ using Galnelio.Wirtschaftlichkeit.services;
 using Xunit;
 using K = Galnelio.Wirtschaftlichkeit.Konverter;
 
+// InitKlasse.Init is one for the whole program, so the tests take turns.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 namespace Galnelio.Wirtschaftlichkeit.Tests
 {
     /// <summary>
@@ -61,6 +64,34 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             }
             projekt.WirtBetriebskosten = new K.Betriebskosten();
             return projekt;
+        }
+    }
+
+    public class TexttabelleTests
+    {
+        private class Texte : TestInit
+        {
+            public override delegateGetText GetText()
+            {
+                return key => key == "Wirt.Tab_Title" ? "Finanzplan" : null;
+            }
+
+            public override List<string> GetPrefix() { return new List<string> { "Wirt." }; }
+        }
+
+        [Fact]
+        public void TextsComeFromTheProgramUnderItsPrefixAndAMissingTextIsItsKey()
+        {
+            new Texte();
+            try
+            {
+                Assert.Equal("Finanzplan", StringTable.GetString("Tab_Title"));
+                Assert.Equal("Wirt.Unbekannt", StringTable.GetString("Unbekannt"));
+            }
+            finally
+            {
+                new TestInit();
+            }
         }
     }
 
