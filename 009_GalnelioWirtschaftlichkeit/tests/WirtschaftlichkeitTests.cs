@@ -120,6 +120,14 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheBuiltInTablesBlendTheBandsOfAnOlderRoofPlant()
+        {
+            var tarif = new PaymentEeg(null);
+            Assert.Equal(0.4301m, tarif.GetPayment(2009, 6, InstallationType.RoofInstallation, 20m));
+            Assert.Equal((30 * 0.4301m + 10 * 0.4091m) / 40, tarif.GetPayment(2009, 6, InstallationType.RoofInstallation, 40m));
+        }
+
+        [Fact]
         public void TheConverterTakesTheStatutoryTariffFromTheFile()
         {
             var projekt = TestInit.Projekt(1, 0);
@@ -392,6 +400,31 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             // The catalogue is the user's own file: the test's condition goes again.
             gelesen.DeleteCondition(gefunden);
             gelesen.WriteToFile();
+        }
+    }
+
+    public class AppSettingsTests
+    {
+        [Fact]
+        public void TheSettingsAreReadBackFromTheUsersFile()
+        {
+            var einstellungen = new AppSettings(false);
+            einstellungen.VAT = 16m;
+            einstellungen.MinDeprDuration = 18;
+            einstellungen.WriteToFile();
+            try
+            {
+                var gelesen = new AppSettings(false);
+                gelesen.ReadFromFile();
+                Assert.Equal(16m, gelesen.VAT);
+                Assert.Equal(18, gelesen.MinDeprDuration);
+                // A new project takes its tax data from the settings.
+                Assert.Equal(16m, new Project(false, string.Empty, gelesen).Tax.VAT);
+            }
+            finally
+            {
+                new AppSettings(false).WriteToFile();
+            }
         }
     }
 
