@@ -271,6 +271,19 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void AnInstalmentCreditOfAProjectRepaysEqualShares()
+        {
+            var projekt = TestInit.Projekt(1, 5000m);
+            projekt.WirtFinanzierung.KreditListe[0].KreditKonditionen.Tilgungsart = K.Typ.Tilgungsart.Rate;
+            var p = projekt.GetDataProject(false);
+            Assert.Equal(500m, p.CreditAmortisation(0, 1));
+            Assert.Equal(250m, p.CreditInterest(0, 1));
+            Assert.Equal(500m, p.CreditAmortisation(0, 10));
+            Assert.Equal(25m, p.CreditInterest(0, 10));
+            Assert.Equal(0m, p.CreditResidualDebt(0, 10));
+        }
+
+        [Fact]
         public void SelfConsumptionSplitsTheProduction()
         {
             var p = TestInit.Projekt(1, 0).GetDataProject(false);

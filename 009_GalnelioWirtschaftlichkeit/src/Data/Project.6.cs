@@ -216,10 +216,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             if (periods != 0)
             {
-                // The last entry is overwritten with the whole gross loan, which is due in one sum
-                // at the end.
-                amort[amort.Length - 1] = credit.Amount * 100 / credit.Condition.Payout;
-                resDebt[amort.Length - 1] = resDebt[amort.Length - 2] - amort[amort.Length - 1];
+                // The last period repays whatever debt is left, so rounding in the shares never
+                // leaves a remainder.
+                amort[amort.Length - 1] = resDebt[amort.Length - 2];
+                resDebt[amort.Length - 1] = 0;
             }
 
             return true;
