@@ -271,6 +271,22 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ACreditIsRepaidWholeForEveryFrequencyAndStartMonth()
+        {
+            foreach (var frequenz in K.Typ.Tilgungsfrequenz.getAlleTilgungsfrequenzen())
+                foreach (int monat in new[] { 1, 5 })
+                {
+                    var projekt = TestInit.Projekt(monat, 12000m);
+                    projekt.WirtFinanzierung.KreditListe[0].KreditKonditionen.Tilgungsfrequenz = frequenz;
+                    var p = projekt.GetDataProject(false);
+                    decimal getilgt = 0;
+                    for (int jahr = 0; jahr <= p.LastYear; jahr++)
+                        getilgt += p.CreditAmortisation(0, jahr);
+                    Assert.Equal(12000m, Math.Round(getilgt, 2));
+                }
+        }
+
+        [Fact]
         public void AnInstalmentCreditOfAProjectRepaysEqualShares()
         {
             var projekt = TestInit.Projekt(1, 5000m);

@@ -27,7 +27,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// quarterly (Period 0.25): 9 / 12 / 0.25 = 3 periods.
 				decimal periodStartS = (13 - this.Installation.Month) / 12.0m / credit.Condition.AmortisationFreq;
 				// The second year starts after the whole periods of the first, see PeriodCount.
-				int periodStart = (int)Math.Floor(Decimal.ToDouble(periodStartS)) + 1;
+				int periodStart = (int)Math.Floor(periodStartS) + 1;
 				if (creditYear != 1) {
 					// From the second credit year on, each year adds 1 / Period whole periods to
 					// the first-year offset; year one always starts at period 1.
@@ -58,14 +58,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// First year gets only whole periods falling after the start month, so the value
 				// is floored; month 4 with monthly periods gives 9.
 				decimal periodCountS = (13 - this.Installation.Month) / 12.0m / credit.Condition.AmortisationFreq;
-				return (int)Math.Floor(Decimal.ToDouble(periodCountS));
+				return (int)Math.Floor(periodCountS);
 			}
 			if (year == CreditLastYear(credit)) {
-				// The last year takes the remaining months before the start month, rounded; month
-				// 4 with monthly periods gives 3, so first and last years together make one full
-				// year.
+				// The last year takes the remaining months before the start month, rounded up to
+				// the periods the first year left; month 4 with monthly periods gives 3, so first
+				// and last years together make one full year.
 				decimal periodCountS = (this.Installation.Month - 1) / 12.0m / credit.Condition.AmortisationFreq;
-				return (int)Math.Round(Decimal.ToDouble(periodCountS));
+				return (int)Math.Ceiling(periodCountS);
 			}
 			return (int)(1.0m / credit.Condition.AmortisationFreq);
 		}
