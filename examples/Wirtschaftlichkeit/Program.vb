@@ -33,7 +33,9 @@ Module Program
         Console.WriteLine(String.Format(inv, "investment           {0,12:0.00} EUR", p.InvestmentCosts()))
         Console.WriteLine(String.Format(inv, "own capital          {0,12:0.00} EUR", p.OwnCapital()))
         Console.WriteLine(String.Format(inv, "net present value    {0,12:0.00} EUR", p.CapitalValue()))
-        Console.WriteLine(String.Format(inv, "internal rate        {0,12:0.00} %", p.GetInternerZinsfuss()))
+        ' The project gives the smallest decimal where the rate cannot be found.
+        Dim zinsfuss As Decimal = p.GetInternerZinsfuss()
+        Console.WriteLine(If(zinsfuss = Decimal.MinValue, "internal rate        none", String.Format(inv, "internal rate        {0,12:0.00} %", zinsfuss)))
         Console.WriteLine(String.Format(inv, "return on investment {0,12:0.00} %", p.DynamicROI()))
         Try
             Console.WriteLine(String.Format(inv, "payback              {0,12:0} years", p.DynamicAmortisation()))
