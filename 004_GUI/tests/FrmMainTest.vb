@@ -16,7 +16,7 @@ Public Class FrmMainTest
             Assert.True(menu.Visible)
             Dim topMenus = menu.Items.OfType(Of Galnelio.Controls.Menue.ToolStripTopMenuItemLanguage)().ToList()
             Assert.Equal(7, topMenus.Count)
-            Assert.Equal("ToolStripTopMenuItemLanguage1", topMenus(0).Text)
+            Assert.Equal("Datei", topMenus(0).Text)
             Assert.Equal(15, topMenus(0).DropDownItems.Count)
             Dim status As StatusStrip = frm.Controls.OfType(Of StatusStrip)().Single()
             Assert.True(status.Visible)
