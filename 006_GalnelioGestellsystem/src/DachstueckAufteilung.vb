@@ -20,7 +20,7 @@ Public Module DachstueckAufteilung
         liste.Add(New Line(pvm.ListeEckpunkteModul_mm(0), pvm.ListeEckpunkteModul_mm(1)))
         liste.Add(New Line(pvm.ListeEckpunkteModul_mm(1), pvm.ListeEckpunkteModul_mm(2)))
         liste.Add(New Line(pvm.ListeEckpunkteModul_mm(2), pvm.ListeEckpunkteModul_mm(3)))
-        liste.Add(New Line(pvm.ListeEckpunkteModul_mm(3), pvm.ListeEckpunkteModul_mm(1)))
+        liste.Add(New Line(pvm.ListeEckpunkteModul_mm(3), pvm.ListeEckpunkteModul_mm(0)))
         Return liste
     End Function
 

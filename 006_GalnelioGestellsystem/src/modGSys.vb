@@ -279,6 +279,15 @@ Public Module modGSys
         Dim region2 As System.Drawing.Region
         region1 = New System.Drawing.Region(p_path1)
         region2 = New System.Drawing.Region(p_path2)
+        ' libgdiplus (Mono) rasterises a path region at one pixel per unit and refuses more than
+        ' about two million pixels, so larger paths are scaled down together; an overlap stays one.
+        Dim flaeche As Single = Math.Max(p_path1.GetBounds.Width * p_path1.GetBounds.Height, p_path2.GetBounds.Width * p_path2.GetBounds.Height)
+        If flaeche > 2000000 Then
+            Dim skalierung As New System.Drawing.Drawing2D.Matrix
+            skalierung.Scale(CSng(Math.Sqrt(2000000 / flaeche)), CSng(Math.Sqrt(2000000 / flaeche)))
+            region1.Transform(skalierung)
+            region2.Transform(skalierung)
+        End If
         ' Intersect changes region1, which is why both regions are built fresh on each call.
         region1.Intersect(region2)
         Return Not region1.IsEmpty(p_g)

@@ -1,6 +1,7 @@
 Imports Galnelio.Geometrie
 Imports Galnelio.Geometrie.Data
 Imports Galnelio.Gestellsystem.GSysDatas
+Imports Line = Galnelio.Gestellsystem.GSysDatas.Line
 
 Namespace FunktionsModule
 ''' <summary>

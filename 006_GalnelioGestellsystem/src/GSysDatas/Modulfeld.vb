@@ -115,7 +115,7 @@ Namespace GSysDatas
         ''' side chosen by the flag, for example 0.2 * 1650 = 330 mm for an upright 1650 mm module.
         ''' Math.Abs makes the corner order of the module irrelevant.
         ''' </summary>
-        Public ReadOnly Property IndentWidth_mm(ByVal p_ModulIstHochkant As Boolean) As Decimal
+        Default Public ReadOnly Property IndentWidth_mm(ByVal p_ModulIstHochkant As Boolean) As Decimal
             Get
                 If Me.ListePVModule.Count = 0 Then Return 30
 

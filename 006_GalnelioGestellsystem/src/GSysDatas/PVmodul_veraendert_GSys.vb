@@ -64,10 +64,10 @@ Namespace GSysDatas
                     If reader.NodeType = XmlNodeType.Element Then
                         Select Case reader.LocalName
                             Case "X_oder_Y"
-                                m_X_oder_Y = XML.XMLStringToDecimal(reader.ReadElementString, 0)
+                                m_X_oder_Y = Helper.XML.XMLStringToDecimal(reader.ReadElementString, 0)
                             ' Replaces the current module with a new instance. PVmodulGSys.ReadXml
                             ' receives the reader positioned on this element.
-                            Case "ModulRahmen"
+                            Case "PVmodul"
                                 m_PVmodul = New PVmodulGSys()
                                 m_PVmodul.ReadXml(reader)
                             Case Else
@@ -96,8 +96,7 @@ Namespace GSysDatas
         Public Sub WriteXml(ByVal writer As XmlWriter) Implements IXmlSerializable.WriteXml
             writer.WriteStartElement("PVmodul_veraendert_GSys")
 
-            ' Decimal.ToString formats with the current culture's decimal separator.
-            writer.WriteElementString("X_oder_Y", m_X_oder_Y.ToString)
+            writer.WriteElementString("X_oder_Y", XmlConvert.ToString(m_X_oder_Y))
             If m_PVmodul IsNot Nothing Then
                 writer.WriteStartElement("PVmodul")
                 m_PVmodul.WriteXml(writer)

@@ -86,7 +86,7 @@ Public Class GSysTestDach
         c2.Y = 1000
         c3.X = 24000
         c3.Y = 0
-        c4.X = 2350
+        c4.X = 23500
         c4.Y = 0
         m_Liste.Add(New RechteckGSys(c1.Copy, c2.Copy, c3.Copy, c4.Copy, colorDach))
 
