@@ -39,7 +39,7 @@ Module Program
                 Dim x As Decimal = 2000 + spalte * 1020
                 Dim y As Decimal = 1500 + reihe * 1720
                 data.ListeAllerPVmodule.Add(New PVmodulGSys(String.Format("M{0}.{1}", reihe + 1, spalte + 1), 1700, 1000, 40, 20, 400, 400,
-                                                            PVModulrahmen.UNBEKANNT, False, True,
+                                                            Galnelio.Typ.PVModulrahmen.UNBEKANNT, False, True,
                                                             New List(Of PunktGSys) From {New PunktGSys(x, y), New PunktGSys(x, y + 1700), New PunktGSys(x + 1000, y + 1700), New PunktGSys(x + 1000, y)}))
             Next
         Next

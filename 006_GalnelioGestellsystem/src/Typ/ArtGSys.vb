@@ -1,10 +1,9 @@
-Imports System.Xml
-
 Namespace Typ
 
     ''' <summary>
     ''' Art des Gestellsystems. Jede Art trägt ihre Grenzwerte: den maximalen Kragarm der Schienen und
-    ''' den maximalen Abstand zweier dachnaher Schienen. Zwei Arten mit gleichem TextKey sind gleich.
+    ''' den maximalen Abstand zweier dachnaher Schienen. Zwei Arten mit gleichem TextKey sind gleich;
+    ''' eine gelesene Art hat die Grenzwerte der bekannten Art mit ihrem TextKey.
     ''' </summary>
     Public Class ArtGSys
         Inherits Global.Galnelio.Typ.Base
@@ -31,11 +30,21 @@ Namespace Typ
         End Sub
 
         ''' <summary>
-        ''' Größter erlaubter Überstand eines Moduls bzw. einer Schiene über die letzte Auflage in mm.
+        ''' Die bekannte Art mit diesem TextKey, sonst diese.
+        ''' </summary>
+        Private Function getBekannteArt() As ArtGSys
+            For Each art As ArtGSys In {EINLAGIG_KLEMMSYSTEM, ZWEILAGIG_KLEMMSYSTEM, AUFGESTAENDERT, CONSOLE, EINLEGESYSTEM, EINLEGESYSTEM_EINLAGIG, INDACH}
+                If art.TextKey = TextKey Then Return art
+            Next
+            Return Me
+        End Function
+
+        ''' <summary>
+        ''' Größter erlaubter Überstand eines Moduls über die Schiene in mm.
         ''' </summary>
         Public ReadOnly Property max_Kragarm_mm As Decimal
             Get
-                Return m_max_Kragarm_mm
+                Return getBekannteArt().m_max_Kragarm_mm
             End Get
         End Property
 
@@ -44,27 +53,9 @@ Namespace Typ
         ''' </summary>
         Public ReadOnly Property max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm As Decimal
             Get
-                Return m_max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm
+                Return getBekannteArt().m_max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm
             End Get
         End Property
-
-        Protected Overrides Function ReadXmlSelect(ByVal reader As XmlReader) As Boolean
-            Select Case reader.LocalName
-                Case "max_Kragarm_mm"
-                    m_max_Kragarm_mm = Helper.XML.XMLStringToDecimal(reader.ReadElementString(), 0)
-                Case "max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm"
-                    m_max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm = Helper.XML.XMLStringToDecimal(reader.ReadElementString(), 0)
-                Case Else
-                    Return MyBase.ReadXmlSelect(reader)
-            End Select
-            Return True
-        End Function
-
-        Public Overrides Sub WriteXml(ByVal writer As XmlWriter)
-            MyBase.WriteXml(writer)
-            writer.WriteElementString("max_Kragarm_mm", XmlConvert.ToString(m_max_Kragarm_mm))
-            writer.WriteElementString("max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm", XmlConvert.ToString(m_max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm))
-        End Sub
 
     End Class
 

@@ -23,6 +23,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </remarks>
 	public class InvestmentCosts : DocData	
 	{
+		public InvestmentCosts(DocData parent)
+			: base(parent)
+		{
+		}
+
 		#region Members
 
 		private bool isModified;
@@ -426,7 +431,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				p_Writer.WriteString( XmlConvert.ToString( total ) );
 				p_Writer.WriteEndElement();
 			}
-			else if( type == InvestmentCostType.Detail )
+			else if( type == InvestmentCostType.Detailed )
 			{
 				p_Writer.WriteStartElement( StringTable.GetString( 9794 ) );
 				p_Writer.WriteString( XmlConvert.ToString( generator ) );
@@ -508,7 +513,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// The type is parsed case-insensitively from its enum name, as written with
 				// ToString. An unknown name makes Enum.Parse throw.
 				if( reader.IsStartElement( StringTable.GetString( 9248 ) ) )
-					type = (InvestmentCostType)Enum.Parse( typeof(InvestmentCostType), reader.ReadElementString( StringTable.GetString( 9248 ) ), true );
+					type = (InvestmentCostType)System.Enum.Parse( typeof(InvestmentCostType), reader.ReadElementString( StringTable.GetString( 9248 ) ), true );
 
 				else if( reader.IsStartElement( StringTable.GetString( 9780 ) ) )
 					total = XmlConvert.ToDecimal( reader.ReadElementString( StringTable.GetString( 9780 ) ) );

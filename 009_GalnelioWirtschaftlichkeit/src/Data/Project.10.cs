@@ -1,5 +1,3 @@
-using Galnelio.Contracts.Helper.InternerZinsfuss;
-using Galnelio.Contracts.Model;
 using System;
 
 namespace Galnelio.Wirtschaftlichkeit.Data
@@ -21,7 +19,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns></returns>
         public decimal IrrSimulation()
         {
-            decimal i = this.Financing.Zinssatz;
+            decimal i = this.Financing.Interest;
             bool found = false;
 
             // Search direction: a positive balance in the last year pushes the rate up, a negative
@@ -137,7 +135,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 #region Achtung doppelte Berechnung
                 int count = (int)Duration();
 
-                if (Installation != null && Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.PvDuration)
+                if (Installation != null && Installation.DurationType == DurationType.Years)
                 {
                     if (MonthBegin() == 1)
                         count = (int)Duration();
@@ -148,7 +146,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                 // Installation is dereferenced here without the null check above, so a null
                 // Installation falls into the outer catch and yields the fallback value.
-                if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                if (Installation.DurationType == DurationType.EegDuration)
                 {
                     count = count + 1;
                 }
@@ -181,7 +179,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     try
                     {
-                        result = (new decimal(-1) * Balance2(0)).InternerZinsfuss(werte, 0.000000000001m);
+                        result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * Balance2(0), werte, 0.000000000001m);
                     }
                     catch (Exception)
                     {
@@ -199,19 +197,18 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     // The rate is treated as a percentage here, so 6 becomes 0.06.
                     decimal korrectPrivFrak = (result) / 100;
 
-                    // Math.Pow(x, -1) is the reciprocal 1/x of the rate share scaled to the months
-                    // in operation. Example: start in April gives correctYear 9/12 = 0.75; with
-                    // result 6 this is 1 / (0.06 * 0.75) = 22.2. A result of 0 makes x zero, and
-                    // the cast of the infinite double throws into the outer catch.
-                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                    // Math.Pow(x, -1) discounts by the rate share of the months in operation, 1 /
+                    // (1 + rate * share). Example: start in April gives correctYear 9/12 = 0.75;
+                    // with result 6 this is 1 / (1 + 0.06 * 0.75) = 0.957.
+                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
-                    if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                    if (Installation.DurationType == DurationType.EegDuration)
                     {
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
                     }
                     else
@@ -221,7 +218,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
 
                         // With the levy-period setting the last entry stays scaled; otherwise the
@@ -230,7 +227,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                     // The scaled first year is added to the opening balance and dropped from the
                     // series, so the rate is found again over count - 1 values.
-                    result = (new decimal(-1) * ((Balance2(0) + firstYear))).InternerZinsfuss(newWerte, 0.000000000001m);
+                    result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * ((Balance2(0) + firstYear)), newWerte, 0.000000000001m);
 
                 }
             }
@@ -259,7 +256,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 #region Achtung doppelte Berechnung
                 int count = (int)Duration();
 
-                if (Installation != null && Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.PvDuration)
+                if (Installation != null && Installation.DurationType == DurationType.Years)
                 {
                     if (MonthBegin() == 1)
                         count = (int)Duration();
@@ -268,7 +265,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 }
                 #endregion
 
-                if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                if (Installation.DurationType == DurationType.EegDuration)
                 {
                     count = count + 1;
                 }
@@ -296,7 +293,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     try
                     {
-                        result = (new decimal(-1) * Balance2Direktverbrauch(0)).InternerZinsfuss(werte, 0.000000000001m);
+                        result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * Balance2Direktverbrauch(0), werte, 0.000000000001m);
                     }
                     catch (Exception)
                     {
@@ -310,15 +307,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     decimal correctYear = ((13m - MonthBegin()) / 12m);
                     decimal korrectPrivFrak = (result) / 100;
 
-                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                    decimal firstYear = werte[0] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                     decimal[] newWerte;
                     // Umrechnung der korrekten Jahresumrechung.
-                    if (Installation.ErstesJahrAbgeschrieben == Galnelio.Practices.DurationType.EegDuration)
+                    if (Installation.DurationType == DurationType.EegDuration)
                     {
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
                     }
                     else
@@ -328,12 +325,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         newWerte = new decimal[count - 1];
                         for (int i = 1; i < count; i++)
                         {
-                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(korrectPrivFrak * correctYear), -1d));
+                            newWerte[i - 1] = werte[i] * ((decimal)Math.Pow(System.Convert.ToDouble(1 + korrectPrivFrak * correctYear), -1d));
                         }
 
                         newWerte[count - 2] = werte[count - 1];
                     }
-                    result = (new decimal(-1) * ((Balance2Direktverbrauch(0) + firstYear))).InternerZinsfuss(newWerte, 0.000000000001m);
+                    result = Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(new decimal(-1) * ((Balance2Direktverbrauch(0) + firstYear)), newWerte, 0.000000000001m);
 
                 }
             }
@@ -386,11 +383,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 coin = get_PaymentZuschlag_FuerEEGUmlageUndEigenverbrauch(year);
                 kurs = (DirektverbauchsQuote(year) / 100) * Production(year) * (Payment(year) + coin);
-                // VAT is added on top of the value only when the levy is not waived. Example: a
+                // VAT is added on top of the value only when input tax is deducted. Example: a
                 // value of 100 at a VAT rate of 19 becomes 119.
-                if (!eigenstromnutzung.Umlagebefreiung)
+                if (eigenstromnutzung.VStAbzugsberechtigt == EnumJaNein.Ja)
                 {
-                    kurs = kurs + ((kurs / 100) * tax.MwSt);
+                    kurs = kurs + ((kurs / 100) * tax.VAT);
                 }
                 return kurs;
             }

@@ -1,15 +1,14 @@
-Namespace GSysDatas
+Namespace Galnelio.Typ
 
     ''' <summary>
-    ''' Rahmen eines PV-Moduls, bekannt an seinem TextKey.
+    ''' Frame of a PV module, as a typed value; UNBEKANNT until a frame is known.
     ''' </summary>
     Public Class PVModulrahmen
-        Inherits Global.Galnelio.Typ.Base
+        Inherits Base
 
-        Public Shared ReadOnly UNBEKANNT As New PVModulrahmen("com.PVModulrahmen.Unbekannt")
+        Public Shared ReadOnly UNBEKANNT As New PVModulrahmen("Typ.PVModulrahmen.Unbekannt")
 
         Public Sub New()
-            MyBase.New()
         End Sub
 
         Public Sub New(ByVal p_TextKey As String)
