@@ -1,0 +1,103 @@
+Imports Galnelio.Dachzeichnung
+Imports Galnelio.Gestellsystem
+Imports Galnelio.Gestellsystem.FunktionsModule
+Imports Galnelio.Gestellsystem.GSysDatas
+Imports Xunit
+
+Public Class SchienenTests
+
+    Private Shared Function art(ByVal p_Name As String) As Typ.ArtGSys
+        Return CType(GetType(Typ.ArtGSys).GetField(p_Name).GetValue(Nothing), Typ.ArtGSys)
+    End Function
+
+    Private Shared Function beschreibe(ByVal p_Data As GSysData) As String
+        Return String.Join(" ", p_Data.ListeSchienen.ConvertAll(Function(s) String.Format("{0}:{1},{2}-{3},{4}", s.ArtDerSchiene.ToString()(0), s.Startpunkt_mm.X, s.Startpunkt_mm.Y, s.Endpunkt_mm.X, s.Endpunkt_mm.Y)))
+    End Function
+
+    ''' <summary>
+    ''' Two rows of three upright modules on rafters: the clamp systems lay two rails per row, 20 %
+    ''' of the module height in, from the outer rafter edges; the insert systems a rail on each row
+    ''' edge, one between the rows; the two-layer systems add base rails on the rafters.
+    ''' </summary>
+    <Theory>
+    <InlineData("EINLAGIG_KLEMMSYSTEM", "G:1950,1840-5090,1840 G:1950,2860-5090,2860 G:1950,3560-5090,3560 G:1950,4580-5090,4580")>
+    <InlineData("EINLEGESYSTEM_EINLAGIG", "G:1950,1500-5090,1500 G:1950,3210-5090,3210 G:1950,4920-5090,4920")>
+    <InlineData("ZWEILAGIG_KLEMMSYSTEM", "Q:1950,1840-5090,1840 Q:1950,2860-5090,2860 Q:1950,3560-5090,3560 Q:1950,4580-5090,4580 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920 G:4400,1500-4400,4920")>
+    <InlineData("EINLEGESYSTEM", "Q:1950,1500-5090,1500 Q:1950,3210-5090,3210 Q:1950,4920-5090,4920 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920")>
+    <InlineData("AUFGESTAENDERT", "")>
+    <InlineData("CONSOLE", "")>
+    <InlineData("INDACH", "")>
+    Public Sub SchienenHinzufuegen_legt_die_Schienen_der_Art(ByVal p_Art As String, ByVal p_Erwartet As String)
+        Dim data As GSysData = TestDach.neuesDach(art(p_Art), 2, 3)
+        data.ListeModuleFehlerhafterKragarm.Add(data.ListeAllerPVmodule(0))
+
+        SchienenFunktionen.SchienenHinzufuegen(data)
+
+        Assert.Equal(p_Erwartet, beschreibe(data))
+        Assert.Empty(data.ListeModuleFehlerhafterKragarm)
+    End Sub
+
+    <Fact>
+    Public Sub getModuleFields_findet_Feld_und_Loch()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM, 3, 3, "M2.2")
+        data.ListeAllerPVmodule.Add(TestDach.modul("Q", 9000, 1500, 1700, 1000))
+
+        Dim felder As List(Of Modulfeld) = SchienenFunktionen.getModuleFields(data)
+
+        Assert.Equal(2, felder.Count)
+        Assert.Equal(8, felder(0).ListePVModule.Count)
+        Assert.Equal(New PunktGSys(2000, 1500), felder(0).MinPoint_mm)
+        Assert.Equal(New PunktGSys(5040, 6640), felder(0).MaxPoint_mm)
+        Dim loch As RechteckGSys = Assert.Single(felder(0).listeLoecher)
+        Assert.Equal("(3000/3220)-(4040/4920)", loch.getBoundaryPoint(True).ToString & "-" & loch.getBoundaryPoint(False).ToString)
+        Assert.Empty(felder(1).listeLoecher)
+        ' the fields are kept until the list is emptied
+        Assert.Same(data.listeModulfelderGSys(0), SchienenFunktionen.getModuleFields(data)(0))
+    End Sub
+
+    ''' <summary>
+    ''' The field's left edge lies 600 mm before the first rafter under it, beyond the 400 mm
+    ''' cantilever: the rails reach back to the rafter left of the field.
+    ''' </summary>
+    <Fact>
+    Public Sub SchienenAutomatischVerlaengern_verlaengert_bis_zum_Sparren()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM, 1, 2)
+        data.Dachdaten.ListeDachkonstruktion.RemoveAll(Function(dk) dk.getMinPoint.X < 2600 AndAlso dk.getMinPoint.X > 1000)
+        SchienenFunktionen.SchienenHinzufuegen(data)
+        Assert.Equal("G:1950,1840-4070,1840 G:1950,2860-4070,2860", beschreibe(data))
+
+        SchienenFunktionen.SchienenAutomatischVerlaengern(data)
+
+        Assert.Equal("G:400,1840-4400,1840 G:400,2860-4400,2860", beschreibe(data))
+    End Sub
+
+    <Fact>
+    Public Sub SchienenManuelVerlaengern_nach_rechts_bis_zum_Sparren()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLEGESYSTEM, 1, 2)
+        SchienenFunktionen.SchienenHinzufuegen(data)
+        Assert.Equal("Q:1950,1500-4070,1500 Q:1950,3200-4070,3200 G:2000,1500-2000,3200 G:3600,1500-3600,3200 G:2800,1500-2800,3200", beschreibe(data))
+
+        SchienenFunktionen.SchienenManuelVerlaengern(data.ListeAllerPVmodule(1), SchienenFunktionen.enumRichtungErweiterung.Rechts, data)
+
+        ' the rails across the module reach the rafter right of the field, and a base rail lies on it
+        Assert.Equal("Q:1950,1500-4400,1500 Q:1950,3200-4400,3200 G:2000,1500-2000,3200 G:3600,1500-3600,3200 G:2800,1500-2800,3200 G:4400,1500-4400,3200", beschreibe(data))
+    End Sub
+
+    <Fact>
+    Public Sub EinlegeSchienenVerbinden_verbindet_bis_zur_Dehnungsfuge()
+        Dim schienen As New List(Of GesamtSchieneGSys)
+        For Each x As Decimal In {0, 9000, 18000}
+            schienen.Add(New GesamtSchieneGSys(New SchienenteilGSys(1, New PunktGSys(x, 0), New PunktGSys(x + 8990, 0), 0, 1, enumArtDerSchiene.Querschiene)))
+        Next
+        schienen.Add(New GesamtSchieneGSys(New SchienenteilGSys(2, New PunktGSys(0, 500), New PunktGSys(8990, 500), 0, 1, enumArtDerSchiene.Querschiene)))
+        schienen.Add(New GesamtSchieneGSys(New SchienenteilGSys(3, New PunktGSys(0, 20), New PunktGSys(4000, 20), 0, 1, enumArtDerSchiene.Grundschiene)))
+
+        Dim verbunden As List(Of GesamtSchieneGSys) = SchienenFunktionen.EinlegeSchienenVerbinden(schienen, 20000, 30, 20, enumArtDerSchiene.Unbekannt)
+
+        Assert.Equal(4, verbunden.Count)
+        Assert.Equal(New PunktGSys(0, 0), verbunden(0).Startpunkt_mm)
+        Assert.Equal(New PunktGSys(17990, 0), verbunden(0).Endpunkt_mm)
+        Assert.Equal(New PunktGSys(18000, 0), verbunden(1).Startpunkt_mm)
+    End Sub
+
+End Class
