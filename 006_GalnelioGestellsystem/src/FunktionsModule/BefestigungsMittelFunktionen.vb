@@ -1,6 +1,7 @@
 Imports System.Drawing.Drawing2D
 Imports System.Math
 Imports Galnelio.Gestellsystem.Dachzeichnungselemente
+Imports Galnelio.Dachzeichnung.Data
 Imports Galnelio.Gestellsystem.GSysDatas
 Namespace FunktionsModule
 Public Module BefestigungsMittelFunktionen

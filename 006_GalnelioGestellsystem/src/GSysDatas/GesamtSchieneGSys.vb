@@ -64,10 +64,10 @@ Public Class GesamtSchieneGSys
         Get
             ' A point at exactly (0,0) counts as unset and is replaced by the start of the base
             ' line, which is in metres; e.g. 1.2 m becomes 1200 mm. A real point at the origin is
-            ' therefore never returned. MyBase is required because this class's own toLine reads
-            ' Startpunkt_mm and would recurse.
+            ' therefore never returned. The rail's own line (RailGSys) is taken because this class's
+            ' own toLine reads Startpunkt_mm and would recurse.
             If m_Startpunkt_mm.X = 0 AndAlso m_Startpunkt_mm.Y = 0 Then
-                With MyBase.toLine().StartPunkt
+                With Dachzeichnungselemente.RailGSys.toLine(Me).StartPunkt
                     m_Startpunkt_mm = New PunktGSys(.X * 1000, .Y * 1000)
                 End With
 
@@ -82,7 +82,7 @@ Public Class GesamtSchieneGSys
         Get
             ' Same fallback as Startpunkt_mm, using the end of the base line.
             If m_Endpunkt_mm.X = 0 AndAlso m_Endpunkt_mm.Y = 0 Then
-                With MyBase.toLine().EndPunkt
+                With Dachzeichnungselemente.RailGSys.toLine(Me).EndPunkt
                     m_Endpunkt_mm = New PunktGSys(.X * 1000, .Y * 1000)
                 End With
 
