@@ -7,6 +7,7 @@ Module Program
     Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        Dim wirtschaftlichkeit As New WirtschaftlichkeitInit()
         Application.Run(New FrmMain())
     End Sub
 

@@ -15,18 +15,11 @@ Public Class WirtschaftlichkeitInit
     End Function
 
     Public Overrides Function GetText() As delegateGetText
-        Return AddressOf Text
+        Return AddressOf Galnelio.Sprache.Sprache.getText
     End Function
 
     Public Overrides Function GetPrefix() As List(Of String)
         Return New List(Of String)()
-    End Function
-
-    ''' <summary>
-    ''' The program holds no texts of its own for the economics' keys, so a key stands for its text.
-    ''' </summary>
-    Private Shared Function Text(ByVal p_Key As String) As String
-        Return p_Key
     End Function
 
 End Class
