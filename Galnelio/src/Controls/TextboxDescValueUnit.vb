@@ -173,20 +173,26 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
-        ''' <summary>Lays the description, value and unit out in the row.</summary>
+        ''' <summary>Lays the description, value and unit out in the row, below the top padding.</summary>
         Protected Sub Anordnen()
-            Dim hoehe As Integer = If(m_ControlHeight > 0, m_ControlHeight, Height)
+            Dim y As Integer = Padding.Top
+            Dim hoehe As Integer = If(m_ControlHeight > 0, m_ControlHeight, Height - y)
             Dim einheit As Integer = If(m_UnitVisible, m_WidthUnit, 0)
             Dim x As Integer = m_DescriptionLeft
-            lblDescription.SetBounds(x, 0, m_WidthDesc, hoehe)
+            lblDescription.SetBounds(x, y, m_WidthDesc, hoehe)
             If m_WidthDesc > 0 Then x += m_WidthDesc + m_Abstand
             Dim wert As Integer = If(m_WidthValue > 0, m_WidthValue, System.Math.Max(0, Width - x - If(einheit > 0, einheit + m_Abstand, 0)))
-            txtValue.SetBounds(x, 0, wert, hoehe)
-            lblUnit.SetBounds(x + wert + m_Abstand, 0, einheit, hoehe)
+            txtValue.SetBounds(x, y, wert, hoehe)
+            lblUnit.SetBounds(x + wert + m_Abstand, y, einheit, hoehe)
         End Sub
 
         Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
             MyBase.OnSizeChanged(e)
+            Anordnen()
+        End Sub
+
+        Protected Overrides Sub OnPaddingChanged(ByVal e As EventArgs)
+            MyBase.OnPaddingChanged(e)
             Anordnen()
         End Sub
 

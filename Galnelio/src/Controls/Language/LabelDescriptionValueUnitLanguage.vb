@@ -4,8 +4,8 @@ Namespace Galnelio.Controls
 
     ''' <summary>
     ''' A result in one row: description, value and unit side by side, as in
-    ''' TextBoxDescValueUnitLanguage, but the value shown like a label unless ValueEditable. An
-    ''' empty value shows Value_Default; ValueHighlight shows the value bold, Value_underline
+    ''' TextBoxDescValueUnitLanguage, but the value shown like a label unless ValueEditable, a number
+    ''' as its mask says. An empty value shows Value_Default; ValueHighlight shows the value bold, Value_underline
     ''' underlined, and Value_bordertop draws a line above it.
     ''' </summary>
     Public Class LabelDescriptionValueUnitLanguage
@@ -161,6 +161,8 @@ Namespace Galnelio.Controls
             End Get
             Set(ByVal value As String)
                 TextValue = If(String.IsNullOrEmpty(value), m_ValueDefault, value)
+                Dim zahl As Decimal? = LiesZahl(TextValue, txtValue.FormatProvider)
+                If zahl.HasValue AndAlso Maskierung.Nachkommastellen(Maske) >= 0 Then txtValue.Value = zahl.Value
             End Set
         End Property
 
@@ -254,6 +256,7 @@ Namespace Galnelio.Controls
             End Get
             Set(ByVal value As Boolean)
                 m_ValueBordertop = value
+                Padding = New Padding(0, If(value, 2, 0), 0, 0)
                 Invalidate()
             End Set
         End Property
