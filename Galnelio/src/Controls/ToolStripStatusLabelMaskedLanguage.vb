@@ -34,25 +34,9 @@ Namespace Galnelio.Controls
         ''' Formats p_Text as the mask says; text that is no number, and the text masks, stay as they are.
         ''' </summary>
         Public Shared Function Formatiere(ByVal p_Text As String, ByVal p_Maske As Maske) As String
-            Dim format As String
-            Select Case p_Maske
-                Case Maske.ZahlNachStellen1 : format = "F1"
-                Case Maske.ZahlNachStellen2 : format = "F2"
-                Case Maske.ZahlNachStellen3 : format = "F3"
-                Case Maske.ZahlNachStellen4 : format = "F4"
-                Case Maske.ZahlNachStellen6 : format = "F6"
-                Case Maske.ZahlNachStellen1MitTausendertrennzeichen : format = "N1"
-                Case Maske.ZahlNachStellen2MitTausendertrennzeichen : format = "N2"
-                Case Maske.ZahlNachStellen3MitTausendertrennzeichen : format = "N3"
-                Case Maske.ZahlNachStellen6MitTausendertrennzeichen : format = "N6"
-                Case Maske.ZahlOhneNachkommaStellen : format = "F0"
-                Case Maske.ZahlOhneNachkommaStellenMitTausendertrennzeichen : format = "N0"
-                Case Maske.ZahlMitNoetigenAberMaximal8NachStellenGetrimmt : format = "0.########"
-                Case Else : Return p_Text
-            End Select
-            Dim zahl As Decimal
-            If Not Decimal.TryParse(p_Text, zahl) Then Return p_Text
-            Return zahl.ToString(format)
+            Dim zahl As Decimal? = Maskierung.LiesZahl(p_Text, Globalization.CultureInfo.CurrentCulture)
+            If Maskierung.Nachkommastellen(p_Maske) < 0 OrElse Not zahl.HasValue Then Return p_Text
+            Return Maskierung.Formatiere(zahl.Value, p_Maske, Globalization.CultureInfo.CurrentCulture)
         End Function
 
     End Class
