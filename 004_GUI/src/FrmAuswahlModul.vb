@@ -1,7 +1,8 @@
 Imports Galnelio.Artikel
 
+Namespace GUI.PVGenerator
 Partial Class FrmAuswahlModul
-    Inherits Galnelio.Forms.FrmBase
+    Inherits FrmBase
 
     ''' <summary>
     ''' Callback signature that receives a whole list of modules.
@@ -12,3 +13,4 @@ Partial Class FrmAuswahlModul
     ''' </summary>
     Public Delegate Sub selektierePVModul(p_PVModule As PVModul)
 End Class
+End Namespace

@@ -19,9 +19,30 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub initNavigation()
+        Seite("Standort", Function() New UserStandort())
+        Seite("Störobjekte", Function() New UserStoerobjekt())
+        Seite("Modulfeld", Function() New UserModulfeld())
+        Seite("PV-Modul-Filter", Function() New GUI.PVGenerator.UserFilterPVModule())
+        Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul())
+        Seite("Wechselrichter-Filter", Function() New GUI.Auslegung.UserFilterWechselrichter())
+        Seite("Auslegung", Function() New GUI.Auslegung.UserAuslegung())
+        Seite("Strangverschaltung", Function() MitMenu(New GUI.Auslegung.UserStrangverschaltung(), New GUI.Auslegung.UserMenuStrangverschaltung()))
+        Seite("Manuelle Nachverschaltung", Function() New GUI.Auslegung.UserManuelleNachverschaltung())
+        Seite("AC-Anschlussplan", Function() New GUI.ACAnschlussplan.UserACAnschlussplan())
+        Seite("Wirtschaftlichkeit", Function() New GUI.Service.UserWirtschaftlichkeitsFinanzierung())
+        Seite("Eigenverbrauch", Function() New GUI.Service.UserWirtschaftlichkeitEigenverbrauch())
+        Seite("Preiskalkulation", Function() New GUI.Warenkorb.UserPreiskalkulation_WelroNo())
+        Seite("Präsentation", Function() New GUI.Report.UserPraesentation())
         m_Navigation.Items.AddRange(m_SeitenTitel.ToArray())
         NavMainFrame.Controls.Add(m_Navigation)
     End Sub
+
+    ''' <summary>p_Seite with its menu bar p_Menu across its top.</summary>
+    Private Shared Function MitMenu(ByVal p_Seite As Control, ByVal p_Menu As Control) As Control
+        p_Menu.Dock = DockStyle.Top
+        p_Seite.Controls.Add(p_Menu)
+        Return p_Seite
+    End Function
 
     ''' <summary>The page that the work area shows, Nothing before the first is chosen.</summary>
     Friend ReadOnly Property AktuelleSeite As Control

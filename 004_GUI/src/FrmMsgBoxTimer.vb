@@ -1,4 +1,4 @@
-Imports WelroNo.Sprache.Sprache
+Imports Galnelio.Sprache.Sprache
 Imports System.Windows.Forms
 
 Partial Public Class FrmMsgBoxTimer

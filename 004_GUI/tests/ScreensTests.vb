@@ -52,4 +52,34 @@ Public Class ScreensTests
         End Using
     End Sub
 
+    Private Shared Function FindeControl(ByVal p_In As Control, ByVal p_Name As String) As Control
+        For Each kind As Control In p_In.Controls
+            If kind.Name = p_Name Then Return kind
+            Dim darin As Control = FindeControl(kind, p_Name)
+            If darin IsNot Nothing Then Return darin
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub NavigationShowsEachPageInTheMainFrame()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim navigation As ListBox = DirectCast(FindeControl(frm, "lstNavigation"), ListBox)
+            Dim arbeitsbereich As Control = FindeControl(frm, "PanelBegrüßung")
+            Dim gezeigt As New List(Of Control)
+            For index As Integer = 0 To navigation.Items.Count - 1
+                navigation.SelectedIndex = index
+                Application.DoEvents()
+                Dim seite As Control = arbeitsbereich.Controls(0)
+                Assert.True(seite.Visible, navigation.Items(index).ToString())
+                Assert.DoesNotContain(gezeigt, Function(c) c.Visible)
+                gezeigt.Add(seite)
+            Next
+            Assert.Equal(navigation.Items.Count, gezeigt.Select(Function(c) c.GetType()).Distinct().Count())
+            navigation.SelectedIndex = 0
+            Assert.Same(gezeigt(0), arbeitsbereich.Controls(0))
+        End Using
+    End Sub
+
 End Class

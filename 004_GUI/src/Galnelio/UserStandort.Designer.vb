@@ -1,4 +1,3 @@
-Namespace Galnelio
 Partial Class UserStandort
     Inherits Galnelio.UserControl
 
@@ -22,4 +21,3 @@ Partial Class UserStandort
     Friend WithEvents pWindlastzonenkarteDE As Galnelio.Controls.PanelWithPictureBoxLanguage
     Friend WithEvents pSchneelastzonenkarteTR As Galnelio.Controls.PanelWithPictureBoxLanguage
 End Class
-End Namespace

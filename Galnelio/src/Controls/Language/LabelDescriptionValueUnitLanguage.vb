@@ -226,7 +226,7 @@ Namespace Galnelio.Controls
                 txtValue.ReadOnly = Not value
                 txtValue.TabStop = value
                 txtValue.BorderStyle = If(value, BorderStyle.Fixed3D, BorderStyle.None)
-                txtValue.BackColor = If(value, SystemColors.Window, BackColor)
+                txtValue.BackColor = If(value OrElse BackColor.A < 255, SystemColors.Window, BackColor)
             End Set
         End Property
 
@@ -267,7 +267,7 @@ Namespace Galnelio.Controls
 
         Protected Overrides Sub OnBackColorChanged(ByVal e As EventArgs)
             MyBase.OnBackColorChanged(e)
-            If txtValue.ReadOnly Then txtValue.BackColor = BackColor
+            If txtValue.ReadOnly AndAlso BackColor.A = 255 Then txtValue.BackColor = BackColor
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

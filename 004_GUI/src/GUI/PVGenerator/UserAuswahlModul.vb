@@ -1,0 +1,40 @@
+Namespace GUI.PVGenerator
+
+    Partial Public Class UserAuswahlModul
+
+        Public Sub New()
+            InitializeComponent()
+        End Sub
+
+        ' The controls that InitializeComponent creates.
+        Friend WithEvents ControlText As Galnelio.Controls.Label
+        Friend WithEvents ControlLabelBezeichnung As Galnelio.Controls.LabelLanguage
+        Friend WithEvents TxtWert2 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert4 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert9 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert7 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert5 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert3 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert1 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert8 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents TxtWert6 As Galnelio.Controls.LabelDescriptionValueUnitLanguage
+        Friend WithEvents ControlComboBoxModulListe As Galnelio.Controls.ComboBox
+        Friend WithEvents ControlLabelModulList As Galnelio.Controls.LabelLanguage
+        Friend WithEvents ControlComboBoxSystemList As Galnelio.Controls.ComboBox
+        Friend WithEvents ControlPictureInfo As Galnelio.Controls.PictureBoxLanguage
+        Friend WithEvents ControlLabelSystemList As Galnelio.Controls.LabelLanguage
+        Friend WithEvents ControlTitle As Galnelio.Controls.LabelLanguage
+        Friend WithEvents ControlButtonNav As Galnelio.Controls.ButtonNavLanguage
+        Friend WithEvents ControlButtonFilter As Galnelio.Controls.ButtonNavLanguage
+        Friend WithEvents ControlFilter As GUI.PVGenerator.UserFilterPVModule
+
+        ''' <summary>Opens the module selection, with its filter and the lists of modules and systems.</summary>
+        Private Sub ControlButtonNav_Click(sender As Object, e As EventArgs) Handles ControlButtonNav.Click
+            Using dialog As New FrmAuswahlModul()
+                dialog.ShowDialog(FindForm())
+            End Using
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,7 @@
+Partial Public Class UserModulfeld
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class
