@@ -29,6 +29,8 @@ Partial Public Class FrmMain
         Seite("Strangverschaltung", Function() MitMenu(New GUI.Auslegung.UserStrangverschaltung(), New GUI.Auslegung.UserMenuStrangverschaltung()))
         Seite("Manuelle Nachverschaltung", Function() New GUI.Auslegung.UserManuelleNachverschaltung())
         Seite("AC-Anschlussplan", Function() New GUI.ACAnschlussplan.UserACAnschlussplan())
+        Seite("PV-Speicher-Filter", Function() New GUI.PVSpeicher.UserPVSpeicherFilter())
+        Seite("PV-Speicher-Präsentation", Function() New GUI.PVSpeicher.UserPVSpeicherPraesentation())
         Seite("Wirtschaftlichkeit", Function() New GUI.Service.UserWirtschaftlichkeitsFinanzierung())
         Seite("Eigenverbrauch", Function() New GUI.Service.UserWirtschaftlichkeitEigenverbrauch())
         Seite("Preiskalkulation", Function() New GUI.Warenkorb.UserPreiskalkulation_WelroNo())

@@ -1,0 +1,11 @@
+Namespace GUI.PVSpeicher
+
+    Partial Public Class UserPVSpeicherPraesentation
+
+        Public Sub New()
+            InitializeComponent()
+        End Sub
+
+    End Class
+
+End Namespace
