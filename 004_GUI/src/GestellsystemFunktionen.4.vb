@@ -1,7 +1,6 @@
 Imports Galnelio.Dachzeichnung.Controls
 Imports Galnelio.Dachzeichnung
 Imports Galnelio.Helper
-Imports Galnelio.Artikel
 Imports Galnelio.Typ
 Imports Calnovia.Montagesysteme
 Imports System.Drawing.Drawing2D

@@ -34,8 +34,8 @@ Partial Public Module ModWelroNo
     '''  Datenbank für alle Elemente, welche in der Zeichnung vorkommen können (ModulSpalten, Module, Montagesysteme, Hindernisse)
     ''' </summary>
     '''     <_export>true</_export>
-    Public Function HoleAlleArtikel() As List(Of Artikel.Artikel)
-        Dim datenbank As New List(Of Artikel.Artikel)
+    Public Function HoleAlleArtikel() As List(Of Galnelio.Artikel.Artikel)
+        Dim datenbank As New List(Of Galnelio.Artikel.Artikel)
 
         Dim akku = getAkkuDatabase()
         If akku IsNot Nothing Then datenbank.AddRange(akku)

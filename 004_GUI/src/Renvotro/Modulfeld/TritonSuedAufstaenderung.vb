@@ -58,7 +58,7 @@ Namespace Renvotro.Modulfeld
             Return ret
         End Function
         Private Sub setzeModulSicherung()
-            setzeModulSicherung(Schienen, ModulReihenVonOben, Abstand_VS_Modul_Min_Rail_cm, erzeugeMillimeter(Grundgestell.BodenUeberstand), Me.RoofElemente, Me.Skalierungsfaktor)
+            setzeModulSicherung(Schienen, ModulReihenVonOben, CSng(Gestellsystem.SchienenbreiteEindimensional_m), erzeugeMillimeter(Grundgestell.BodenUeberstand), Me.RoofElemente, Me.Skalierungsfaktor)
         End Sub
         Public Sub setzeModulSicherung(ByRef Schienen As List(Of Rail), ByVal ModulReihenVonOben As SortedDictionary(Of Double, List(Of ModulReihe)), ByVal SchienenbreiteEindimensional_m As Single, ByVal HorizontalAbstand_m As Single, ByVal RoofElemente As RoofElemente, ByVal skalierungsFaktor As Single)
             Dim Modulsicherungsstrecken As New SortedDictionary(Of Double, List(Of Strecke))

@@ -124,7 +124,7 @@ Partial Public Class TRICFboxOstWestAufstaenderung
 
                 'Die Module über der Stütze nach Dachbereich gruppieren
                 Dim moduleJeBereich As Dictionary(Of BasisGestellZenlalio.Bereich, List(Of Zenlalio.Dachzeichnung.Controls.PVModulTRICF)) =
-                    (From pvm In convert(PvModule)
+                    (From pvm In PvModuleTRICF
                      Where pvm.Bounds.IntersectsWith(stuetze.Bounds)
                      Group By pvm.Bereich Into Group).ToDictionary(Function(gruppe) gruppe.Bereich, Function(gruppe) gruppe.Group.ToList)
 

@@ -1,0 +1,7 @@
+Namespace WelroNo.Artikel
+
+    Public Class Wechselrichter
+        Inherits Galnelio.Artikel.Artikel
+    End Class
+
+End Namespace
