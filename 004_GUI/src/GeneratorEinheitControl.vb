@@ -132,7 +132,7 @@ Public Class GeneratorEinheitControl
     End Property
 
     ''' <summary>
-    ''' Upper edge of the unit [mm]
+    ''' Upper edge of the unit, measured from the roof's upper edge [mm]
     ''' </summary>
     Public ReadOnly Property ZeichnungsausrichtungNachOben As Double
         Get
@@ -141,11 +141,11 @@ Public Class GeneratorEinheitControl
     End Property
 
     ''' <summary>
-    ''' Height of the unit's modules [mm]
+    ''' Lower edge of the unit's modules, measured from the roof's upper edge [mm]
     ''' </summary>
     Public ReadOnly Property HoeheJeEbeneOhneUeberstand_mm As Double
         Get
-            Return Height_cm * 10
+            Return Bottom_cm * 10
         End Get
     End Property
 

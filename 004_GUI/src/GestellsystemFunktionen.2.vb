@@ -74,7 +74,7 @@ Module GestellsystemFunktionen
                                     ' This is decremented once for every rail extended. Without a
                                     ' module field, rails are still extended but nothing is
                                     ' recorded.
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm - differenzZuBalkenanfang
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm - differenzZuBalkenanfang * 10
                                 End If
                             Next
                         Next
@@ -104,7 +104,7 @@ Module GestellsystemFunktionen
                                     'Zu breit nach rechts verschieben:
                                     tr.RailSize = New SizeF(tr.RailSize.Width + differenzZuBalkenende, tr.RailSize.Height)
                                     ' This grows once for every rail extended.
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm + differenzZuBalkenende
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm + differenzZuBalkenende * 10
                                 End If
                             Next
                         Next
@@ -136,7 +136,7 @@ Module GestellsystemFunktionen
                                     tr.RailSize = New SizeF(tr.RailSize.Width, tr.RailSize.Height + differenzZuBalkenanfang)
                                     ' This is decremented once for every rail extended. It stays
                                     ' untouched when no module field is given.
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm - differenzZuBalkenanfang
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm - differenzZuBalkenanfang * 10
                                 End If
                             Next
                         Next
@@ -167,7 +167,7 @@ Module GestellsystemFunktionen
                                     tr.RailSize = New SizeF(tr.RailSize.Width, tr.RailSize.Height + differenzZuBalkenende)
                                     ' Only the height grows here, since the top end stays in
                                     ' place. The value is added once per rail.
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm + differenzZuBalkenende
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm = p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm + differenzZuBalkenende * 10
                                 End If
                             Next
                         Next

@@ -78,7 +78,7 @@ Partial Friend Module GestellsystemFunktionen
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width + VersatzX_cm, MTS.RailSize.Height)
                                     ' This value changes once per extended rail, so two rails
                                     ' extended by 70 cm shift it by 140.
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm -= VersatzX_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm -= VersatzX_cm * 10
                                 End If
                             Next
                         Next
@@ -104,7 +104,7 @@ Partial Friend Module GestellsystemFunktionen
                                     Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - CType(Dk.right_cm, Single))
                                     'Größe der Schiene verändern
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width + VersatzX_cm, MTS.RailSize.Height)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm * 10
                                 End If
                             Next
                         Next
@@ -129,7 +129,7 @@ Partial Friend Module GestellsystemFunktionen
                                     'Position einer Schiene verändern
                                     Gtr.positionInCM = New PointF(Gtr.positionInCM.X, Gtr.positionInCM.Y - VersatzY_cm)
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width, Gtr.RailSize.Height + VersatzY_cm)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm -= VersatzY_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm -= VersatzY_cm * 10
                                 End If
                             Next
                         Next
@@ -150,7 +150,7 @@ Partial Friend Module GestellsystemFunktionen
                                     ' Extending downward keeps the top fixed, so only the height
                                     ' grows.
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width, Gtr.RailSize.Height + VersatzY_cm)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm += VersatzY_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm += VersatzY_cm * 10
                                 End If
                             Next
                         Next
@@ -177,7 +177,7 @@ Partial Friend Module GestellsystemFunktionen
                                     ' amount keeps the rail's lower end in place.
                                     MTS.positionInCM = New PointF(MTS.positionInCM.X, MTS.positionInCM.Y - VersatzY_cm)
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width, MTS.RailSize.Height + VersatzY_cm)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm += VersatzY_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.TopNachSchienenVerlaengerung_mm -= VersatzY_cm * 10
                                 End If
                             Next
                         Next
@@ -198,7 +198,7 @@ Partial Friend Module GestellsystemFunktionen
                                 If MTS.Bottom_cm < CType(Dk.Bottom_cm(True), Single) OrElse Math.Abs(MTS.Bottom_cm - CType(Dk.Bottom_cm(True), Single)) < 1 Then
                                     Dim VersatzY_cm As Single = Math.Abs(Modul.Bottom_cm - CType(Dk.Bottom_cm(True), Single))
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width, MTS.RailSize.Height + VersatzY_cm)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm -= VersatzY_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm += VersatzY_cm * 10
                                 End If
                             Next
                         Next
@@ -220,7 +220,7 @@ Partial Friend Module GestellsystemFunktionen
                                     'Position einer Schiene verändern
                                     Gtr.positionInCM = New PointF(Gtr.positionInCM.X - VersatzX_cm, Gtr.positionInCM.Y)
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width + VersatzX_cm, Gtr.RailSize.Height)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm -= VersatzX_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm -= VersatzX_cm * 10
                                 End If
                             Next
                         Next
@@ -240,7 +240,7 @@ Partial Friend Module GestellsystemFunktionen
                                     Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - CType(Dk.right_cm, Single))
                                     'Größe der Schiene verändern
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width + VersatzX_cm, Gtr.RailSize.Height)
-                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm
+                                    If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm * 10
                                 End If
                             Next
                         Next

@@ -17,7 +17,7 @@ Namespace Controls
         ''' </summary>
         Public Overloads ReadOnly Property Top_cm(ByVal p_Aussenkante As Boolean) As Single
             Get
-                Return If(p_Aussenkante, Top_cm, (Top_cm + Bottom_cm) / 2)
+                Return If(p_Aussenkante, MyBase.Top_cm, (MyBase.Top_cm + MyBase.Bottom_cm) / 2)
             End Get
         End Property
 
@@ -26,7 +26,7 @@ Namespace Controls
         ''' </summary>
         Public Overloads ReadOnly Property Bottom_cm(ByVal p_Aussenkante As Boolean) As Single
             Get
-                Return If(p_Aussenkante, Bottom_cm, (Top_cm + Bottom_cm) / 2)
+                Return If(p_Aussenkante, MyBase.Bottom_cm, (MyBase.Top_cm + MyBase.Bottom_cm) / 2)
             End Get
         End Property
 

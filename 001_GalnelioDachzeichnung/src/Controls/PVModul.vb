@@ -57,20 +57,20 @@ Namespace Controls
         End Property
 
         ''' <summary>
-        ''' The same as Reihe: the line of modules that runs across.
+        ''' The same as Spalte: the line of modules that runs up the roof, the horizontal place in the field.
         ''' </summary>
         Public ReadOnly Property ZeilenIndex As Integer
             Get
-                Return Reihe
+                Return Spalte
             End Get
         End Property
 
         ''' <summary>
-        ''' The same as Spalte: the row of modules that runs up the roof.
+        ''' The same as Reihe: the row of modules that runs across, the vertical place in the field.
         ''' </summary>
         Public ReadOnly Property ModulReihenIndex As Integer
             Get
-                Return Spalte
+                Return Reihe
             End Get
         End Property
 
