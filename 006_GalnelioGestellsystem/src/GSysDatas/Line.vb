@@ -215,8 +215,9 @@ Namespace GSysDatas
         ''' parallel or collinear, give Nothing, so overlapping segments report no point.
         ''' </summary>
         Public Function getSchnittpunkt(p_Linie As Line) As PunktGSys
-            Dim steigung1 As Object = p_Linie.getSteigung()
-            Dim steigung2 As Object = Me.getSteigung()
+            ' A vertical line has no slope (Nothing), which the branches below handle.
+            Dim steigung1 As Object = If(p_Linie.StartPunkt.X = p_Linie.EndPunkt.X, Nothing, CObj(p_Linie.getSteigung()))
+            Dim steigung2 As Object = If(Me.StartPunkt.X = Me.EndPunkt.X, Nothing, CObj(Me.getSteigung()))
             Dim yachsenSchnitt1 = p_Linie.getYachsenSchnitt()
             Dim yachsenSchnitt2 = Me.getYachsenSchnitt()
 
