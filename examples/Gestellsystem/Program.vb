@@ -50,6 +50,7 @@ Module Program
         BefestigungsMittelFunktionen.bestimmeBefestigungsPunkte(data)
         ordneSchienenDenModulenZu(data)
         ModulfeldFunktionen.bestimmeFehlerhafteModule(data)
+        ModuleAufsplitten.split(data.ListeAllerPVmodule, data.Dachdaten.DachelementListe, data)
 
         Dim c As CultureInfo = CultureInfo.InvariantCulture
         Console.WriteLine("{0}: {1} rails, {2} fasteners", args(0), data.ListeSchienen.Count, data.ListeBefestigungsMittel.Count)
@@ -61,6 +62,7 @@ Module Program
             Console.WriteLine(String.Format(c, "fastener {0,2} at ({1:0.000}, {2:0.000}) m", punkt.ID, punkt.ListeEckpunkteVonLinksUnten_m(0).X, punkt.ListeEckpunkteVonLinksUnten_m(0).Y))
         Next
         Console.WriteLine("faulty modules (cantilever): {0}", String.Join(" ", data.ListeModuleFehlerhafterKragarm.ConvertAll(Function(m) m.ID)))
+        Console.WriteLine("faulty modules (off the roof zones): {0}", String.Join(" ", data.ListePVmoduleMitFehlerhafterStatik.ConvertAll(Function(m) m.ID)))
         Return 0
     End Function
 
