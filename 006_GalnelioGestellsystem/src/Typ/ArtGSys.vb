@@ -8,13 +8,13 @@ Namespace Typ
     Public Class ArtGSys
         Inherits Global.Galnelio.Typ.Base
 
-        Public Shared ReadOnly EINLAGIG_KLEMMSYSTEM As New ArtGSys("com.ArtGSys.EinlagigKlemmsystem", 400, 1200)
-        Public Shared ReadOnly ZWEILAGIG_KLEMMSYSTEM As New ArtGSys("com.ArtGSys.ZweilagigKlemmsystem", 400, 1200)
-        Public Shared ReadOnly AUFGESTAENDERT As New ArtGSys("com.ArtGSys.Aufgestaendert", 400, 1200)
-        Public Shared ReadOnly CONSOLE As New ArtGSys("com.ArtGSys.Console", 400, 1200)
-        Public Shared ReadOnly EINLEGESYSTEM As New ArtGSys("com.ArtGSys.Einlegesystem", 400, 1200)
-        Public Shared ReadOnly EINLEGESYSTEM_EINLAGIG As New ArtGSys("com.ArtGSys.EinlegesystemEinlagig", 400, 1200)
-        Public Shared ReadOnly INDACH As New ArtGSys("com.ArtGSys.Indach", 400, 1200)
+        Public Shared ReadOnly EINLAGIG_KLEMMSYSTEM As New ArtGSys("Typ.ArtGSys.EinlagigKlemmsystem", 400, 1200)
+        Public Shared ReadOnly ZWEILAGIG_KLEMMSYSTEM As New ArtGSys("Typ.ArtGSys.ZweilagigKlemmsystem", 400, 1200)
+        Public Shared ReadOnly AUFGESTAENDERT As New ArtGSys("Typ.ArtGSys.Aufgestaendert", 400, 1200)
+        Public Shared ReadOnly CONSOLE As New ArtGSys("Typ.ArtGSys.Console", 400, 1200)
+        Public Shared ReadOnly EINLEGESYSTEM As New ArtGSys("Typ.ArtGSys.Einlegesystem", 400, 1200)
+        Public Shared ReadOnly EINLEGESYSTEM_EINLAGIG As New ArtGSys("Typ.ArtGSys.EinlegesystemEinlagig", 400, 1200)
+        Public Shared ReadOnly INDACH As New ArtGSys("Typ.ArtGSys.Indach", 400, 1200)
 
         Private m_max_Kragarm_mm As Decimal
         Private m_max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm As Decimal
