@@ -9,10 +9,6 @@ Namespace GSysDatas
 Public Class DachKonstruktionGSys
     Private m_ListeEckpunkte_mm As List(Of PunktGSys)
 
-    Public Sub New()
-        m_ListeEckpunkte_mm = New List(Of PunktGSys)
-    End Sub
-
     Public Sub New(ByVal p_ListeEckpunkte_mm As List(Of PunktGSys))
         m_ListeEckpunkte_mm = p_ListeEckpunkte_mm
     End Sub

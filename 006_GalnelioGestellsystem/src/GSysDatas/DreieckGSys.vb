@@ -45,10 +45,6 @@ Public Class DreieckGSys
         Return Math.Abs(kreuzprodukt(PunktA, PunktB, PunktC)) / 2D / 1000000D
     End Function
 
-    Public Overrides Function getSchwerpunkt() As PunktGSys
-        Return New PunktGSys((PunktA.X + PunktB.X + PunktC.X) / 3D, (PunktA.Y + PunktB.Y + PunktC.Y) / 3D)
-    End Function
-
     ''' <summary>
     ''' Ordnet die Punkte im Uhrzeigersinn: A ist der Punkt mit der kleinsten X-Koordinate (bei
     ''' Gleichstand der kleinsten Y-Koordinate), B und C folgen im Uhrzeigersinn.
