@@ -193,13 +193,13 @@ Partial Module ModDatenbankCalnovia
                     ";" & m_input.UpdateDatum &
                     ";" & m_input.AbstandPVModule_mm &
                     ";" & m_input.Eloxiert &
-                    ";" & IIf(IsNothing(m_input.KlemmenArt), "", m_input.KlemmenArt.ToString) &
+                    ";" & If(IsNothing(m_input.KlemmenArt), "", m_input.KlemmenArt.ToString) &
                     ";" & m_input.MaxModulDicke_mm &
                     ";" & m_input.MinModulDicke_mm &
                     ";" & m_input.MitErdung &
-                    ";" & IIf(IsNothing(m_input.RahmenArt), "", m_input.RahmenArt.ToString) &
+                    ";" & If(IsNothing(m_input.RahmenArt), "", m_input.RahmenArt.ToString) &
                     ";" & m_input.ModulUeberlapung_mm &
-                    ";" & IIf(IsNothing(m_input.KlemmSystem), "", m_input.KlemmSystem.ToString) & ";"
+                    ";" & If(IsNothing(m_input.KlemmSystem), "", m_input.KlemmSystem.ToString) & ";"
 
                 datei.WriteLine(zeile)
 

@@ -266,6 +266,27 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
+    Public Sub CalnoviaExport_SchreibtDieKlemmenAlsCsvInDieGewaehlteDatei()
+        Dim datei As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "Klemmen" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim zeit As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler zeit.Tick, Sub()
+                                  zeit.Stop()
+                                  Dim dialog As System.Windows.Forms.Form = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).Last()
+                                  dialog.Controls.OfType(Of System.Windows.Forms.ComboBox).Single(Function(c) c.Text = "Klemmen").Text = datei
+                                  dialog.Controls.OfType(Of System.Windows.Forms.Button).Single(Function(b) b.Text = "Save").PerformClick()
+                              End Sub
+        zeit.Start()
+
+        GetType(ModDatenbankCalnovia).GetMethod("exportCalnoviaKlemmen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, {"Klemmen", ModDatenbankCalnovia.getDatabaseKlemmenCalnovia()})
+
+        Dim zeilen As String() = System.IO.File.ReadAllLines(datei)
+        Assert.Equal(3, zeilen.Length)
+        Assert.StartsWith("Artikelnummer;", zeilen(0))
+        Assert.StartsWith("114100-000;True;Mittelklemme 35-45;", zeilen(1))
+        System.IO.File.Delete(datei)
+    End Sub
+
+    <Fact>
     Public Sub Haken_WerdenNachIhrerGruppeEingeordnet()
         Dim haken As List(Of Calnovia.Artikel.Haken) = ModDatenbankCalnovia.getDatabaseHakenCalnovia()
         Dim rapid As Calnovia.Artikel.Haken = haken.Single(Function(h) h.Artikelnummer = Calnovia.Artikel.Haken.c_ARTNUM_113002_000_FIX2000_KLICKTOP)
