@@ -1,3 +1,4 @@
+Namespace Galnelio
 Partial Class UserGestellsystemRALLATIX
     Inherits Galnelio.UserControl
     Implements Galnelio.IUserGestellsystemTyp
@@ -413,3 +414,4 @@ Partial Class UserGestellsystemRALLATIX
     End Sub
 
 End Class
+End Namespace

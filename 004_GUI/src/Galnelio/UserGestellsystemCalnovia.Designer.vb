@@ -1,7 +1,5 @@
-Namespace Galnelio
 Partial Class UserGestellsystemCalnovia
     Inherits Galnelio.UserControl
     Implements Galnelio.IUserGestellsystemTyp
 
 End Class
-End Namespace

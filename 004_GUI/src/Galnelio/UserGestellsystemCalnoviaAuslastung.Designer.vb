@@ -1,4 +1,3 @@
-Namespace Galnelio
 Partial Class UserGestellsystemCalnoviaAuslastung
     Inherits Galnelio.UserControl
 
@@ -33,4 +32,3 @@ Partial Class UserGestellsystemCalnoviaAuslastung
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents pbGrundprofil As Galnelio.Controls.PictureBox
 End Class
-End Namespace

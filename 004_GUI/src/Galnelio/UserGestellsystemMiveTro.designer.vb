@@ -1,4 +1,3 @@
-Namespace Galnelio
 Partial Class UserGestellsystemMiveTro
     Inherits Galnelio.UserControl
 
@@ -27,4 +26,3 @@ Partial Class UserGestellsystemMiveTro
     Friend WithEvents lblBautenschutz As Galnelio.Controls.LabelLanguage
     Friend WithEvents tbBreiteRevisionsgang As Galnelio.Controls.TextboxDescValueUnitConverterLanguage
 End Class
-End Namespace

@@ -1,6 +1,4 @@
-Namespace Galnelio
 Partial Class UserGestellsystemObrotor
     Inherits Galnelio.UserControl
 
 End Class
-End Namespace

@@ -1,0 +1,7 @@
+Partial Public Class UserGestellsystemMiveTro
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+End Class
