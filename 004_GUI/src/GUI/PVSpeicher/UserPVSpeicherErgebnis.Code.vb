@@ -1,0 +1,11 @@
+Namespace GUI.PVSpeicher
+
+    Partial Public Class UserPVSpeicherErgebnis
+
+        Public Sub New()
+            InitializeComponent()
+        End Sub
+
+    End Class
+
+End Namespace
