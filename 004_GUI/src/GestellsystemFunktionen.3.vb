@@ -77,7 +77,7 @@ Partial Friend Module GestellsystemFunktionen
                                     MTS.positionInCM = New PointF(MTS.positionInCM.X - VersatzX_cm, MTS.positionInCM.Y)
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width + VersatzX_cm, MTS.RailSize.Height)
                                     ' This value changes once per extended rail, so two rails
-                                    ' extended by 70 cm shift it by 140.
+                                    ' extended by 70 cm shift it by 1400 mm.
                                     If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.LeftNachSchienenVerlaengerung_mm -= VersatzX_cm * 10
                                 End If
                             Next

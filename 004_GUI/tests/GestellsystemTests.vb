@@ -167,9 +167,10 @@ Public Class GestellsystemTests
 
         Assert.Equal(7, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Bodenschiene).Count())
         Assert.Equal(6, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Modulsicherung).Count())
-        ' Field of 36 modules: the table's class of 24 hooks, tilt 10°, 0.5 kN/m² at 2 m in wind zone 1
-        Assert.Equal(10.7, roof.PVModule(0).Ballastierung.Gewicht_kg)
-        Assert.Equal(7.1, roof.PVModule(14).Ballastierung.Gewicht_kg)
+        ' Field of 36 modules: the table's class of 24 hooks, tilt 10°, 0.5 kN/m² at 2 m in wind zone 1;
+        ' 1.5 / 0.9 × 0.21 (corner) and 0.14 (inner) × 0.5 × 100 × 1 m²
+        Assert.Equal(17.5, roof.PVModule(0).Ballastierung.Gewicht_kg)
+        Assert.Equal(11.7, roof.PVModule(14).Ballastierung.Gewicht_kg)
         Assert.NotEqual(roof.PVModule(0).Ballastierung.Zuordnung, roof.PVModule(14).Ballastierung.Zuordnung)
     End Sub
 
@@ -184,10 +185,10 @@ Public Class GestellsystemTests
         Assert.Equal(16, feld.Where(Function(m) m.Bereich = BasisGestellZenlalio.Bereich.Eck).Count())
         Assert.Equal(8, feld.Where(Function(m) m.Bereich = BasisGestellZenlalio.Bereich.Rand).Count())
         Assert.Equal(BasisGestellZenlalio.Bereich.Normal, feld(14).Bereich)
-        Assert.Equal(45.87, feld(0).Ballastierung.Gewicht)
-        Assert.Equal(15.29, feld(14).Ballastierung.Gewicht)
+        Assert.Equal(75.0, feld(0).Ballastierung.Gewicht)
+        Assert.Equal(25.0, feld(14).Ballastierung.Gewicht)
         Assert.Equal(WelroNo.Helpers.MeineFarben.pvFeldEck, feld(0).Ballastierung.Farbe)
-        Assert.Equal(45.87, gestell.MaxBallastEck, 2)
+        Assert.Equal(75.0, gestell.MaxBallastEck, 2)
     End Sub
 
     <Fact>

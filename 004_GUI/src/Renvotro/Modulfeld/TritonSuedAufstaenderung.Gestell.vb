@@ -49,7 +49,8 @@ Namespace Renvotro.Modulfeld
         End Function
 
         ''' <summary>
-        ''' Wind zone of the module within the field, after DIN EN 1991-1-4 for flat roofs with
+        ''' Wind zone of the module within the field. The first commit names the zones but not their
+        ''' bounds; these follow the flat-roof zones of DIN EN 1991-1-4 (a choice, not a source), with
         ''' e the smaller of the field's width and twice the building height: within e/10 of the
         ''' upper (north) edge and a side edge the north corner, within e/10 of any edge the edge
         ''' zone, within e/2 the intermediate zone, else the inner zone.
@@ -69,14 +70,13 @@ Namespace Renvotro.Modulfeld
         End Function
 
         ''' <summary>
-        ''' Ballast of a module [kg]: the lift coefficient of its class (the larger of the table's
-        ''' third and fourth coefficient) times the velocity pressure at the building's height
-        ''' times the module's area, from kN into kg.
+        ''' Ballast of a module [kg] against lifting at the building's height, with the lift
+        ''' coefficient of its class. The table names none of its four coefficients: taking the
+        ''' larger of the third and fourth as the lift coefficient is a choice, not a source.
         ''' </summary>
         Private Function berechneBallastgewicht(ByVal p_AnzahlModule As Integer, ByVal p_MaxModuleJeSpalte As Integer, ByVal p_Aufstellwinkel As Integer, ByVal p_Zone As Zone, ByVal p_Reihe As Reihe, ByVal p_Modul As Modul) As Double
             Dim beiwert As Kraftbeiwerte = Kraftbeiwerte.getKraftbeiwertTritonSued(p_Aufstellwinkel, p_AnzahlModule, p_Zone, p_Reihe, p_Modul)
-            Dim flaeche_m2 As Double = Gestellsystem.PVModulLaengsAusrichtung_m(False) * Gestellsystem.PVModulQuerAusrichtung_m
-            Return Math.Max(beiwert.Beiwert3, beiwert.Beiwert4) * WelroNo.Dachzeichnung.BaseGestellsystem.Geschwindigkeitsdruck_kNm2(Gestellsystem.Windlastzone, UserRoofComplete.Hoehe / 1000) * flaeche_m2 * 1000 / 9.81
+            Return Gestellsystem.BallastGegenAbheben_kg(Math.Max(beiwert.Beiwert3, beiwert.Beiwert4), Gestellsystem.Windlastzone, UserRoofComplete.Hoehe / 1000)
         End Function
 
     End Class

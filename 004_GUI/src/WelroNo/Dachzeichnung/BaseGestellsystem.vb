@@ -71,13 +71,25 @@ Namespace WelroNo.Dachzeichnung
         End Function
 
         ''' <summary>
-        ''' Peak velocity pressure of the wind zone at a building p_Hoehe_m high [kN/m²], from the
-        ''' simplified inland values of DIN EN 1991-1-4/NA (heights up to 10, 18 and 25 m).
+        ''' Peak velocity pressure of the wind zone at a building p_Hoehe_m high [kN/m²]. A choice, not
+        ''' a source: the first commit holds no values (its WindDruck tables are declarations only),
+        ''' so these are the simplified inland values of DIN EN 1991-1-4/NA (heights up to 10, 18 and
+        ''' 25 m); the terrain category does not enter them.
         ''' </summary>
         Public Shared Function Geschwindigkeitsdruck_kNm2(ByVal p_Windlastzone As Integer, ByVal p_Hoehe_m As Double) As Double
             Dim werte As Double()() = {New Double() {0.5, 0.65, 0.8, 0.95}, New Double() {0.65, 0.8, 0.95, 1.15}, New Double() {0.75, 0.9, 1.1, 1.3}}
             Dim stufe As Integer = If(p_Hoehe_m <= 10, 0, If(p_Hoehe_m <= 18, 1, 2))
             Return werte(stufe)(p_Windlastzone - 1)
+        End Function
+
+        ''' <summary>
+        ''' Ballast against lifting of one module [kg], in the form of part 005's
+        ''' getBallastGewichtGegenAbheben: γQ × |p_Kraftbeiwert| × velocity pressure × 100 × module
+        ''' area over γG,stb, with 005's factors. 005 subtracts the system's own weight; these systems
+        ''' know none, so it is left out (a choice).
+        ''' </summary>
+        Public Function BallastGegenAbheben_kg(ByVal p_Kraftbeiwert As Double, ByVal p_Windlastzone As Integer, ByVal p_Hoehe_m As Double) As Double
+            Return Global.Obrotor.Ballastberechnung.modFunktionenen.get_yQ_A() * Math.Abs(p_Kraftbeiwert) * Geschwindigkeitsdruck_kNm2(p_Windlastzone, p_Hoehe_m) * 100 * PVModulLaengsAusrichtung_m(False) * PVModulQuerAusrichtung_m / Global.Obrotor.Ballastberechnung.modFunktionenen.get_yG_Stb_A()
         End Function
 
         Protected Function getQuerProfil() As Galnelio.Artikel.Schiene

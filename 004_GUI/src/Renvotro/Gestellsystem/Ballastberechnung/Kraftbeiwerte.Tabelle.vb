@@ -13,7 +13,7 @@ Partial Public Class Kraftbeiwerte
     Public ReadOnly Property Modulposition As Modul
     ''' <summary>
     ''' The four coefficients of a row in the order of the table. The table does not name them;
-    ''' the ballast counts the larger of the third and fourth as the lift coefficient.
+    ''' the ballast counts the larger of the third and fourth as the lift coefficient (a choice).
     ''' </summary>
     Public ReadOnly Property Beiwert1 As Double
     Public ReadOnly Property Beiwert2 As Double
@@ -38,7 +38,8 @@ Partial Public Class Kraftbeiwerte
     ''' <summary>
     ''' The row of the Triton Süd table for the tilt and the field of p_AnzahlModule modules: the
     ''' largest hook count of the table that the field reaches (at least the smallest); Nothing for
-    ''' a tilt the table lacks.
+    ''' a tilt the table lacks. Reading the field's module count as the hook count is a choice: the
+    ''' caller hands over no hook count, and the table's coefficients fall as the count grows.
     ''' </summary>
     Public Shared Function getKraftbeiwertTritonSued(ByVal p_Neigung As Integer, ByVal p_AnzahlModule As Integer, ByVal p_Zone As Zone, ByVal p_Reihe As Reihe, ByVal p_Modul As Modul) As Kraftbeiwerte
         Dim tabelle As List(Of Kraftbeiwerte) = New Kraftbeiwerte().getKraftbeiwerteTritonSued()

@@ -29,7 +29,8 @@ Namespace WelroNo.Gestellsystem.Zenlalio
         End Class
 
         ''' <summary>
-        ''' Lift coefficient of the module by zone
+        ''' Lift coefficient of the module by zone: chosen values, not a source (the first commit holds
+        ''' none), rising from the normal zone to the corner.
         ''' </summary>
         Private Shared ReadOnly s_Kraftbeiwerte As New Dictionary(Of Bereich, Double) From {{Bereich.Normal, 0.3}, {Bereich.Stoer, 0.45}, {Bereich.Rand, 0.6}, {Bereich.Eck, 0.9}}
 
@@ -43,13 +44,14 @@ Namespace WelroNo.Gestellsystem.Zenlalio
         Public Property MaxBallastStoerAlternativ As Double
 
         ''' <summary>
-        ''' Ballast of a module [kg]: the lift coefficient of its zone times the velocity pressure
-        ''' of the wind zone at the building's height times the module's area, from kN into kg.
-        ''' The alternative ballast lies on the supports instead of the modules: the ballast of
-        ''' the p_AnzahlModule modules shared among the p_AnzahlStuetzen supports.
+        ''' Ballast of a module [kg] against lifting, with the lift coefficient of its zone, at the
+        ''' building's height in the wind zone. The alternative ballast lies on the supports instead
+        ''' of the modules: the ballast of the p_AnzahlModule modules shared among the
+        ''' p_AnzahlStuetzen supports. Snow zone and terrain category do not enter it (a choice: snow
+        ''' holds no module down, and the velocity pressure is taken without the terrain category).
         ''' </summary>
         Public Function berechneBallast(ByVal p_Bereich As Bereich, ByVal p_Alternativ As Boolean, ByVal p_Hoehe_m As Double, ByVal p_Windlastzone As Integer, ByVal p_Schneelastzone As Integer, ByVal p_Gelaendekategorie As Integer, ByVal p_AnzahlStuetzen As Integer, ByVal p_AnzahlModule As Integer) As Double
-            Dim ballast As Double = s_Kraftbeiwerte(p_Bereich) * Geschwindigkeitsdruck_kNm2(p_Windlastzone, p_Hoehe_m) * PVModulLaengsAusrichtung_m(False) * PVModulQuerAusrichtung_m * 1000 / 9.81
+            Dim ballast As Double = BallastGegenAbheben_kg(s_Kraftbeiwerte(p_Bereich), p_Windlastzone, p_Hoehe_m)
             If p_Alternativ Then Return ballast * p_AnzahlModule / p_AnzahlStuetzen
             Return ballast
         End Function
