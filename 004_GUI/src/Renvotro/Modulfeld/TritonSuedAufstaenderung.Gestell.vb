@@ -19,7 +19,7 @@ Namespace Renvotro.Modulfeld
         ''' of every module.
         ''' </summary>
         Public Overrides Sub setzeGestellsystem()
-            setzeBodenschienen(Schienen, New SortedDictionary(Of Double, List(Of ModulSpalte))(PvModule.GroupBy(Function(m) CDbl(m.Left_cm * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(Function(m) m.Top_cm).Select(Function(m) New ModulSpalte With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList())), CSng(Gestellsystem.SchienenbreiteEindimensional_m), CSng(Grundgestell.Modulabstand_m), RoofElemente, Skalierungsfaktor)
+            setzeBodenschienen(Schienen, ModuleJeKante(Of ModulSpalte)(Function(m) m.Left_cm, Function(m) m.Top_cm), CSng(Gestellsystem.SchienenbreiteEindimensional_m), CSng(Grundgestell.Modulabstand_m), RoofElemente, Skalierungsfaktor)
             setzeModulSicherung()
             BallastwerteAufModuleDesModulfeldesVerteilen()
         End Sub
@@ -29,9 +29,17 @@ Namespace Renvotro.Modulfeld
         ''' </summary>
         Private ReadOnly Property ModulReihenVonOben As SortedDictionary(Of Double, List(Of ModulReihe))
             Get
-                Return New SortedDictionary(Of Double, List(Of ModulReihe))(PvModule.GroupBy(Function(m) CDbl(m.Top_cm * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(Function(m) m.Left_cm).Select(Function(m) New ModulReihe With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList()))
+                Return ModuleJeKante(Of ModulReihe)(Function(m) m.Top_cm, Function(m) m.Left_cm)
             End Get
         End Property
+
+        ''' <summary>
+        ''' The modules grouped by the edge p_Kante [mm] (columns by their left, rows by their upper
+        ''' edge), each group in the order of p_Folge, their edges in mm.
+        ''' </summary>
+        Private Function ModuleJeKante(Of T As {ModulSpalte, New})(ByVal p_Kante As Func(Of PVModul, Single), ByVal p_Folge As Func(Of PVModul, Single)) As SortedDictionary(Of Double, List(Of T))
+            Return New SortedDictionary(Of Double, List(Of T))(PvModule.GroupBy(Function(m) CDbl(p_Kante(m) * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(p_Folge).Select(Function(m) New T With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList()))
+        End Function
 
         ''' <summary>
         ''' Label of a ballast class: the classes are numbered 1, 2, ... in the order they first
