@@ -62,22 +62,25 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
-    Public Sub UeberkragungKreuzverbund_LegtGrundschieneAufDenSparrenUndVerlaengertDieModulschiene()
+    Public Sub UeberkragungKreuzverbund_LegtGrundschieneAufDiePfetteUndVerlaengertDieModulschieneNachOben()
         Dim roof As RoofElemente = Dach()
-        Dim m As PVModul = Modul(roof, 200, 100, 100, 170)
-        Dim s As Rail = Schiene(roof, 205, 140, 90, 4)
+        Dim m As PVModul = Modul(roof, 200, 100, 170, 100)
+        Dim s As Rail = Schiene(roof, 250, 105, 4, 90)
+        Dim feld As New ModulField(roof.PVModule, New List(Of Rail) From {s})
         Dim grund As New List(Of Rail)
-        Dim links As New List(Of PVModul)
+        Dim oben As New List(Of PVModul)
+        Dim pfette As New Dachkonstruktion(New PointF(0, 40), 1, New SizeF(600, 8), ArtDerRegions.Pfetten)
 
-        UeberkragungKoriegierenKreuzverbund(New List(Of PVModul) From {m}, Richtung.Links, grund, New List(Of Rail) From {s}, New List(Of Dachkonstruktion) From {Sparren(150)}, True, True, Nothing, 0.04D, 0.08D, 1, roof, links, New List(Of PVModul), New List(Of PVModul), New List(Of PVModul))
+        UeberkragungKoriegierenKreuzverbund(New List(Of PVModul) From {m}, Richtung.Oben, grund, New List(Of Rail) From {s}, New List(Of Dachkonstruktion) From {pfette}, False, False, Nothing, 0.04D, 0.08D, 1, roof, New List(Of PVModul), New List(Of PVModul), New List(Of PVModul), oben, feld)
 
-        Assert.Equal(155.0F, s.Left_cm)
+        ' 100 - 40 from the module's upper edge to the purlin's; the field's upper edge moves up by as much
+        Assert.Equal(45.0F, s.Top_cm)
+        Assert.Equal(195.0F, s.Bottom_cm)
+        Assert.Equal(400.0F, feld.TopNachSchienenVerlaengerung_mm)
         Dim g As Rail = Assert.Single(grund)
         Assert.Equal(enumArtDerSchiene.Grundschiene, g.ArtDerSchiene)
-        Assert.Equal(152.0F, g.Left_cm)
-        Assert.Equal(100.0F, g.Top_cm)
-        Assert.Equal(270.0F, g.Bottom_cm)
-        Assert.Same(m, Assert.Single(links))
+        Assert.Equal(New RectangleF(200, 42, 170, 4), New RectangleF(g.Left_cm, g.Top_cm, g.Right_cm - g.Left_cm, g.Bottom_cm - g.Top_cm))
+        Assert.Same(m, Assert.Single(oben))
     End Sub
 
     <Fact>
