@@ -5,8 +5,6 @@ Imports System.Windows.Forms
 Imports Galnelio.Lizenz
 Imports Xunit
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Starts the stand-in licence server on a free loopback port, points the setting LizenzServer at
 ''' it, and answers the message boxes of the part with the answer a test sets.
