@@ -82,4 +82,10 @@ Public Class LizenzGueltigTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WithoutACallbackTheTimedMessageBoxClosesItselfWithItsFirstButton()
+        ModMsgBox.initMsgBox(Nothing, Nothing)
+        Assert.Equal(MsgBoxResult.Yes, ModMsgBox.showMsgBoxTimer(Nothing, "Die Lizenz muss online geprüft werden.", 1, MsgBoxStyle.YesNo, "Lizenzverwaltung"))
+    End Sub
+
 End Class
