@@ -46,7 +46,7 @@ Public Class LizenzGueltigTests
             umgebung.Antwort = MsgBoxResult.Yes
             Assert.True(pruefen(LizenzTestUmgebung.neuesProdukt(), Date.Now.AddDays(-3)))
             Assert.Equal(1, m_WizardGezeigt)
-            Assert.Equal({"Das Programm ist nicht aktiviert. Trotzdem beenden?"}, umgebung.Meldungen)
+            Assert.Equal({"Das Programm ist noch nicht aktiviert. Assistent trotzdem schließen?"}, umgebung.Meldungen)
         End Using
     End Sub
 

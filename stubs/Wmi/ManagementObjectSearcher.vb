@@ -21,7 +21,7 @@ Namespace System.Management
                 Case "win32_processor"
                     Dim cpuinfo As String = File.ReadAllText("/proc/cpuinfo")
                     Dim wert = Function(name As String) Regex.Match(cpuinfo, "^" & name & "\s*:\s*(\d+)", RegexOptions.Multiline).Groups(1).Value
-                    result.Add(New ManagementObject("ProcessorID", String.Format("{0:X4}{1:X4}{2:X4}", Val(wert("cpu family")), Val(wert("model")), Val(wert("stepping")))))
+                    result.Add(New ManagementObject("ProcessorID", String.Format("{0:X4}{1:X4}{2:X4}", CInt(Val(wert("cpu family"))), CInt(Val(wert("model"))), CInt(Val(wert("stepping"))))))
                 Case "win32_baseboard"
                     Dim seriennummer As String = Nothing
                     Try
