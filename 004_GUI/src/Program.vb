@@ -1,5 +1,6 @@
 ''' <summary>
-''' The program's start: creates the main window and runs it.
+''' The program's start: runs the licence check (activation wizard within the trial days, the
+''' check's own prompt after them), then creates the main window and runs it.
 ''' </summary>
 Module Program
 
@@ -7,6 +8,11 @@ Module Program
     Sub Main()
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        Try
+            If Not Galnelio.Lizenz.ModProgrammstart.LizenzGueltig(Nothing, Application.CompanyName, Application.ProductName, Application.ProductVersion, IO.File.GetCreationTime(Application.ExecutablePath)) Then Return
+        Catch ex As Galnelio.Lizenz.Exception
+            Return
+        End Try
         Dim wirtschaftlichkeit As New WirtschaftlichkeitInit()
         Application.Run(New FrmMain())
     End Sub
