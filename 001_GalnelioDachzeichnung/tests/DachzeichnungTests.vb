@@ -8,7 +8,7 @@ Imports Xunit
 
 Public Class DachzeichnungTests
 
-    Private Shared Function Rechteck(ByVal x As Single, ByVal y As Single, ByVal breite As Single, ByVal hoehe As Single) As List(Of PointF)
+    Friend Shared Function Rechteck(ByVal x As Single, ByVal y As Single, ByVal breite As Single, ByVal hoehe As Single) As List(Of PointF)
         Return New List(Of PointF) From {New PointF(x, y), New PointF(x + breite, y), New PointF(x + breite, y + hoehe), New PointF(x, y + hoehe), New PointF(x, y)}
     End Function
 

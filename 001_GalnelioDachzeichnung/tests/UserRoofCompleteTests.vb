@@ -4,19 +4,15 @@ Imports Xunit
 
 Public Class UserRoofCompleteTests
 
-    Private Shared Function Rechteck(ByVal x As Single, ByVal y As Single, ByVal breite As Single, ByVal hoehe As Single) As List(Of PointF)
-        Return New List(Of PointF) From {New PointF(x, y), New PointF(x + breite, y), New PointF(x + breite, y + hoehe), New PointF(x, y + hoehe), New PointF(x, y)}
-    End Function
-
     <Fact>
     Public Sub ShowsTheDrawingOnItsCanvasWithNeighbours()
         Dim zeichnung As New Data.Dachzeichnung
         zeichnung.erzeugeDachEckpunkte(Galnelio.Typ.Dachart.Rechteck, 10000D, 5000D)
         ' Two modules side by side 2 cm apart on the bottom row, a third 1 m above the first.
-        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 1, .ListeEckpunkteVonLinksUnten_m = Rechteck(1, 0.5F, 1.65F, 1)})
-        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 2, .ListeEckpunkteVonLinksUnten_m = Rechteck(2.67F, 0.5F, 1.65F, 1)})
-        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 3, .ListeEckpunkteVonLinksUnten_m = Rechteck(1, 2.5F, 1.65F, 1)})
-        zeichnung.ListeSchienen.Add(New Data.Rail With {.ID = 4, .ArtDerSchiene = enumArtDerSchiene.Grundschiene, .ListeEckpunkteVonLinksUnten_m = Rechteck(0.9F, 0.8F, 3.5F, 0.04F)})
+        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 1, .ListeEckpunkteVonLinksUnten_m = DachzeichnungTests.Rechteck(1, 0.5F, 1.65F, 1)})
+        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 2, .ListeEckpunkteVonLinksUnten_m = DachzeichnungTests.Rechteck(2.67F, 0.5F, 1.65F, 1)})
+        zeichnung.ListePVModule.Add(New Data.PVModul With {.ID = 3, .ListeEckpunkteVonLinksUnten_m = DachzeichnungTests.Rechteck(1, 2.5F, 1.65F, 1)})
+        zeichnung.ListeSchienen.Add(New Data.Rail With {.ID = 4, .ArtDerSchiene = enumArtDerSchiene.Grundschiene, .ListeEckpunkteVonLinksUnten_m = DachzeichnungTests.Rechteck(0.9F, 0.8F, 3.5F, 0.04F)})
 
         Using dach As New UserRoofComplete With {.Size = New Size(1000, 500)}
             dach.Dachzeichnung = zeichnung

@@ -1,34 +1,10 @@
 Option Strict On
 
-Imports System.Xml
-
 Namespace Data
     ''' <summary>
     ''' Beam of the roof structure under the modules (rafter, purlin, batten).
     ''' </summary>
     Public Class Dachkonstruktion
-        Inherits Item
-
-        Public Property Art As ArtDerRegions
-
-        Public Overloads Shared Function Equals(ByVal p_ObjA As Dachkonstruktion, ByVal p_ObjB As Dachkonstruktion) As Boolean
-            If Not Item.Equals(p_ObjA, p_ObjB) Then Return False
-            If p_ObjA Is Nothing Then Return True
-
-            Return p_ObjA.Art = p_ObjB.Art
-        End Function
-
-        Public Overrides Function ReadXmlSelect(ByVal p_reader As XmlReader) As Boolean
-            If p_reader.LocalName <> "Art" Then Return MyBase.ReadXmlSelect(p_reader)
-
-            Art = CType(Helper.Enum.getEnumFromName(GetType(ArtDerRegions), p_reader.ReadElementString), ArtDerRegions)
-            Return True
-        End Function
-
-        Public Overrides Sub WriteXml(ByVal p_writer As XmlWriter)
-            MyBase.WriteXml(p_writer)
-            p_writer.WriteElementString("Art", Helper.Enum.getEnumName(GetType(ArtDerRegions), Art))
-        End Sub
-
+        Inherits ItemMitArt(Of ArtDerRegions)
     End Class
 End Namespace

@@ -15,9 +15,5 @@ Namespace Data
             MyBase.New(p_ID, String.Empty, New List(Of PointF) From {New PointF(p_X_m, p_Y_m)})
         End Sub
 
-        Public Overloads Shared Function Equals(ByVal p_ObjA As RoofPoint, ByVal p_ObjB As RoofPoint) As Boolean
-            Return Item.Equals(p_ObjA, p_ObjB)
-        End Function
-
     End Class
 End Namespace

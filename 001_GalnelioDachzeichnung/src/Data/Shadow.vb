@@ -6,10 +6,5 @@ Namespace Data
     ''' </summary>
     Public Class Shadow
         Inherits Item
-
-        Public Overloads Shared Function Equals(ByVal p_ObjA As Shadow, ByVal p_ObjB As Shadow) As Boolean
-            Return Item.Equals(p_ObjA, p_ObjB)
-        End Function
-
     End Class
 End Namespace

@@ -7,24 +7,15 @@ Namespace GSysDatas
 ''' waagerecht (Pfette).
 ''' </summary>
 Public Class DachKonstruktionGSys
-    Private m_ListeEckpunkte_mm As List(Of PunktGSys)
-
     Public Sub New(ByVal p_ListeEckpunkte_mm As List(Of PunktGSys))
-        m_ListeEckpunkte_mm = p_ListeEckpunkte_mm
+        ListeEckpunkte_mm = p_ListeEckpunkte_mm
     End Sub
 
-    Public Property ListeEckpunkte_mm() As List(Of PunktGSys)
-        Get
-            Return m_ListeEckpunkte_mm
-        End Get
-        Set(ByVal value As List(Of PunktGSys))
-            m_ListeEckpunkte_mm = value
-        End Set
-    End Property
+    Public Property ListeEckpunkte_mm As List(Of PunktGSys)
 
     Public Function getMinPoint() As PunktGSys
         Dim l_result As New PunktGSys(Decimal.MaxValue, Decimal.MaxValue)
-        For Each eck As PunktGSys In m_ListeEckpunkte_mm
+        For Each eck As PunktGSys In ListeEckpunkte_mm
             l_result.X = Math.Min(l_result.X, eck.X)
             l_result.Y = Math.Min(l_result.Y, eck.Y)
         Next
@@ -33,7 +24,7 @@ Public Class DachKonstruktionGSys
 
     Public Function getMaxPoint() As PunktGSys
         Dim l_result As New PunktGSys(Decimal.MinValue, Decimal.MinValue)
-        For Each eck As PunktGSys In m_ListeEckpunkte_mm
+        For Each eck As PunktGSys In ListeEckpunkte_mm
             l_result.X = Math.Max(l_result.X, eck.X)
             l_result.Y = Math.Max(l_result.Y, eck.Y)
         Next
@@ -43,7 +34,7 @@ Public Class DachKonstruktionGSys
     Public Function GetGraphicsPath_mm() As GraphicsPath
         Dim myGraphicsPath As New GraphicsPath(FillMode.Winding)
         Dim myPointList As New List(Of Drawing.PointF)
-        For Each eck As PunktGSys In m_ListeEckpunkte_mm
+        For Each eck As PunktGSys In ListeEckpunkte_mm
             myPointList.Add(New Drawing.PointF(CType(eck.X, Single), CType(eck.Y, Single)))
         Next
         myGraphicsPath.AddPolygon(myPointList.ToArray)

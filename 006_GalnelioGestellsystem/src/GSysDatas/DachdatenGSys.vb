@@ -4,26 +4,8 @@ Namespace GSysDatas
 ''' und seine Dachbereiche mit den Dachhaken je qm.
 ''' </summary>
 Public Class DachdatenGSys
-    Private m_ListeDachkonstruktion As New List(Of DachKonstruktionGSys)
-    Private m_DachelementListe As New List(Of GrafikElementGSys)
-
-    Public Property ListeDachkonstruktion() As List(Of DachKonstruktionGSys)
-        Get
-            Return m_ListeDachkonstruktion
-        End Get
-        Set(ByVal value As List(Of DachKonstruktionGSys))
-            m_ListeDachkonstruktion = value
-        End Set
-    End Property
-
-    Public Property DachelementListe() As List(Of GrafikElementGSys)
-        Get
-            Return m_DachelementListe
-        End Get
-        Set(ByVal value As List(Of GrafikElementGSys))
-            m_DachelementListe = value
-        End Set
-    End Property
+    Public Property ListeDachkonstruktion As New List(Of DachKonstruktionGSys)
+    Public Property DachelementListe As New List(Of GrafikElementGSys)
 
     ''' <summary>
     ''' Größter Abstand zweier benachbarter Teile der Dachkonstruktion in mm, gemessen zwischen ihren
@@ -31,7 +13,7 @@ Public Class DachdatenGSys
     ''' </summary>
     Public Function getMaxDKAbstand_mm() As Decimal
         Dim myMitten As New List(Of Decimal)
-        For Each dk As DachKonstruktionGSys In m_ListeDachkonstruktion
+        For Each dk As DachKonstruktionGSys In ListeDachkonstruktion
             If dk.IstVertikal Then
                 myMitten.Add((dk.getMinPoint.X + dk.getMaxPoint.X) / 2)
             Else
