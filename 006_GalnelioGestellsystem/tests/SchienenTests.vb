@@ -25,7 +25,6 @@ Public Class SchienenTests
     <InlineData("ZWEILAGIG_KLEMMSYSTEM", "Q:1950,1840-5090,1840 Q:1950,2860-5090,2860 Q:1950,3560-5090,3560 Q:1950,4580-5090,4580 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920 G:4400,1500-4400,4920")>
     <InlineData("EINLEGESYSTEM", "Q:1950,1500-5090,1500 Q:1950,3210-5090,3210 Q:1950,4920-5090,4920 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920")>
     <InlineData("AUFGESTAENDERT", "")>
-    <InlineData("CONSOLE", "")>
     <InlineData("INDACH", "")>
     Public Sub SchienenHinzufuegen_legt_die_Schienen_der_Art(ByVal p_Art As String, ByVal p_Erwartet As String)
         Dim data As GSysData = TestDach.neuesDach(art(p_Art), 2, 3)

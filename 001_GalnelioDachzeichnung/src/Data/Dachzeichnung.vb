@@ -150,26 +150,26 @@ Namespace Data
                         ID = XmlConvert.ToInt32(p_reader.ReadElementString)
                     Case "BreiteDachkonstruktion_cm"
                         BreiteDachkonstruktion_cm = XmlConvert.ToDecimal(p_reader.ReadElementString)
-                    Case "ListePVModule"
-                        ListePVModule = leseListe(Of PVModul)(p_reader)
-                    Case "ListeSchienen"
-                        ListeSchienen = leseListe(Of Rail)(p_reader)
-                    Case "ListeRafterPoints"
-                        ListeRafterPoints = leseListe(Of RafterPoint)(p_reader)
-                    Case "ListeRoofPoints"
-                        ListeRoofPoints = leseListe(Of RoofPoint)(p_reader)
-                    Case "ListeDachobjekte"
-                        ListeDachobjekte = leseListe(Of Dachobjekt)(p_reader)
-                    Case "ListeShadows"
-                        ListeShadows = leseListe(Of Shadow)(p_reader)
-                    Case "ListeModulfields"
-                        ListeModulfields = leseListe(Of Modulfield)(p_reader)
-                    Case "ListeDachkonstruktionen"
-                        ListeDachkonstruktionen = leseListe(Of Dachkonstruktion)(p_reader)
-                    Case "ListeBuegel"
-                        ListeBuegel = leseListe(Of Buegel)(p_reader)
-                    Case "ListeVerblechungen"
-                        ListeVerblechungen = leseListe(Of Verblechung)(p_reader)
+                    Case "ArrayOfPVModul"
+                        ListePVModule = Helper.XML.ReadListFromXML(Of PVModul)(p_reader)
+                    Case "ArrayOfRail"
+                        ListeSchienen = Helper.XML.ReadListFromXML(Of Rail)(p_reader)
+                    Case "ArrayOfRafterPoint"
+                        ListeRafterPoints = Helper.XML.ReadListFromXML(Of RafterPoint)(p_reader)
+                    Case "ArrayOfRoofPoint"
+                        ListeRoofPoints = Helper.XML.ReadListFromXML(Of RoofPoint)(p_reader)
+                    Case "ArrayOfDachobjekt"
+                        ListeDachobjekte = Helper.XML.ReadListFromXML(Of Dachobjekt)(p_reader)
+                    Case "ArrayOfShadow"
+                        ListeShadows = Helper.XML.ReadListFromXML(Of Shadow)(p_reader)
+                    Case "ArrayOfModulfield"
+                        ListeModulfields = Helper.XML.ReadListFromXML(Of Modulfield)(p_reader)
+                    Case "ArrayOfDachkonstruktion"
+                        ListeDachkonstruktionen = Helper.XML.ReadListFromXML(Of Dachkonstruktion)(p_reader)
+                    Case "ArrayOfBuegel"
+                        ListeBuegel = Helper.XML.ReadListFromXML(Of Buegel)(p_reader)
+                    Case "ArrayOfVerblechung"
+                        ListeVerblechungen = Helper.XML.ReadListFromXML(Of Verblechung)(p_reader)
                     Case Else
                         p_reader.Skip()
                 End Select
@@ -180,50 +180,16 @@ Namespace Data
         Public Overridable Sub WriteXml(ByVal p_writer As XmlWriter) Implements IXmlSerializable.WriteXml
             p_writer.WriteElementString("ID", XmlConvert.ToString(ID))
             p_writer.WriteElementString("BreiteDachkonstruktion_cm", XmlConvert.ToString(BreiteDachkonstruktion_cm))
-            schreibeListe(p_writer, "ListePVModule", "PVModul", ListePVModule)
-            schreibeListe(p_writer, "ListeSchienen", "Rail", ListeSchienen)
-            schreibeListe(p_writer, "ListeRafterPoints", "RafterPoint", ListeRafterPoints)
-            schreibeListe(p_writer, "ListeRoofPoints", "RoofPoint", ListeRoofPoints)
-            schreibeListe(p_writer, "ListeDachobjekte", "Dachobjekt", ListeDachobjekte)
-            schreibeListe(p_writer, "ListeShadows", "Shadow", ListeShadows)
-            schreibeListe(p_writer, "ListeModulfields", "Modulfield", ListeModulfields)
-            schreibeListe(p_writer, "ListeDachkonstruktionen", "Dachkonstruktion", ListeDachkonstruktionen)
-            schreibeListe(p_writer, "ListeBuegel", "Buegel", ListeBuegel)
-            schreibeListe(p_writer, "ListeVerblechungen", "Verblechung", ListeVerblechungen)
-        End Sub
-
-        ''' <summary>
-        ''' Reads the list element the reader stands on; each child element is one item.
-        ''' </summary>
-        Private Shared Function leseListe(Of T As {Item, New})(ByVal p_reader As XmlReader) As List(Of T)
-            Dim liste As New List(Of T)
-            If p_reader.IsEmptyElement Then
-                p_reader.Read()
-                Return liste
-            End If
-            p_reader.ReadStartElement()
-            While p_reader.NodeType <> XmlNodeType.EndElement
-                If p_reader.NodeType = XmlNodeType.Element Then
-                    Dim element As New T
-                    element.ReadXml(p_reader)
-                    liste.Add(element)
-                ElseIf Not p_reader.Read() Then
-                    Return liste
-                End If
-            End While
-            p_reader.ReadEndElement()
-            Return liste
-        End Function
-
-        Private Shared Sub schreibeListe(Of T As Item)(ByVal p_writer As XmlWriter, ByVal p_ListenName As String, ByVal p_ElementName As String, ByVal p_Liste As List(Of T))
-            If p_Liste Is Nothing Then Return
-            p_writer.WriteStartElement(p_ListenName)
-            For Each element As T In p_Liste
-                p_writer.WriteStartElement(p_ElementName)
-                element.WriteXml(p_writer)
-                p_writer.WriteEndElement()
-            Next
-            p_writer.WriteEndElement()
+            Helper.XML.WriteListToXML(p_writer, ListePVModule)
+            Helper.XML.WriteListToXML(p_writer, ListeSchienen)
+            Helper.XML.WriteListToXML(p_writer, ListeRafterPoints)
+            Helper.XML.WriteListToXML(p_writer, ListeRoofPoints)
+            Helper.XML.WriteListToXML(p_writer, ListeDachobjekte)
+            Helper.XML.WriteListToXML(p_writer, ListeShadows)
+            Helper.XML.WriteListToXML(p_writer, ListeModulfields)
+            Helper.XML.WriteListToXML(p_writer, ListeDachkonstruktionen)
+            Helper.XML.WriteListToXML(p_writer, ListeBuegel)
+            Helper.XML.WriteListToXML(p_writer, ListeVerblechungen)
         End Sub
 
 #End Region

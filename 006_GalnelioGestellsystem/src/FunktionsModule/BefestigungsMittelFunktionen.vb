@@ -142,7 +142,7 @@ Public Module BefestigungsMittelFunktionen
         Dim rechteckSchiene1Lage As RechteckGSys
         Dim rechteckSchiene2Lage As RechteckGSys
         '
-        For Each sch1Lage As Galnelio.Dachzeichnung.Data.Rail In listeSchienen1Lage
+        For Each sch1Lage As Rail In listeSchienen1Lage
             Dim schwerpunktSchieneNeu As Decimal = 0
             '
             ' ecken der ersten Lage:
@@ -151,7 +151,7 @@ Public Module BefestigungsMittelFunktionen
                                         New PunktGSys(sch1Lage.ListeEckpunkteVonLinksUnten_m(2).X, sch1Lage.ListeEckpunkteVonLinksUnten_m(2).Y), _
                                         New PunktGSys(sch1Lage.ListeEckpunkteVonLinksUnten_m(3).X, sch1Lage.ListeEckpunkteVonLinksUnten_m(3).Y)) ' punkt wird nicht benötigt
             '
-            For Each sch2Lage As Galnelio.Dachzeichnung.Data.Rail In listeSchienen2Lage
+            For Each sch2Lage As Rail In listeSchienen2Lage
                 '
                 ' ecken der zweiten Lage:
                 rechteckSchiene2Lage = New RechteckGSys(New PunktGSys(sch2Lage.ListeEckpunkteVonLinksUnten_m(0).X, sch2Lage.ListeEckpunkteVonLinksUnten_m(0).Y), _
@@ -207,7 +207,7 @@ Public Module BefestigungsMittelFunktionen
         Dim rechteckSchiene2Lage As RechteckGSys
         Dim ctrl As Control
         '
-        For Each sch1Lage As Galnelio.Dachzeichnung.Data.Rail In listeSchienen1Lage
+        For Each sch1Lage As Rail In listeSchienen1Lage
             Dim schwerpunktSchieneNeu As Decimal = 0
             '
             ' ecken der ersten Lage:
@@ -216,7 +216,7 @@ Public Module BefestigungsMittelFunktionen
                                         New PunktGSys(sch1Lage.ListeEckpunkteVonLinksUnten_m(2).X, sch1Lage.ListeEckpunkteVonLinksUnten_m(2).Y), _
                                         New PunktGSys(sch1Lage.ListeEckpunkteVonLinksUnten_m(3).X, sch1Lage.ListeEckpunkteVonLinksUnten_m(3).Y)) ' punkt wird nicht benötigt
             '
-            For Each sch2Lage As Galnelio.Dachzeichnung.Data.Rail In listeSchienen2Lage
+            For Each sch2Lage As Rail In listeSchienen2Lage
                 '
                 ' ecken der zweiten Lage:
                 rechteckSchiene2Lage = New RechteckGSys(New PunktGSys(sch2Lage.ListeEckpunkteVonLinksUnten_m(0).X, sch2Lage.ListeEckpunkteVonLinksUnten_m(0).Y), _
