@@ -11,8 +11,8 @@ Namespace Galnelio.Controls
         Protected Overrides Sub WndProc(ByRef m As Message)
             MyBase.WndProc(m)
             If m.Msg = WM_PAINT AndAlso Focused AndAlso Not ActiveBorderColor.IsEmpty Then
-                Using g As Graphics = CreateGraphics(), stift As New Pen(ActiveBorderColor)
-                    g.DrawRectangle(stift, 0, 0, Width - 1, Height - 1)
+                Using g As Graphics = CreateGraphics()
+                    ZeichneRahmen(g, Me, ActiveBorderColor)
                 End Using
             End If
         End Sub

@@ -9,7 +9,6 @@ Namespace Galnelio.Controls
         Inherits System.Windows.Forms.ListView
 
         Private m_RowHeight As Integer
-        Private m_StripedRows As Boolean
         Private m_SortSpalte As Integer = -1
         Private m_SortOrder As SortOrder = SortOrder.None
 
@@ -26,12 +25,12 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
+        ''' <summary>The list draws its rows itself just for the stripes.</summary>
         Public Property StripedRows As Boolean
             Get
-                Return m_StripedRows
+                Return OwnerDraw
             End Get
             Set(ByVal value As Boolean)
-                m_StripedRows = value
                 OwnerDraw = value
                 Invalidate()
             End Set

@@ -21,10 +21,7 @@ Namespace Galnelio.Controls
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If m_BorderColor.IsEmpty Then Return
-            Using pen As New Pen(m_BorderColor)
-                e.Graphics.DrawRectangle(pen, 0, 0, Width - 1, Height - 1)
-            End Using
+            ZeichneRahmen(e.Graphics, Me, m_BorderColor)
         End Sub
 
     End Class

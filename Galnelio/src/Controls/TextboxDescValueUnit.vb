@@ -18,7 +18,7 @@ Namespace Galnelio.Controls
         Private m_WidthUnit As Integer = 40
         Private m_DescriptionLeft As Integer
         Private m_ControlHeight As Integer
-        Protected m_UnitVisible As Boolean = True
+        Private m_UnitVisible As Boolean = True
 
         Public Sub New()
             lblDescription.AutoSize = False
@@ -101,6 +101,18 @@ Namespace Galnelio.Controls
             End Get
             Set(ByVal value As Integer)
                 m_WidthUnit = value
+                Anordnen()
+            End Set
+        End Property
+
+        ''' <summary>Whether the unit shows; without it the value takes its place.</summary>
+        Public Property UnitVisible As Boolean
+            Get
+                Return m_UnitVisible
+            End Get
+            Set(ByVal value As Boolean)
+                m_UnitVisible = value
+                lblUnit.Visible = value
                 Anordnen()
             End Set
         End Property

@@ -92,7 +92,7 @@ Namespace Galnelio.Controls
         End Property
 
         Private Sub Anzeigen()
-            MyBase.Text = If(m_Translate, Uebersetze(m_TextKey, m_TextOriginal), m_TextOriginal)
+            MyBase.Text = Uebersetze(m_TextKey, m_TextOriginal, m_Translate)
         End Sub
 
 #End Region
@@ -331,29 +331,19 @@ Namespace Galnelio.Controls
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If m_DrawBorder Then
-                Using stift As New Pen(m_BorderColor)
-                    e.Graphics.DrawRectangle(stift, 0, 0, Width - 1, Height - 1)
-                End Using
-            End If
+            If m_DrawBorder Then ZeichneRahmen(e.Graphics, Me, m_BorderColor)
         End Sub
 
         Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
             m_MausDarueber = True
-            If Not ForeColorHover.IsEmpty Then
-                m_ForeColor = ForeColor
-                ForeColor = ForeColorHover
-            End If
+            Umfaerben(Me, m_ForeColor, ForeColorHover, True)
             BildAktualisieren()
             MyBase.OnMouseEnter(e)
         End Sub
 
         Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
             m_MausDarueber = False
-            If Not m_ForeColor.IsEmpty Then
-                ForeColor = m_ForeColor
-                m_ForeColor = Color.Empty
-            End If
+            Umfaerben(Me, m_ForeColor, ForeColorHover, False)
             BildAktualisieren()
             MyBase.OnMouseLeave(e)
         End Sub

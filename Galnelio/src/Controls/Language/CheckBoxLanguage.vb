@@ -104,19 +104,12 @@ Namespace Galnelio.Controls
             MyBase.OnCheckedChanged(e)
         End Sub
 
-        ''' <summary>Checked: ForeColorChecked, its own ForeColor kept aside; unchecked: that ForeColor again.</summary>
         Private Sub Faerben()
-            If Checked AndAlso Not m_ForeColorChecked.IsEmpty Then
-                If m_ForeColor.IsEmpty Then m_ForeColor = ForeColor
-                ForeColor = m_ForeColorChecked
-            ElseIf Not m_ForeColor.IsEmpty Then
-                ForeColor = m_ForeColor
-                m_ForeColor = Color.Empty
-            End If
+            Umfaerben(Me, m_ForeColor, m_ForeColorChecked, Checked)
         End Sub
 
         Private Sub Anzeigen()
-            MyBase.Text = If(m_Translate, Uebersetze(m_TextKey, m_TextOriginal), m_TextOriginal)
+            MyBase.Text = Uebersetze(m_TextKey, m_TextOriginal, m_Translate)
         End Sub
 
     End Class

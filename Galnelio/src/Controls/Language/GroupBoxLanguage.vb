@@ -142,7 +142,7 @@ Namespace Galnelio.Controls
         End Property
 
         Private Sub Anzeigen()
-            MyBase.Text = If(IsDescriptionTranslated, m_TextOriginal, Uebersetze(m_TextKey, m_TextOriginal))
+            MyBase.Text = Uebersetze(m_TextKey, m_TextOriginal, Not IsDescriptionTranslated)
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

@@ -160,7 +160,7 @@ Namespace Galnelio.Controls
         End Property
 
         Private Sub Anzeigen()
-            MyBase.Text = If(m_Translate, Uebersetze(m_TextKey, m_TextOriginal), m_TextOriginal) & m_TextSuffix
+            MyBase.Text = Uebersetze(m_TextKey, m_TextOriginal, m_Translate) & m_TextSuffix
         End Sub
 
     End Class

@@ -40,7 +40,7 @@ Namespace Galnelio.Controls
             Set(ByVal value As Decimal)
                 Dim stellen As Integer = Nachkommastellen(m_Maske)
                 m_Value = If(RoundValue AndAlso stellen >= 0, System.Math.Round(value, stellen), value)
-                Text = If(String.IsNullOrEmpty(m_Format), Formatiere(m_Value, m_Maske, CultureInfo.CurrentCulture), m_Value.ToString(m_Format))
+                Text = Formatiere(m_Value, m_Maske, CultureInfo.CurrentCulture, m_Format)
             End Set
         End Property
 

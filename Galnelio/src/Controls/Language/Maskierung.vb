@@ -53,8 +53,9 @@ Namespace Galnelio.Controls
             Return Regex.IsMatch(p_Text, "^" & muster & "$")
         End Function
 
-        ''' <summary>p_Wert as the mask shows a number.</summary>
-        Friend Function Formatiere(ByVal p_Wert As Decimal, ByVal p_Maske As Maske, ByVal p_Kultur As CultureInfo) As String
+        ''' <summary>p_Wert as the mask shows a number, or as p_Format says where one is given.</summary>
+        Friend Function Formatiere(ByVal p_Wert As Decimal, ByVal p_Maske As Maske, ByVal p_Kultur As CultureInfo, Optional ByVal p_Format As String = Nothing) As String
+            If Not String.IsNullOrEmpty(p_Format) Then Return p_Wert.ToString(p_Format, p_Kultur)
             Dim stellen As Integer = Nachkommastellen(p_Maske)
             If p_Maske = Maske.ZahlMitNoetigenAberMaximal8NachStellenGetrimmt Then Return p_Wert.ToString("0.########", p_Kultur)
             If stellen < 0 Then Return p_Wert.ToString(p_Kultur)

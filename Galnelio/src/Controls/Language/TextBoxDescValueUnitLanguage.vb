@@ -97,14 +97,12 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
-        Public Property UnitVisible As Boolean
+        Public Property ShowUnit As Boolean
             Get
-                Return m_UnitVisible
+                Return UnitVisible
             End Get
             Set(ByVal value As Boolean)
-                m_UnitVisible = value
-                lblUnit.Visible = value
-                Anordnen()
+                UnitVisible = value
             End Set
         End Property
 

@@ -84,17 +84,19 @@ Namespace Galnelio.Controls
             Set(ByVal value As Decimal)
                 If EmptyIfZero AndAlso value = 0D Then
                     Text = ""
-                ElseIf String.IsNullOrEmpty(Format) Then
-                    Text = Formatiere(value, m_Maske, FormatProvider) & If(String.IsNullOrEmpty(Unit), "", " " & Unit)
                 Else
-                    Text = value.ToString(Format, FormatProvider) & If(String.IsNullOrEmpty(Unit), "", " " & Unit)
+                    Text = Formatiere(value, m_Maske, FormatProvider, Format) & If(String.IsNullOrEmpty(Unit), "", " " & Unit)
                 End If
             End Set
         End Property
 
-        ''' <summary>The number in the text without its unit; Nothing where there is none.</summary>
+        ''' <summary>The number in the text; Nothing where there is none.</summary>
         Private Function Zahl() As Decimal?
-            Return LiesZahl(If(String.IsNullOrEmpty(Unit), Text, Text.Replace(Unit, "")).Trim(), FormatProvider)
+            Return LiesZahl(OhneEinheit(Text), FormatProvider)
+        End Function
+
+        Private Function OhneEinheit(ByVal p_Text As String) As String
+            Return If(String.IsNullOrEmpty(Unit), p_Text, p_Text.Replace(Unit, "").TrimEnd())
         End Function
 
         Private Function IstZahl() As Boolean
@@ -103,8 +105,7 @@ Namespace Galnelio.Controls
 
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             If Not Char.IsControl(e.KeyChar) Then
-                Dim neu As String = Text.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, e.KeyChar)
-                If Not String.IsNullOrEmpty(Unit) Then neu = neu.Replace(Unit, "").TrimEnd()
+                Dim neu As String = OhneEinheit(Text.Remove(SelectionStart, SelectionLength).Insert(SelectionStart, e.KeyChar))
                 If Not Erlaubt(neu, m_Maske, FormatProvider) OrElse (PositiveOnly AndAlso e.KeyChar = "-"c) Then e.Handled = True
             End If
             MyBase.OnKeyPress(e)

@@ -59,15 +59,6 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
-        Public Property ShowUnit As Boolean
-            Get
-                Return UnitVisible
-            End Get
-            Set(ByVal value As Boolean)
-                UnitVisible = value
-            End Set
-        End Property
-
         Public Property _UnitVisible As Boolean
             Get
                 Return UnitVisible
