@@ -331,17 +331,14 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
+        ''' <summary>The number mask without thousands separators that has Nachkommastellen places; up to 8 where none has.</summary>
         Private Sub ZahlenMaske()
             If Not m_NurZahlen OrElse (Maske <> Maske.Text AndAlso Maske <> Maske.NichtDefiniert) Then Return
-            Select Case m_Nachkommastellen
-                Case 0 : Maske = Maske.ZahlOhneNachkommaStellen
-                Case 1 : Maske = Maske.ZahlNachStellen1
-                Case 2 : Maske = Maske.ZahlNachStellen2
-                Case 3 : Maske = Maske.ZahlNachStellen3
-                Case 4 : Maske = Maske.ZahlNachStellen4
-                Case 6 : Maske = Maske.ZahlNachStellen6
-                Case Else : Maske = Maske.ZahlMitNoetigenAberMaximal8NachStellenGetrimmt
-            End Select
+            Dim zahlMaske As Maske = Maske.ZahlMitNoetigenAberMaximal8NachStellenGetrimmt
+            For Each art As Maske In System.Enum.GetValues(GetType(Maske))
+                If m_Nachkommastellen >= 0 AndAlso Maskierung.Nachkommastellen(art) = m_Nachkommastellen AndAlso Not MitTausendertrennzeichen(art) Then zahlMaske = art
+            Next
+            Maske = zahlMaske
         End Sub
 
         Public Property Maximum As Decimal

@@ -5,10 +5,11 @@ Namespace Galnelio.Forms
     ''' <summary>
     ''' The base of the program's dialogs. OK and Abbrechen stand at the bottom right and close the
     ''' dialog with OK and Cancel. The further buttons (help, apply, back), the header (PanelTop
-    ''' with PanelIcon, LabelTitle and LabelExplanation) and the info and status lines are made
-    ''' when a dialog first names them. A button stands under several names: btnOK and ButtonOk,
-    ''' btnAbbrechen, ButtonCancel and btnExit, btnHilfe and ButtonOpenHelp. With UseLanguage the
-    ''' dialog's title is the text of its Name in the program's text table.
+    ''' with PanelIcon, LabelTitle and LabelExplanation) and the line at the bottom are made when a
+    ''' dialog first names them. A control stands under several names: btnOK and ButtonOk,
+    ''' btnAbbrechen, ButtonCancel and btnExit, btnHilfe and ButtonOpenHelp, LabelInfo and
+    ''' labelStatus. With UseLanguage the dialog's title is the text of its Name in the program's
+    ''' text table.
     ''' </summary>
     Public Class FrmBase
         Inherits System.Windows.Forms.Form
@@ -25,7 +26,6 @@ Namespace Galnelio.Forms
         Private m_LabelTitle As LabelLanguage
         Private m_LabelExplanation As LabelLanguage
         Private m_LabelInfo As LabelLanguage
-        Private m_labelStatus As LabelLanguage
 
         Public Sub New()
             m_btnAbbrechen = Knopf("btnAbbrechen", "Abbrechen", 1)
@@ -143,8 +143,7 @@ Namespace Galnelio.Forms
 
         Protected ReadOnly Property labelStatus As LabelLanguage
             Get
-                If m_labelStatus Is Nothing Then m_labelStatus = Zeile(Me, "labelStatus", New Point(12, ClientSize.Height - 30), FontStyle.Regular)
-                Return m_labelStatus
+                Return LabelInfo
             End Get
         End Property
 
