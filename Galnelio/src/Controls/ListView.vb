@@ -25,7 +25,7 @@ Namespace Galnelio.Controls
             End Set
         End Property
 
-        ''' <summary>The list draws its rows itself just for the stripes.</summary>
+        ''' <summary>Every second row shaded: the list then draws its rows itself.</summary>
         Public Property StripedRows As Boolean
             Get
                 Return OwnerDraw
