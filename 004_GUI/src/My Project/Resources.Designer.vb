@@ -1,4 +1,4 @@
-' Strongly typed access to the strings and embedded article files of Resources.resx.
+' Strongly typed access to the strings, symbols and embedded article files of Resources.resx.
 Namespace My.Resources
 
     Friend Module Resources
@@ -137,6 +137,54 @@ Namespace My.Resources
         Friend ReadOnly Property Zenlalio_Artikel() As String
             Get
                 Return ResourceManager.GetString("Zenlalio_Artikel", Culture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Details_Aktiv() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Details_Aktiv", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Details_Normal() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Details_Normal", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property SymbolA() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("SymbolA", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property SymbolA_Hover() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("SymbolA_Hover", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property SymbolB() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("SymbolB", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property SymbolB_Hover() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("SymbolB_Hover", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Symbol_Aktiv() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Symbol_Aktiv", Culture), Global.System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Symbol_Normal() As Global.System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Symbol_Normal", Culture), Global.System.Drawing.Bitmap)
             End Get
         End Property
 
