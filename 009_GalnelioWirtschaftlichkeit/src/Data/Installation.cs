@@ -141,9 +141,6 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
         }
 
-        /// <summary>
-        /// Legt eine neue Instanz der Installation-Klasse mit ihren Detailtabellen und Kosten an.
-        /// </summary>
         public void WriteOut(XmlWriter p_Writer)
         {
         	WriteOut(p_Writer, XmlTag.INSTALATION);
@@ -154,6 +151,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         	ReadStart(reader, XmlTag.INSTALATION);
         }
 
+        /// <summary>
+        /// Legt eine neue Instanz der Installation-Klasse mit ihren Detailtabellen und Kosten an.
+        /// </summary>
         public Installation(DocData parent)
             : base(parent)
         {

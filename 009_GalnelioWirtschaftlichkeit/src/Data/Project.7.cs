@@ -143,7 +143,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// In the final partial year, periods from the start month on use the next year's
 				// nominal rate.
 				if (creditYear == credit.Variant.Period + credit.Year && i >= MonthBegin() - 1) {
-					// This variant reads the residual debt of the period before, hence the period
+					// Like CreditInterest, this reads the residual debt of the period before, hence the period
 					// - 1 index and the bound allowing period equal to the length.
 					result += creditResidualDebt [creditNum] [period - 1]
 						* CreditNominalInterest(creditNum, creditYear + 1);
