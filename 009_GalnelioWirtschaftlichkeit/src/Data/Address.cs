@@ -33,14 +33,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		private bool _isDemo = false;
 		#endregion // Membervariablen
 
-		public void WriteOut(XmlWriter p_Writer)
+		protected override string SectionTag
 		{
-			WriteOut(p_Writer, XmlTag.IDENTITY);
-		}
-
-		public void ReadStart(XmlReader reader)
-		{
-			ReadStart(reader, XmlTag.IDENTITY);
+			get { return XmlTag.IDENTITY; }
 		}
 
 		public Address(DocData parent, bool isDemo)

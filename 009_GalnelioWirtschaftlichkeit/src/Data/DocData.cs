@@ -65,11 +65,20 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public abstract void Read(XmlReader reader);
 
         /// <summary>
+        /// The element name of this part's section in the project file (XmlTag); the parts that
+        /// are written only inside another part have none.
+        /// </summary>
+        protected virtual string SectionTag
+        {
+            get { return null; }
+        }
+
+        /// <summary>
         /// Writes this part as one section of the project file (Project.WriteToFile).
         /// </summary>
-        protected void WriteOut(XmlWriter p_Writer, string p_Tag)
+        public void WriteOut(XmlWriter p_Writer)
         {
-            p_Writer.WriteStartElement(p_Tag);
+            p_Writer.WriteStartElement(SectionTag);
             Write(p_Writer);
             p_Writer.WriteEndElement();
         }
@@ -78,10 +87,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// Reads a section of the project file up to its end element; the start element is read
         /// here unless the caller has read it.
         /// </summary>
-        protected void ReadStart(XmlReader reader, string p_Tag)
+        public void ReadStart(XmlReader reader)
         {
-            if (reader.IsStartElement(p_Tag))
-                reader.ReadStartElement(p_Tag);
+            if (reader.IsStartElement(SectionTag))
+                reader.ReadStartElement(SectionTag);
             Read(reader);
         }
     }

@@ -28,14 +28,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public decimal AbschlagNachErsterEinspeisung { get; set; }
 
-		public void WriteOut(XmlWriter p_Writer)
+		protected override string SectionTag
 		{
-			WriteOut(p_Writer, XmlTag.ENERGYUSAGE);
-		}
-
-		public void ReadStart(XmlReader reader)
-		{
-			ReadStart(reader, XmlTag.ENERGYUSAGE);
+			get { return XmlTag.ENERGYUSAGE; }
 		}
 
 		public Eigenstromnutzung(DocData parent)

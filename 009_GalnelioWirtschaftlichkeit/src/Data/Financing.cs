@@ -13,14 +13,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
     /// </summary>
     public class Financing : DocData
     {
-        public void WriteOut(XmlWriter p_Writer)
+        protected override string SectionTag
         {
-        	WriteOut(p_Writer, XmlTag.FINANCING);
-        }
-
-        public void ReadStart(XmlReader reader)
-        {
-        	ReadStart(reader, XmlTag.FINANCING);
+            get { return XmlTag.FINANCING; }
         }
 
         public Financing(DocData parent)

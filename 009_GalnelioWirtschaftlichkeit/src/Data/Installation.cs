@@ -141,14 +141,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
         }
 
-        public void WriteOut(XmlWriter p_Writer)
+        protected override string SectionTag
         {
-        	WriteOut(p_Writer, XmlTag.INSTALATION);
-        }
-
-        public void ReadStart(XmlReader reader)
-        {
-        	ReadStart(reader, XmlTag.INSTALATION);
+            get { return XmlTag.INSTALATION; }
         }
 
         /// <summary>

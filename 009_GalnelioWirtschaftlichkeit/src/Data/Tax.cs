@@ -122,14 +122,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data {
 		/// </summary>
 		public bool PvContsSucceedsEgTax { get; set; }
 
-		public void WriteOut(XmlWriter p_Writer)
+		protected override string SectionTag
 		{
-			WriteOut(p_Writer, XmlTag.TAXDEBIT);
-		}
-
-		public void ReadStart(XmlReader reader)
-		{
-			ReadStart(reader, XmlTag.TAXDEBIT);
+			get { return XmlTag.TAXDEBIT; }
 		}
 
 		public Tax(DocData parent)
