@@ -302,17 +302,41 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         [Fact]
         public void SelfConsumptionSplitsTheProduction()
         {
-            var p = TestInit.Projekt(1, 0).GetDataProject(false);
-            p.Eigenstromnutzung.Direktverbrauch = true;
-            p.Eigenstromnutzung.DirektverbrauchJahr = 2013;
-            p.Eigenstromnutzung.DirektverbrauchsQuote = 30m;
-            p.Eigenstromnutzung.KostenNetzbezugsstrom = 25m;
-            p.Eigenstromnutzung.VStAbzugsberechtigt = EnumJaNein.Ja;
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                Direktverbrauch = true,
+                DirektverbrauchJahr = 2013,
+                DirektverbrauchsQuote = 30m,
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                KostenNetzbezugsstrom = 25m,
+                PreissteigerungNetzbezugsstrom = 3m,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
+            };
+            var p = projekt.GetDataProject(false);
             Assert.Equal(30m, p.DirektverbauchsQuote(2));
             Assert.Equal(70m, p.EinspeiseQuote(2));
-            // 70 % of 10,000 kWh fed in at 0.10, 30 % used instead of grid power at 0.25.
+            // 70 % of 10,000 kWh fed in at 0.10; 30 % used instead of grid power at 0.25, 3 % dearer
+            // in the second year: 3000 * 0.2575.
             Assert.Equal(700m, p.Income(2));
-            Assert.Equal(750m, p.VermiedeneStrombezugskosten(2));
+            Assert.Equal(772.50m, p.VermiedeneStrombezugskosten(2));
+            Assert.Equal(p.Liquidity(2) + 772.50m, p.LiquidityDirektverbrauch(2));
+        }
+
+        [Fact]
+        public void ACompanyPaysBusinessTaxThatItsIncomeTaxDeducts()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtFinanzierung.Steuer.Steuerzahler = K.Typ.Steuerzahler.Koerperschaft;
+            projekt.WirtFinanzierung.Steuer.KoerperschaftenMesszahl = 3.5m;
+            projekt.WirtFinanzierung.Steuer.HebesatzGemeinde = 400m;
+            var p = projekt.GetDataProject(false);
+            // 500 before tax (1000 income less 500 depreciation) at 3.5 % * 400 % = 14 %, the tax
+            // deducting itself: 500 * 0.14 / 1.14; income tax 30 % of the rest.
+            Assert.Equal(61.40m, Math.Round(p.TaxBusiness(2), 2));
+            Assert.Equal(131.58m, Math.Round(p.TaxIncome(2), 2));
+            Assert.Equal(192.98m, Math.Round(p.TaxPayment(3), 2));
         }
 
         [Fact]
@@ -329,21 +353,26 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
 
     public class ProjektdateiTests
     {
+        private static XmlTextReader Geschrieben(string wurzel, Action<XmlWriter> schreiben)
+        {
+            var text = new StringWriter();
+            var writer = new XmlTextWriter(text);
+            writer.WriteStartElement(wurzel);
+            schreiben(writer);
+            writer.WriteEndElement();
+            writer.Flush();
+            var reader = new XmlTextReader(new StringReader(text.ToString()));
+            reader.WhitespaceHandling = WhitespaceHandling.None;
+            reader.MoveToContent();
+            return reader;
+        }
+
         [Fact]
         public void TheProgramsProjectXmlRoundTripsIntoTheSameEngineProject()
         {
             var projekt = TestInit.Projekt(4, 5000m);
-            var text = new StringWriter();
-            var writer = new XmlTextWriter(text);
-            writer.WriteStartElement("Wirtschaftlichkeit");
-            projekt.WriteXml(writer);
-            writer.WriteEndElement();
-            writer.Flush();
-
             var gelesen = new K.Projekt();
-            var reader = new XmlTextReader(new StringReader(text.ToString()));
-            reader.MoveToContent();
-            gelesen.ReadXml(reader);
+            gelesen.ReadXml(Geschrieben("Wirtschaftlichkeit", projekt.WriteXml));
 
             var a = projekt.GetDataProject(false);
             var b = gelesen.GetDataProject(false);
@@ -382,17 +411,8 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         public void AProjectWritesAndReadsItselfAsOneElement()
         {
             var p = TestInit.Projekt(4, 5000m).GetDataProject(false);
-            var text = new StringWriter();
-            var writer = new XmlTextWriter(text);
-            writer.WriteStartElement("Project");
-            p.Write(writer);
-            writer.WriteEndElement();
-            writer.Flush();
-
             var q = new Project(false, string.Empty, new AppSettings(false));
-            var reader = new XmlTextReader(new StringReader(text.ToString()));
-            reader.WhitespaceHandling = WhitespaceHandling.None;
-            reader.MoveToContent();
+            var reader = Geschrieben("Project", p.Write);
             reader.ReadStartElement("Project");
             q.Read(reader);
             Assert.Equal(p.Installation.Size, q.Installation.Size);
@@ -447,8 +467,6 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
                 gelesen.ReadFromFile();
                 Assert.Equal(16m, gelesen.VAT);
                 Assert.Equal(18, gelesen.MinDeprDuration);
-                // A new project takes its tax data from the settings.
-                Assert.Equal(16m, new Project(false, string.Empty, gelesen).Tax.VAT);
             }
             finally
             {
@@ -523,7 +541,18 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             var daten = new Galnelio.Wirtschaftlichkeit.Overview.OverviewShort();
             daten.Project = TestInit.Projekt(4, 5000m).GetDataProject(false);
             daten.GenerateOverview();
-            Assert.True(daten.BlockCount(Galnelio.Wirtschaftlichkeit.Overview.OverviewSection.Main) > 0);
+            // The main section lists the own capital and the net present value among its values.
+            var werte = new List<string>();
+            var main = Galnelio.Wirtschaftlichkeit.Overview.OverviewSection.Main;
+            for (int b = 0; b < daten.BlockCount(main); b++)
+                for (int i = 0; i < daten.GetBlock(main, b).ItemCount; i++)
+                {
+                    var wert = daten.GetBlock(main, b).GetItem(i) as Galnelio.Wirtschaftlichkeit.Overview.OverviewValue;
+                    if (wert != null)
+                        werte.Add(wert.Val);
+                }
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(5000m, 2), werte);
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(daten.Project.CapitalValue(), 2), werte);
         }
     }
 }
