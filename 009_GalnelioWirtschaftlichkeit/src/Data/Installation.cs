@@ -141,19 +141,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
         }
 
+        protected override string SectionTag
+        {
+            get { return XmlTag.INSTALATION; }
+        }
+
         /// <summary>
         /// Legt eine neue Instanz der Installation-Klasse mit ihren Detailtabellen und Kosten an.
         /// </summary>
-        public void WriteOut(XmlWriter p_Writer)
-        {
-        	WriteOut(p_Writer, XmlTag.INSTALATION);
-        }
-
-        public void ReadStart(XmlReader reader)
-        {
-        	ReadStart(reader, XmlTag.INSTALATION);
-        }
-
         public Installation(DocData parent)
             : base(parent)
         {
