@@ -46,7 +46,7 @@ Public Class LizenzGueltigTests
             umgebung.Antwort = MsgBoxResult.Yes
             Assert.True(pruefen(LizenzTestUmgebung.neuesProdukt(), Date.Now.AddDays(-3)))
             Assert.Equal(1, m_WizardGezeigt)
-            Assert.Equal({"Das Programm ist nicht aktiviert. Trotzdem beenden?"}, umgebung.Meldungen)
+            Assert.Equal({"Das Programm ist noch nicht aktiviert. Assistent trotzdem schließen?"}, umgebung.Meldungen)
         End Using
     End Sub
 
@@ -80,6 +80,12 @@ Public Class LizenzGueltigTests
                 File.Delete(dateiname)
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutACallbackTheTimedMessageBoxClosesItselfWithItsFirstButton()
+        ModMsgBox.initMsgBox(Nothing, Nothing)
+        Assert.Equal(MsgBoxResult.Yes, ModMsgBox.showMsgBoxTimer(Nothing, "Die Lizenz muss online geprüft werden.", 1, MsgBoxStyle.YesNo, "Lizenzverwaltung"))
     End Sub
 
 End Class
