@@ -62,22 +62,25 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
-    Public Sub UeberkragungKreuzverbund_LegtGrundschieneAufDenSparrenUndVerlaengertDieModulschiene()
+    Public Sub UeberkragungKreuzverbund_LegtGrundschieneAufDiePfetteUndVerlaengertDieModulschieneNachOben()
         Dim roof As RoofElemente = Dach()
-        Dim m As PVModul = Modul(roof, 200, 100, 100, 170)
-        Dim s As Rail = Schiene(roof, 205, 140, 90, 4)
+        Dim m As PVModul = Modul(roof, 200, 100, 170, 100)
+        Dim s As Rail = Schiene(roof, 250, 105, 4, 90)
+        Dim feld As New ModulField(roof.PVModule, New List(Of Rail) From {s})
         Dim grund As New List(Of Rail)
-        Dim links As New List(Of PVModul)
+        Dim oben As New List(Of PVModul)
+        Dim pfette As New Dachkonstruktion(New PointF(0, 40), 1, New SizeF(600, 8), ArtDerRegions.Pfetten)
 
-        UeberkragungKoriegierenKreuzverbund(New List(Of PVModul) From {m}, Richtung.Links, grund, New List(Of Rail) From {s}, New List(Of Dachkonstruktion) From {Sparren(150)}, True, True, Nothing, 0.04D, 0.08D, 1, roof, links, New List(Of PVModul), New List(Of PVModul), New List(Of PVModul))
+        UeberkragungKoriegierenKreuzverbund(New List(Of PVModul) From {m}, Richtung.Oben, grund, New List(Of Rail) From {s}, New List(Of Dachkonstruktion) From {pfette}, False, False, Nothing, 0.04D, 0.08D, 1, roof, New List(Of PVModul), New List(Of PVModul), New List(Of PVModul), oben, feld)
 
-        Assert.Equal(155.0F, s.Left_cm)
+        ' 100 - 40 from the module's upper edge to the purlin's; the field's upper edge moves up by as much
+        Assert.Equal(45.0F, s.Top_cm)
+        Assert.Equal(195.0F, s.Bottom_cm)
+        Assert.Equal(400.0F, feld.TopNachSchienenVerlaengerung_mm)
         Dim g As Rail = Assert.Single(grund)
         Assert.Equal(enumArtDerSchiene.Grundschiene, g.ArtDerSchiene)
-        Assert.Equal(152.0F, g.Left_cm)
-        Assert.Equal(100.0F, g.Top_cm)
-        Assert.Equal(270.0F, g.Bottom_cm)
-        Assert.Same(m, Assert.Single(links))
+        Assert.Equal(New RectangleF(200, 42, 170, 4), New RectangleF(g.Left_cm, g.Top_cm, g.Right_cm - g.Left_cm, g.Bottom_cm - g.Top_cm))
+        Assert.Same(m, Assert.Single(oben))
     End Sub
 
     <Fact>
@@ -167,9 +170,10 @@ Public Class GestellsystemTests
 
         Assert.Equal(7, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Bodenschiene).Count())
         Assert.Equal(6, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Modulsicherung).Count())
-        ' Field of 36 modules: the table's class of 24 hooks, tilt 10°, 0.5 kN/m² at 2 m in wind zone 1
-        Assert.Equal(10.7, roof.PVModule(0).Ballastierung.Gewicht_kg)
-        Assert.Equal(7.1, roof.PVModule(14).Ballastierung.Gewicht_kg)
+        ' Field of 36 modules: the table's class of 24 hooks, tilt 10°, 0.5 kN/m² at 2 m in wind zone 1;
+        ' 1.5 / 0.9 × 0.21 (corner) and 0.14 (inner) × 0.5 × 100 × 1 m²
+        Assert.Equal(17.5, roof.PVModule(0).Ballastierung.Gewicht_kg)
+        Assert.Equal(11.7, roof.PVModule(14).Ballastierung.Gewicht_kg)
         Assert.NotEqual(roof.PVModule(0).Ballastierung.Zuordnung, roof.PVModule(14).Ballastierung.Zuordnung)
     End Sub
 
@@ -184,10 +188,10 @@ Public Class GestellsystemTests
         Assert.Equal(16, feld.Where(Function(m) m.Bereich = BasisGestellZenlalio.Bereich.Eck).Count())
         Assert.Equal(8, feld.Where(Function(m) m.Bereich = BasisGestellZenlalio.Bereich.Rand).Count())
         Assert.Equal(BasisGestellZenlalio.Bereich.Normal, feld(14).Bereich)
-        Assert.Equal(45.87, feld(0).Ballastierung.Gewicht)
-        Assert.Equal(15.29, feld(14).Ballastierung.Gewicht)
+        Assert.Equal(75.0, feld(0).Ballastierung.Gewicht)
+        Assert.Equal(25.0, feld(14).Ballastierung.Gewicht)
         Assert.Equal(WelroNo.Helpers.MeineFarben.pvFeldEck, feld(0).Ballastierung.Farbe)
-        Assert.Equal(45.87, gestell.MaxBallastEck, 2)
+        Assert.Equal(75.0, gestell.MaxBallastEck, 2)
     End Sub
 
     <Fact>
