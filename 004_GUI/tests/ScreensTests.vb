@@ -7,7 +7,10 @@ Public Class ScreensTests
 
     ''' <summary>Clicks the menu entry p_Name of a shown main window and gives the type name of the dialog that it opens, closing it.</summary>
     Private Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Name As String) As String
-        Dim eintrag As ToolStripMenuItem = FindeEintrag(p_Main.MainMenuStrip.Items, p_Name)
+        Return OeffnetDialog(p_Main, Sub() FindeEintrag(p_Main.MainMenuStrip.Items, p_Name).PerformClick())
+    End Function
+
+    Private Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Klick As Action) As String
         Dim geoeffnet As String = Nothing
         Using uhr As New Timer() With {.Interval = 50}
             AddHandler uhr.Tick, Sub()
@@ -20,7 +23,7 @@ Public Class ScreensTests
                                      Next
                                  End Sub
             uhr.Start()
-            eintrag.PerformClick()
+            p_Klick()
         End Using
         Return geoeffnet
     End Function
@@ -80,6 +83,54 @@ Public Class ScreensTests
             navigation.SelectedIndex = 0
             Assert.Same(gezeigt(0), arbeitsbereich.Controls(0))
         End Using
+    End Sub
+
+    ''' <summary>Shows the page p_Titel of the main window's navigation and gives it.</summary>
+    Private Shared Function ZeigeSeite(ByVal p_Main As FrmMain, ByVal p_Titel As String) As Control
+        Dim navigation As ListBox = DirectCast(FindeControl(p_Main, "lstNavigation"), ListBox)
+        navigation.SelectedItem = p_Titel
+        Return FindeControl(p_Main, "PanelBegrüßung").Controls(0)
+    End Function
+
+    <Fact>
+    Public Sub DialogsOpenFromThePagesTheyServe()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim finanzierung = DirectCast(ZeigeSeite(frm, "Wirtschaftlichkeit"), GUI.Service.UserWirtschaftlichkeitsFinanzierung)
+            Assert.Equal("FrmKreditkonditionen", OeffnetDialog(frm, Sub() finanzierung.buKrediteVerwalten.PerformClick()))
+            Dim praesentation = DirectCast(ZeigeSeite(frm, "Präsentation"), GUI.Report.UserPraesentation)
+            Assert.Equal("FrmAusdruckErweiterung", OeffnetDialog(frm, Sub() praesentation.buErweiterungen.PerformClick()))
+            Dim verschaltung As Control = ZeigeSeite(frm, "Strangverschaltung")
+            Dim menu = verschaltung.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
+            Assert.Equal("FrmVerkabelung", OeffnetDialog(frm, Sub() menu.tsmCable.PerformClick()))
+            Dim auswahl = DirectCast(ZeigeSeite(frm, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
+            Assert.Equal("GUI.PVGenerator.FrmAuswahlModul", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick()))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Every form and page of the program whose InitializeComponent builds it opens with the
+    ''' controls that it places.
+    ''' </summary>
+    <Fact>
+    Public Sub EachScreenOpensWithTheControlsOfItsInitializeComponent()
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.DeclaredOnly
+        Dim geprueft As Integer = 0
+        For Each typ As Type In GetType(FrmMain).Assembly.GetTypes().Where(Function(t) GetType(ContainerControl).IsAssignableFrom(t) AndAlso t.GetMethod("InitializeComponent", flags) IsNot Nothing AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing)
+            Using traeger As New Form()
+                Dim screen As Control = DirectCast(Activator.CreateInstance(typ), Control)
+                If TypeOf screen Is Form Then
+                    DirectCast(screen, Form).Show()
+                Else
+                    traeger.Controls.Add(screen)
+                    traeger.Show()
+                End If
+                Assert.True(screen.Controls.Count > 0, typ.FullName)
+                screen.Dispose()
+                geprueft += 1
+            End Using
+        Next
+        Assert.True(geprueft >= 30, geprueft.ToString())
     End Sub
 
 End Class
