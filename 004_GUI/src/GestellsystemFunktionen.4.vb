@@ -2,10 +2,8 @@ Imports Galnelio.Dachzeichnung.Controls
 Imports Galnelio.Dachzeichnung
 Imports Galnelio.Helper
 Imports Galnelio.Typ
-Imports Calnovia.Montagesysteme
 Imports System.Drawing.Drawing2D
 Imports Galnelio.CAD
-Imports velterex.dto
 
 Partial Module GestellsystemFunktionen
 

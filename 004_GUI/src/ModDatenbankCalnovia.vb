@@ -1,5 +1,4 @@
 Imports Calnovia.Artikel
-Imports System.Web.Services.Protocols
 Imports Galnelio.Interface.Artikel
 Imports Galnelio.Datentypen
 Imports System.IO

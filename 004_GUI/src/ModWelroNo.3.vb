@@ -5,10 +5,6 @@ Imports Galnelio.Druck
 Imports Galnelio.Dachzeichnung
 Imports Galnelio.Formulare
 Imports Galnelio.Helper
-Imports Infragistics.Documents.Report
-Imports Infragistics.Documents.Report.Section
-Imports Infragistics.Documents.Report.Document
-Imports Calnovia.Montagesysteme
 Imports Galnelio.Interface
 Imports Galnelio.Serialisation
 Imports System.Drawing.Drawing2D

@@ -1,7 +1,4 @@
-Imports System.Web.Services.Protocols
 
-Imports Microsoft.Synchronization.Files
-Imports Calnovia.Auflast.Calculation.CalculationCore
 
 Imports Galnelio
 Imports Galnelio.Auslegung

@@ -10,7 +10,6 @@ Imports Galnelio.Interface
 Imports Galnelio.Practices
 Imports Galnelio.Controls
 Imports Galnelio.Serialisation
-Imports renusol.dto
 Imports Galnelio.SuchtabellenViewer
 Imports Galnelio.Artikel
 Imports Galnelio.Typ

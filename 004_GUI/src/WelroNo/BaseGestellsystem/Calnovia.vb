@@ -4,7 +4,6 @@ Imports System.Runtime.InteropServices
 Imports System.Xml.Serialization
 Imports Galnelio.Dachzeichnung
 Imports Galnelio.Statik.Berechnung
-Imports Calnovia.Montagesysteme.Berechnung
 Imports System.Math
 
 Namespace WelroNo.BaseGestellsystem

@@ -2,7 +2,6 @@ Imports System.Runtime.CompilerServices
 Imports Galnelio
 Imports Galnelio.Serialisation
 Imports Galnelio.Wirtschaftlichkeit
-Imports Calnovia.Montagesysteme
 
 Namespace WelroNo.Dachzeichnung
 Partial Public Class DatenDachzeichnung

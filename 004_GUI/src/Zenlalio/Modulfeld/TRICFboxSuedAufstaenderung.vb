@@ -4,7 +4,6 @@ Imports Galnelio.Dachzeichnung.Interfaces
 Imports WelroNo.Gestellsystem.Zenlalio
 Imports WelroNo.Gestellsystem.Zenlalio.BasisGestellZenlalio
 Imports WelroNo.Helpers
-Imports Calnovia.Montagesysteme
 Imports Zenlalio.Dachzeichnung.Controls
 
 

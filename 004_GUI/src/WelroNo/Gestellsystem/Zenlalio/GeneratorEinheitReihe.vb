@@ -1,6 +1,5 @@
 Imports System.Drawing.Design
 Imports System.Drawing
-Imports Calnovia.Montagesysteme
 Imports Galnelio.Typ
 Imports Microsoft.VisualBasic.CallType
 
