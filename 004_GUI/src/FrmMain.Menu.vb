@@ -26,6 +26,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub benenneMenu()
+        menuBarMI = MenuStripMain
         mIDatei = Eintrag(ToolStripTopMenuItemLanguage1, "mIDatei", "Datei")
         mIDateiProjektNeu = Eintrag(ToolStripMenuItemLanguage1, "mIDateiProjektNeu", "Neues Projekt")
         miDateiProjektOeffnenWelroNo = Eintrag(ToolStripMenuItemLanguage2, "miDateiProjektOeffnenWelroNo", "Projekt öffnen")
