@@ -100,11 +100,12 @@ Partial Public Class FrmAktivierungsAssistent
                 Me.Navigation(Me.AssistentTestzeitraum1, True)
             End If
 
-        ElseIf seite Is Me.AssistentEingabeSeriennummer1 OrElse seite Is Me.AssistentErgebnisOnlineAktivierung1 Then
-            If seite Is Me.AssistentErgebnisOnlineAktivierung1 Then
-                Me.AssistentEingabeSeriennummer1.NextAssistentBase = Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1
-                Me.Navigation(Me.AssistentEingabeSeriennummer1, True)
-            ElseIf Me.AssistentEingabeSeriennummer1.NextAssistentBase Is Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1 Then
+        ElseIf seite Is Me.AssistentErgebnisOnlineAktivierung1 Then
+            Me.AssistentEingabeSeriennummer1.NextAssistentBase = Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1
+            Me.Navigation(Me.AssistentEingabeSeriennummer1, True)
+
+        ElseIf seite Is Me.AssistentEingabeSeriennummer1 Then
+            If Me.AssistentEingabeSeriennummer1.NextAssistentBase Is Me.AssistentWarteAufErgebnisDerOnlineAktivitaeten1 Then
                 Me.startOnlineAktivitaet(AssistentWarteAufErgebnisDerOnlineAktivitaeten.enumArtDerOnlineAktivitaet.LizenzAktivieren)
             Else
                 Me.Navigation(Me.AssistentEingabeSeriennummer1.NextAssistentBase, True)

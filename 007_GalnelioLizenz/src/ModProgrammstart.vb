@@ -25,7 +25,7 @@ Public Module ModProgrammstart
                                              Sub() showAktivierungsAssistent(p_ProduktFirma, p_ProductName, p_ProductVersion, p_InstallationsDatum),
                                              Function() dateiname,
                                              Function() Lizenz.fromFile(dateiname),
-                                             Function() Lizenz.fromFile(dateiname) IsNot Nothing AndAlso Lizenz.fromFile(dateiname).isValid(),
+                                             Function() If(Lizenz.fromFile(dateiname)?.isValid(), False),
                                              Function() Nothing)
     End Function
 

@@ -54,12 +54,7 @@ Namespace Galnelio.Serialisation
 
         Public Function getDecryptedDecompressedStream(ByVal p_Stream As Stream, ByVal p_Encoding As Encoding) As Stream
             Dim data As New MemoryStream()
-            Dim puffer As Byte() = New Byte(m_Puffergroesse - 1) {}
-            Dim gelesen As Integer = p_Stream.Read(puffer, 0, puffer.Length)
-            While gelesen > 0
-                data.Write(puffer, 0, gelesen)
-                gelesen = p_Stream.Read(puffer, 0, puffer.Length)
-            End While
+            p_Stream.CopyTo(data, m_Puffergroesse)
             Return New MemoryStream(Decompress(Decrypt(data.ToArray(), m_Algorithmus.CreateDecryptor(m_Key, m_Vektor))))
         End Function
 
