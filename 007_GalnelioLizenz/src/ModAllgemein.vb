@@ -34,7 +34,7 @@ Public Module ModAllgemein
     End Sub
 
     Public Sub resetErrors(ByVal p_ProduktName As String)
-        File.Delete(getErrorFileName(p_ProduktName))
+        If File.Exists(getErrorFileName(p_ProduktName)) Then File.Delete(getErrorFileName(p_ProduktName))
     End Sub
 
     ''' <summary>

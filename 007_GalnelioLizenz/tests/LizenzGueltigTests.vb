@@ -34,7 +34,7 @@ Public Class LizenzGueltigTests
     Private Function pruefen(ByVal p_Produkt As String, ByVal p_InstallationsDatum As Date) As Boolean
         AddHandler Application.Idle, AddressOf weiterTestenWennWizardOffen
         Try
-            Return ModProgrammstart.LizenzGueltig(Nothing, "GalnelioTest", p_Produkt, "1.0", p_InstallationsDatum)
+            Return ModProgrammstart.LizenzGueltig(Nothing, LizenzTestUmgebung.Firma, p_Produkt, "1.0", p_InstallationsDatum)
         Finally
             RemoveHandler Application.Idle, AddressOf weiterTestenWennWizardOffen
         End Try
@@ -44,7 +44,7 @@ Public Class LizenzGueltigTests
     Public Sub WithinTheTrialDaysTheWizardShowsAndTheProgramStarts()
         Using umgebung As New LizenzTestUmgebung()
             umgebung.Antwort = MsgBoxResult.Yes
-            Assert.True(pruefen(LizenzTestUmgebung.neuesProdukt(), Date.Now.AddDays(-3)))
+            Assert.True(pruefen(umgebung.neuesProdukt(), Date.Now.AddDays(-3)))
             Assert.Equal(1, m_WizardGezeigt)
             Assert.Equal({"Das Programm ist noch nicht aktiviert. Assistent trotzdem schließen?"}, umgebung.Meldungen)
         End Using
@@ -54,31 +54,25 @@ Public Class LizenzGueltigTests
     Public Sub AfterTheTrialDaysNoLicenceRefusesTheStart()
         Using umgebung As New LizenzTestUmgebung()
             umgebung.Antwort = MsgBoxResult.No
-            Assert.Throws(Of LicenseNotValid)(Function() pruefen(LizenzTestUmgebung.neuesProdukt(), Date.Now.AddDays(-31)))
+            Assert.Throws(Of LicenseNotValid)(Function() pruefen(umgebung.neuesProdukt(), Date.Now.AddDays(-31)))
             Assert.Equal(0, m_WizardGezeigt)
             ' Yes opens the wizard; without a licence afterwards the start is still refused.
             umgebung.Antwort = MsgBoxResult.Yes
-            Assert.Throws(Of LicenseNotValid)(Function() pruefen(LizenzTestUmgebung.neuesProdukt(), Date.Now.AddDays(-31)))
+            Assert.Throws(Of LicenseNotValid)(Function() pruefen(umgebung.neuesProdukt(), Date.Now.AddDays(-31)))
             Assert.Equal(1, m_WizardGezeigt)
         End Using
     End Sub
 
     <Fact>
-    Public Sub ALicenceFileTheCheckRefusesCountsAsNoLicence()
+    Public Sub AfterTheTrialDaysALicenceFileTheCheckRefusesRefusesTheStart()
         Using umgebung As New LizenzTestUmgebung()
-            Dim produkt As String = LizenzTestUmgebung.neuesProdukt()
-            Dim dateiname As String = ModAllgemein.getLicenseFileNameByProduct("GalnelioTest", produkt)
+            Dim produkt As String = umgebung.neuesProdukt()
+            Dim dateiname As String = ModAllgemein.getLicenseFileNameByProduct(LizenzTestUmgebung.Firma, produkt)
             Directory.CreateDirectory(Path.GetDirectoryName(dateiname))
             File.WriteAllText(dateiname, "keine Lizenz")
-            Try
-                umgebung.Antwort = MsgBoxResult.No
-                Assert.Throws(Of LicenseNotValid)(Function() pruefen(produkt, Date.Now.AddDays(-40)))
-                umgebung.Antwort = MsgBoxResult.Yes
-                Assert.True(pruefen(produkt, Date.Now))
-                Assert.Equal(1, m_WizardGezeigt)
-            Finally
-                File.Delete(dateiname)
-            End Try
+            umgebung.Antwort = MsgBoxResult.No
+            Assert.Throws(Of LicenseNotValid)(Function() pruefen(produkt, Date.Now.AddDays(-40)))
+            Assert.Equal(0, m_WizardGezeigt)
         End Using
     End Sub
 

@@ -7,12 +7,17 @@ Imports Xunit
 
 ''' <summary>
 ''' Starts the stand-in licence server on a free loopback port, points the setting LizenzServer at
-''' it, and answers the message boxes of the part with the answer a test sets.
+''' it, and answers the message boxes of the part with the answer a test sets. At the end it removes
+''' the files of its products (licence, wrong-activation counter, request text) from the user's
+''' ApplicationData and the temp folder, and the folders it left empty.
 ''' </summary>
 Public Class LizenzTestUmgebung
     Implements IDisposable
 
+    Public Const Firma As String = "GalnelioTest"
+
     Private ReadOnly m_Server As HttpListener
+    Private ReadOnly m_Produkte As New List(Of String)
     Public Antwort As MsgBoxResult = MsgBoxResult.No
     Public ReadOnly Meldungen As New List(Of String)
 
@@ -36,8 +41,10 @@ Public Class LizenzTestUmgebung
     ''' A product name of its own, so that the wrong-activation counter of one test leaves the
     ''' others alone.
     ''' </summary>
-    Public Shared Function neuesProdukt() As String
-        Return "Test" & Guid.NewGuid().ToString("N")
+    Public Function neuesProdukt() As String
+        Dim produkt As String = "Test" & Guid.NewGuid().ToString("N")
+        m_Produkte.Add(produkt)
+        Return produkt
     End Function
 
     ''' <summary>
@@ -55,6 +62,16 @@ Public Class LizenzTestUmgebung
     Public Sub Dispose() Implements IDisposable.Dispose
         m_Server.Close()
         ModMsgBox.initMsgBox(Nothing, Nothing)
+        Dim appData As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+        Dim ordnerDerTests As String() = {Path.Combine(appData, Firma), Path.Combine(appData, "Galnelio.Lizenz")}
+        For Each ordner As String In ordnerDerTests.Concat({Path.GetTempPath()}).Where(AddressOf Directory.Exists)
+            For Each datei As String In m_Produkte.SelectMany(Function(produkt) Directory.GetFiles(ordner, produkt & ".*"))
+                File.Delete(datei)
+            Next
+        Next
+        For Each ordner As String In ordnerDerTests.Where(Function(o) Directory.Exists(o) AndAlso Directory.GetFileSystemEntries(o).Length = 0)
+            Directory.Delete(ordner)
+        Next
     End Sub
 
 End Class

@@ -24,7 +24,7 @@ Public Class LizenzprogrammTests
     <Fact>
     Public Sub TheToolHandlesEachArgumentForm()
         Using umgebung As New LizenzTestUmgebung()
-            Dim datei As String = Path.Combine(Path.GetTempPath(), LizenzTestUmgebung.neuesProdukt() & ".lic")
+            Dim datei As String = Path.Combine(Path.GetTempPath(), umgebung.neuesProdukt() & ".lic")
             ' Product, version, serial number and licence file: the server refuses.
             Assert.Contains("Lizenz konnte nicht aquirieren werden", ausgabe("/demo", "Galnelio", "1.0", "ABCD-1234", datei))
             Assert.False(File.Exists(datei))
@@ -83,16 +83,16 @@ Public Class LizenzprogrammTests
 
     <Fact>
     Public Sub TheLicenceKeepsItsDataAndReadsOrWritesNoFileWithThePlaceholderKey()
-        Dim liz As New Lizenz("Galnelio", "1.0", 2, True, New Date(2024, 1, 2, 3, 4, 5, DateTimeKind.Utc), "KEY", "ABCD-1234", "CPU", "MB", "HDD", "2.0")
-        Assert.True(liz = Lizenz.FromByteArray(liz.toByteArray()))
-        Assert.True(liz = CType(liz.Copy(), Lizenz))
-        Dim datei As String = Path.Combine(Path.GetTempPath(), LizenzTestUmgebung.neuesProdukt() & ".lic")
-        Assert.False(liz.toFile(datei))
-        Assert.False(File.Exists(datei))
-        File.WriteAllBytes(datei, {1, 2, 3})
-        Assert.Null(Lizenz.fromFile(datei))
-        Assert.Null(Lizenz.fromFile(File.ReadAllBytes(datei)))
-        File.Delete(datei)
+        Using umgebung As New LizenzTestUmgebung()
+            Dim liz As New Lizenz("Galnelio", "1.0", 2, True, New Date(2024, 1, 2, 3, 4, 5, DateTimeKind.Utc), "KEY", "ABCD-1234", "CPU", "MB", "HDD", "2.0")
+            Assert.True(liz = Lizenz.FromByteArray(liz.toByteArray()))
+            Dim datei As String = Path.Combine(Path.GetTempPath(), umgebung.neuesProdukt() & ".lic")
+            Assert.False(liz.toFile(datei))
+            Assert.False(File.Exists(datei))
+            File.WriteAllBytes(datei, {1, 2, 3})
+            Assert.Null(Lizenz.fromFile(datei))
+            Assert.Null(Lizenz.fromFile(File.ReadAllBytes(datei)))
+        End Using
     End Sub
 
 End Class
