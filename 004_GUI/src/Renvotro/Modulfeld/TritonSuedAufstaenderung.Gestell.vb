@@ -19,7 +19,7 @@ Namespace Renvotro.Modulfeld
         ''' of every module.
         ''' </summary>
         Public Overrides Sub setzeGestellsystem()
-            setzeBodenschienen(Schienen, New SortedDictionary(Of Double, List(Of ModulSpalte))(PvModule.GroupBy(Function(m) CDbl(m.Left_cm * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(Function(m) m.Top_cm).Select(Function(m) New ModulSpalte With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList())), CSng(Gestellsystem.SchienenbreiteEindimensional_m), CSng(Grundgestell.Modulabstand_m), RoofElemente, Skalierungsfaktor)
+            setzeBodenschienen(Schienen, ModuleJeKante(Of ModulSpalte)(Function(m) m.Left_cm, Function(m) m.Top_cm), CSng(Gestellsystem.SchienenbreiteEindimensional_m), CSng(Grundgestell.Modulabstand_m), RoofElemente, Skalierungsfaktor)
             setzeModulSicherung()
             BallastwerteAufModuleDesModulfeldesVerteilen()
         End Sub
@@ -29,9 +29,17 @@ Namespace Renvotro.Modulfeld
         ''' </summary>
         Private ReadOnly Property ModulReihenVonOben As SortedDictionary(Of Double, List(Of ModulReihe))
             Get
-                Return New SortedDictionary(Of Double, List(Of ModulReihe))(PvModule.GroupBy(Function(m) CDbl(m.Top_cm * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(Function(m) m.Left_cm).Select(Function(m) New ModulReihe With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList()))
+                Return ModuleJeKante(Of ModulReihe)(Function(m) m.Top_cm, Function(m) m.Left_cm)
             End Get
         End Property
+
+        ''' <summary>
+        ''' The modules grouped by the edge p_Kante [mm] (columns by their left, rows by their upper
+        ''' edge), each group in the order of p_Folge, their edges in mm.
+        ''' </summary>
+        Private Function ModuleJeKante(Of T As {ModulSpalte, New})(ByVal p_Kante As Func(Of PVModul, Single), ByVal p_Folge As Func(Of PVModul, Single)) As SortedDictionary(Of Double, List(Of T))
+            Return New SortedDictionary(Of Double, List(Of T))(PvModule.GroupBy(Function(m) CDbl(p_Kante(m) * 10)).ToDictionary(Function(g) g.Key, Function(g) g.OrderBy(p_Folge).Select(Function(m) New T With {.X_Links_mm = m.Left_cm * 10, .X_Rechts_mm = m.Right_cm * 10, .Y_Oben_mm = m.Top_cm * 10, .Y_Unten_mm = m.Bottom_cm * 10}).ToList()))
+        End Function
 
         ''' <summary>
         ''' Label of a ballast class: the classes are numbered 1, 2, ... in the order they first
@@ -49,7 +57,8 @@ Namespace Renvotro.Modulfeld
         End Function
 
         ''' <summary>
-        ''' Wind zone of the module within the field, after DIN EN 1991-1-4 for flat roofs with
+        ''' Wind zone of the module within the field. The first commit names the zones but not their
+        ''' bounds; these follow the flat-roof zones of DIN EN 1991-1-4 (a choice, not a source), with
         ''' e the smaller of the field's width and twice the building height: within e/10 of the
         ''' upper (north) edge and a side edge the north corner, within e/10 of any edge the edge
         ''' zone, within e/2 the intermediate zone, else the inner zone.
@@ -69,14 +78,13 @@ Namespace Renvotro.Modulfeld
         End Function
 
         ''' <summary>
-        ''' Ballast of a module [kg]: the lift coefficient of its class (the larger of the table's
-        ''' third and fourth coefficient) times the velocity pressure at the building's height
-        ''' times the module's area, from kN into kg.
+        ''' Ballast of a module [kg] against lifting at the building's height, with the lift
+        ''' coefficient of its class. The table names none of its four coefficients: taking the
+        ''' larger of the third and fourth as the lift coefficient is a choice, not a source.
         ''' </summary>
         Private Function berechneBallastgewicht(ByVal p_AnzahlModule As Integer, ByVal p_MaxModuleJeSpalte As Integer, ByVal p_Aufstellwinkel As Integer, ByVal p_Zone As Zone, ByVal p_Reihe As Reihe, ByVal p_Modul As Modul) As Double
             Dim beiwert As Kraftbeiwerte = Kraftbeiwerte.getKraftbeiwertTritonSued(p_Aufstellwinkel, p_AnzahlModule, p_Zone, p_Reihe, p_Modul)
-            Dim flaeche_m2 As Double = Gestellsystem.PVModulLaengsAusrichtung_m(False) * Gestellsystem.PVModulQuerAusrichtung_m
-            Return Math.Max(beiwert.Beiwert3, beiwert.Beiwert4) * WelroNo.Dachzeichnung.BaseGestellsystem.Geschwindigkeitsdruck_kNm2(Gestellsystem.Windlastzone, UserRoofComplete.Hoehe / 1000) * flaeche_m2 * 1000 / 9.81
+            Return Gestellsystem.BallastGegenAbheben_kg(Math.Max(beiwert.Beiwert3, beiwert.Beiwert4), Gestellsystem.Windlastzone, UserRoofComplete.Hoehe / 1000)
         End Function
 
     End Class
