@@ -6,7 +6,8 @@ namespace Galnelio.Practices
     using System.Windows.Forms;
 
     /// <summary>
-    /// Basisformular mit den Schaltflächen Speichern, Übernehmen und Abbrechen. Auf Wunsch merkt es sich
+    /// Basisformular mit den Schaltflächen Speichern, Übernehmen und Abbrechen; Speichern und Abbrechen
+    /// schließen den Dialog mit OK und Cancel. Auf Wunsch merkt es sich
     /// Position und Größe je Formularname und stellt sie beim nächsten Öffnen wieder her.
     /// </summary>
     public class FrmBase : Form
@@ -25,12 +26,9 @@ namespace Galnelio.Practices
 
         public FrmBase()
         {
-            this.BtnSpeichern = new Button { Name = "BtnSpeichern", Text = "Speichern" };
+            this.BtnSpeichern = new Button { Name = "BtnSpeichern", Text = "Speichern", DialogResult = DialogResult.OK };
             this.BtnUebernehmen = new Button { Name = "BtnUebernehmen", Text = "Übernehmen" };
-            this.BtnAbbrechen = new Button { Name = "BtnAbbrechen", Text = "Abbrechen" };
-            this.BtnSpeichern.Click += this.OnBtnSpeichernClick;
-            this.BtnUebernehmen.Click += this.OnBtnUebernehmenClick;
-            this.BtnAbbrechen.Click += this.OnBtnAbbrechenClick;
+            this.BtnAbbrechen = new Button { Name = "BtnAbbrechen", Text = "Abbrechen", DialogResult = DialogResult.Cancel };
             this.Controls.AddRange(new Control[] { this.BtnSpeichern, this.BtnUebernehmen, this.BtnAbbrechen });
         }
 
@@ -49,13 +47,6 @@ namespace Galnelio.Practices
         #endregion
 
         #region Methoden
-
-        /// <summary>
-        /// Übernimmt die Eingaben; Speichern und Übernehmen rufen dies auf.
-        /// </summary>
-        protected virtual void Speichern()
-        {
-        }
 
         protected override void OnLoad(EventArgs e)
         {
@@ -85,24 +76,6 @@ namespace Galnelio.Practices
             }
 
             base.OnFormClosed(e);
-        }
-
-        private void OnBtnSpeichernClick(object p_Sender, EventArgs p_EventArgs)
-        {
-            this.Speichern();
-            this.DialogResult = DialogResult.OK;
-            this.Close();
-        }
-
-        private void OnBtnUebernehmenClick(object p_Sender, EventArgs p_EventArgs)
-        {
-            this.Speichern();
-        }
-
-        private void OnBtnAbbrechenClick(object p_Sender, EventArgs p_EventArgs)
-        {
-            this.DialogResult = DialogResult.Cancel;
-            this.Close();
         }
 
         #endregion

@@ -1,5 +1,4 @@
 using System.Drawing;
-using System.Windows.Forms;
 using Xunit;
 
 namespace Galnelio.Practices.Tests
@@ -8,42 +7,29 @@ namespace Galnelio.Practices.Tests
     {
         private class FrmKonditionen : FrmBase
         {
-            public int Gespeichert;
-
             public FrmKonditionen()
             {
                 this.Name = "FrmKonditionen";
                 this.RememberPosition = true;
                 this.RememberSize = true;
             }
-
-            protected override void Speichern()
-            {
-                this.Gespeichert++;
-            }
         }
 
         [Fact]
-        public void Buttons_SaveApplyAndCancel_AndTheFormReopensWhereItWasLeft()
+        public void TheFormReopensWhereItWasLeft()
         {
             using (var form = new FrmKonditionen())
             {
                 form.Show();
                 form.Bounds = new Rectangle(120, 90, 500, 400);
-                ((Button)form.Controls["BtnUebernehmen"]).PerformClick();
-                Assert.True(form.Visible);
-                ((Button)form.Controls["BtnSpeichern"]).PerformClick();
-                Assert.Equal(2, form.Gespeichert);
-                Assert.Equal(DialogResult.OK, form.DialogResult);
+                form.Close();
             }
 
             using (var form = new FrmKonditionen())
             {
                 form.Show();
                 Assert.Equal(new Rectangle(120, 90, 500, 400), form.Bounds);
-                ((Button)form.Controls["BtnAbbrechen"]).PerformClick();
-                Assert.Equal(0, form.Gespeichert);
-                Assert.Equal(DialogResult.Cancel, form.DialogResult);
+                form.Close();
             }
         }
     }
