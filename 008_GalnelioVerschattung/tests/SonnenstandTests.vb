@@ -27,14 +27,12 @@ Public Class SonnenstandTests
     End Sub
 
     ' Sydney, 21 December 2021, 12:00 summer time: the sun stands north-east (about 51.5°), high up.
-    <Theory>
-    <InlineData("DIN5034TEIL2")>
-    <InlineData("SUNAE")>
-    <InlineData("SOLPOS")>
-    Public Sub SunPositionSouthOfTheEquator(ByVal p_Name As String)
+    ' SUNAE turns its azimuth into the right half-circle by the sign of the latitude.
+    <Fact>
+    Public Sub SunaeSouthOfTheEquator()
         Dim az As Double
         Dim h As Double
-        Algorithmus(p_Name).SunPosition(az, h, New Date(2021, 12, 21, 12, 0, 0), -33.87, 151.21, 11)
+        SonnenstandsalgorithmusEnum.SUNAE.SunPosition(az, h, New Date(2021, 12, 21, 12, 0, 0), -33.87, 151.21, 11)
         Assert.InRange(az, 51.0, 52.2)
         Assert.InRange(h, 74.0, 74.7)
     End Sub

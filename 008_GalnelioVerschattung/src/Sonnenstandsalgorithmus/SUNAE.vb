@@ -143,8 +143,7 @@ Public Class SUNAE
         Azimuth = Galnelio.Helper.Math.grad(Math.Asin(sinAzimuth))
 
         ' Asin only yields -90° to 90°, so this test moves the azimuth into the other half-circle
-        ' when needed. It multiplies by sin(breite) rather than dividing by it, so the test keeps
-        ' its direction south of the equator.
+        ' when needed, north and south of the equator.
         If Math.Sin(Galnelio.Helper.Math.rad(hoeheRefr)) * Math.Sin(breite) <= Math.Sin(delta) Then
             If Azimuth < 0 Then
                 Azimuth += 360
