@@ -56,6 +56,10 @@ Public Class StuecklisteTests
             Dim liste As Dictionary(Of String, Double) = Mach1Liste(pfad, New ArtikelOption())
             ' Nur DBT-Standard steht vor der Leerzeile; die übrigen Artikel fehlen und entfallen.
             Assert.Equal(New Dictionary(Of String, Double) From {{"7", 210}}, liste)
+            ' FastWest liefert für einen fehlenden Artikel Nothing und rechnet damit weiter: es gibt
+            ' keine Liste, in der ein nötiger Artikel still fehlt.
+            Dim fastWest As New Mach1FastWest.Stueckliste(Gestell(), Modul, 0.5, pfad, Nothing, 100, 10, 9, 0, 0, New ArtikelOption())
+            Assert.Throws(Of NullReferenceException)(Sub() fastWest.getArtikelliste(New ArtikelOption(), False))
         Finally
             File.Delete(pfad)
         End Try
