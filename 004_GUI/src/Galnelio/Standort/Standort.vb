@@ -9,7 +9,7 @@ Imports Galnelio.Statik
 Namespace Galnelio.Standort
 
     Partial Public Class Standort
-        Implements Xml.Serialization.IXmlSerializable
+        Implements System.Xml.Serialization.IXmlSerializable
 
 #Region "Eigenschaften / Properties"
         ''' <summary>

@@ -1,0 +1,28 @@
+Imports System.IO
+Imports System.Xml.Serialization
+Imports Xunit
+
+Public Class ProjektTests
+
+    Private Shared Function Lesen(Of T)(ByVal p_Xml As String) As T
+        Return CType(New XmlSerializer(GetType(T)).Deserialize(New StringReader(p_Xml)), T)
+    End Function
+
+    Private Shared Function Schreiben(Of T)(ByVal p_Obj As T) As String
+        Dim writer As New StringWriter()
+        Call New XmlSerializer(GetType(T)).Serialize(writer, p_Obj)
+        Return writer.ToString()
+    End Function
+
+    ''' <summary>
+    ''' A location read from XML keeps its snow-load zone and writes it again.
+    ''' </summary>
+    <Fact>
+    Public Sub StandortXmlRoundTrip()
+        Dim xml As String = "<Standort><Unbekannt a=""1""><x/></Unbekannt><Regelschneelast_Zone>2a</Regelschneelast_Zone></Standort>"
+        Dim standort As Galnelio.Standort.Standort = Lesen(Of Galnelio.Standort.Standort)(xml)
+        Assert.Equal("2a", standort.Regelschneelast_Zone)
+        Assert.Contains("<Regelschneelast_Zone>2a</Regelschneelast_Zone>", Schreiben(standort))
+    End Sub
+
+End Class
