@@ -25,4 +25,15 @@ Public Class ProjektTests
         Assert.Contains("<Regelschneelast_Zone>2a</Regelschneelast_Zone>", Schreiben(standort))
     End Sub
 
+    ''' <summary>
+    ''' A project read from XML keeps its combinations and writes them again.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjektXmlRoundTrip()
+        Dim xml As String = "<Projekt><Unbekannt/><Kombination><Data/><Data/></Kombination></Projekt>"
+        Dim projekt As Projekt = Lesen(Of Projekt)(xml)
+        Assert.Equal(2, projekt.Kombination.Count)
+        Assert.Equal(2, Lesen(Of Projekt)(Schreiben(projekt)).Kombination.Count)
+    End Sub
+
 End Class
