@@ -21,7 +21,7 @@ Partial Public Class FrmMain
     Private Sub initNavigation()
         Seite("Standort", Function() New UserStandort())
         Seite("Generator- und Dachdaten", Function() New Galnelio.UserGeneratorDaten())
-        Seite("Dachzeichnung", Function() MitMenu(New Galnelio.Dachzeichnung.UserRoofComplete(), New GUI.PVGenerator.UserMenuDachzeichnung()))
+        Seite("Dachzeichnung", Function() MitMenu(New GUI.PVGenerator.UserDachZeichnung(), New GUI.PVGenerator.UserMenuDachzeichnung()))
         Seite("Störobjekte", Function() New UserStoerobjekt())
         Seite("Modulfeld", Function() New UserModulfeld())
         Seite("PV-Modul-Filter", Function() New GUI.PVGenerator.UserFilterPVModule())

@@ -36,4 +36,21 @@ Public Class ProjektTests
         Assert.Equal(2, Lesen(Of Projekt)(Schreiben(projekt)).Kombination.Count)
     End Sub
 
+    ''' <summary>
+    ''' The navigation's roof drawing page is the page of the PV generator, with its menu over the drawing of 001.
+    ''' </summary>
+    <Fact>
+    Public Sub DachzeichnungPageShowsTheRoofDrawingUnderItsMenu()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung"), GUI.PVGenerator.UserDachZeichnung)
+            System.Windows.Forms.Application.DoEvents()
+            Dim menu = seite.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
+            Dim dach = seite.Controls.OfType(Of Galnelio.Dachzeichnung.UserRoofComplete)().Single()
+            Assert.True(dach.Visible)
+            Assert.Equal(menu.Bottom, dach.Top)
+            Assert.Equal(seite.ClientSize.Height, dach.Bottom)
+        End Using
+    End Sub
+
 End Class

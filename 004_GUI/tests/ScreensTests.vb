@@ -86,7 +86,7 @@ Public Class ScreensTests
     End Sub
 
     ''' <summary>Shows the page p_Titel of the main window's navigation and gives it.</summary>
-    Private Shared Function ZeigeSeite(ByVal p_Main As FrmMain, ByVal p_Titel As String) As Control
+    Friend Shared Function ZeigeSeite(ByVal p_Main As FrmMain, ByVal p_Titel As String) As Control
         Dim navigation As ListBox = DirectCast(FindeControl(p_Main, "lstNavigation"), ListBox)
         navigation.SelectedItem = p_Titel
         Return FindeControl(p_Main, "PanelBegrüßung").Controls(0)

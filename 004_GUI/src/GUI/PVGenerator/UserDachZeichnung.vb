@@ -36,12 +36,12 @@ Namespace GUI.PVGenerator
         ''' </summary>
         Public Delegate Sub WartungsgangChangedEventHandler(ByVal sender As Object, ByVal e As System.EventArgs, ByRef r_wartungsang As Wartungsgang)
     Public Delegate Sub ShowHideSubNavUserRoofPointPosition_UserDachEventHandler(ByVal sender As Object, ByVal e As System.EventArgs, ByVal p_show As Boolean)
-        Public Delegate Sub SelectedModulChangedEventHandler(ByRef sender As PVModul, ByVal p_AnzahlSelectedPVModule As Integer, ByVal p_RoofElemente As RoofElemente)
+        Public Delegate Sub SelectedModulChangedEventHandler(ByRef sender As Galnelio.Dachzeichnung.Controls.PVModul, ByVal p_AnzahlSelectedPVModule As Integer, ByVal p_RoofElemente As RoofElemente)
         ''' <summary>
         ''' Unlike the other delegates, this takes no sender. Roof and modulfeld are ByRef, so a
         ''' handler may swap in new instances that the caller then sees.
         ''' </summary>
-        Public Delegate Sub Statikberechnen(ByVal projekt As Projekt, ByRef roof As UserRoofComplete, ByRef modulfeld As ModulField)
+        Public Delegate Sub Statikberechnen(ByVal projekt As Projekt, ByRef roof As UserRoofComplete, ByRef modulfeld As Galnelio.Dachzeichnung.Controls.ModulField)
         Public Delegate Sub addModuleVollEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         Public Delegate Sub addModuleNichtVollEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
         ''' <summary>
