@@ -53,4 +53,19 @@ Public Class ProjektTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The registration with the Bundesnetzagentur carries its content to the printing base and, unlike the
+    ''' base, always prints the lower-left information block, with nothing added to it.
+    ''' </summary>
+    <Fact>
+    Public Sub AnmeldungBundesnetzagenturPrintsTheLowerLeftBlockAlways()
+        Dim punkte As New Dictionary(Of Integer, List(Of List(Of String)))
+        Dim anmeldung As Galnelio.Druck.PrintRangeAnmeldungBundesnetzagentur2011 = New Galnelio.Sprache.EEG_Abwicklung2.PrintRangeAnmeldungBundesnetzagentur(True, New List(Of String) From {"Anmeldung"}, "a", "b", punkte, "Weg 1", "12/3", "12345", "Ort", 9.5D, "r", "e", "t", "8-16", "f", "0", "s")
+        Assert.Equal(9.5D, anmeldung.NennleistungModule)
+        Assert.Same(punkte, anmeldung.NummeriertePunkte)
+        Assert.Equal("s", anmeldung.Schriftlich)
+        Assert.True(anmeldung.shouldPrintInformationOnTheLeftBottom())
+        Assert.False(anmeldung.addInformationOnTheLeftBottom())
+    End Sub
+
 End Class
