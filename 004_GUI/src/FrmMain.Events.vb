@@ -1,7 +1,7 @@
 Partial Public Class FrmMain
 
-    ' The delegate types of this form's events. No caller raises or handles them, so each
-    ' keeps the plainest form.
+    ' The delegate types of this form's events. No caller fixes their signatures, so each keeps
+    ' the plainest form.
     Public Delegate Sub initFirmenEinstellungEventHandler()
     Public Delegate Sub setStatusMonitorErtragProjekt_kWhEventHandler()
     Public Delegate Sub setzeStatusMonitorEventHandler()

@@ -10,6 +10,7 @@ Partial Public Class FrmMain
     Public Sub New()
         InitializeComponent()
         benenneMenu()
+        verbindeMenu()
         initNavigation()
     End Sub
 
@@ -113,132 +114,42 @@ Partial Public Class FrmMain
         End Using
     End Sub
 
-    Private Sub mIBearbeitenDatenbankenPVModule_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenPVModule.Click
-        oeffneDialog(New FrmPVModule())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenPVSpeicher_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenPVSpeicher.Click
-        oeffneDialog(New Galnelio.FrmPVSpeicher())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenWechselrichter_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenWechselrichter.Click
-        oeffneDialog(New Galnelio.FrmWechselrichter())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenKundendaten_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenKundendaten.Click
-        oeffneDialog(New Galnelio.Controls.FrmKundendaten())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenAnsprechpartner_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenAnsprechpartner.Click
-        oeffneDialog(New FrmAnsprechpartner())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenModulverteiler_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenModulverteiler.Click
-        oeffneDialog(New FrmModulverteiler())
-    End Sub
-
-    Private Sub mIBearbeitenDatenbankenAngebotsdaten_Click(sender As Object, e As EventArgs) Handles mIBearbeitenDatenbankenAngebotsdaten.Click
-        oeffneDialog(New FrmAngebotdaten())
-    End Sub
-
-    Private Sub mIEinstellungenProgramm_Click(sender As Object, e As EventArgs) Handles mIEinstellungenProgramm.Click
-        oeffneDialog(New Galnelio.FrmProgrammSetting())
-    End Sub
-
-    Private Sub mIEinstellungenAnwenderdaten_Click(sender As Object, e As EventArgs) Handles mIEinstellungenAnwenderdaten.Click
-        oeffneDialog(New Galnelio.Forms.FrmAnwenderdaten())
-    End Sub
-
-    Private Sub mIHilfeInternetUpdate_Click(sender As Object, e As EventArgs) Handles mIHilfeInternetUpdate.Click, miUpdate.Click
-        oeffneDialog(New FrmInternetUpdate())
-    End Sub
-
-    Private Sub mIHilfeLizenzverwaltung_Click(sender As Object, e As EventArgs) Handles mIHilfeLizenzverwaltung.Click
-        Galnelio.Lizenz.ModProgrammstart.showAktivierungsAssistent(Application.CompanyName, Application.ProductName, Application.ProductVersion, IO.File.GetCreationTime(Application.ExecutablePath))
-    End Sub
-
-    Private Sub mIDateiBeenden_Click(sender As Object, e As EventArgs) Handles mIDateiBeenden.Click
-        Close()
-    End Sub
-
-    Private Sub mIDateiProjektNeu_Click(sender As Object, e As EventArgs) Handles mIDateiProjektNeu.Click
-        RaiseEvent neuesProjektAnlegen()
-    End Sub
-
-    Private Sub miDateiProjektOeffnenWelroNo_Click(sender As Object, e As EventArgs) Handles miDateiProjektOeffnenWelroNo.Click
-        RaiseEvent oeffneProjekt()
-    End Sub
-
-    Private Sub mIDateiImport_pv_web_Projekt_Click(sender As Object, e As EventArgs) Handles mIDateiImport_pv_web_Projekt.Click
-        RaiseEvent eventImportPV_Web_Projekt()
-    End Sub
-
-    Private Sub mIDateiImportIpadDaten_Click(sender As Object, e As EventArgs) Handles mIDateiImportIpadDaten.Click
-        RaiseEvent eventImportIpadDatenStart()
-    End Sub
-
-    Private Sub mIDateiExport_Renusol_Click(sender As Object, e As EventArgs) Handles mIDateiExport_Renusol.Click
-        RaiseEvent eventRenusolExport()
-    End Sub
-
-    Private Sub mIDateiExportWelroNoStueckliste_Click(sender As Object, e As EventArgs) Handles mIDateiExportWelroNoStueckliste.Click
-        RaiseEvent eventStuecklisteStuecklistenExportStart()
-    End Sub
-
-    Private Sub mIDateiExportCADDatei_Click(sender As Object, e As EventArgs) Handles mIDateiExportCADDatei.Click
-        RaiseEvent eventCADExportStart()
-    End Sub
-
-    Private Sub mIDateiExportPVModuleiPad_Click(sender As Object, e As EventArgs) Handles mIDateiExportPVModuleiPad.Click
-        RaiseEvent eventPVModuleiPadExportStart()
-    End Sub
-
-    Private Sub mIDateiExport_Obrotor_Click(sender As Object, e As EventArgs) Handles mIDateiExport_Obrotor.Click
-        RaiseEvent eventObrotorExport()
-    End Sub
-
-    Private Sub mIDateiERPBestellungAbschliessen_Click(sender As Object, e As EventArgs) Handles mIDateiERPBestellungAbschliessen.Click
-        RaiseEvent eventERPExportStart()
-    End Sub
-
-    Private Sub mIDateiDrucken_Click(sender As Object, e As EventArgs) Handles mIDateiDruckenVorschau.Click, mIDateiProjektDrucken.Click
-        RaiseEvent starteAusdruckVomMenuItemAus()
-    End Sub
-
-    Private Sub mIEinstellungenProxy_Click(sender As Object, e As EventArgs) Handles mIEinstellungenProxy.Click
-        RaiseEvent SetzeProxyServer()
-    End Sub
-
-    Private Sub mIEinstellungenProjekt_Click(sender As Object, e As EventArgs) Handles mIEinstellungenProjekt.Click
-        RaiseEvent SetzeEinstellungenProjekt()
-    End Sub
-
-    Private Sub mIEinstellungenBenutzer_Click(sender As Object, e As EventArgs) Handles mIEinstellungenBenutzer.Click
-        RaiseEvent SetzeEinstellungenBenutzer()
-    End Sub
-
-    Private Sub mIEinstellungenStueckliste_Click(sender As Object, e As EventArgs) Handles mIEinstellungenStueckliste.Click
-        RaiseEvent SetzeEinstellungenStuecklistenExport()
-    End Sub
-
-    Private Sub mIHilfeHandbuch_Click(sender As Object, e As EventArgs) Handles mIHilfeHandbuch.Click
-        RaiseEvent HandbuchOeffnen()
-    End Sub
-
-    Private Sub mIHilfeAufnahmebogen_Click(sender As Object, e As EventArgs) Handles mIHilfeAufnahmebogen.Click
-        RaiseEvent AufnahmebogenOeffnen()
-    End Sub
-
-    Private Sub mIHilfeAufnahmebogenErgaenzung_Click(sender As Object, e As EventArgs) Handles mIHilfeAufnahmebogenErgaenzung.Click
-        RaiseEvent AufnahmebogenErgaenzungOeffnen()
-    End Sub
-
-    Private Sub mIHilfeChangelog_Click(sender As Object, e As EventArgs) Handles mIHilfeChangelog.Click
-        RaiseEvent ChangelogOeffnen()
-    End Sub
-
-    Private Sub mIHilfeEula_Click(sender As Object, e As EventArgs) Handles mIHilfeEula.Click
-        RaiseEvent EulaOeffnen()
+    ''' <summary>What each entry does when it is clicked.</summary>
+    Private Sub verbindeMenu()
+        AddHandler mIBearbeitenDatenbankenPVModule.Click, Sub() oeffneDialog(New FrmPVModule())
+        AddHandler mIBearbeitenDatenbankenPVSpeicher.Click, Sub() oeffneDialog(New Galnelio.FrmPVSpeicher())
+        AddHandler mIBearbeitenDatenbankenWechselrichter.Click, Sub() oeffneDialog(New Galnelio.FrmWechselrichter())
+        AddHandler mIBearbeitenDatenbankenKundendaten.Click, Sub() oeffneDialog(New Galnelio.Controls.FrmKundendaten())
+        AddHandler mIBearbeitenDatenbankenAnsprechpartner.Click, Sub() oeffneDialog(New FrmAnsprechpartner())
+        AddHandler mIBearbeitenDatenbankenModulverteiler.Click, Sub() oeffneDialog(New FrmModulverteiler())
+        AddHandler mIBearbeitenDatenbankenAngebotsdaten.Click, Sub() oeffneDialog(New FrmAngebotdaten())
+        AddHandler mIEinstellungenProgramm.Click, Sub() oeffneDialog(New Galnelio.FrmProgrammSetting())
+        AddHandler mIEinstellungenAnwenderdaten.Click, Sub() oeffneDialog(New Galnelio.Forms.FrmAnwenderdaten())
+        AddHandler mIHilfeInternetUpdate.Click, Sub() oeffneDialog(New FrmInternetUpdate())
+        AddHandler miUpdate.Click, Sub() oeffneDialog(New FrmInternetUpdate())
+        AddHandler mIHilfeLizenzverwaltung.Click, Sub() Galnelio.Lizenz.ModProgrammstart.showAktivierungsAssistent(Application.CompanyName, Application.ProductName, Application.ProductVersion, IO.File.GetCreationTime(Application.ExecutablePath))
+        AddHandler mIDateiBeenden.Click, Sub() Close()
+        AddHandler mIDateiProjektNeu.Click, Sub() RaiseEvent neuesProjektAnlegen()
+        AddHandler miDateiProjektOeffnenWelroNo.Click, Sub() RaiseEvent oeffneProjekt()
+        AddHandler mIDateiImport_pv_web_Projekt.Click, Sub() RaiseEvent eventImportPV_Web_Projekt()
+        AddHandler mIDateiImportIpadDaten.Click, Sub() RaiseEvent eventImportIpadDatenStart()
+        AddHandler mIDateiExport_Renusol.Click, Sub() RaiseEvent eventRenusolExport()
+        AddHandler mIDateiExportWelroNoStueckliste.Click, Sub() RaiseEvent eventStuecklisteStuecklistenExportStart()
+        AddHandler mIDateiExportCADDatei.Click, Sub() RaiseEvent eventCADExportStart()
+        AddHandler mIDateiExportPVModuleiPad.Click, Sub() RaiseEvent eventPVModuleiPadExportStart()
+        AddHandler mIDateiExport_Obrotor.Click, Sub() RaiseEvent eventObrotorExport()
+        AddHandler mIDateiERPBestellungAbschliessen.Click, Sub() RaiseEvent eventERPExportStart()
+        AddHandler mIDateiDruckenVorschau.Click, Sub() RaiseEvent starteAusdruckVomMenuItemAus()
+        AddHandler mIDateiProjektDrucken.Click, Sub() RaiseEvent starteAusdruckVomMenuItemAus()
+        AddHandler mIEinstellungenProxy.Click, Sub() RaiseEvent SetzeProxyServer()
+        AddHandler mIEinstellungenProjekt.Click, Sub() RaiseEvent SetzeEinstellungenProjekt()
+        AddHandler mIEinstellungenBenutzer.Click, Sub() RaiseEvent SetzeEinstellungenBenutzer()
+        AddHandler mIEinstellungenStueckliste.Click, Sub() RaiseEvent SetzeEinstellungenStuecklistenExport()
+        AddHandler mIHilfeHandbuch.Click, Sub() RaiseEvent HandbuchOeffnen()
+        AddHandler mIHilfeAufnahmebogen.Click, Sub() RaiseEvent AufnahmebogenOeffnen()
+        AddHandler mIHilfeAufnahmebogenErgaenzung.Click, Sub() RaiseEvent AufnahmebogenErgaenzungOeffnen()
+        AddHandler mIHilfeChangelog.Click, Sub() RaiseEvent ChangelogOeffnen()
+        AddHandler mIHilfeEula.Click, Sub() RaiseEvent EulaOeffnen()
     End Sub
 
 End Class

@@ -64,13 +64,6 @@ Partial Public Class FrmMain
         Return p_Seite
     End Function
 
-    ''' <summary>The page that the work area shows, Nothing before the first is chosen.</summary>
-    Friend ReadOnly Property AktuelleSeite As Control
-        Get
-            Return m_AktuelleSeite
-        End Get
-    End Property
-
     Private Sub m_Navigation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles m_Navigation.SelectedIndexChanged
         Dim index As Integer = m_Navigation.SelectedIndex
         If index < 0 Then Return

@@ -4,7 +4,7 @@ Partial Public Class UserGestellsystemIXRATEC
 
     ''' <summary>Shows p_Gestellsystem with the sun angle and roof covering given.</summary>
     Public Sub GestellsystemAufGUISchreiben(ByVal p_Gestellsystem As Global.WelroNo.Dachzeichnung.BaseGestellsystem, ByVal p_SonnenEinfallwinkelGrad As Integer, ByVal p_VorGewaehlteDacheineckung As Galnelio.Typ.Dacheindeckung) Implements Galnelio.IUserGestellsystemTyp.GestellsystemAufGUISchreiben
-        m_Anzeige.Schreibe(p_Gestellsystem, p_SonnenEinfallwinkelGrad, p_VorGewaehlteDacheineckung)
+        m_Anzeige.Schreibe(p_Gestellsystem, p_VorGewaehlteDacheineckung)
         initAnstellwinkel(p_SonnenEinfallwinkelGrad)
     End Sub
 
@@ -13,13 +13,6 @@ Partial Public Class UserGestellsystemIXRATEC
     End Function
 
     Public Property GestellsystemParent As Global.FrmGestellsystem Implements Galnelio.IUserGestellsystemTyp.Parent
-        Get
-            Return m_Anzeige.Parent
-        End Get
-        Set(ByVal value As Global.FrmGestellsystem)
-            m_Anzeige.Parent = value
-        End Set
-    End Property
 
     Public Sub initAnstellwinkel(ByVal p_Winkel As Integer) Implements Galnelio.IUserGestellsystemTyp.initAnstellwinkel
         m_Anzeige.Anstellwinkel = p_Winkel
