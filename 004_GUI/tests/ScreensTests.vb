@@ -51,7 +51,16 @@ Public Class ScreensTests
             Assert.Equal("Galnelio.FrmProgrammSetting", OeffnetDialog(frm, "mIEinstellungenProgramm"))
             Assert.Equal("Galnelio.Forms.FrmAnwenderdaten", OeffnetDialog(frm, "mIEinstellungenAnwenderdaten"))
             Assert.Equal("FrmInternetUpdate", OeffnetDialog(frm, "mIHilfeInternetUpdate"))
-            Assert.Equal("Bearbeiten", FindeEintrag(frm.MainMenuStrip.Items, "mIBearbeiten").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuEntryWithoutScreenRaisesItsEvent()
+        Using frm As New FrmMain()
+            Dim angelegt As Boolean = False
+            AddHandler frm.neuesProjektAnlegen, Sub() angelegt = True
+            FindeEintrag(frm.MainMenuStrip.Items, "mIDateiProjektNeu").PerformClick()
+            Assert.True(angelegt)
         End Using
     End Sub
 

@@ -7,7 +7,7 @@ Namespace Galnelio
 
         Protected components As System.ComponentModel.IContainer
 
-        ''' <summary>A page's own page sets this from outside.</summary>
+        ''' <summary>Public, as the designer of a page that holds another page sets it.</summary>
         Public Shadows Property DoubleBuffered As Boolean
             Get
                 Return MyBase.DoubleBuffered
