@@ -57,11 +57,19 @@ Partial Public Class FrmMain
         NavMainFrame.Controls.Add(m_Navigation)
     End Sub
 
-    ''' <summary>p_Seite with its menu bar p_Menu across its top.</summary>
+    ''' <summary>A frame that holds p_Seite under its menu bar p_Menu.</summary>
     Private Shared Function MitMenu(ByVal p_Seite As Control, ByVal p_Menu As Control) As Control
+        p_Seite.Dock = DockStyle.Fill
         p_Menu.Dock = DockStyle.Top
-        p_Seite.Controls.Add(p_Menu)
-        Return p_Seite
+        Dim rahmen As New Panel()
+        rahmen.Controls.AddRange({p_Seite, p_Menu})
+        Return rahmen
+    End Function
+
+    ''' <summary>The page that p_Control shows: p_Control itself, or the page in the frame under a menu bar.</summary>
+    Private Shared Function SeiteIn(ByVal p_Control As Control) As IControlUserMainFrame
+        If TypeOf p_Control Is Panel Then Return TryCast(p_Control.Controls(0), IControlUserMainFrame)
+        Return TryCast(p_Control, IControlUserMainFrame)
     End Function
 
     Private Sub m_Navigation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles m_Navigation.SelectedIndexChanged
@@ -80,7 +88,7 @@ Partial Public Class FrmMain
     ''' <summary>Shows p_Seite in the work area; False where the page shown now keeps it.</summary>
     Private Function zeigeSeite(ByVal p_Seite As Control) As Boolean
         If p_Seite Is m_AktuelleSeite Then Return True
-        Dim seiteAlt As IControlUserMainFrame = TryCast(m_AktuelleSeite, IControlUserMainFrame)
+        Dim seiteAlt As IControlUserMainFrame = SeiteIn(m_AktuelleSeite)
         If seiteAlt IsNot Nothing Then
             If Not seiteAlt.allowToNavigate() Then Return False
             seiteAlt.setDeaktiv()
@@ -93,7 +101,7 @@ Partial Public Class FrmMain
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
-        Dim seiteNeu As IControlUserMainFrame = TryCast(p_Seite, IControlUserMainFrame)
+        Dim seiteNeu As IControlUserMainFrame = SeiteIn(p_Seite)
         If seiteNeu IsNot Nothing Then seiteNeu.setAktiv()
         Return True
     End Function

@@ -88,7 +88,7 @@ Public Class ScreensTests
                 Assert.DoesNotContain(gezeigt, Function(c) c.Visible)
                 gezeigt.Add(seite)
             Next
-            Assert.Equal(navigation.Items.Count, gezeigt.Select(Function(c) c.GetType()).Distinct().Count())
+            Assert.Equal(navigation.Items.Count, gezeigt.Select(Function(c) If(TypeOf c Is Panel, c.Controls(0), c).GetType()).Distinct().Count())
             navigation.SelectedIndex = 0
             Assert.Same(gezeigt(0), arbeitsbereich.Controls(0))
         End Using
@@ -111,6 +111,7 @@ Public Class ScreensTests
             Assert.Equal("FrmAusdruckErweiterung", OeffnetDialog(frm, Sub() praesentation.buErweiterungen.PerformClick()))
             Dim verschaltung As Control = ZeigeSeite(frm, "Strangverschaltung")
             Dim menu = verschaltung.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
+            Assert.True(verschaltung.Controls.OfType(Of GUI.Auslegung.UserStrangverschaltung)().Single().Top >= menu.Bottom)
             Assert.Equal("FrmVerkabelung", OeffnetDialog(frm, Sub() menu.tsmCable.PerformClick()))
             Dim auswahl = DirectCast(ZeigeSeite(frm, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
             Assert.Equal("GUI.PVGenerator.FrmAuswahlModul", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick()))
