@@ -55,13 +55,14 @@ Partial Public Class FrmMain
         Seite("Gestellsystem Zenlalio", Function() New Zenlalio.GUI.UserGestellsystem())
         m_Navigation.Items.AddRange(m_SeitenTitel.ToArray())
         NavMainFrame.Controls.Add(m_Navigation)
+        PanelBegrüßung.AutoScroll = True
     End Sub
 
     ''' <summary>A frame that holds p_Seite under its menu bar p_Menu.</summary>
     Private Shared Function MitMenu(ByVal p_Seite As Control, ByVal p_Menu As Control) As Control
         p_Seite.Dock = DockStyle.Fill
         p_Menu.Dock = DockStyle.Top
-        Dim rahmen As New Panel()
+        Dim rahmen As New Panel() With {.Size = New Size(Math.Max(p_Seite.Width, p_Menu.Width), p_Seite.Height + p_Menu.Height)}
         rahmen.Controls.AddRange({p_Seite, p_Menu})
         Return rahmen
     End Function
@@ -94,10 +95,7 @@ Partial Public Class FrmMain
             seiteAlt.setDeaktiv()
         End If
         If m_AktuelleSeite IsNot Nothing Then m_AktuelleSeite.Visible = False
-        If p_Seite.Parent Is Nothing Then
-            p_Seite.Dock = DockStyle.Fill
-            PanelBegrüßung.Controls.Add(p_Seite)
-        End If
+        If p_Seite.Parent Is Nothing Then PanelBegrüßung.Controls.Add(p_Seite)
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
