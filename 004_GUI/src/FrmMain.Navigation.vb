@@ -55,7 +55,6 @@ Partial Public Class FrmMain
         Seite("Gestellsystem Zenlalio", Function() New Zenlalio.GUI.UserGestellsystem())
         m_Navigation.Items.AddRange(m_SeitenTitel.ToArray())
         NavMainFrame.Controls.Add(m_Navigation)
-        PanelBegrüßung.AutoScroll = True
     End Sub
 
     ''' <summary>A frame that holds p_Seite under its menu bar p_Menu.</summary>
@@ -95,7 +94,12 @@ Partial Public Class FrmMain
             seiteAlt.setDeaktiv()
         End If
         If m_AktuelleSeite IsNot Nothing Then m_AktuelleSeite.Visible = False
-        If p_Seite.Parent Is Nothing Then PanelBegrüßung.Controls.Add(p_Seite)
+        If p_Seite.Parent Is Nothing Then
+            p_Seite.MinimumSize = p_Seite.Size
+            p_Seite.Dock = DockStyle.Fill
+            PanelBegrüßung.Controls.Add(p_Seite)
+        End If
+        PanelBegrüßung.AutoScrollMinSize = p_Seite.MinimumSize
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
