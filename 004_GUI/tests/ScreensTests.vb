@@ -111,10 +111,24 @@ Public Class ScreensTests
             Assert.Equal("FrmAusdruckErweiterung", OeffnetDialog(frm, Sub() praesentation.buErweiterungen.PerformClick()))
             Dim verschaltung As Control = ZeigeSeite(frm, "Strangverschaltung")
             Dim menu = verschaltung.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
-            Assert.True(verschaltung.Controls.OfType(Of GUI.Auslegung.UserStrangverschaltung)().Single().Top >= menu.Bottom)
             Assert.Equal("FrmVerkabelung", OeffnetDialog(frm, Sub() menu.tsmCable.PerformClick()))
             Dim auswahl = DirectCast(ZeigeSeite(frm, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
             Assert.Equal("GUI.PVGenerator.FrmAuswahlModul", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick()))
+        End Using
+    End Sub
+
+    ''' <summary>A page with a menu bar shows under it at its designed size, which the work area scrolls to.</summary>
+    <Fact>
+    Public Sub PageShowsUnderItsMenuAtItsDesignedSize()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim rahmen As Control = ZeigeSeite(frm, "Strangverschaltung")
+            Dim menu = rahmen.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
+            Dim seite = rahmen.Controls.OfType(Of GUI.Auslegung.UserStrangverschaltung)().Single()
+            Assert.True(seite.Top >= menu.Bottom)
+            Using entwurf As New GUI.Auslegung.UserStrangverschaltung()
+                Assert.Equal(entwurf.Size, seite.Size)
+            End Using
         End Using
     End Sub
 
