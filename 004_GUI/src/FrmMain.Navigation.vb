@@ -2,7 +2,8 @@ Imports Galnelio.Navigation
 
 ''' <summary>
 ''' The navigation of the main window: its main frame lists the program's pages, and the page
-''' chosen there shows in the work area beside it. A page that is left gets setDeaktiv, the page
+''' chosen there fills the work area beside it, at least at its designed size, to which the work
+''' area scrolls. A page that is left gets setDeaktiv, the page
 ''' that is shown setAktiv; a page whose allowToNavigate answers False keeps the work area.
 ''' </summary>
 Partial Public Class FrmMain
