@@ -2,7 +2,8 @@ Imports Galnelio.Navigation
 
 ''' <summary>
 ''' The navigation of the main window: its main frame lists the program's pages, and the page
-''' chosen there shows in the work area beside it. A page that is left gets setDeaktiv, the page
+''' chosen there fills the work area beside it, at least at its designed size, to which the work
+''' area scrolls. A page that is left gets setDeaktiv, the page
 ''' that is shown setAktiv; a page whose allowToNavigate answers False keeps the work area.
 ''' </summary>
 Partial Public Class FrmMain
@@ -57,19 +58,20 @@ Partial Public Class FrmMain
         NavMainFrame.Controls.Add(m_Navigation)
     End Sub
 
-    ''' <summary>p_Seite with its menu bar p_Menu across its top.</summary>
+    ''' <summary>A frame that holds p_Seite under its menu bar p_Menu.</summary>
     Private Shared Function MitMenu(ByVal p_Seite As Control, ByVal p_Menu As Control) As Control
+        p_Seite.Dock = DockStyle.Fill
         p_Menu.Dock = DockStyle.Top
-        p_Seite.Controls.Add(p_Menu)
-        Return p_Seite
+        Dim rahmen As New Panel() With {.Size = New Size(Math.Max(p_Seite.Width, p_Menu.Width), p_Seite.Height + p_Menu.Height)}
+        rahmen.Controls.AddRange({p_Seite, p_Menu})
+        Return rahmen
     End Function
 
-    ''' <summary>The page that the work area shows, Nothing before the first is chosen.</summary>
-    Friend ReadOnly Property AktuelleSeite As Control
-        Get
-            Return m_AktuelleSeite
-        End Get
-    End Property
+    ''' <summary>The page that p_Control shows: p_Control itself, or the page in the frame under a menu bar.</summary>
+    Private Shared Function SeiteIn(ByVal p_Control As Control) As IControlUserMainFrame
+        If TypeOf p_Control Is Panel Then Return TryCast(p_Control.Controls(0), IControlUserMainFrame)
+        Return TryCast(p_Control, IControlUserMainFrame)
+    End Function
 
     Private Sub m_Navigation_SelectedIndexChanged(sender As Object, e As EventArgs) Handles m_Navigation.SelectedIndexChanged
         Dim index As Integer = m_Navigation.SelectedIndex
@@ -87,20 +89,22 @@ Partial Public Class FrmMain
     ''' <summary>Shows p_Seite in the work area; False where the page shown now keeps it.</summary>
     Private Function zeigeSeite(ByVal p_Seite As Control) As Boolean
         If p_Seite Is m_AktuelleSeite Then Return True
-        Dim seiteAlt As IControlUserMainFrame = TryCast(m_AktuelleSeite, IControlUserMainFrame)
+        Dim seiteAlt As IControlUserMainFrame = SeiteIn(m_AktuelleSeite)
         If seiteAlt IsNot Nothing Then
             If Not seiteAlt.allowToNavigate() Then Return False
             seiteAlt.setDeaktiv()
         End If
         If m_AktuelleSeite IsNot Nothing Then m_AktuelleSeite.Visible = False
         If p_Seite.Parent Is Nothing Then
+            p_Seite.MinimumSize = p_Seite.Size
             p_Seite.Dock = DockStyle.Fill
             PanelBegrüßung.Controls.Add(p_Seite)
         End If
+        PanelBegrüßung.AutoScrollMinSize = p_Seite.MinimumSize
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
-        Dim seiteNeu As IControlUserMainFrame = TryCast(p_Seite, IControlUserMainFrame)
+        Dim seiteNeu As IControlUserMainFrame = SeiteIn(p_Seite)
         If seiteNeu IsNot Nothing Then seiteNeu.setAktiv()
         Return True
     End Function

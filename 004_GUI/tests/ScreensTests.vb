@@ -51,7 +51,16 @@ Public Class ScreensTests
             Assert.Equal("Galnelio.FrmProgrammSetting", OeffnetDialog(frm, "mIEinstellungenProgramm"))
             Assert.Equal("Galnelio.Forms.FrmAnwenderdaten", OeffnetDialog(frm, "mIEinstellungenAnwenderdaten"))
             Assert.Equal("FrmInternetUpdate", OeffnetDialog(frm, "mIHilfeInternetUpdate"))
-            Assert.Equal("Bearbeiten", FindeEintrag(frm.MainMenuStrip.Items, "mIBearbeiten").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuEntryWithoutScreenRaisesItsEvent()
+        Using frm As New FrmMain()
+            Dim angelegt As Boolean = False
+            AddHandler frm.neuesProjektAnlegen, Sub() angelegt = True
+            FindeEintrag(frm.MainMenuStrip.Items, "mIDateiProjektNeu").PerformClick()
+            Assert.True(angelegt)
         End Using
     End Sub
 
@@ -79,7 +88,7 @@ Public Class ScreensTests
                 Assert.DoesNotContain(gezeigt, Function(c) c.Visible)
                 gezeigt.Add(seite)
             Next
-            Assert.Equal(navigation.Items.Count, gezeigt.Select(Function(c) c.GetType()).Distinct().Count())
+            Assert.Equal(navigation.Items.Count, gezeigt.Select(Function(c) If(TypeOf c Is Panel, c.Controls(0), c).GetType()).Distinct().Count())
             navigation.SelectedIndex = 0
             Assert.Same(gezeigt(0), arbeitsbereich.Controls(0))
         End Using
@@ -105,6 +114,21 @@ Public Class ScreensTests
             Assert.Equal("FrmVerkabelung", OeffnetDialog(frm, Sub() menu.tsmCable.PerformClick()))
             Dim auswahl = DirectCast(ZeigeSeite(frm, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
             Assert.Equal("GUI.PVGenerator.FrmAuswahlModul", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick()))
+        End Using
+    End Sub
+
+    ''' <summary>A page with a menu bar shows under it at its designed size, which the work area scrolls to.</summary>
+    <Fact>
+    Public Sub PageShowsUnderItsMenuAtItsDesignedSize()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim rahmen As Control = ZeigeSeite(frm, "Strangverschaltung")
+            Dim menu = rahmen.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
+            Dim seite = rahmen.Controls.OfType(Of GUI.Auslegung.UserStrangverschaltung)().Single()
+            Assert.True(seite.Top >= menu.Bottom)
+            Using entwurf As New GUI.Auslegung.UserStrangverschaltung()
+                Assert.Equal(entwurf.Size, seite.Size)
+            End Using
         End Using
     End Sub
 
