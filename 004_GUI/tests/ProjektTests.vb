@@ -43,13 +43,13 @@ Public Class ProjektTests
     Public Sub DachzeichnungPageShowsTheRoofDrawingUnderItsMenu()
         Using frm As New FrmMain()
             frm.Show()
-            Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung"), GUI.PVGenerator.UserDachZeichnung)
+            Dim rahmen As System.Windows.Forms.Control = ScreensTests.ZeigeSeite(frm, "Dachzeichnung")
             System.Windows.Forms.Application.DoEvents()
-            Dim menu = seite.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
+            Assert.Single(rahmen.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)())
+            Dim seite = rahmen.Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single()
             Dim dach = seite.Controls.OfType(Of Galnelio.Dachzeichnung.UserRoofComplete)().Single()
             Assert.True(dach.Visible)
-            Assert.Equal(menu.Bottom, dach.Top)
-            Assert.Equal(seite.ClientSize.Height, dach.Bottom)
+            Assert.Equal(seite.ClientSize, dach.Size)
         End Using
     End Sub
 
