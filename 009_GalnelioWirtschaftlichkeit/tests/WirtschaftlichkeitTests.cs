@@ -349,6 +349,16 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.True(p.CapitalValue() > 0);
             Assert.InRange(p.DynamicAmortisation(), 8m, 14m);
         }
+
+        [Fact]
+        public void TheNetPresentValueIsTheFinalAccountDiscountedAtTheFilesRate()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtFinanzierung.Kalkulationszinsfuss = 5m;
+            var p = projekt.GetDataProject(false);
+            // 20 whole years from January, each discounted at 5 %.
+            Assert.Equal(Math.Round(p.AccountBalanceAfterIntTax(20) / (decimal)Math.Pow(1.05, 20), 2), Math.Round(p.CapitalValue(), 2));
+        }
     }
 
     public class ProjektdateiTests

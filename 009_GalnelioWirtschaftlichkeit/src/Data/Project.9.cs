@@ -60,12 +60,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 // calculate compound interest (forward) or discount it (backward)
                 if (forward)
                 {
-                    // The rate is a percentage, so 5 means a factor of 1.05.
-                    val *= 1 + interest / 100;
+                    // Interest gives the rate as a fraction, so 0.05 means a factor of 1.05.
+                    val *= 1 + interest;
                 }
                 else
                 {
-                    val /= 1 + interest / 100;
+                    val /= 1 + interest;
                 }
             }
             
