@@ -359,6 +359,15 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             // 20 whole years from January, each discounted at 5 %.
             Assert.Equal(Math.Round(p.AccountBalanceAfterIntTax(20) / (decimal)Math.Pow(1.05, 20), 2), Math.Round(p.CapitalValue(), 2));
         }
+
+        [Fact]
+        public void TheFirstYearsRunningCostsIncludeMaintenance()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtBetriebskosten.Wartung = 200m;
+            projekt.WirtBetriebskosten.Versicherung = 100m;
+            Assert.Equal(300m, projekt.GetDataProject(false).RunningCostsLiq(1));
+        }
     }
 
     public class ProjektdateiTests

@@ -158,7 +158,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal einmaligeKosten = Installation.RunningCosts.Netzanschluss
                                       + Installation.RunningCosts.Einrichtung;
 
-            decimal kosten = Installation.RunningCosts.Service
+            decimal kosten = Installation.RunningCosts.Repair
                              + Installation.RunningCosts.Administration
                              + Installation.RunningCosts.Misc
                              + Installation.RunningCosts.Rent

@@ -34,7 +34,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             //Jährliche Kosten
             decimal runningCosts = Installation.RunningCosts.Insurance +
-                                   Installation.RunningCosts.Service +
+                                   Installation.RunningCosts.Repair +
                                    Installation.RunningCosts.Counter +
                                    Installation.RunningCosts.Rent +
                                    Installation.RunningCosts.Administration;
