@@ -14,6 +14,9 @@ Partial Public Class FrmMain
     Private WithEvents m_Navigation As New ListBox() With {.Name = "lstNavigation", .Dock = DockStyle.Fill, .IntegralHeight = False, .BorderStyle = BorderStyle.None}
     Private m_AktuelleSeite As Control
 
+    ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing and its obstacles share.</summary>
+    Friend ReadOnly Dach As New Galnelio.Dachzeichnung.UserRoofComplete() With {.Dachzeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung()}
+
     Private Sub Seite(ByVal p_Titel As String, ByVal p_Bauen As Func(Of Control))
         m_SeitenTitel.Add(p_Titel)
         m_SeitenBauen.Add(p_Bauen)
@@ -21,9 +24,12 @@ Partial Public Class FrmMain
 
     Private Sub initNavigation()
         Seite("Standort", Function() New UserStandort())
-        Seite("Generator- und Dachdaten", Function() New Galnelio.UserGeneratorDaten())
-        Seite("Dachzeichnung", Function() MitMenu(New GUI.PVGenerator.UserDachZeichnung(), New GUI.PVGenerator.UserMenuDachzeichnung()))
-        Seite("Störobjekte", Function() New UserStoerobjekt())
+        Seite("Generator- und Dachdaten", Function() New Galnelio.UserGeneratorDaten() With {.Dach = Dach})
+        Seite("Dachzeichnung", Function()
+                                   Dim menu As New GUI.PVGenerator.UserMenuDachzeichnung()
+                                   Return MitMenu(New GUI.PVGenerator.UserDachZeichnung(Dach, menu), menu)
+                               End Function)
+        Seite("Störobjekte", Function() New UserStoerobjekt() With {.Dach = Dach})
         Seite("Modulfeld", Function() New UserModulfeld())
         Seite("PV-Modul-Filter", Function() New GUI.PVGenerator.UserFilterPVModule())
         Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul())
