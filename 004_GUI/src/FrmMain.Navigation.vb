@@ -8,6 +8,9 @@ Imports Galnelio.Navigation
 ''' </summary>
 Partial Public Class FrmMain
 
+    ''' <summary>The program's location: the location page writes into it, and the roof drawing's shading and statics read it.</summary>
+    Friend ReadOnly Property Standort As New Galnelio.Standort.Standort()
+
     Private ReadOnly m_SeitenTitel As New List(Of String)
     Private ReadOnly m_SeitenBauen As New List(Of Func(Of Control))
     Private ReadOnly m_Seiten As New Dictionary(Of Integer, Control)
@@ -20,7 +23,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub initNavigation()
-        Seite("Standort", Function() New UserStandort())
+        Seite("Standort", Function() New UserStandort(Standort))
         Seite("Generator- und Dachdaten", Function() New Galnelio.UserGeneratorDaten())
         Seite("Dachzeichnung", Function() MitMenu(New GUI.PVGenerator.UserDachZeichnung(), New GUI.PVGenerator.UserMenuDachzeichnung()))
         Seite("Störobjekte", Function() New UserStoerobjekt())
