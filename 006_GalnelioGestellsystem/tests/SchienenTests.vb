@@ -22,7 +22,7 @@ Public Class SchienenTests
     <Theory>
     <InlineData("EINLAGIG_KLEMMSYSTEM", "G:1950,1840-5090,1840 G:1950,2860-5090,2860 G:1950,3560-5090,3560 G:1950,4580-5090,4580")>
     <InlineData("EINLEGESYSTEM_EINLAGIG", "G:1950,1500-5090,1500 G:1950,3210-5090,3210 G:1950,4920-5090,4920")>
-    <InlineData("ZWEILAGIG_KLEMMSYSTEM", "Q:1950,1840-5090,1840 Q:1950,2860-5090,2860 Q:1950,3560-5090,3560 Q:1950,4580-5090,4580 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920 G:4400,1500-4400,4920")>
+    <InlineData("ZWEILAGIG_KLEMMSYSTEM", "Q:1950,1840-5090,1840 Q:1950,2860-5090,2860 Q:1950,3560-5090,3560 Q:1950,4580-5090,4580 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920")>
     <InlineData("EINLEGESYSTEM", "Q:1950,1500-5090,1500 Q:1950,3210-5090,3210 Q:1950,4920-5090,4920 G:2000,1500-2000,4920 G:4400,1500-4400,4920 G:2800,1500-2800,4920 G:3600,1500-3600,4920")>
     <InlineData("AUFGESTAENDERT", "")>
     <InlineData("INDACH", "")>
@@ -68,6 +68,42 @@ Public Class SchienenTests
         SchienenFunktionen.SchienenAutomatischVerlaengern(data)
 
         Assert.Equal("G:400,1840-4400,1840 G:400,2860-4400,2860", beschreibe(data))
+    End Sub
+
+    ''' <summary>
+    ''' The two-layer system on a small roof, laid and extended: no two rails of a kind lie on one
+    ''' line. Rafters (portrait modules) or purlins (landscape modules) every 800 mm; the field's
+    ''' left or lower edge lies on the middle of one, so no rail reaches past it.
+    ''' </summary>
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ZWEILAGIG_legt_keine_Schiene_doppelt(ByVal p_Sparren As Boolean)
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.ZWEILAGIG_KLEMMSYSTEM, 2, 3)
+        If Not p_Sparren Then
+            data.ListeAllerPVmodule.Clear()
+            data.Dachdaten.ListeDachkonstruktion.Clear()
+            For y As Decimal = 360 To 8600 Step 800
+                data.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {
+                    New PunktGSys(0, y), New PunktGSys(0, y + 80), New PunktGSys(25000, y + 80), New PunktGSys(25000, y)}))
+            Next
+            For i As Integer = 0 To 5
+                data.ListeAllerPVmodule.Add(TestDach.modul("M" & i, 2000 + (i Mod 3) * 1720, 2000 + (i \ 3) * 1020, 1700, 1000))
+            Next
+        End If
+
+        SchienenFunktionen.SchienenHinzufuegen(data)
+        SchienenFunktionen.SchienenAutomatischVerlaengern(data)
+
+        Dim s As List(Of GesamtSchieneGSys) = data.ListeSchienen
+        For i As Integer = 0 To s.Count - 1
+            For j As Integer = i + 1 To s.Count - 1
+                Dim aufEinerLinie As Boolean = s(i).ArtDerSchiene = s(j).ArtDerSchiene AndAlso
+                    ((s(i).Startpunkt_mm.X = s(i).Endpunkt_mm.X AndAlso s(j).Startpunkt_mm.X = s(i).Startpunkt_mm.X AndAlso s(j).Endpunkt_mm.X = s(i).Startpunkt_mm.X AndAlso s(j).Startpunkt_mm.Y < s(i).Endpunkt_mm.Y AndAlso s(i).Startpunkt_mm.Y < s(j).Endpunkt_mm.Y) OrElse
+                     (s(i).Startpunkt_mm.Y = s(i).Endpunkt_mm.Y AndAlso s(j).Startpunkt_mm.Y = s(i).Startpunkt_mm.Y AndAlso s(j).Endpunkt_mm.Y = s(i).Startpunkt_mm.Y AndAlso s(j).Startpunkt_mm.X < s(i).Endpunkt_mm.X AndAlso s(i).Startpunkt_mm.X < s(j).Endpunkt_mm.X))
+                Assert.False(aufEinerLinie, beschreibe(data))
+            Next
+        Next
     End Sub
 
     <Fact>

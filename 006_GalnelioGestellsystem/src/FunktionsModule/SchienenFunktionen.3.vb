@@ -112,14 +112,13 @@ Partial Public Module SchienenFunktionen
                         Dim aufZundAnzahlErhoehung As Integer = 0
                         'setzen der zusätzlichen Grundschienen 
                         Dim zundAktuelleSchiene As Integer = 3
-                        ' Extra rails go on the members at indices step, 2*step and so on up to
-                        ' Count-1, each on that member's centre X and numbered from 3. With step 2
-                        ' and four members, only index 2 gets a rail here. With step 1, every
-                        ' member from index 1 gets one, including the last member, which already
-                        ' carries rail 2.
+                        ' Extra rails go on the members at indices step, 2*step and so on, short
+                        ' of the last member, which carries rail 2, each on that member's centre X
+                        ' and numbered from 3. With step 2 and four members, only index 2 gets a
+                        ' rail here. With step 1, every member between the first and the last.
                         Do
                             aufZundAnzahlErhoehung = aufZundAnzahlErhoehung + x_AbstandDerDachkonstruktionen
-                            If aufZundAnzahlErhoehung > dachkonstruktionen.Count - 1 Then
+                            If aufZundAnzahlErhoehung >= dachkonstruktionen.Count - 1 Then
                                 Exit Do
                             End If
                             neueGrundschiene = New SchienenteilGSys(zundAktuelleSchiene, New PunktGSys((dachkonstruktionen(aufZundAnzahlErhoehung).getMinPoint.X + dachkonstruktionen(aufZundAnzahlErhoehung).getMaxPoint.X) / 2, feld.MinPoint_mm.Y), New PunktGSys((dachkonstruktionen(aufZundAnzahlErhoehung).getMinPoint.X + dachkonstruktionen(aufZundAnzahlErhoehung).getMaxPoint.X) / 2, feld.MaxPoint_mm.Y), 0, 1, enumArtDerSchiene.Grundschiene)
@@ -422,7 +421,8 @@ Partial Public Module SchienenFunktionen
                     r_GSysData.ListeSchienen.Add(New GesamtSchieneGSys(neueGrundschiene))
 
                     ' This is the same step search as in the portrait rafter case, but it uses the
-                    ' members' min Y and does not round. Extra rails sit on member Y centres.
+                    ' members' min Y and does not round. Extra rails sit on member Y centres,
+                    ' short of the last member, which carries rail 2.
                     If dachkonstruktionenTRAPEZ.Count > 2 Then
                         Dim x_AbstandDerDachkonstruktionen As Integer = Math.Max(dachkonstruktionenTRAPEZ.Count - 1, 1)
                         Dim x_AbstandZuDachnaehstemPunkt As Decimal = Math.Abs(dachkonstruktionenTRAPEZ(x_AbstandDerDachkonstruktionen).getMinPoint.Y - dachkonstruktionenTRAPEZ(0).getMinPoint.Y)
@@ -440,7 +440,7 @@ Partial Public Module SchienenFunktionen
                         Dim zundAktuelleSchiene As Integer = 3
                         Do
                             aufZundAnzahlErhoehung = aufZundAnzahlErhoehung + x_AbstandDerDachkonstruktionen
-                            If aufZundAnzahlErhoehung > dachkonstruktionenTRAPEZ.Count - 1 Then
+                            If aufZundAnzahlErhoehung >= dachkonstruktionenTRAPEZ.Count - 1 Then
                                 Exit Do
                             End If
                             neueGrundschiene = New SchienenteilGSys(zundAktuelleSchiene, New PunktGSys(feld.MinPoint_mm.X, (dachkonstruktionenTRAPEZ(aufZundAnzahlErhoehung).getMinPoint.Y + dachkonstruktionenTRAPEZ(aufZundAnzahlErhoehung).getMaxPoint.Y) / 2 - verschiebeWert), New PunktGSys(feld.MaxPoint_mm.X, (dachkonstruktionenTRAPEZ(aufZundAnzahlErhoehung).getMinPoint.Y + dachkonstruktionenTRAPEZ(aufZundAnzahlErhoehung).getMaxPoint.Y) / 2 - verschiebeWert), 0, 1, enumArtDerSchiene.Grundschiene)

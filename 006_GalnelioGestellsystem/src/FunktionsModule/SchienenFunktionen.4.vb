@@ -281,10 +281,10 @@ Partial Public Module SchienenFunktionen
                     Dim testVerlaengerung As Decimal
                     For i As Integer = 0 To p_GSysData.Dachdaten.ListeDachkonstruktion.Count - 1
                         ' This mirrors the right edge: the distance runs from the field's left
-                        ' edge forward to a construction's left side.
+                        ' edge forward to a construction's left side. A construction that
+                        ' straddles the edge gives 0 or less, and then nothing is extended.
                         testVerlaengerung = p_GSysData.Dachdaten.ListeDachkonstruktion(i).getMinPoint.X - aktuellesFeld.MinPoint_mm.X
                         If aktuellesFeld.toRechteckGSys.crossedByLine(p_GSysData.Dachdaten.ListeDachkonstruktion(i).toLine, False) AndAlso
-                            testVerlaengerung > 0 AndAlso
                             testVerlaengerung < minVerlaengerungX Then
                             minVerlaengerungX = testVerlaengerung
                             NaechsteKonsIndex = i
@@ -332,7 +332,6 @@ Partial Public Module SchienenFunktionen
                     For i As Integer = 0 To p_GSysData.Dachdaten.ListeDachkonstruktion.Count - 1
                         testVerlaengerung = p_GSysData.Dachdaten.ListeDachkonstruktion(i).getMinPoint.Y - aktuellesFeld.MinPoint_mm.Y
                         If aktuellesFeld.toRechteckGSys.crossedByLine(p_GSysData.Dachdaten.ListeDachkonstruktion(i).toLine, False) AndAlso
-                            testVerlaengerung > 0 AndAlso
                             testVerlaengerung < minVerlaengerungY Then
                             minVerlaengerungY = testVerlaengerung
                             NaechsteKonsIndex = i
