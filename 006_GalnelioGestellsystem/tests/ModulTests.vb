@@ -1,4 +1,3 @@
-Imports Galnelio.Dachzeichnung
 Imports Galnelio.Gestellsystem
 Imports Galnelio.Gestellsystem.FunktionsModule
 Imports Galnelio.Gestellsystem.GSysDatas
@@ -7,23 +6,22 @@ Imports Xunit
 Public Class ModulTests
 
     ''' <summary>
-    ''' A module 1000 x 1700 mm whose rails lie 340 mm inside its lower and upper edge passes the
-    ''' 400 mm cantilever; with the upper rail 500 mm inside it is flagged, once.
+    ''' The two-layer system lays its mounting rails 20 % of the module height inside the lower and
+    ''' upper edge: 340 mm on modules 1700 mm high passes the 400 mm cantilever, 420 mm on modules
+    ''' 2100 mm high does not. The base rails under the modules are no module's rails. A module is
+    ''' flagged once, however often the check runs.
     ''' </summary>
     <Fact>
     Public Sub bestimmeFehlerhafteModule_prueft_den_Kragarm()
-        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM, 1, 2)
-        Dim gut As PVmodulGSys = data.ListeAllerPVmodule(0)
-        Dim schlecht As PVmodulGSys = data.ListeAllerPVmodule(1)
-        gut.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(1, New PunktGSys(2000, 1840), New PunktGSys(3000, 1840), 0, 0, enumArtDerSchiene.Grundschiene))
-        gut.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(2, New PunktGSys(2000, 2860), New PunktGSys(3000, 2860), 0, 0, enumArtDerSchiene.Grundschiene))
-        schlecht.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(1, New PunktGSys(3020, 1840), New PunktGSys(4020, 1840), 0, 0, enumArtDerSchiene.Grundschiene))
-        schlecht.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(2, New PunktGSys(3020, 2700), New PunktGSys(4020, 2700), 0, 0, enumArtDerSchiene.Grundschiene))
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.ZWEILAGIG_KLEMMSYSTEM, 1, 3)
+        Dim lang As New List(Of PVmodulGSys) From {TestDach.modul("L1", 12000, 1500, 1000, 2100), TestDach.modul("L2", 13020, 1500, 1000, 2100)}
+        data.ListeAllerPVmodule.AddRange(lang)
 
+        SchienenFunktionen.SchienenHinzufuegen(data)
         ModulfeldFunktionen.bestimmeFehlerhafteModule(data)
         ModulfeldFunktionen.bestimmeFehlerhafteModule(data)
 
-        Assert.Equal({schlecht}, data.ListeModuleFehlerhafterKragarm.ToArray)
+        Assert.Equal(lang, data.ListeModuleFehlerhafterKragarm)
     End Sub
 
     ''' <summary>

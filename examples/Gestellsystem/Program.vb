@@ -48,7 +48,6 @@ Module Program
         If data.ListeSchienen.Count > 0 Then SchienenFunktionen.SchienenAutomatischVerlaengern(data)
         BefestigungsMittelFunktionen.bestimmeAnzahlBefestigungsPunkte(data)
         BefestigungsMittelFunktionen.bestimmeBefestigungsPunkte(data)
-        ordneSchienenDenModulenZu(data)
         ModulfeldFunktionen.bestimmeFehlerhafteModule(data)
         ModuleAufsplitten.split(data.ListeAllerPVmodule, data.Dachdaten.DachelementListe, data)
 
@@ -65,27 +64,5 @@ Module Program
         Console.WriteLine("faulty modules (off the roof zones): {0}", String.Join(" ", data.ListePVmoduleMitFehlerhafterStatik.ConvertAll(Function(m) m.ID)))
         Return 0
     End Function
-
-    ''' <summary>
-    ''' Hands each module the parts of the rails that run across it or along its edges (within the
-    ''' clamp distance), numbered by their place in the rail list, for the cantilever check.
-    ''' </summary>
-    Private Sub ordneSchienenDenModulenZu(ByVal data As GSysData)
-        Dim rand As Decimal = data.GewaehltesGestellsystem.Klemmabstand_mm
-        For Each modul As PVmodulGSys In data.ListeAllerPVmodule
-            Dim min As PunktGSys = modul.getMinPoint_mm
-            Dim max As PunktGSys = modul.getMaxPoint_mm
-            modul.ListeZugehoerigerSchienen.Clear()
-            For i As Integer = 0 To data.ListeSchienen.Count - 1
-                Dim s As PunktGSys = data.ListeSchienen(i).Startpunkt_mm
-                Dim e As PunktGSys = data.ListeSchienen(i).Endpunkt_mm
-                If s.Y = e.Y AndAlso s.Y >= min.Y - rand AndAlso s.Y <= max.Y + rand AndAlso s.X < max.X AndAlso e.X > min.X Then
-                    modul.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(i + 1, New PunktGSys(Math.Max(s.X, min.X), s.Y), New PunktGSys(Math.Min(e.X, max.X), s.Y), 0, 0, data.ListeSchienen(i).ArtDerSchiene))
-                ElseIf s.X = e.X AndAlso s.X >= min.X - rand AndAlso s.X <= max.X + rand AndAlso s.Y < max.Y AndAlso e.Y > min.Y Then
-                    modul.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(i + 1, New PunktGSys(s.X, Math.Max(s.Y, min.Y)), New PunktGSys(s.X, Math.Min(e.Y, max.Y)), 0, 0, data.ListeSchienen(i).ArtDerSchiene))
-                End If
-            Next
-        Next
-    End Sub
 
 End Module

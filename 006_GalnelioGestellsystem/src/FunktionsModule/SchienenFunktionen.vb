@@ -1,8 +1,11 @@
+Imports Galnelio.Gestellsystem.GSysDatas
+
 Namespace FunktionsModule
 Partial Public Module SchienenFunktionen
 
     ''' <summary>
     ''' fügt je nach <see cref="Typ.ArtGSys">Art des Gestellsystems</see> Schienen zur Liste Schienen hinzu
+    ''' und gibt jedem Modul die Schienen, die es tragen (<see cref="ordneSchienenDenModulenZu"/>)
     ''' </summary>
     Public Sub SchienenHinzufuegen(ByRef r_GSysData As GSysData)
         ' Both fault lists are reset on every run and for every system type, so entries from an
@@ -16,6 +19,7 @@ Partial Public Module SchienenFunktionen
                 ' This must run before fuegeGrundschienenHinzu because it clears ListeSchienen and
                 ' would otherwise drop the base rails just added.
                 fuegeModultraegerSchienenHinzu(r_GSysData, liste_modulfelder, enumArtDerSchiene.Querschiene)
+                ordneSchienenDenModulenZu(r_GSysData)
                 ' The whole-data korrigiereSchienenKoordinaten below runs once both rail kinds
                 ' exist. Each carrier rail has already been corrected on its own while being
                 ' built.
@@ -32,8 +36,10 @@ Partial Public Module SchienenFunktionen
                 ' In the single-layer clamp system the carrier rails are created directly as
                 ' Grundschiene, and no base rails are added on top.
                 fuegeModultraegerSchienenHinzu(r_GSysData, liste_modulfelder, enumArtDerSchiene.Grundschiene)
+                ordneSchienenDenModulenZu(r_GSysData)
             Case Typ.ArtGSys.EINLEGESYSTEM
                 fuegeEinlegeSchienenHinzu(r_GSysData, liste_modulfelder)
+                ordneSchienenDenModulenZu(r_GSysData)
                 ' Base rails are added after the insert rails and before the coordinate
                 ' correction, which then covers both.
                 fuegeGrundschienenEinlegesystemHinzu(r_GSysData, liste_modulfelder)
@@ -47,9 +53,33 @@ Partial Public Module SchienenFunktionen
                 For Each neueSchiene In r_GSysData.ListeSchienen
                     neueSchiene.ArtDerSchiene = enumArtDerSchiene.Grundschiene
                 Next
+                ordneSchienenDenModulenZu(r_GSysData)
             Case Typ.ArtGSys.INDACH
         End Select
 
+    End Sub
+
+    ''' <summary>
+    ''' gibt jedem Modul die Teile der Schienen in der Liste, die über das Modul oder an seinen
+    ''' Rändern (im Klemmabstand) entlang laufen, nummeriert nach ihrem Platz in der Liste, für die
+    ''' Prüfung des Kragarms. Gerufen, solange die Liste nur die Schienen hält, die Module tragen.
+    ''' </summary>
+    Private Sub ordneSchienenDenModulenZu(ByRef r_GSysData As GSysData)
+        Dim rand As Decimal = r_GSysData.GewaehltesGestellsystem.Klemmabstand_mm
+        For Each modul As PVmodulGSys In r_GSysData.ListeAllerPVmodule
+            Dim min As PunktGSys = modul.getMinPoint_mm
+            Dim max As PunktGSys = modul.getMaxPoint_mm
+            modul.ListeZugehoerigerSchienen = New List(Of SchienenteilGSys)
+            For i As Integer = 0 To r_GSysData.ListeSchienen.Count - 1
+                Dim s As PunktGSys = r_GSysData.ListeSchienen(i).Startpunkt_mm
+                Dim e As PunktGSys = r_GSysData.ListeSchienen(i).Endpunkt_mm
+                If s.Y = e.Y AndAlso s.Y >= min.Y - rand AndAlso s.Y <= max.Y + rand AndAlso s.X < max.X AndAlso e.X > min.X Then
+                    modul.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(i + 1, New PunktGSys(Math.Max(s.X, min.X), s.Y), New PunktGSys(Math.Min(e.X, max.X), s.Y), 0, 0, r_GSysData.ListeSchienen(i).ArtDerSchiene))
+                ElseIf s.X = e.X AndAlso s.X >= min.X - rand AndAlso s.X <= max.X + rand AndAlso s.Y < max.Y AndAlso e.Y > min.Y Then
+                    modul.ListeZugehoerigerSchienen.Add(New SchienenteilGSys(i + 1, New PunktGSys(s.X, Math.Max(s.Y, min.Y)), New PunktGSys(s.X, Math.Min(e.Y, max.Y)), 0, 0, r_GSysData.ListeSchienen(i).ArtDerSchiene))
+                End If
+            Next
+        Next
     End Sub
 
     ''' <summary>
