@@ -13,7 +13,7 @@ Public Class AssistentErgebnisOnlineAktivierung : Inherits AssistentBase
         ' Hosted by any other form, back navigation is left unchanged.
         If TypeOf ParentForm Is FrmAktivierungsAssistent Then CType(ParentForm, FrmAktivierungsAssistent).disableNavigationBack()
 
-        tbStatus.Text = p_funcGetText(My.Resources.UI_Ergebnis_ResultText_Part14)
+        tbStatus.Text &= vbCrLf & p_funcGetText(My.Resources.UI_Ergebnis_ResultText_Part14)
 
         Headline = p_funcGetText(My.Resources.UI_Ergebnis_Headline)
     End Sub

@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.IO
 Imports System.Windows.Forms
 Imports Galnelio.Lizenz
@@ -41,6 +42,8 @@ Public Class AktivierungsAssistentTests
             Assert.Same(wizard.AssistentErgebnisOnlineAktivierung1, wizard.m_currentAssistentBase)
             Assert.False(wizard.buZurueck.Enabled)
             Assert.False(File.Exists(wizard.getLicenseFileName()))
+            ' The result text shows the server's refusal.
+            Assert.Contains(LizenzServer.Ablehnung, wizard.AssistentErgebnisOnlineAktivierung1.tbStatus.Text)
             ' Next there asks for the serial number again.
             wizard.doWeiter(EventArgs.Empty)
             Assert.Same(wizard.AssistentEingabeSeriennummer1, wizard.m_currentAssistentBase)
@@ -129,6 +132,40 @@ Public Class AktivierungsAssistentTests
                 wizard.doZurueck()
                 Assert.Same(wizard.AssistentAnforderungPerEmail1, wizard.m_currentAssistentBase)
             End Using
+        End Using
+    End Sub
+
+    Private Sub schliessenWennWizardOffen(ByVal sender As Object, ByVal e As EventArgs)
+        Dim wizard As FrmAktivierungsAssistent = Application.OpenForms.OfType(Of FrmAktivierungsAssistent)().FirstOrDefault(Function(f) f.Visible)
+        If wizard Is Nothing Then Return
+        RemoveHandler Application.Idle, AddressOf schliessenWennWizardOffen
+        wizard.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EveryTextThePagesAskForIsInTheGermanLanguageFile()
+        Using umgebung As New LizenzTestUmgebung()
+            Dim produkt As String = umgebung.neuesProdukt()
+            ' The program opens the wizard with the German language file, which stays loaded after it closes.
+            umgebung.Antwort = MsgBoxResult.Yes
+            AddHandler Application.Idle, AddressOf schliessenWennWizardOffen
+            ModProgrammstart.showAktivierungsAssistent(LizenzTestUmgebung.Firma, produkt, "1.0", Date.Now)
+            Dim deutsch As New CultureInfo("de-DE")
+            Dim fehlend As New List(Of String)
+            Dim text As ModFrmAktivierungsAssistent.delegateGetText =
+                Function(schluessel)
+                    Dim uebersetzt As String = ModFrmAktivierungsAssistent.getText(schluessel)
+                    ' A key that the file lacks comes back as itself in upper case.
+                    If schluessel.Trim() <> "" AndAlso uebersetzt = schluessel.Trim().ToUpper(deutsch) Then fehlend.Add(schluessel)
+                    Return uebersetzt
+                End Function
+            Using wizard As New FrmAktivierungsAssistent("Lizenzverwaltung", Nothing, LizenzTestUmgebung.Firma, produkt, "1.0", Date.Now, 30, False, text)
+                For Each seite As AssistentBase In wizard.grpOptionen.Controls.OfType(Of AssistentBase)().ToList()
+                    wizard.Navigation(seite, True)
+                Next
+                wizard.AssistentWarteAufErgebnisDerOnlineAktivitaeten1.stoppProgressbar()
+            End Using
+            Assert.Empty(fehlend)
         End Using
     End Sub
 
