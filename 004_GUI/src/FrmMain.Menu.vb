@@ -81,6 +81,7 @@ Partial Public Class FrmMain
         mIEinstellungenAnwenderdaten = Eintrag(ToolStripMenuItemLanguage25, "mIEinstellungenAnwenderdaten", "Anwenderdaten")
         mIEinstellungenSepLanguage = ToolStripSeparator6
         mIEinstellungenLanguage = Eintrag(ToolStripMenuItemLanguageEntry1, "mIEinstellungenLanguage", "Deutsch")
+        ToolStripMenuItemLanguage38.DropDownItems.Remove(mIEinstellungenLanguage) ' out of Hilfe > Lizenzverwaltung: under Mono, adding it to Einstellungen doesn't take it from there
         Unterpunkte(mIEinstellungen, mIEinstellungenProgramm, mIEinstellungenProxy, mIEinstellungenProjekt, mIEinstellungenBenutzer, mIEinstellungenStueckliste,
                     mIEinstellungenAnwenderdaten, mIEinstellungenSepLanguage, mIEinstellungenLanguage)
 
