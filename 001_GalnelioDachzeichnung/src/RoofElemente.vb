@@ -1,5 +1,5 @@
 ''' <summary>
-''' Roof canvas: draws the outline of a roof drawing and holds its modules, rails, fastening points
+''' Roof canvas: draws the outline of a roof drawing and its obstacles, and holds its modules, rails, fastening points
 ''' and beams as controls. Canvas coordinates are in cm from the upper left corner of the roof,
 ''' while the model counts metres from the lower left.
 ''' </summary>
@@ -13,6 +13,7 @@ Public Class RoofElemente
 
     Private m_ScaleFactor As Single = 1
     Private m_Dachumriss_cm As New List(Of PointF)
+    Private m_Dachobjekte_cm As New List(Of PointF())
     Private m_Ausdehnung_cm As SizeF
 
     Public Property parentRoof As UserRoofComplete
@@ -47,6 +48,7 @@ Public Class RoofElemente
         RafterPoints.Clear()
         Dachkonstruktionen.Clear()
         m_Dachumriss_cm = New List(Of PointF)
+        m_Dachobjekte_cm = New List(Of PointF())
         m_Ausdehnung_cm = SizeF.Empty
         If p_Dachzeichnung Is Nothing Then
             Invalidate()
@@ -62,6 +64,7 @@ Public Class RoofElemente
         Dim hoehe_m As Single = eckpunkte.Max(Function(p) p.Y)
         m_Ausdehnung_cm = New SizeF(eckpunkte.Max(Function(p) p.X) * 100, (hoehe_m - eckpunkte.Min(Function(p) p.Y)) * 100)
         m_Dachumriss_cm = p_Dachzeichnung.ListeRoofPoints.Select(Function(r) New PointF(r.getLinkeUntereEckeBezogenAufUntenLinks_m.X * 100, (hoehe_m - r.getLinkeUntereEckeBezogenAufUntenLinks_m.Y) * 100)).ToList()
+        m_Dachobjekte_cm = p_Dachzeichnung.ListeDachobjekte.Select(Function(o) o.ListeEckpunkteVonLinksUnten_m.Select(Function(p) New PointF(p.X * 100, (hoehe_m - p.Y) * 100)).ToArray()).ToList()
 
         For Each modul As Data.PVModul In p_Dachzeichnung.ListePVModule
             Dim rechteck As RectangleF = umrechnen(modul, hoehe_m)
@@ -120,6 +123,12 @@ Public Class RoofElemente
             e.Graphics.FillPolygon(Brushes.LightGray, umriss)
             e.Graphics.DrawPolygon(Pens.Black, umriss)
         End If
+        ' The obstacles on the roof, over its outline and under the elements.
+        For Each objekt As PointF() In m_Dachobjekte_cm.Where(Function(o) o.Length > 2)
+            Dim umriss As PointF() = objekt.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray()
+            e.Graphics.FillPolygon(Brushes.DimGray, umriss)
+            e.Graphics.DrawPolygon(Pens.Black, umriss)
+        Next
     End Sub
 
 End Class

@@ -26,11 +26,11 @@ Namespace GUI.PVGenerator
 
         Private Sub benenneMenu()
             iconLeiste = MenuStrip1
-            menuItemZoomPlus = Eintrag(ToolStripMenuItemSymbol1, "menuItemZoomPlus", "Vergrößern")
-            menuItemZoomMinus = Eintrag(ToolStripMenuItemSymbol2, "menuItemZoomMinus", "Verkleinern")
+            menuItemZoomPlus = Eintrag(ToolStripMenuItemSymbol1, "menuItemZoomPlus", "Zoom +")
+            menuItemZoomMinus = Eintrag(ToolStripMenuItemSymbol2, "menuItemZoomMinus", "Zoom -")
             menuItemSeperatorAfterZoom = ToolStripSeparator1
-            menuItemModulAnsicht = Eintrag(ToolStripMenuItemSymbol3, "menuItemModulAnsicht", "Modulansicht")
-            menuItemGestellsystemAnsicht = Eintrag(ToolStripMenuItemSymbol4, "menuItemGestellsystemAnsicht", "Gestellsystemansicht")
+            menuItemModulAnsicht = Eintrag(ToolStripMenuItemSymbol3, "menuItemModulAnsicht", "Module")
+            menuItemGestellsystemAnsicht = Eintrag(ToolStripMenuItemSymbol4, "menuItemGestellsystemAnsicht", "Gestell")
 
             menuItemVerschattung = Eintrag(ToolStripMenuItemMenue, "menuItemVerschattung", "Verschattung")
             menuItemJahresschatten = Eintrag(ToolStripMenuItemMenue1, "menuItemJahresschatten", "Jahresschatten")
@@ -57,10 +57,10 @@ Namespace GUI.PVGenerator
             tsmiSchattenEntfernen = Eintrag(ToolStripMenuItemMenue4, "tsmiSchattenEntfernen", "Schatten entfernen")
 
             menuItemSeparatorAnsichtAnbauen = ToolStripSeparator3
-            menuItemLabAnbauen = Eintrag(ToolStripMenuItemBeschriftung, "menuItemLabAnbauen", "Module anbauen:")
+            menuItemLabAnbauen = Eintrag(ToolStripMenuItemBeschriftung, "menuItemLabAnbauen", "Anbauen:")
             menuItemModuleAnbauenAnzahl = ToolStripTextBox1
-            menuItemModulAnbauenAnzahlEinheit = Eintrag(ToolStripMenuItemEinheit, "menuItemModulAnbauenAnzahlEinheit", "Stück")
-            menuItemModulAnbauen = Eintrag(ToolStripMenuItemAnsicht, "menuItemModulAnbauen", "Anbauen")
+            menuItemModulAnbauenAnzahlEinheit = Eintrag(ToolStripMenuItemEinheit, "menuItemModulAnbauenAnzahlEinheit", "Module")
+            menuItemModulAnbauen = Eintrag(ToolStripMenuItemAnsicht, "menuItemModulAnbauen", "nach")
             menuItemModulAnbauenLinks = Eintrag(ToolStripMenuItemAnsicht1, "menuItemModulAnbauenLinks", "Links")
             menuItemModulAnbauenRechts = Eintrag(ToolStripMenuItemAnsicht2, "menuItemModulAnbauenRechts", "Rechts")
             menuItemModulAnbauenOben = Eintrag(ToolStripMenuItemAnsicht3, "menuItemModulAnbauenOben", "Oben")
@@ -77,10 +77,10 @@ Namespace GUI.PVGenerator
             menuItemSeparatorModulAddHistory = ToolStripSeparator6
             menuItemCut = Eintrag(ToolStripMenuItemSymbol7, "menuItemCut", "Ausschneiden")
             menuItemSeparatorBearbeitenProperties = ToolStripSeparator7
-            menuItemHistoryBack = Eintrag(ToolStripMenuItemSymbol8, "menuItemHistoryBack", "Rückgängig")
-            menuItemHistoryPre = Eintrag(ToolStripMenuItemSymbol9, "menuItemHistoryPre", "Wiederholen")
+            menuItemHistoryBack = Eintrag(ToolStripMenuItemSymbol8, "menuItemHistoryBack", "Zurück")
+            menuItemHistoryPre = Eintrag(ToolStripMenuItemSymbol9, "menuItemHistoryPre", "Vor")
             menuItemSeperatorStatikBerechnen = ToolStripSeparator8
-            menuItemStatikBerechnen = Eintrag(ToolStripMenuItemSymbol10, "menuItemStatikBerechnen", "Statik berechnen")
+            menuItemStatikBerechnen = Eintrag(ToolStripMenuItemSymbol10, "menuItemStatikBerechnen", "Statik")
 
             ' Created by InitializeComponent but not placed on the bar, as there.
             tsmiNennleistungsvorschlagMitAkku = Eintrag(ToolStripMenuItemSymbol11, "tsmiNennleistungsvorschlagMitAkku", "Nennleistungsvorschlag mit Speicher")
