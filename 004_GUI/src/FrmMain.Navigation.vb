@@ -14,7 +14,7 @@ Partial Public Class FrmMain
     Private WithEvents m_Navigation As New ListBox() With {.Name = "lstNavigation", .Dock = DockStyle.Fill, .IntegralHeight = False, .BorderStyle = BorderStyle.None}
     Private m_AktuelleSeite As Control
 
-    ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing and its obstacles share.</summary>
+    ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing, its obstacles and its module share.</summary>
     Friend ReadOnly Dach As New Galnelio.Dachzeichnung.UserRoofComplete() With {.Dachzeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung()}
 
     Private Sub Seite(ByVal p_Titel As String, ByVal p_Bauen As Func(Of Control))
@@ -32,7 +32,7 @@ Partial Public Class FrmMain
         Seite("Störobjekte", Function() New UserStoerobjekt() With {.Dach = Dach})
         Seite("Modulfeld", Function() New UserModulfeld())
         Seite("PV-Modul-Filter", Function() New GUI.PVGenerator.UserFilterPVModule())
-        Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul())
+        Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul() With {.Dach = Dach})
         Seite("Wechselrichter-Filter", Function() New GUI.Auslegung.UserFilterWechselrichter())
         Seite("Auslegung", Function() New GUI.Auslegung.UserAuslegung())
         Seite("Strangverschaltung", Function() MitMenu(New GUI.Auslegung.UserStrangverschaltung(), New GUI.Auslegung.UserMenuStrangverschaltung()))

@@ -4,7 +4,7 @@ Imports System.Globalization
 ''' Reading the article files that ship embedded in the program: one article a line, its fields
 ''' separated by semicolons in the columns that ModDatenbankCalnovia documents (0 to 15); column 16
 ''' names the article group, and rails carry their profile, length in mm and whether they are bar
-''' stock in columns 17 to 19.
+''' stock in columns 17 to 19, PV modules their power in W, length and width in mm.
 ''' </summary>
 Public Module ModDatenbank
 
@@ -38,6 +38,12 @@ Public Module ModDatenbank
                 schiene.Schienentyp = New Galnelio.Typ.Base(spalten(17))
                 schiene.SchienenLaenge_mm = Decimal.Parse(spalten(18), CultureInfo.InvariantCulture)
                 schiene.IstStange = spalten(19) = My.Resources.ja
+            End If
+            Dim modul As Galnelio.Artikel.PVModul = TryCast(artikel, Galnelio.Artikel.PVModul)
+            If modul IsNot Nothing AndAlso spalten.Length >= 20 Then
+                modul.Leistung_W = Decimal.Parse(spalten(17), CultureInfo.InvariantCulture)
+                modul.Laenge_mm = Decimal.Parse(spalten(18), CultureInfo.InvariantCulture)
+                modul.Breite_mm = Decimal.Parse(spalten(19), CultureInfo.InvariantCulture)
             End If
             liste.Add(artikel)
         Next

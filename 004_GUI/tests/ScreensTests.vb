@@ -10,7 +10,7 @@ Public Class ScreensTests
         Return OeffnetDialog(p_Main, Sub() FindeEintrag(p_Main.MainMenuStrip.Items, p_Name).PerformClick())
     End Function
 
-    Private Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Klick As Action) As String
+    Friend Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Klick As Action) As String
         Dim geoeffnet As String = Nothing
         Using uhr As New Timer() With {.Interval = 50}
             AddHandler uhr.Tick, Sub()

@@ -46,10 +46,18 @@ Namespace Galnelio.Artikel
     End Class
 
     ''' <summary>
-    ''' PV module type.
+    ''' PV module type, which a roof drawing is laid out with.
     ''' </summary>
     Public Class PVModul
         Inherits Artikel
+        Implements Galnelio.[Interface].Zeichnung.IPVModul
+        Public Property Leistung_W As Decimal
+        Public Property Laenge_mm As Decimal Implements Galnelio.[Interface].Zeichnung.IPVModul.Laenge_mm
+        Public Property Breite_mm As Decimal Implements Galnelio.[Interface].Zeichnung.IPVModul.Breite_mm
+
+        Public Overrides Function ToString() As String
+            Return String.Format("{0} {1}: {2} W, {3} x {4} mm", Hersteller, Beschreibung1.Beschreibung_de_DE, Leistung_W, Laenge_mm, Breite_mm)
+        End Function
     End Class
 
 End Namespace

@@ -4,6 +4,15 @@ Namespace GUI.PVGenerator
 
         Public Sub New()
             InitializeComponent()
+            ControlComboBoxModulListe.Items.AddRange(getPVModulDatabase().ToArray())
+        End Sub
+
+        ''' <summary>The program's one roof drawing, whose module the list chooses.</summary>
+        Public Property Dach As Galnelio.Dachzeichnung.UserRoofComplete
+
+        ''' <summary>The chosen module becomes the roof drawing's module.</summary>
+        Private Sub ControlComboBoxModulListe_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ControlComboBoxModulListe.SelectedIndexChanged
+            Dach.Dachzeichnung.PVModul = TryCast(ControlComboBoxModulListe.SelectedItem, Galnelio.Artikel.PVModul)
         End Sub
 
         ' The controls that InitializeComponent creates.
@@ -28,10 +37,12 @@ Namespace GUI.PVGenerator
         Friend WithEvents ControlButtonFilter As Galnelio.Controls.ButtonNavLanguage
         Friend WithEvents ControlFilter As GUI.PVGenerator.UserFilterPVModule
 
-        ''' <summary>Opens the module selection, with its filter and the lists of modules and systems.</summary>
+        ''' <summary>Opens the module selection, with its filter and the lists of modules and systems; the module chosen there is chosen here.</summary>
         Private Sub ControlButtonNav_Click(sender As Object, e As EventArgs) Handles ControlButtonNav.Click
             Using dialog As New FrmAuswahlModul()
-                dialog.ShowDialog(FindForm())
+                dialog.ComboBox1.Items.AddRange(ControlComboBoxModulListe.Items.Cast(Of Object).ToArray())
+                dialog.ComboBox1.SelectedItem = ControlComboBoxModulListe.SelectedItem
+                If dialog.ShowDialog(FindForm()) = DialogResult.OK AndAlso dialog.ComboBox1.SelectedItem IsNot Nothing Then ControlComboBoxModulListe.SelectedItem = dialog.ComboBox1.SelectedItem
             End Using
         End Sub
 
