@@ -5,6 +5,17 @@ Namespace GUI.PVGenerator
         Public Sub New()
             InitializeComponent()
             ControlComboBoxModulListe.Items.AddRange(getPVModulDatabase().ToArray())
+            ControlTitle.Text = "PV-Modul-Auswahl"
+            ControlLabelSystemList.Text = "System"
+            ControlLabelModulList.Text = "PV-Modul"
+            ControlButtonFilter.Text = "Filter"
+            ControlButtonNav.Text = "Modulauswahl"
+            ' The filter lies over the choice; its button shows and hides it.
+            ControlFilter.Visible = False
+        End Sub
+
+        Private Sub ControlButtonFilter_Click(sender As Object, e As EventArgs) Handles ControlButtonFilter.Click
+            ControlFilter.Visible = Not ControlFilter.Visible
         End Sub
 
         ''' <summary>The program's one roof drawing, whose module the list chooses.</summary>

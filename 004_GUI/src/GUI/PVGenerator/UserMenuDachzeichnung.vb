@@ -26,6 +26,8 @@ Namespace GUI.PVGenerator
 
         Private Sub benenneMenu()
             iconLeiste = MenuStrip1
+            ' The bar's own font, so that its entries fit the width of the drawing.
+            iconLeiste.Font = Font
             menuItemZoomPlus = Eintrag(ToolStripMenuItemSymbol1, "menuItemZoomPlus", "Zoom +")
             menuItemZoomMinus = Eintrag(ToolStripMenuItemSymbol2, "menuItemZoomMinus", "Zoom -")
             menuItemSeperatorAfterZoom = ToolStripSeparator1
