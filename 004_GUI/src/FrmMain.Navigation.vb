@@ -13,6 +13,8 @@ Partial Public Class FrmMain
     Private ReadOnly m_Seiten As New Dictionary(Of Integer, Control)
     Private WithEvents m_Navigation As New ListBox() With {.Name = "lstNavigation", .Dock = DockStyle.Fill, .IntegralHeight = False, .BorderStyle = BorderStyle.None}
     Private m_AktuelleSeite As Control
+    ''' <summary>The one economics project that the pages "Wirtschaftlichkeit" and "Eigenverbrauch" share.</summary>
+    Private ReadOnly m_Wirtschaftlichkeit As Galnelio.Wirtschaftlichkeit.Konverter.Projekt = GUI.Service.UserWirtschaftlichkeitsFinanzierung.NeuesProjekt()
 
     Private Sub Seite(ByVal p_Titel As String, ByVal p_Bauen As Func(Of Control))
         m_SeitenTitel.Add(p_Titel)
@@ -37,8 +39,8 @@ Partial Public Class FrmMain
         Seite("PV-Speicher-Alternativen", Function() New GUI.PVSpeicher.UserPVSpeicherAlternativen())
         Seite("PV-Speicher-Präsentation", Function() New GUI.PVSpeicher.UserPVSpeicherPraesentation())
         Seite("Verbrauch", Function() New UserVerbrauch())
-        Seite("Wirtschaftlichkeit", Function() New GUI.Service.UserWirtschaftlichkeitsFinanzierung())
-        Seite("Eigenverbrauch", Function() New GUI.Service.UserWirtschaftlichkeitEigenverbrauch())
+        Seite("Wirtschaftlichkeit", Function() New GUI.Service.UserWirtschaftlichkeitsFinanzierung() With {.Projekt = m_Wirtschaftlichkeit})
+        Seite("Eigenverbrauch", Function() New GUI.Service.UserWirtschaftlichkeitEigenverbrauch() With {.Projekt = m_Wirtschaftlichkeit})
         Seite("Preiskalkulation", Function() New GUI.Warenkorb.UserPreiskalkulation_WelroNo())
         Seite("Präsentation", Function() New GUI.Report.UserPraesentation())
         Seite("Gestellsystem Calnovia", Function() New UserGestellsystemCalnovia())

@@ -5,6 +5,11 @@ Imports Xunit
 
 Public Class ScreensTests
 
+    ''' <summary>The program's economics settings, which its start creates before the main window.</summary>
+    Shared Sub New()
+        Dim wirtschaftlichkeit As New WirtschaftlichkeitInit()
+    End Sub
+
     ''' <summary>Clicks the menu entry p_Name of a shown main window and gives the type name of the dialog that it opens, closing it.</summary>
     Private Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Name As String) As String
         Return OeffnetDialog(p_Main, Sub() FindeEintrag(p_Main.MainMenuStrip.Items, p_Name).PerformClick())
