@@ -97,10 +97,10 @@ Namespace GUI.Service
                  Beschriftung(labJahr3, "labJahr3", "3.", 25), Zahl(NumericUpDownJahr3, "NumericUpDownJahr3", 50), Beschriftung(labJahr4, "labJahr4", "4.", 25), Zahl(NumericUpDownJahr4, "NumericUpDownJahr4", 50),
                  Beschriftung(labJahr5, "labJahr5", "5.", 25), Zahl(NumericUpDownJahr5, "NumericUpDownJahr5", 50)})
 
-            Panel1 = New Panel() With {.Name = "Panel1", .Size = New Size(460, 30), .AutoScroll = True}
+            Panel1 = New Panel() With {.Name = "Panel1", .Size = New Size(455, 110), .AutoScroll = True}
             Dim x As Integer = 0
-            For Each kopf As Control In {Beschriftung(labKredit, "labKredit", "Kredit", 120), Beschriftung(labVariante, "labVariante", "Variante", 90), Beschriftung(labFinanzierungsanteil, "labFinanzierungsanteil", "Anteil [%]", 70),
-                                         Beschriftung(labAuszahlung, "labAuszahlung", "Auszahlung [%]", 80), Beschriftung(labAuszahlungsbetrag, "labAuszahlungsbetrag", "Betrag [€]", 90)}
+            For Each kopf As Control In {Beschriftung(labKredit, "labKredit", "Kredit", 100), Beschriftung(labVariante, "labVariante", "Variante", 90), Beschriftung(labFinanzierungsanteil, "labFinanzierungsanteil", "Anteil [%]", 70),
+                                         Beschriftung(labAuszahlung, "labAuszahlung", "Auszahlung [%]", 80), Beschriftung(labAuszahlungsbetrag, "labAuszahlungsbetrag", "Betrag [€]", 75)}
                 kopf.Location = New Point(x, 4)
                 x += kopf.Width + 5
                 Panel1.Controls.Add(kopf)
@@ -119,10 +119,9 @@ Namespace GUI.Service
                 {Beschriftung(lblEEGUmlage, "lblEEGUmlage", "EEG-Umlage", 180), Eingabe(txtEEGUmlage, "txtEEGUmlage"), Beschriftung(lblEEGUmlageEinheit, "lblEEGUmlageEinheit", "ct/kWh", 60)},
                 {Beschriftung(lblPersonenidentitaet, "lblPersonenidentitaet", "Personenidentität", 180), Auswahl(comboPersonenidentitaet, "comboPersonenidentitaet", 100, JaNeinTyp.getAlleAntwortmoeglichkeiten())})
 
-            Stapeln(10, grpInstallation, grpkosten)
-            Stapeln(490, grpSteuern, grpAbschreibung)
-            Stapeln(970, grpFinanzierung, grpEigenverbrauch)
-            Size = New Size(1450, Controls.Cast(Of Control)().Max(Function(c) c.Bottom) + 330)
+            Stapeln(10, grpInstallation, grpkosten, grpFinanzierung)
+            Stapeln(490, grpSteuern, grpAbschreibung, grpEigenverbrauch)
+            Size = New Size(970, Controls.Cast(Of Control)().Max(Function(c) c.Bottom) + 330)
             For Each gruppe As Control In Controls
                 For Each eingabe As Control In gruppe.Controls
                     Melden(eingabe)
@@ -158,8 +157,8 @@ Namespace GUI.Service
             Next
         End Sub
 
-        Private Shared Function Feld(Of T As {TextBoxDescValueUnitLanguage, New})(ByRef p_Feld As T, ByVal p_Name As String, ByVal p_Text As String, ByVal p_Einheit As String) As T
-            p_Feld = New T() With {.Name = p_Name, .DescriptionText = p_Text, .UnitText = p_Einheit, .Size = New Size(400, 22), .WidthDesc = 220, .UnitWidth = 70}
+        Private Shared Function Feld(Of T As {TextBoxDescValueUnitLanguage, New})(ByRef p_Feld As T, ByVal p_Name As String, ByVal p_Text As String, ByVal p_Einheit As String, Optional ByVal p_Breite As Integer = 400) As T
+            p_Feld = New T() With {.Name = p_Name, .DescriptionText = p_Text, .UnitText = p_Einheit, .Size = New Size(p_Breite, 22), .WidthDesc = p_Breite - 180, .UnitWidth = 70}
             Return p_Feld
         End Function
 
@@ -204,7 +203,7 @@ Namespace GUI.Service
         ''' <summary>A tariff period: its tariff and the year up to which it is paid.</summary>
         Private Shared Function Periode(ByRef p_Wert As TextBoxDescValueUnitLanguage, ByVal p_WertName As String, ByVal p_Text As String,
                                         ByRef p_Bis As LabelLanguage, ByVal p_BisName As String, ByRef p_Jahr As ComboBoxLanguage, ByVal p_JahrName As String) As Control()
-            Return {Feld(p_Wert, p_WertName, p_Text, "€/kWh"), Beschriftung(p_Bis, p_BisName, "bis Jahr", 55), Auswahl(p_Jahr, p_JahrName, 50, Enumerable.Range(0, 42).Cast(Of Object)().ToArray())}
+            Return {Feld(p_Wert, p_WertName, p_Text, "€/kWh", 330), Beschriftung(p_Bis, p_BisName, "bis Jahr", 55), Auswahl(p_Jahr, p_JahrName, 50, Enumerable.Range(0, 42).Cast(Of Object)().ToArray())}
         End Function
 
 #End Region
@@ -428,9 +427,6 @@ Namespace GUI.Service
                 m_Anteile.Add(anteil)
                 y += 26
             Next
-            Panel1.Height = y
-            grpFinanzierung.Height = Panel1.Bottom + 6
-            Stapeln(grpFinanzierung.Left, grpFinanzierung, grpEigenverbrauch)
         End Sub
 
         ''' <summary>Adds a credit of the condition chosen in the credit dialog; its amount is entered in its row.</summary>
