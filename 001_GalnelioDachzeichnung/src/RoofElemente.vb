@@ -14,6 +14,7 @@ Public Class RoofElemente
     Private m_ScaleFactor As Single = 1
     Private m_Dachumriss_cm As New List(Of PointF)
     Private m_Ausdehnung_cm As SizeF
+    Private m_Schatten_cm As New List(Of Tuple(Of PointF(), Color))
 
     Public Property parentRoof As UserRoofComplete
     Public ReadOnly Property PVModule As New List(Of Controls.PVModul)
@@ -48,6 +49,7 @@ Public Class RoofElemente
         Dachkonstruktionen.Clear()
         m_Dachumriss_cm = New List(Of PointF)
         m_Ausdehnung_cm = SizeF.Empty
+        m_Schatten_cm = New List(Of Tuple(Of PointF(), Color))
         If p_Dachzeichnung Is Nothing Then
             Invalidate()
             Return
@@ -62,6 +64,7 @@ Public Class RoofElemente
         Dim hoehe_m As Single = eckpunkte.Max(Function(p) p.Y)
         m_Ausdehnung_cm = New SizeF(eckpunkte.Max(Function(p) p.X) * 100, (hoehe_m - eckpunkte.Min(Function(p) p.Y)) * 100)
         m_Dachumriss_cm = p_Dachzeichnung.ListeRoofPoints.Select(Function(r) New PointF(r.getLinkeUntereEckeBezogenAufUntenLinks_m.X * 100, (hoehe_m - r.getLinkeUntereEckeBezogenAufUntenLinks_m.Y) * 100)).ToList()
+        m_Schatten_cm = p_Dachzeichnung.ListeShadows.Select(Function(s) Tuple.Create(s.ListeEckpunkteVonLinksUnten_m.Select(Function(p) New PointF(p.X * 100, (hoehe_m - p.Y) * 100)).ToArray(), s.Farbe)).ToList()
 
         For Each modul As Data.PVModul In p_Dachzeichnung.ListePVModule
             Dim rechteck As RectangleF = umrechnen(modul, hoehe_m)
@@ -118,6 +121,17 @@ Public Class RoofElemente
         If m_Dachumriss_cm.Count > 2 Then
             Dim umriss As PointF() = m_Dachumriss_cm.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray()
             e.Graphics.FillPolygon(Brushes.LightGray, umriss)
+            ' The shadows in their colours, each as far as it falls on the roof.
+            Using dach As New Drawing2D.GraphicsPath()
+                dach.AddPolygon(umriss)
+                e.Graphics.SetClip(dach)
+            End Using
+            For Each schatten As Tuple(Of PointF(), Color) In m_Schatten_cm
+                Using pinsel As New SolidBrush(schatten.Item2)
+                    e.Graphics.FillPolygon(pinsel, schatten.Item1.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray())
+                End Using
+            Next
+            e.Graphics.ResetClip()
             e.Graphics.DrawPolygon(Pens.Black, umriss)
         End If
     End Sub

@@ -30,6 +30,13 @@ Partial Public Class UserRoofComplete
     Public Property Hoehe As Decimal
 
     ''' <summary>
+    ''' Dachneigung [°] and Ausrichtung der Dachfläche [°], counted like the sun's azimuth from
+    ''' north over east (south 180°); Nothing until the user enters them
+    ''' </summary>
+    Public Property Neigung_grad As Decimal?
+    Public Property Ausrichtung_grad As Decimal?
+
+    ''' <summary>
     ''' Pixel je cm of the canvas
     ''' </summary>
     Public ReadOnly Property ScaleFactor As Single

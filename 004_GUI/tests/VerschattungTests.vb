@@ -1,4 +1,6 @@
+Imports System.Drawing
 Imports System.Windows.Forms
+Imports Galnelio.Dachzeichnung
 Imports Xunit
 
 Public Class VerschattungTests
@@ -19,6 +21,68 @@ Public Class VerschattungTests
             Assert.Equal("2a", frm.Standort.Regelschneelast_Zone)
             Assert.Equal(3, frm.Standort.Windlastzone)
             Assert.Null(frm.Standort.Gelaendekategorie)
+        End Using
+    End Sub
+
+    ''' <summary>Enters the shading values in the settings dialog that the main window's menu opens, and confirms them.</summary>
+    Private Shared Sub SetzeEinstellungen(ByVal p_Main As FrmMain, ByVal p_Intervall As String, ByVal p_MinHorizont As String, ByVal p_MinGebaeude As String)
+        Using uhr As New Timer() With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     Dim dialog = Application.OpenForms.OfType(Of Galnelio.FrmProgrammSetting)().FirstOrDefault()
+                                     If dialog Is Nothing Then Return
+                                     dialog.tbBerechnungsintervall_minuten.ValueText = p_Intervall
+                                     dialog.tbMinimalerSonnenwinkelUeberHorizont_grad.ValueText = p_MinHorizont
+                                     dialog.tbMinimalerSonnenwinkelUeberGebaeude_grad.ValueText = p_MinGebaeude
+                                     dialog.DialogResult = DialogResult.OK
+                                 End Sub
+            uhr.Start()
+            p_Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(m) m.Name = "mIEinstellungenProgramm").PerformClick()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The program at 48° N, 11° E with a south roof of 30° and a chimney 1.5 m high on it, its
+    ''' shading values entered in the settings, and its roof drawing page shown.
+    ''' </summary>
+    Private Shared Function ZeigeDachMitKamin(ByVal p_Main As FrmMain) As GUI.PVGenerator.UserDachZeichnung
+        p_Main.Show()
+        Dim standort = DirectCast(ScreensTests.ZeigeSeite(p_Main, "Standort"), UserStandort)
+        standort.labBreitengrad.Value = (48D).ToString()
+        standort.labLaengengrad.Value = (11D).ToString()
+        SetzeEinstellungen(p_Main, "60", "5", "5")
+        Dim daten As Data.Dachzeichnung = p_Main.Dach.Dachzeichnung
+        daten.erzeugeDachEckpunkte(Galnelio.Typ.Dachart.Rechteck, 10000, 8000)
+        daten.ListeDachobjekte.Add(New Data.Dachobjekt() With {.ID = 0, .Art = enumDisturbObjektType.KaminEckig, .Hoehe_m = 1.5D,
+            .ListeEckpunkteVonLinksUnten_m = New List(Of PointF) From {New PointF(4, 2), New PointF(4.5F, 2), New PointF(4.5F, 2.5F), New PointF(4, 2.5F), New PointF(4, 2)}})
+        p_Main.Dach.Dachzeichnung = daten
+        p_Main.Dach.Neigung_grad = 30
+        p_Main.Dach.Ausrichtung_grad = 180
+        Return ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single()
+    End Function
+
+    ''' <summary>How far the shadow of the highest sun of the period (noon on the south roof) reaches up the roof beyond the chimney [m].</summary>
+    Private Shared Function MittagsschattenUeberKamin_m(ByVal p_Main As FrmMain) As Single
+        Dim mittag As Data.Shadow = p_Main.Dach.Dachzeichnung.ListeShadows.Last()
+        Return mittag.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.Y) - 2.5F
+    End Function
+
+    <Fact>
+    Public Sub ChimneyShadowAtNoonLiesNorthAndIsShorterInJuneThanInDecember()
+        Using frm As New FrmMain()
+            Dim seite = ZeigeDachMitKamin(frm)
+            seite.MenuDachzeichnung.mitVerschattungMonatsschattenDezember.PerformClick()
+            Dim dezember As Single = MittagsschattenUeberKamin_m(frm)
+            seite.MenuDachzeichnung.mitVerschattungMonatsschattenJuni.PerformClick()
+            Dim juni As Single = MittagsschattenUeberKamin_m(frm)
+            Dim mittag As Data.Shadow = frm.Dach.Dachzeichnung.ListeShadows.Last()
+            ' North of the chimney: up the south roof, within the chimney's width.
+            Assert.InRange(juni, 0.1F, dezember - 0.5F)
+            Assert.InRange(mittag.ListeEckpunkteVonLinksUnten_m.Min(Function(p) p.X), 3.9F, 4.1F)
+            Assert.InRange(mittag.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.X), 4.4F, 4.6F)
+            Assert.Equal("Monatsschatten Juni", seite.LegendeSchatten.Title)
+
+            seite.MenuDachzeichnung.tsmiSchattenEntfernen.PerformClick()
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeShadows)
         End Using
     End Sub
 

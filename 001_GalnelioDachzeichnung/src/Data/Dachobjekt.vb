@@ -6,5 +6,10 @@ Namespace Data
     ''' </summary>
     Public Class Dachobjekt
         Inherits ItemMitArt(Of enumDisturbObjektType)
+
+        ''' <summary>
+        ''' Höhe über dem Dach [m], die einen Schatten wirft; Nothing für ein Objekt in der Dachfläche
+        ''' </summary>
+        Public Property Hoehe_m As Decimal?
     End Class
 End Namespace
