@@ -86,4 +86,20 @@ Public Class VerschattungTests
         End Using
     End Sub
 
+    ''' <summary>The shading says what it lacks and casts nothing: a location, an obstacle that stands above the roof, a sun above the roof.</summary>
+    <Fact>
+    Public Sub ShadingWithoutItsInputsCastsNone()
+        Using frm As New FrmMain()
+            Dim seite = ZeigeDachMitKamin(frm)
+            Assert.Contains("Standort", seite.berechneSchatten(6, 6, "Juni", New Galnelio.Standort.Standort()))
+            frm.Dach.Dachzeichnung.ListeDachobjekte(0).Hoehe_m = Nothing
+            Assert.Contains("Höhe", seite.berechneSchatten(6, 6, "Juni", frm.Standort))
+            frm.Dach.Dachzeichnung.ListeDachobjekte(0).Hoehe_m = 1.5D
+            ' A roof of 30° facing north: the December sun never rises above it.
+            frm.Dach.Ausrichtung_grad = 0
+            Assert.Contains("nie", seite.berechneSchatten(12, 12, "Dezember", frm.Standort))
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeShadows)
+        End Using
+    End Sub
+
 End Class
