@@ -23,6 +23,11 @@ Namespace GUI.PVGenerator
 
         Private Sub verbindeVerschattung()
             DirectCast(LegendeSchatten, Control).Visible = False
+            ' Mono draws no text in a label only as high as its font, as the legend's labels are:
+            ' they show one point smaller.
+            For Each beschriftung As Label In LegendeSchatten.Controls.OfType(Of Label)()
+                beschriftung.Font = New Font(beschriftung.Font.FontFamily, beschriftung.Font.Size - 1)
+            Next
             Controls.Add(LegendeSchatten)
             AddHandler MenuDachzeichnung.menuItemJahresschatten.Click, Sub() zeigeSchatten(1, 12, MenuDachzeichnung.menuItemJahresschatten.Text)
             Dim monate As ToolStripMenuItem() = {MenuDachzeichnung.mitVerschattungMonatsschattenJanuar, MenuDachzeichnung.mitVerschattungMonatsschattenFebruar, MenuDachzeichnung.mitVerschattungMonatsschattenMaerz,
@@ -44,11 +49,13 @@ Namespace GUI.PVGenerator
             If fehlt IsNot Nothing Then MessageBox.Show(Me, fehlt, p_Titel)
         End Sub
 
-        ''' <summary>Removes the shadows from the roof.</summary>
+        ''' <summary>Removes the shadows from the roof and the period from the legend.</summary>
         Public Sub entferneSchatten()
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
             daten.ListeShadows.Clear()
             Dach.Dachzeichnung = daten
+            LegendeSchatten.Title = String.Empty
+            LegendeSchatten.Time = String.Empty
             setzeAnzahlIShady(0)
         End Sub
 
@@ -63,8 +70,8 @@ Namespace GUI.PVGenerator
         ''' day from month p_VonMonat to p_BisMonat of this year, from the sun's rise above the
         ''' settings' least angles over horizon and roof to its setting, at the settings' interval;
         ''' each is coloured by the sun's height in the scale of the legend, which runs from the
-        ''' lowest to the highest sun of the period. Returns what is missing where an input lacks,
-        ''' else Nothing.
+        ''' least angle over the horizon to the highest sun of the period. Returns what is missing
+        ''' where an input lacks, else Nothing.
         ''' </summary>
         Public Function berechneSchatten(ByVal p_VonMonat As Integer, ByVal p_BisMonat As Integer, ByVal p_Titel As String, ByVal p_Standort As Galnelio.Standort.Standort) As String
             entferneSchatten()
@@ -112,7 +119,7 @@ Namespace GUI.PVGenerator
 
             LegendeSchatten.Title = p_Titel
             LegendeSchatten.Time = schatten.Min(Function(s) s.Item2.TimeOfDay).ToString("hh\:mm") & " - " & schatten.Max(Function(s) s.Item2.TimeOfDay).ToString("hh\:mm")
-            LegendeSchatten.Minimum = Math.Floor(schatten.Min(Function(s) s.Item1))
+            LegendeSchatten.Minimum = minHorizont.Value
             LegendeSchatten.Maximum = Math.Ceiling(schatten.Max(Function(s) s.Item1))
             ' The low sun's long shadows first, so that the higher sun's lie over them.
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
