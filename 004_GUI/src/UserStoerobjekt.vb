@@ -14,8 +14,8 @@ Partial Public Class UserStoerobjekt
     Private ReadOnly m_Arten As New Dictionary(Of Galnelio.Controls.RadioButton.RadioButtonPicture, Tuple(Of enumDisturbObjektType, String()))
 
     Public Sub New()
-        picKamin = Art("picKamin", "Kamin", enumDisturbObjektType.KaminEckig, {"A Breite", "B Tiefe"})
-        picRundkamin = Art("picRundkamin", "Rundkamin", enumDisturbObjektType.KaminRund, {"A Durchmesser"})
+        picKamin = Art("picKamin", "Kamin", enumDisturbObjektType.KaminEckig, {"A Breite", "B Tiefe", "C Höhe über Dach"})
+        picRundkamin = Art("picRundkamin", "Rundkamin", enumDisturbObjektType.KaminRund, {"A Durchmesser", "B Höhe über Dach"})
         picDachfenster = Art("picDachfenster", "Dachfenster", enumDisturbObjektType.Fenster, {"A Breite", "B Höhe"})
         picGiebelgaube = Art("picGiebelgaube", "Giebelgaube", enumDisturbObjektType.GaubeDreieck, {"A Breite", "B Höhe", "C Giebelspitze"})
         picSchleppgaube = Art("picSchleppgaube", "Schleppgaube", enumDisturbObjektType.GaubeRechteck, {"A Breite", "B Höhe"})
@@ -79,8 +79,10 @@ Partial Public Class UserStoerobjekt
                 ecken.AddRange({New PointF(x, y), New PointF(x + mass(0), y), New PointF(x + mass(0), y + mass(1)), New PointF(x, y + mass(1))})
         End Select
         ecken.Add(ecken(0))
+        ' A chimney stands above the roof and casts a shadow: its last size is its height.
+        Dim hoehe As Decimal? = If({enumDisturbObjektType.KaminEckig, enumDisturbObjektType.KaminRund}.Contains(gewaehlt.Item1), CDec(mass.Last()), CType(Nothing, Decimal?))
         Dim zeichnung As Data.Dachzeichnung = Dach.Dachzeichnung
-        zeichnung.ListeDachobjekte.Add(New Data.Dachobjekt() With {.ID = zeichnung.ListeDachobjekte.Count, .Name = m_Arten.First(Function(a) a.Key.Checked).Key.Text, .Art = gewaehlt.Item1, .ListeEckpunkteVonLinksUnten_m = ecken})
+        zeichnung.ListeDachobjekte.Add(New Data.Dachobjekt() With {.ID = zeichnung.ListeDachobjekte.Count, .Name = m_Arten.First(Function(a) a.Key.Checked).Key.Text, .Art = gewaehlt.Item1, .Hoehe_m = hoehe, .ListeEckpunkteVonLinksUnten_m = ecken})
         Dach.Dachzeichnung = zeichnung
     End Sub
 

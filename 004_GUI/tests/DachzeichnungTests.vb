@@ -70,7 +70,7 @@ Public Class DachzeichnungTests
             DachEingeben(frm, "rbpPultdach", "10000", "5000")
             Dim stoerobjekte As Control = ScreensTests.ZeigeSeite(frm, "Störobjekte")
             Waehle(stoerobjekte, "picKamin")
-            Eingeben(stoerobjekte, "labStartpointX", "2000", "labStartpointY", "2000", "labA", "1000", "labB", "1000")
+            Eingeben(stoerobjekte, "labStartpointX", "2000", "labStartpointY", "2000", "labA", "1000", "labB", "1000", "labC", "1000")
             Klicke(stoerobjekte, "buUebernehmen")
             Dim kamin = Assert.Single(frm.Dach.Dachzeichnung.ListeDachobjekte)
             Assert.Equal(Galnelio.Dachzeichnung.enumDisturbObjektType.KaminEckig, kamin.Art)

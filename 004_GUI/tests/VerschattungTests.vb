@@ -40,9 +40,21 @@ Public Class VerschattungTests
         End Using
     End Sub
 
+    Private Shared Sub Eingeben(ByVal p_Seite As Control, ByVal ParamArray p_Werte As String())
+        For i As Integer = 0 To p_Werte.Length - 1 Step 2
+            DirectCast(p_Seite.Controls.Find(p_Werte(i), True).Single(), Galnelio.Controls.TextboxDescValueUnit).TextValue = p_Werte(i + 1)
+        Next
+    End Sub
+
+    Private Shared Sub Klicke(ByVal p_Seite As Control, ByVal p_Waehlen As String, ByVal p_Knopf As String)
+        DirectCast(p_Seite.Controls.Find(p_Waehlen, True).Single(), RadioButton).Checked = True
+        DirectCast(p_Seite.Controls.Find(p_Knopf, True).Single(), Button).PerformClick()
+    End Sub
+
     ''' <summary>
-    ''' The program at 48° N, 11° E with a south roof of 30° and a chimney 1.5 m high on it, its
-    ''' shading values entered in the settings, and its roof drawing page shown.
+    ''' Enters on the program's pages the location 48° N, 11° E, the shading values in the settings,
+    ''' a mono-pitch roof of 10 m by 8 m, 30° steep and facing south, and a chimney of 0.5 m by 0.5 m
+    ''' at 4 m across and 2 m up, 1.5 m above the roof; gives the roof drawing page.
     ''' </summary>
     Private Shared Function ZeigeDachMitKamin(ByVal p_Main As FrmMain) As GUI.PVGenerator.UserDachZeichnung
         p_Main.Show()
@@ -50,13 +62,12 @@ Public Class VerschattungTests
         standort.labBreitengrad.Value = (48D).ToString()
         standort.labLaengengrad.Value = (11D).ToString()
         SetzeEinstellungen(p_Main, "60", "5", "5")
-        Dim daten As Data.Dachzeichnung = p_Main.Dach.Dachzeichnung
-        daten.erzeugeDachEckpunkte(Galnelio.Typ.Dachart.Rechteck, 10000, 8000)
-        daten.ListeDachobjekte.Add(New Data.Dachobjekt() With {.ID = 0, .Art = enumDisturbObjektType.KaminEckig, .Hoehe_m = 1.5D,
-            .ListeEckpunkteVonLinksUnten_m = New List(Of PointF) From {New PointF(4, 2), New PointF(4.5F, 2), New PointF(4.5F, 2.5F), New PointF(4, 2.5F), New PointF(4, 2)}})
-        p_Main.Dach.Dachzeichnung = daten
-        p_Main.Dach.Neigung_grad = 30
-        p_Main.Dach.Ausrichtung_grad = 180
+        Dim dach As Control = ScreensTests.ZeigeSeite(p_Main, "Generator- und Dachdaten")
+        Eingeben(dach, "labA", "10000", "labB", "8000", "labErstSparren", "400", "labSparrenAbstand", "800", "labDachNeigung", "30", "labAusrichtung", "180")
+        Klicke(dach, "rbpPultdach", "buDachAktuallisieren")
+        Dim stoerobjekte As Control = ScreensTests.ZeigeSeite(p_Main, "Störobjekte")
+        Eingeben(stoerobjekte, "labStartpointX", "4000", "labStartpointY", "2000", "labA", "500", "labB", "500", "labC", "1500")
+        Klicke(stoerobjekte, "picKamin", "buUebernehmen")
         Return ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single()
     End Function
 

@@ -37,7 +37,7 @@ Namespace Galnelio
             labD = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labD", "D", "mm", 170)
             labE = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labE", "E", "mm", 200)
             labDachNeigung = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labDachNeigung", "Dachneigung", "°", 240)
-            labAusrichtung = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labAusrichtung", "Ausrichtung", "°", 270)
+            labAusrichtung = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labAusrichtung", "Ausrichtung (Süden 180)", "°", 270)
             labDachHoehe = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labDachHoehe", "Gebäudehöhe", "mm", 300)
             Controls.AddRange({labA, labB, labC, labD, labE, labDachNeigung, labAusrichtung, labDachHoehe})
             labErstSparren = Feld(Of Galnelio.Controls.TextboxDescValueUnitConverterLanguage)("labErstSparren", "Erster Sparren", "mm", 0)
@@ -113,6 +113,9 @@ Namespace Galnelio
             Next
             Dim hoehe As Decimal
             If Decimal.TryParse(labDachHoehe.TextValue, hoehe) Then Dach.Hoehe = hoehe
+            Dim winkel As Decimal
+            If Decimal.TryParse(labDachNeigung.TextValue, winkel) Then Dach.Neigung_grad = winkel
+            If Decimal.TryParse(labAusrichtung.TextValue, winkel) Then Dach.Ausrichtung_grad = winkel
             Dach.Dachzeichnung = zeichnung
         End Sub
 
