@@ -15,6 +15,7 @@ Public Class RoofElemente
     Private m_Dachumriss_cm As New List(Of PointF)
     Private m_Dachobjekte_cm As New List(Of PointF())
     Private m_Ausdehnung_cm As SizeF
+    Private m_Schatten_cm As New List(Of Tuple(Of PointF(), Color))
 
     Public Property parentRoof As UserRoofComplete
     Public ReadOnly Property PVModule As New List(Of Controls.PVModul)
@@ -50,6 +51,7 @@ Public Class RoofElemente
         m_Dachumriss_cm = New List(Of PointF)
         m_Dachobjekte_cm = New List(Of PointF())
         m_Ausdehnung_cm = SizeF.Empty
+        m_Schatten_cm = New List(Of Tuple(Of PointF(), Color))
         If p_Dachzeichnung Is Nothing Then
             Invalidate()
             Return
@@ -65,6 +67,7 @@ Public Class RoofElemente
         m_Ausdehnung_cm = New SizeF(eckpunkte.Max(Function(p) p.X) * 100, (hoehe_m - eckpunkte.Min(Function(p) p.Y)) * 100)
         m_Dachumriss_cm = p_Dachzeichnung.ListeRoofPoints.Select(Function(r) New PointF(r.getLinkeUntereEckeBezogenAufUntenLinks_m.X * 100, (hoehe_m - r.getLinkeUntereEckeBezogenAufUntenLinks_m.Y) * 100)).ToList()
         m_Dachobjekte_cm = p_Dachzeichnung.ListeDachobjekte.Select(Function(o) o.ListeEckpunkteVonLinksUnten_m.Select(Function(p) New PointF(p.X * 100, (hoehe_m - p.Y) * 100)).ToArray()).ToList()
+        m_Schatten_cm = p_Dachzeichnung.ListeShadows.Select(Function(s) Tuple.Create(s.ListeEckpunkteVonLinksUnten_m.Select(Function(p) New PointF(p.X * 100, (hoehe_m - p.Y) * 100)).ToArray(), s.Farbe)).ToList()
 
         For Each modul As Data.PVModul In p_Dachzeichnung.ListePVModule
             Dim rechteck As RectangleF = umrechnen(modul, hoehe_m)
@@ -121,6 +124,17 @@ Public Class RoofElemente
         If m_Dachumriss_cm.Count > 2 Then
             Dim umriss As PointF() = m_Dachumriss_cm.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray()
             e.Graphics.FillPolygon(Brushes.LightGray, umriss)
+            ' The shadows in their colours, each as far as it falls on the roof.
+            Using dach As New Drawing2D.GraphicsPath()
+                dach.AddPolygon(umriss)
+                e.Graphics.SetClip(dach)
+            End Using
+            For Each schatten As Tuple(Of PointF(), Color) In m_Schatten_cm
+                Using pinsel As New SolidBrush(schatten.Item2)
+                    e.Graphics.FillPolygon(pinsel, schatten.Item1.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray())
+                End Using
+            Next
+            e.Graphics.ResetClip()
             e.Graphics.DrawPolygon(Pens.Black, umriss)
         End If
         ' The obstacles on the roof, over its outline and under the elements.

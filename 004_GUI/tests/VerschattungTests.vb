@@ -1,4 +1,6 @@
+Imports System.Drawing
 Imports System.Windows.Forms
+Imports Galnelio.Dachzeichnung
 Imports Xunit
 
 Public Class VerschattungTests
@@ -19,6 +21,95 @@ Public Class VerschattungTests
             Assert.Equal("2a", frm.Standort.Regelschneelast_Zone)
             Assert.Equal(3, frm.Standort.Windlastzone)
             Assert.Null(frm.Standort.Gelaendekategorie)
+        End Using
+    End Sub
+
+    ''' <summary>Enters the shading values in the settings dialog that the main window's menu opens, and confirms them.</summary>
+    Private Shared Sub SetzeEinstellungen(ByVal p_Main As FrmMain, ByVal p_Intervall As String, ByVal p_MinHorizont As String, ByVal p_MinGebaeude As String)
+        Using uhr As New Timer() With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     Dim dialog = Application.OpenForms.OfType(Of Galnelio.FrmProgrammSetting)().FirstOrDefault()
+                                     If dialog Is Nothing Then Return
+                                     dialog.tbBerechnungsintervall_minuten.ValueText = p_Intervall
+                                     dialog.tbMinimalerSonnenwinkelUeberHorizont_grad.ValueText = p_MinHorizont
+                                     dialog.tbMinimalerSonnenwinkelUeberGebaeude_grad.ValueText = p_MinGebaeude
+                                     dialog.DialogResult = DialogResult.OK
+                                 End Sub
+            uhr.Start()
+            p_Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(m) m.Name = "mIEinstellungenProgramm").PerformClick()
+        End Using
+    End Sub
+
+    Private Shared Sub Eingeben(ByVal p_Seite As Control, ByVal ParamArray p_Werte As String())
+        For i As Integer = 0 To p_Werte.Length - 1 Step 2
+            DirectCast(p_Seite.Controls.Find(p_Werte(i), True).Single(), Galnelio.Controls.TextboxDescValueUnit).TextValue = p_Werte(i + 1)
+        Next
+    End Sub
+
+    Private Shared Sub Klicke(ByVal p_Seite As Control, ByVal p_Waehlen As String, ByVal p_Knopf As String)
+        DirectCast(p_Seite.Controls.Find(p_Waehlen, True).Single(), RadioButton).Checked = True
+        DirectCast(p_Seite.Controls.Find(p_Knopf, True).Single(), Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Enters on the program's pages the location 48° N, 11° E, the shading values in the settings,
+    ''' a mono-pitch roof of 10 m by 8 m, 30° steep and facing south, and a chimney of 0.5 m by 0.5 m
+    ''' at 4 m across and 2 m up, 1.5 m above the roof; gives the roof drawing page.
+    ''' </summary>
+    Private Shared Function ZeigeDachMitKamin(ByVal p_Main As FrmMain) As GUI.PVGenerator.UserDachZeichnung
+        p_Main.Show()
+        Dim standort = DirectCast(ScreensTests.ZeigeSeite(p_Main, "Standort"), UserStandort)
+        standort.labBreitengrad.Value = (48D).ToString()
+        standort.labLaengengrad.Value = (11D).ToString()
+        SetzeEinstellungen(p_Main, "60", "5", "5")
+        Dim dach As Control = ScreensTests.ZeigeSeite(p_Main, "Generator- und Dachdaten")
+        Eingeben(dach, "labA", "10000", "labB", "8000", "labErstSparren", "400", "labSparrenAbstand", "800", "labDachNeigung", "30", "labAusrichtung", "180")
+        Klicke(dach, "rbpPultdach", "buDachAktuallisieren")
+        Dim stoerobjekte As Control = ScreensTests.ZeigeSeite(p_Main, "Störobjekte")
+        Eingeben(stoerobjekte, "labStartpointX", "4000", "labStartpointY", "2000", "labA", "500", "labB", "500", "labC", "1500")
+        Klicke(stoerobjekte, "picKamin", "buUebernehmen")
+        Return ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single()
+    End Function
+
+    ''' <summary>How far the shadow of the highest sun of the period (noon on the south roof) reaches up the roof beyond the chimney [m].</summary>
+    Private Shared Function MittagsschattenUeberKamin_m(ByVal p_Main As FrmMain) As Single
+        Dim mittag As Data.Shadow = p_Main.Dach.Dachzeichnung.ListeShadows.Last()
+        Return mittag.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.Y) - 2.5F
+    End Function
+
+    <Fact>
+    Public Sub ChimneyShadowAtNoonLiesNorthAndIsShorterInJuneThanInDecember()
+        Using frm As New FrmMain()
+            Dim seite = ZeigeDachMitKamin(frm)
+            seite.MenuDachzeichnung.mitVerschattungMonatsschattenDezember.PerformClick()
+            Dim dezember As Single = MittagsschattenUeberKamin_m(frm)
+            seite.MenuDachzeichnung.mitVerschattungMonatsschattenJuni.PerformClick()
+            Dim juni As Single = MittagsschattenUeberKamin_m(frm)
+            Dim mittag As Data.Shadow = frm.Dach.Dachzeichnung.ListeShadows.Last()
+            ' North of the chimney: up the south roof, within the chimney's width.
+            Assert.InRange(juni, 0.1F, dezember - 0.5F)
+            Assert.InRange(mittag.ListeEckpunkteVonLinksUnten_m.Min(Function(p) p.X), 3.9F, 4.1F)
+            Assert.InRange(mittag.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.X), 4.4F, 4.6F)
+            Assert.Equal("Monatsschatten Juni", seite.LegendeSchatten.Title)
+
+            seite.MenuDachzeichnung.tsmiSchattenEntfernen.PerformClick()
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeShadows)
+        End Using
+    End Sub
+
+    ''' <summary>The shading says what it lacks and casts nothing: a location, an obstacle that stands above the roof, a sun above the roof.</summary>
+    <Fact>
+    Public Sub ShadingWithoutItsInputsCastsNone()
+        Using frm As New FrmMain()
+            Dim seite = ZeigeDachMitKamin(frm)
+            Assert.Contains("Standort", seite.berechneSchatten(6, 6, "Juni", New Galnelio.Standort.Standort()))
+            frm.Dach.Dachzeichnung.ListeDachobjekte(0).Hoehe_m = Nothing
+            Assert.Contains("Höhe", seite.berechneSchatten(6, 6, "Juni", frm.Standort))
+            frm.Dach.Dachzeichnung.ListeDachobjekte(0).Hoehe_m = 1.5D
+            ' A roof of 30° facing north: the December sun never rises above it.
+            frm.Dach.Ausrichtung_grad = 0
+            Assert.Contains("nie", seite.berechneSchatten(12, 12, "Dezember", frm.Standort))
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeShadows)
         End Using
     End Sub
 
