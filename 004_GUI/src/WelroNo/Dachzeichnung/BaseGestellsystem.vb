@@ -41,6 +41,14 @@ Namespace WelroNo.Dachzeichnung
         Public Property Windlastzone As Integer = 1
         Public Property Schneelastzone As Integer = 1
         Public Property Gelaendekategorie As Integer = 2
+        ''' <summary>
+        ''' Which calculation lays the system on the roof: part 006 (GalnelioGestellsystemDll) with
+        ''' the 006 type GestellsystemTyp, or the system's own module field of 004
+        ''' (StatischesModulfeld), which ErzeugeModulfeld makes for a roof canvas
+        ''' </summary>
+        Public Property BerechnungsModus As WelroNo.Gestellsystem.BerechnungsModus = WelroNo.Gestellsystem.BerechnungsModus.unbekannt
+        Public Property GestellsystemTyp As Galnelio.Gestellsystem.Typ.ArtGSys
+        Public Property ErzeugeModulfeld As Func(Of Galnelio.Dachzeichnung.RoofElemente, WelroNo.Gestellsystem.StatischesModulfeld)
 
         ''' <summary>
         ''' Module length along the rack, with p_MitModulabstand plus the gap to the next module [m]
