@@ -17,6 +17,9 @@ Partial Public Class FrmMain
     ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing and its obstacles share.</summary>
     Friend ReadOnly Dach As New Galnelio.Dachzeichnung.UserRoofComplete() With {.Dachzeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung()}
 
+    ''' <summary>The mounting-system panel whose page the user chose last: the system that the roof drawing's statics lays.</summary>
+    Friend Property GewaehltesGestellsystem As Galnelio.IUserGestellsystemTyp
+
     Private Sub Seite(ByVal p_Titel As String, ByVal p_Bauen As Func(Of Control))
         m_SeitenTitel.Add(p_Titel)
         m_SeitenBauen.Add(p_Bauen)
@@ -110,6 +113,7 @@ Partial Public Class FrmMain
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
+        If TypeOf p_Seite Is Galnelio.IUserGestellsystemTyp Then GewaehltesGestellsystem = CType(p_Seite, Galnelio.IUserGestellsystemTyp)
         Dim seiteNeu As IControlUserMainFrame = SeiteIn(p_Seite)
         If seiteNeu IsNot Nothing Then seiteNeu.setAktiv()
         Return True
