@@ -22,17 +22,19 @@ Namespace GUI.PVGenerator
                 AddHandler ansicht.CheckedChanged, Sub() zeigeAnsicht()
             Next
             AddHandler MenuDachzeichnung.menuItemStatikBerechnen.Click, Sub()
-                                                                            Dim fehlt As String = berechneStatik(TryCast(FindForm(), FrmMain)?.GewaehltesGestellsystem?.erstelleGestellsystemVonGUI(True))
+                                                                            Dim haupt As FrmMain = TryCast(FindForm(), FrmMain)
+                                                                            Dim fehlt As String = berechneStatik(haupt?.GewaehltesGestellsystem?.erstelleGestellsystemVonGUI(True), haupt?.Standort)
                                                                             If fehlt IsNot Nothing Then MessageBox.Show(Me, fehlt, MenuDachzeichnung.menuItemStatikBerechnen.Text)
                                                                         End Sub
         End Sub
 
         ''' <summary>
-        ''' Lays p_Gestellsystem on the modules of the roof: with part 006 on the roof's rafters, or
-        ''' with the system's module field of 004. The rack of an earlier calculation goes first.
-        ''' Returns what is missing where the calculation lacks an input, else Nothing.
+        ''' Lays p_Gestellsystem on the modules of the roof at the location p_Standort: with part 006
+        ''' on the roof's rafters, or with the system's module field of 004. The rack of an earlier
+        ''' calculation goes first. Returns what is missing where the calculation lacks an input,
+        ''' else Nothing.
         ''' </summary>
-        Public Function berechneStatik(ByVal p_Gestellsystem As WelroNo.Dachzeichnung.BaseGestellsystem) As String
+        Public Function berechneStatik(ByVal p_Gestellsystem As WelroNo.Dachzeichnung.BaseGestellsystem, ByVal p_Standort As Galnelio.Standort.Standort) As String
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
             daten.ListeSchienen.Clear()
             daten.ListeRafterPoints.Clear()
@@ -45,7 +47,7 @@ Namespace GUI.PVGenerator
                 Case WelroNo.Gestellsystem.BerechnungsModus.GalnelioGestellsystemDll
                     fehlt = berechneMitGestellsystem(p_Gestellsystem)
                 Case WelroNo.Gestellsystem.BerechnungsModus.StatischesModulfeld
-                    fehlt = berechneMitModulfeld(p_Gestellsystem)
+                    fehlt = berechneMitModulfeld(p_Gestellsystem, p_Standort)
             End Select
             zeigeAnsicht()
             Return fehlt
@@ -99,11 +101,14 @@ Namespace GUI.PVGenerator
 
         ''' <summary>
         ''' The system's module field of 004 on the drawing's modules: its rails, supports and base
-        ''' rails join the drawing, and the modules carry their ballast.
+        ''' rails join the drawing, and the modules carry their ballast against the wind of the
+        ''' location's wind zone (the one zone that the module fields read) at the building's height.
         ''' </summary>
-        Private Function berechneMitModulfeld(ByVal p_Gestellsystem As WelroNo.Dachzeichnung.BaseGestellsystem) As String
+        Private Function berechneMitModulfeld(ByVal p_Gestellsystem As WelroNo.Dachzeichnung.BaseGestellsystem, ByVal p_Standort As Galnelio.Standort.Standort) As String
             If p_Gestellsystem.ErzeugeModulfeld Is Nothing Then Return "Auf der Seite des Gestellsystems sind das System und seine Einstellungen nicht vollständig gewählt."
+            If p_Standort?.Windlastzone Is Nothing Then Return "Die Windlastzone fehlt: sie auf der Seite ""Standort"" wählen."
             If Dach.Hoehe <= 0 Then Return "Die Gebäudehöhe fehlt: sie unter ""Generator- und Dachdaten"" eingeben."
+            p_Gestellsystem.Windlastzone = p_Standort.Windlastzone.Value
             Dim leinwand As RoofElemente = Dach.RoofElemente1
             ' The module's size is that of the drawing's modules.
             Dim modul As Controls.PVModul = leinwand.PVModule(0)
