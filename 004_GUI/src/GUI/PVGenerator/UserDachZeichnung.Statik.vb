@@ -77,8 +77,9 @@ Namespace GUI.PVGenerator
             ' No control gives the largest distance between two fastening points; 006 takes it as the
             ' distance across two rafters (ZweiDachsparrenAbstand in bestimmeBefestigungsPunkte), so
             ' it is twice the rafter spacing of the roof's data.
-            Dim mitten As List(Of Single) = sparren.Select(Function(s) Umriss_mm(s)).Select(Function(r) If(r.Width < r.Height, r.Left + r.Width / 2, r.Top + r.Height / 2)).OrderBy(Function(x) x).ToList()
-            Dim sparrenabstand_mm As Decimal = CDec(Enumerable.Range(1, mitten.Count - 1).Min(Function(i) mitten(i) - mitten(i - 1)))
+            Dim vertikal As Boolean = Umriss_mm(sparren(0)).Width < Umriss_mm(sparren(0)).Height
+            Dim mitten As List(Of Decimal) = gsys.Dachdaten.ListeDachkonstruktion.Select(Function(d) If(vertikal, d.ListeEckpunkte_mm.Average(Function(p) p.X), d.ListeEckpunkte_mm.Average(Function(p) p.Y))).OrderBy(Function(x) x).ToList()
+            Dim sparrenabstand_mm As Decimal = Enumerable.Range(1, mitten.Count - 1).Min(Function(i) mitten(i) - mitten(i - 1))
             gsys.Befestigungsmittel.MaxAbstand_horizontal_mm = 2 * sparrenabstand_mm
             gsys.Befestigungsmittel.MaxAbstand_vertikal_mm = 2 * sparrenabstand_mm
 

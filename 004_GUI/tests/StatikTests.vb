@@ -1,0 +1,151 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports Galnelio.Dachzeichnung
+Imports Galnelio.Gestellsystem
+Imports Galnelio.Gestellsystem.FunktionsModule
+Imports Galnelio.Gestellsystem.GSysDatas
+Imports Xunit
+
+Public Class StatikTests
+
+    ''' <summary>The corners of a rectangle p_X, p_Y (lower left) p_B wide and p_H high [m].</summary>
+    Private Shared Function Ecken(ByVal p_X As Single, ByVal p_Y As Single, ByVal p_B As Single, ByVal p_H As Single) As List(Of PointF)
+        Return New List(Of PointF) From {New PointF(p_X, p_Y), New PointF(p_X, p_Y + p_H), New PointF(p_X + p_B, p_Y + p_H), New PointF(p_X + p_B, p_Y)}
+    End Function
+
+    ''' <summary>
+    ''' A roof of mine in the program's roof drawing: p_Reihen rows of p_Spalten modules p_B x p_H m,
+    ''' p_Abstand m apart, the first row at the top, the building p_Hoehe_mm high; rafters 8 cm
+    ''' wide every 80 cm from 36 cm.
+    ''' </summary>
+    Private Shared Sub Dach(ByVal p_Main As FrmMain, ByVal p_Reihen As Integer, ByVal p_Spalten As Integer, ByVal p_B As Single, ByVal p_H As Single, ByVal p_Abstand As Single, ByVal p_X As Single, ByVal p_Y As Single, ByVal p_Hoehe_mm As Decimal)
+        Dim daten As Data.Dachzeichnung = p_Main.Dach.Dachzeichnung
+        daten.ListeRoofPoints.AddRange(Ecken(0, 0, 12, 8).Select(Function(p, i) New Data.RoofPoint(i, p.X, p.Y)))
+        For sparren As Integer = 0 To 14
+            daten.ListeDachkonstruktionen.Add(New Data.Dachkonstruktion With {.Art = ArtDerRegions.Sparren, .ListeEckpunkteVonLinksUnten_m = Ecken(0.36F + sparren * 0.8F, 0, 0.08F, 8)})
+        Next
+        For reihe As Integer = 0 To p_Reihen - 1
+            For spalte As Integer = 0 To p_Spalten - 1
+                daten.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(p_X + spalte * (p_B + p_Abstand), p_Y - reihe * (p_H + p_Abstand), p_B, p_H)})
+            Next
+        Next
+        p_Main.Dach.Dachzeichnung = daten
+        p_Main.Dach.Hoehe = p_Hoehe_mm
+    End Sub
+
+    ''' <summary>Shows the roof drawing and presses "Statik berechnen"; gives the text of a message it shows, else Nothing.</summary>
+    Private Shared Function StatikBerechnen(ByVal p_Main As FrmMain) As String
+        Dim rahmen As Control = ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung")
+        Dim menu = rahmen.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
+        Dim meldung As String = Nothing
+        Using uhr As New Timer() With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     For Each frm As Form In Application.OpenForms
+                                         If frm IsNot p_Main AndAlso frm.Modal Then
+                                             Dim texte = frm.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(frm)))
+                                             meldung = String.Join(" ", texte.Concat(frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                             frm.Close()
+                                             Return
+                                         End If
+                                     Next
+                                 End Sub
+            uhr.Start()
+            menu.menuItemStatikBerechnen.PerformClick()
+        End Using
+        Return meldung
+    End Function
+
+    Private Shared Function Renvotro(ByVal p_Main As FrmMain, ByVal p_Windlastzone As Integer?) As Global.Renvotro.GUI.UserGestellsystem
+        DirectCast(ScreensTests.ZeigeSeite(p_Main, "Standort"), UserStandort).comboWindlastzoneSmall.Value = p_Windlastzone
+        Dim seite = DirectCast(ScreensTests.ZeigeSeite(p_Main, "Gestellsystem Renvotro"), Global.Renvotro.GUI.UserGestellsystem)
+        seite.comboGestellsystemTyp.SelectedIndex = 0
+        seite.comboTraegerProfilArt.SelectedIndex = 0
+        seite.comboAustaenderungsWinkel_Grad.SelectedItem = 10
+        Return seite
+    End Function
+
+    ''' <summary>
+    ''' Triton Süd on 6 x 6 modules of 1 m² on a building 2 m high in wind zone 1: the ground rails
+    ''' along the columns, the securing rails along the rows and the ballast of the corner and of an
+    ''' inner module, as the module field gives them when called itself.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikDesModulfelds_LegtSchienenUndBallastAufDieZeichnung()
+        Using frm As New FrmMain()
+            frm.Show()
+            Renvotro(frm, 1)
+            Dach(frm, 6, 6, 1, 1, 0, 1, 6, 2000)
+
+            Assert.Null(StatikBerechnen(frm))
+
+            Dim leinwand As RoofElemente = frm.Dach.RoofElemente1
+            Assert.Equal(7, leinwand.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Bodenschiene).Count())
+            Assert.Equal(6, leinwand.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Modulsicherung).Count())
+            Assert.All(leinwand.Schienen, Sub(s) Assert.Same(leinwand, s.Parent))
+            Assert.Equal(17.5, leinwand.PVModule(0).Ballastierung.Gewicht_kg)
+            Assert.Equal(11.7, leinwand.PVModule(14).Ballastierung.Gewicht_kg)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' One-layer clamps of part 006 on a row of three upright modules over rafters every 800 mm:
+    ''' the rails and fastening points that 006 gives when called itself with the gaps of the drawing
+    ''' and twice the rafter spacing between fastening points, on the drawing.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
+            calnovia.comboGestellsystemTyp.SelectedItem = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
+            Dach(frm, 1, 3, 1, 1.7F, 0.02F, 2, 1.5F, 0)
+
+            Assert.Null(StatikBerechnen(frm))
+
+            Dim direkt As New GSysData
+            direkt.GewaehltesGestellsystem.GestellsystemTyp = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
+            direkt.GewaehltesGestellsystem.Klemmabstand_mm = 20
+            direkt.Befestigungsmittel.MaxAbstand_horizontal_mm = 1600
+            direkt.Befestigungsmittel.MaxAbstand_vertikal_mm = 1600
+            For x As Decimal = 360 To 11560 Step 800
+                direkt.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {New PunktGSys(x, 0), New PunktGSys(x, 8000), New PunktGSys(x + 80, 8000), New PunktGSys(x + 80, 0)}))
+            Next
+            For spalte As Integer = 0 To 2
+                Dim x As Decimal = 2000 + spalte * 1020
+                direkt.ListeAllerPVmodule.Add(New PVmodulGSys With {.ID = CStr(spalte), .ListeEckpunkteModul_mm = New List(Of PunktGSys) From {New PunktGSys(x, 1500), New PunktGSys(x, 3200), New PunktGSys(x + 1000, 3200), New PunktGSys(x + 1000, 1500)}})
+            Next
+            SchienenFunktionen.SchienenHinzufuegen(direkt)
+            SchienenFunktionen.SchienenAutomatischVerlaengern(direkt)
+            BefestigungsMittelFunktionen.bestimmeBefestigungsPunkte(direkt)
+
+            Dim daten As Data.Dachzeichnung = frm.Dach.Dachzeichnung
+            Dim beschreibe = Function(p_Items As IEnumerable(Of Data.Item)) String.Join(" ", p_Items.Select(Function(i) String.Join(",", i.ListeEckpunkteVonLinksUnten_m.Select(Function(p) p.ToString()))))
+            direkt.ListeSchienen.ForEach(Sub(s) s.fuelleSchnittstelle())
+            Assert.Equal(2, daten.ListeSchienen.Count)
+            Assert.Equal(beschreibe(direkt.ListeSchienen), beschreibe(daten.ListeSchienen))
+            Assert.Equal(beschreibe(direkt.ListeBefestigungsMittel), beschreibe(daten.ListeRafterPoints))
+            Assert.Equal(daten.ListeRafterPoints.Count, frm.Dach.RoofElemente1.RafterPoints.Count)
+            Assert.Empty(DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls(0), GUI.PVGenerator.UserDachZeichnung).ModuleMitZuLangemKragarm)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A system without its input does nothing and says what is missing: the ballast system without
+    ''' the location's wind zone, part 006 without a system type.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikOhneEingabe_SagtWasFehlt()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dach(frm, 2, 2, 1, 1, 0, 1, 6, 2000)
+            Renvotro(frm, Nothing)
+            Assert.Contains("Windlastzone", StatikBerechnen(frm))
+            Assert.Empty(frm.Dach.RoofElemente1.Schienen)
+            Assert.Null(frm.Dach.RoofElemente1.PVModule(0).Ballastierung)
+
+            ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
+            Assert.Contains("Systemtyp", StatikBerechnen(frm))
+        End Using
+    End Sub
+
+End Class
