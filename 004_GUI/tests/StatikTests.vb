@@ -88,9 +88,11 @@ Public Class StatikTests
     End Sub
 
     ''' <summary>
-    ''' One-layer clamps of part 006 on a row of three upright modules over rafters every 800 mm:
-    ''' the rails and fastening points that 006 gives when called itself with the gaps of the drawing
-    ''' and twice the rafter spacing between fastening points, on the drawing.
+    ''' One-layer clamps of part 006 on a row of three upright modules over rafters every 800 mm, and
+    ''' two modules 2.1 m high further right: the rails and fastening points that 006 gives when
+    ''' called itself with the gaps of the drawing and twice the rafter spacing between fastening
+    ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
+    ''' 740 mm reach, are marked for their cantilever (at most 400 mm).
     ''' </summary>
     <Fact>
     Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
@@ -99,6 +101,8 @@ Public Class StatikTests
             Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
             calnovia.comboGestellsystemTyp.SelectedItem = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
             Dach(frm, 1, 3, 1, 1.7F, 0.02F, 2, 1.5F, 0)
+            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(8, 1.5F, 1, 2.1F)})
+            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(9.02F, 1.5F, 1, 2.1F)})
 
             Assert.Null(StatikBerechnen(frm))
 
@@ -110,9 +114,8 @@ Public Class StatikTests
             For x As Decimal = 360 To 11560 Step 800
                 direkt.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {New PunktGSys(x, 0), New PunktGSys(x, 8000), New PunktGSys(x + 80, 8000), New PunktGSys(x + 80, 0)}))
             Next
-            For spalte As Integer = 0 To 2
-                Dim x As Decimal = 2000 + spalte * 1020
-                direkt.ListeAllerPVmodule.Add(New PVmodulGSys With {.ID = CStr(spalte), .ListeEckpunkteModul_mm = New List(Of PunktGSys) From {New PunktGSys(x, 1500), New PunktGSys(x, 3200), New PunktGSys(x + 1000, 3200), New PunktGSys(x + 1000, 1500)}})
+            For Each ecke As PunktGSys In {New PunktGSys(2000, 1700), New PunktGSys(3020, 1700), New PunktGSys(4040, 1700), New PunktGSys(8000, 2100), New PunktGSys(9020, 2100)}
+                direkt.ListeAllerPVmodule.Add(New PVmodulGSys With {.ListeEckpunkteModul_mm = New List(Of PunktGSys) From {New PunktGSys(ecke.X, 1500), New PunktGSys(ecke.X, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500)}})
             Next
             SchienenFunktionen.SchienenHinzufuegen(direkt)
             SchienenFunktionen.SchienenAutomatischVerlaengern(direkt)
@@ -125,7 +128,8 @@ Public Class StatikTests
             Assert.Equal(beschreibe(direkt.ListeSchienen), beschreibe(daten.ListeSchienen))
             Assert.Equal(beschreibe(direkt.ListeBefestigungsMittel), beschreibe(daten.ListeRafterPoints))
             Assert.Equal(daten.ListeRafterPoints.Count, frm.Dach.RoofElemente1.RafterPoints.Count)
-            Assert.Empty(DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls(0), GUI.PVGenerator.UserDachZeichnung).ModuleMitZuLangemKragarm)
+            Dim pvModule As List(Of Controls.PVModul) = frm.Dach.RoofElemente1.PVModule
+            Assert.Equal({pvModule(3), pvModule(4)}, DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls(0), GUI.PVGenerator.UserDachZeichnung).ModuleMitZuLangemKragarm)
         End Using
     End Sub
 
