@@ -8,9 +8,9 @@ Imports Xunit
 
 Public Class StatikTests
 
-    ''' <summary>The corners of a rectangle p_X, p_Y (lower left) p_B wide and p_H high [m].</summary>
+    ''' <summary>The outline of a rectangle p_X, p_Y (lower left) p_B wide and p_H high [m], closed on its first corner as the roof page draws it.</summary>
     Private Shared Function Ecken(ByVal p_X As Single, ByVal p_Y As Single, ByVal p_B As Single, ByVal p_H As Single) As List(Of PointF)
-        Return New List(Of PointF) From {New PointF(p_X, p_Y), New PointF(p_X, p_Y + p_H), New PointF(p_X + p_B, p_Y + p_H), New PointF(p_X + p_B, p_Y)}
+        Return New List(Of PointF) From {New PointF(p_X, p_Y), New PointF(p_X, p_Y + p_H), New PointF(p_X + p_B, p_Y + p_H), New PointF(p_X + p_B, p_Y), New PointF(p_X, p_Y)}
     End Function
 
     ''' <summary>
@@ -135,7 +135,7 @@ Public Class StatikTests
 
     ''' <summary>
     ''' A system without its input does nothing and says what is missing: the ballast system without
-    ''' the location's wind zone, part 006 without a system type.
+    ''' the location's wind zone, part 006 without a system type or on rafters without a width.
     ''' </summary>
     <Fact>
     Public Sub StatikOhneEingabe_SagtWasFehlt()
@@ -147,8 +147,13 @@ Public Class StatikTests
             Assert.Empty(frm.Dach.RoofElemente1.Schienen)
             Assert.Null(frm.Dach.RoofElemente1.PVModule(0).Ballastierung)
 
-            ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
+            Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
             Assert.Contains("Systemtyp", StatikBerechnen(frm))
+            calnovia.comboGestellsystemTyp.SelectedIndex = 0
+            frm.Dach.Dachzeichnung.ListeDachkonstruktionen.ForEach(Sub(d) d.ListeEckpunkteVonLinksUnten_m = Ecken(d.ListeEckpunkteVonLinksUnten_m(0).X, 0, 0, 8))
+            ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
+            Assert.Contains("Breite", StatikBerechnen(frm))
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeSchienen)
         End Using
     End Sub
 

@@ -62,6 +62,7 @@ Namespace GUI.PVGenerator
             If p_Gestellsystem.GestellsystemTyp Is Nothing Then Return "Auf der Seite des Gestellsystems ist kein Systemtyp gewählt."
             Dim sparren As List(Of Data.Dachkonstruktion) = daten.ListeDachkonstruktionen.Where(Function(d) d.Art = ArtDerRegions.Sparren).ToList()
             If sparren.Count < 2 Then Return "Das Dach hat keine Sparren: ihren Abstand unter ""Generator- und Dachdaten"" eingeben."
+            If sparren.Any(Function(s) Math.Min(Umriss_mm(s).Width, Umriss_mm(s).Height) <= 0) Then Return "Die Sparren des Daches haben keine Breite (Breite der Dachkonstruktion)."
             Dim gsys As New Galnelio.Gestellsystem.GSysData
             gsys.GewaehltesGestellsystem.GestellsystemTyp = p_Gestellsystem.GestellsystemTyp
             For Each balken As Data.Dachkonstruktion In sparren
@@ -78,7 +79,7 @@ Namespace GUI.PVGenerator
             ' distance across two rafters (ZweiDachsparrenAbstand in bestimmeBefestigungsPunkte), so
             ' it is twice the rafter spacing of the roof's data.
             Dim vertikal As Boolean = Umriss_mm(sparren(0)).Width < Umriss_mm(sparren(0)).Height
-            Dim mitten As List(Of Decimal) = gsys.Dachdaten.ListeDachkonstruktion.Select(Function(d) If(vertikal, d.ListeEckpunkte_mm.Average(Function(p) p.X), d.ListeEckpunkte_mm.Average(Function(p) p.Y))).OrderBy(Function(x) x).ToList()
+            Dim mitten As List(Of Decimal) = gsys.Dachdaten.ListeDachkonstruktion.Select(Function(d) If(vertikal, d.ListeEckpunkte_mm.Min(Function(p) p.X) + d.ListeEckpunkte_mm.Max(Function(p) p.X), d.ListeEckpunkte_mm.Min(Function(p) p.Y) + d.ListeEckpunkte_mm.Max(Function(p) p.Y)) / 2).OrderBy(Function(x) x).ToList()
             Dim sparrenabstand_mm As Decimal = Enumerable.Range(1, mitten.Count - 1).Min(Function(i) mitten(i) - mitten(i - 1))
             gsys.Befestigungsmittel.MaxAbstand_horizontal_mm = 2 * sparrenabstand_mm
             gsys.Befestigungsmittel.MaxAbstand_vertikal_mm = 2 * sparrenabstand_mm
@@ -167,9 +168,12 @@ Namespace GUI.PVGenerator
             Return RectangleF.FromLTRB(links, unten, p_Item.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.X) * 1000, p_Item.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.Y) * 1000)
         End Function
 
-        ''' <summary>The corners of an item of the roof's data in mm, as 006 takes them.</summary>
+        ''' <summary>
+        ''' The corners of an item of the roof's data in mm, each once, as 006 takes them (an outline
+        ''' that closes on its first corner names it twice).
+        ''' </summary>
         Private Shared Function inMillimeter(ByVal p_Item As Data.Item) As List(Of PunktGSys)
-            Return p_Item.ListeEckpunkteVonLinksUnten_m.Select(Function(p) New PunktGSys(CDec(p.X) * 1000, CDec(p.Y) * 1000)).ToList()
+            Return p_Item.ListeEckpunkteVonLinksUnten_m.Distinct().Select(Function(p) New PunktGSys(CDec(p.X) * 1000, CDec(p.Y) * 1000)).ToList()
         End Function
 
         ''' <summary>
