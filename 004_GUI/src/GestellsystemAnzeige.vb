@@ -1,7 +1,8 @@
 ''' <summary>
 ''' What a mounting-system panel shows: the system written to it with the roof covering given, and
 ''' the panel's sun angle. A system made from the panel is the one it shows; without the panel's
-''' data it is a new system with its defaults.
+''' data it is a new system with its defaults, which no calculation lays (BerechnungsModus unbekannt).
+''' Panels that build their system from their controls lay them out and fill them with its helpers.
 ''' </summary>
 Public Class GestellsystemAnzeige
 
