@@ -17,7 +17,7 @@ Partial Public Class FrmMain
     Private WithEvents m_Navigation As New ListBox() With {.Name = "lstNavigation", .Dock = DockStyle.Fill, .IntegralHeight = False, .BorderStyle = BorderStyle.None}
     Private m_AktuelleSeite As Control
 
-    ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing and its obstacles share.</summary>
+    ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing, its obstacles and its module share.</summary>
     Friend ReadOnly Dach As New Galnelio.Dachzeichnung.UserRoofComplete() With {.Dachzeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung()}
 
     ''' <summary>The mounting-system panel whose page the user chose last: the system that the roof drawing's statics lays.</summary>
@@ -38,7 +38,7 @@ Partial Public Class FrmMain
         Seite("Störobjekte", Function() New UserStoerobjekt() With {.Dach = Dach})
         Seite("Modulfeld", Function() New UserModulfeld())
         Seite("PV-Modul-Filter", Function() New GUI.PVGenerator.UserFilterPVModule())
-        Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul())
+        Seite("PV-Modul-Auswahl", Function() New GUI.PVGenerator.UserAuswahlModul() With {.Dach = Dach})
         Seite("Wechselrichter-Filter", Function() New GUI.Auslegung.UserFilterWechselrichter())
         Seite("Auslegung", Function() New GUI.Auslegung.UserAuslegung())
         Seite("Strangverschaltung", Function() MitMenu(New GUI.Auslegung.UserStrangverschaltung(), New GUI.Auslegung.UserMenuStrangverschaltung()))
