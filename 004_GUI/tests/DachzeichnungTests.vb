@@ -8,7 +8,7 @@ Imports Xunit
 ''' </summary>
 Public Class DachzeichnungTests
 
-    Private Shared Sub Eingeben(ByVal p_Seite As Control, ByVal ParamArray p_Werte As String())
+    Friend Shared Sub Eingeben(ByVal p_Seite As Control, ByVal ParamArray p_Werte As String())
         For i As Integer = 0 To p_Werte.Length - 1 Step 2
             DirectCast(p_Seite.Controls.Find(p_Werte(i), True).Single(), Galnelio.Controls.TextboxDescValueUnit).TextValue = p_Werte(i + 1)
         Next
@@ -23,7 +23,7 @@ Public Class DachzeichnungTests
     End Sub
 
     ''' <summary>Enters a roof of form p_Form with the sides p_Seiten (A, B, ...) and rafters every 800 mm from 400 mm, and updates the roof.</summary>
-    Private Shared Sub DachEingeben(ByVal p_Main As FrmMain, ByVal p_Form As String, ByVal ParamArray p_Seiten As String())
+    Friend Shared Sub DachEingeben(ByVal p_Main As FrmMain, ByVal p_Form As String, ByVal ParamArray p_Seiten As String())
         Dim seite As Control = ScreensTests.ZeigeSeite(p_Main, "Generator- und Dachdaten")
         Waehle(seite, p_Form)
         For i As Integer = 0 To p_Seiten.Length - 1
@@ -41,7 +41,7 @@ Public Class DachzeichnungTests
         Return ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
     End Function
 
-    Private Shared Sub ModulWaehlen(ByVal p_Main As FrmMain, ByVal p_Leistung As String)
+    Friend Shared Sub ModulWaehlen(ByVal p_Main As FrmMain, ByVal p_Leistung As String)
         Dim auswahl = DirectCast(ScreensTests.ZeigeSeite(p_Main, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
         auswahl.ControlComboBoxModulListe.SelectedItem = auswahl.ControlComboBoxModulListe.Items.Cast(Of Object).Single(Function(m) m.ToString().Contains(p_Leistung))
     End Sub

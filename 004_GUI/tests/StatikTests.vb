@@ -55,6 +55,13 @@ Public Class StatikTests
         Return meldung
     End Function
 
+    ''' <summary>A roof entered on the pages, 6 x 4 m with rafters every 800 mm, filled with upright 400 W modules.</summary>
+    Private Shared Sub ModuleAufsDach(ByVal p_Main As FrmMain)
+        DachzeichnungTests.DachEingeben(p_Main, "rbpPultdach", "6000", "4000")
+        DachzeichnungTests.ModulWaehlen(p_Main, "400 W")
+        ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single().menuItemModulAddLaengs.PerformClick()
+    End Sub
+
     Private Shared Function Renvotro(ByVal p_Main As FrmMain, ByVal p_Windlastzone As Integer?) As Global.Renvotro.GUI.UserGestellsystem
         DirectCast(ScreensTests.ZeigeSeite(p_Main, "Standort"), UserStandort).comboWindlastzoneSmall.Value = p_Windlastzone
         Dim seite = DirectCast(ScreensTests.ZeigeSeite(p_Main, "Gestellsystem Renvotro"), Global.Renvotro.GUI.UserGestellsystem)
@@ -65,25 +72,33 @@ Public Class StatikTests
     End Function
 
     ''' <summary>
-    ''' Triton Süd on 6 x 6 modules of 1 m² on a building 2 m high in wind zone 1: the ground rails
-    ''' along the columns, the securing rails along the rows and the ballast of the corner and of an
-    ''' inner module, as the module field gives them when called itself.
+    ''' A roof entered on the pages (6 x 4 m, a building 2 m high) filled with upright 400 W modules
+    ''' (1.134 x 1.722 m), in wind zone 1, with Triton Süd at 10°: the ground rails along the columns,
+    ''' the securing rails along the rows and each module's ballast (1.5 / 0.9 x lift coefficient x
+    ''' 0.5 kN/m² x 100 x 1.953 m²) are those of the module field called itself on the same modules.
     ''' </summary>
     <Fact>
     Public Sub StatikDesModulfelds_LegtSchienenUndBallastAufDieZeichnung()
         Using frm As New FrmMain()
             frm.Show()
             Renvotro(frm, 1)
-            Dach(frm, 6, 6, 1, 1, 0, 1, 6, 2000)
+            DachzeichnungTests.Eingeben(ScreensTests.ZeigeSeite(frm, "Generator- und Dachdaten"), "labDachHoehe", "2000")
+            ModuleAufsDach(frm)
 
             Assert.Null(StatikBerechnen(frm))
 
             Dim leinwand As RoofElemente = frm.Dach.RoofElemente1
-            Assert.Equal(7, leinwand.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Bodenschiene).Count())
-            Assert.Equal(6, leinwand.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Modulsicherung).Count())
+            Dim direkt As RoofElemente = New UserRoofComplete With {.Hoehe = 2000}.RoofElemente1
+            For Each modul As Controls.PVModul In leinwand.PVModule
+                direkt.PVModule.Add(New Controls.PVModul(modul.PositionInCM, 1, direkt, modul.Groesse_cm))
+            Next
+            Dim feld As New Global.Renvotro.Modulfeld.TritonSuedAufstaenderung(direkt, New WelroNo.Dachzeichnung.BaseGestellsystem With {.SchienenbreiteEindimensional_m = 0.05D, .PVModulLaenge_m = 1.722D, .PVModulQuerAusrichtung_m = 1.134D, .Windlastzone = 1})
+            feld.setzeGestellsystem()
+            Assert.Equal(10, leinwand.PVModule.Count)
+            Assert.Equal(feld.Schienen.Select(Function(s) s.ArtDerSchiene), leinwand.Schienen.Select(Function(s) s.ArtDerSchiene))
+            Assert.Equal(direkt.PVModule.Select(Function(m) m.Ballastierung.Gewicht_kg), leinwand.PVModule.Select(Function(m) m.Ballastierung.Gewicht_kg))
+            Assert.Equal(50.4, leinwand.PVModule.Max(Function(m) m.Ballastierung.Gewicht_kg))
             Assert.All(leinwand.Schienen, Sub(s) Assert.Same(leinwand, s.Parent))
-            Assert.Equal(17.5, leinwand.PVModule(0).Ballastierung.Gewicht_kg)
-            Assert.Equal(11.7, leinwand.PVModule(14).Ballastierung.Gewicht_kg)
         End Using
     End Sub
 
@@ -92,7 +107,8 @@ Public Class StatikTests
     ''' two modules 2.1 m high further right: the rails and fastening points that 006 gives when
     ''' called itself with the gaps of the drawing and twice the rafter spacing between fastening
     ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
-    ''' 740 mm reach, are marked for their cantilever (at most 400 mm).
+    ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof is made in the roof's
+    ''' data: its rafters need a width, which no page gives, and the module fill lays no second field.
     ''' </summary>
     <Fact>
     Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
@@ -141,8 +157,8 @@ Public Class StatikTests
     Public Sub StatikOhneEingabe_SagtWasFehlt()
         Using frm As New FrmMain()
             frm.Show()
-            Dach(frm, 2, 2, 1, 1, 0, 1, 6, 2000)
             Renvotro(frm, Nothing)
+            ModuleAufsDach(frm)
             Assert.Contains("Windlastzone", StatikBerechnen(frm))
             Assert.Empty(frm.Dach.RoofElemente1.Schienen)
             Assert.Null(frm.Dach.RoofElemente1.PVModule(0).Ballastierung)
@@ -150,7 +166,7 @@ Public Class StatikTests
             Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
             Assert.Contains("Systemtyp", StatikBerechnen(frm))
             calnovia.comboGestellsystemTyp.SelectedIndex = 0
-            frm.Dach.Dachzeichnung.ListeDachkonstruktionen.ForEach(Sub(d) d.ListeEckpunkteVonLinksUnten_m = Ecken(d.ListeEckpunkteVonLinksUnten_m(0).X, 0, 0, 8))
+            ' the roof page gives its rafters no width
             ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
             Assert.Contains("Breite", StatikBerechnen(frm))
             Assert.Empty(frm.Dach.Dachzeichnung.ListeSchienen)
