@@ -1,0 +1,176 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports Galnelio.Dachzeichnung
+Imports Galnelio.Gestellsystem
+Imports Galnelio.Gestellsystem.FunktionsModule
+Imports Galnelio.Gestellsystem.GSysDatas
+Imports Xunit
+
+Public Class StatikTests
+
+    ''' <summary>The outline of a rectangle p_X, p_Y (lower left) p_B wide and p_H high [m], closed on its first corner as the roof page draws it.</summary>
+    Private Shared Function Ecken(ByVal p_X As Single, ByVal p_Y As Single, ByVal p_B As Single, ByVal p_H As Single) As List(Of PointF)
+        Return New List(Of PointF) From {New PointF(p_X, p_Y), New PointF(p_X, p_Y + p_H), New PointF(p_X + p_B, p_Y + p_H), New PointF(p_X + p_B, p_Y), New PointF(p_X, p_Y)}
+    End Function
+
+    ''' <summary>
+    ''' A roof of mine in the program's roof drawing: p_Reihen rows of p_Spalten modules p_B x p_H m,
+    ''' p_Abstand m apart, the first row at the top, the building p_Hoehe_mm high; rafters 8 cm
+    ''' wide every 80 cm from 36 cm.
+    ''' </summary>
+    Private Shared Sub Dach(ByVal p_Main As FrmMain, ByVal p_Reihen As Integer, ByVal p_Spalten As Integer, ByVal p_B As Single, ByVal p_H As Single, ByVal p_Abstand As Single, ByVal p_X As Single, ByVal p_Y As Single, ByVal p_Hoehe_mm As Decimal)
+        Dim daten As Data.Dachzeichnung = p_Main.Dach.Dachzeichnung
+        daten.ListeRoofPoints.AddRange(Ecken(0, 0, 12, 8).Select(Function(p, i) New Data.RoofPoint(i, p.X, p.Y)))
+        For sparren As Integer = 0 To 14
+            daten.ListeDachkonstruktionen.Add(New Data.Dachkonstruktion With {.Art = ArtDerRegions.Sparren, .ListeEckpunkteVonLinksUnten_m = Ecken(0.36F + sparren * 0.8F, 0, 0.08F, 8)})
+        Next
+        For reihe As Integer = 0 To p_Reihen - 1
+            For spalte As Integer = 0 To p_Spalten - 1
+                daten.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(p_X + spalte * (p_B + p_Abstand), p_Y - reihe * (p_H + p_Abstand), p_B, p_H)})
+            Next
+        Next
+        p_Main.Dach.Dachzeichnung = daten
+        p_Main.Dach.Hoehe = p_Hoehe_mm
+    End Sub
+
+    ''' <summary>Shows the roof drawing and presses "Statik berechnen"; gives the text of a message it shows, else Nothing.</summary>
+    Private Shared Function StatikBerechnen(ByVal p_Main As FrmMain) As String
+        Dim rahmen As Control = ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung")
+        Dim menu = rahmen.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
+        Dim meldung As String = Nothing
+        Using uhr As New Timer() With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     For Each frm As Form In Application.OpenForms
+                                         If frm IsNot p_Main AndAlso frm.Modal Then
+                                             Dim texte = frm.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(frm)))
+                                             meldung = String.Join(" ", texte.Concat(frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                             frm.Close()
+                                             Return
+                                         End If
+                                     Next
+                                 End Sub
+            uhr.Start()
+            menu.menuItemStatikBerechnen.PerformClick()
+        End Using
+        Return meldung
+    End Function
+
+    ''' <summary>A roof entered on the pages, 6 x 4 m with rafters every 800 mm, filled with upright 400 W modules.</summary>
+    Private Shared Sub ModuleAufsDach(ByVal p_Main As FrmMain)
+        DachzeichnungTests.DachEingeben(p_Main, "rbpPultdach", "6000", "4000")
+        DachzeichnungTests.ModulWaehlen(p_Main, "400 W")
+        ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single().menuItemModulAddLaengs.PerformClick()
+    End Sub
+
+    Private Shared Function Renvotro(ByVal p_Main As FrmMain, ByVal p_Windlastzone As Integer?) As Global.Renvotro.GUI.UserGestellsystem
+        DirectCast(ScreensTests.ZeigeSeite(p_Main, "Standort"), UserStandort).comboWindlastzoneSmall.Value = p_Windlastzone
+        Dim seite = DirectCast(ScreensTests.ZeigeSeite(p_Main, "Gestellsystem Renvotro"), Global.Renvotro.GUI.UserGestellsystem)
+        seite.comboGestellsystemTyp.SelectedIndex = 0
+        seite.comboTraegerProfilArt.SelectedIndex = 0
+        seite.comboAustaenderungsWinkel_Grad.SelectedItem = 10
+        Return seite
+    End Function
+
+    ''' <summary>
+    ''' A roof entered on the pages (6 x 4 m, a building 2 m high) filled with upright 400 W modules
+    ''' (1.134 x 1.722 m), in wind zone 1, with Triton Süd at 10°: the ground rails along the columns,
+    ''' the securing rails along the rows and each module's ballast (1.5 / 0.9 x lift coefficient x
+    ''' 0.5 kN/m² x 100 x 1.953 m²) are those of the module field called itself on the same modules.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikDesModulfelds_LegtSchienenUndBallastAufDieZeichnung()
+        Using frm As New FrmMain()
+            frm.Show()
+            Renvotro(frm, 1)
+            DachzeichnungTests.Eingeben(ScreensTests.ZeigeSeite(frm, "Generator- und Dachdaten"), "labDachHoehe", "2000")
+            ModuleAufsDach(frm)
+
+            Assert.Null(StatikBerechnen(frm))
+
+            Dim leinwand As RoofElemente = frm.Dach.RoofElemente1
+            Dim direkt As RoofElemente = New UserRoofComplete With {.Hoehe = 2000}.RoofElemente1
+            For Each modul As Controls.PVModul In leinwand.PVModule
+                direkt.PVModule.Add(New Controls.PVModul(modul.PositionInCM, 1, direkt, modul.Groesse_cm))
+            Next
+            Dim feld As New Global.Renvotro.Modulfeld.TritonSuedAufstaenderung(direkt, New WelroNo.Dachzeichnung.BaseGestellsystem With {.SchienenbreiteEindimensional_m = 0.05D, .PVModulLaenge_m = 1.722D, .PVModulQuerAusrichtung_m = 1.134D, .Windlastzone = 1})
+            feld.setzeGestellsystem()
+            Assert.Equal(10, leinwand.PVModule.Count)
+            Assert.Equal(feld.Schienen.Select(Function(s) s.ArtDerSchiene), leinwand.Schienen.Select(Function(s) s.ArtDerSchiene))
+            Assert.Equal(direkt.PVModule.Select(Function(m) m.Ballastierung.Gewicht_kg), leinwand.PVModule.Select(Function(m) m.Ballastierung.Gewicht_kg))
+            Assert.Equal(50.4, leinwand.PVModule.Max(Function(m) m.Ballastierung.Gewicht_kg))
+            Assert.All(leinwand.Schienen, Sub(s) Assert.Same(leinwand, s.Parent))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' One-layer clamps of part 006 on a row of three upright modules over rafters every 800 mm, and
+    ''' two modules 2.1 m high further right: the rails and fastening points that 006 gives when
+    ''' called itself with the gaps of the drawing and twice the rafter spacing between fastening
+    ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
+    ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof is made in the roof's
+    ''' data: its rafters need a width, which no page gives, and the module fill lays no second field.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
+            calnovia.comboGestellsystemTyp.SelectedItem = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
+            Dach(frm, 1, 3, 1, 1.7F, 0.02F, 2, 1.5F, 0)
+            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(8, 1.5F, 1, 2.1F)})
+            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(9.02F, 1.5F, 1, 2.1F)})
+
+            Assert.Null(StatikBerechnen(frm))
+
+            Dim direkt As New GSysData
+            direkt.GewaehltesGestellsystem.GestellsystemTyp = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
+            direkt.GewaehltesGestellsystem.Klemmabstand_mm = 20
+            direkt.Befestigungsmittel.MaxAbstand_horizontal_mm = 1600
+            direkt.Befestigungsmittel.MaxAbstand_vertikal_mm = 1600
+            For x As Decimal = 360 To 11560 Step 800
+                direkt.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {New PunktGSys(x, 0), New PunktGSys(x, 8000), New PunktGSys(x + 80, 8000), New PunktGSys(x + 80, 0)}))
+            Next
+            For Each ecke As PunktGSys In {New PunktGSys(2000, 1700), New PunktGSys(3020, 1700), New PunktGSys(4040, 1700), New PunktGSys(8000, 2100), New PunktGSys(9020, 2100)}
+                direkt.ListeAllerPVmodule.Add(New PVmodulGSys With {.ListeEckpunkteModul_mm = New List(Of PunktGSys) From {New PunktGSys(ecke.X, 1500), New PunktGSys(ecke.X, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500)}})
+            Next
+            SchienenFunktionen.SchienenHinzufuegen(direkt)
+            SchienenFunktionen.SchienenAutomatischVerlaengern(direkt)
+            BefestigungsMittelFunktionen.bestimmeBefestigungsPunkte(direkt)
+
+            Dim daten As Data.Dachzeichnung = frm.Dach.Dachzeichnung
+            Dim beschreibe = Function(p_Items As IEnumerable(Of Data.Item)) String.Join(" ", p_Items.Select(Function(i) String.Join(",", i.ListeEckpunkteVonLinksUnten_m.Select(Function(p) p.ToString()))))
+            direkt.ListeSchienen.ForEach(Sub(s) s.fuelleSchnittstelle())
+            Assert.Equal(2, daten.ListeSchienen.Count)
+            Assert.Equal(beschreibe(direkt.ListeSchienen), beschreibe(daten.ListeSchienen))
+            Assert.Equal(beschreibe(direkt.ListeBefestigungsMittel), beschreibe(daten.ListeRafterPoints))
+            Assert.Equal(daten.ListeRafterPoints.Count, frm.Dach.RoofElemente1.RafterPoints.Count)
+            Dim pvModule As List(Of Controls.PVModul) = frm.Dach.RoofElemente1.PVModule
+            Assert.Equal({pvModule(3), pvModule(4)}, DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls(0), GUI.PVGenerator.UserDachZeichnung).ModuleMitZuLangemKragarm)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A system without its input does nothing and says what is missing: the ballast system without
+    ''' the location's wind zone, part 006 without a system type or on rafters without a width.
+    ''' </summary>
+    <Fact>
+    Public Sub StatikOhneEingabe_SagtWasFehlt()
+        Using frm As New FrmMain()
+            frm.Show()
+            Renvotro(frm, Nothing)
+            ModuleAufsDach(frm)
+            Assert.Contains("Windlastzone", StatikBerechnen(frm))
+            Assert.Empty(frm.Dach.RoofElemente1.Schienen)
+            Assert.Null(frm.Dach.RoofElemente1.PVModule(0).Ballastierung)
+
+            Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
+            Assert.Contains("Systemtyp", StatikBerechnen(frm))
+            calnovia.comboGestellsystemTyp.SelectedIndex = 0
+            ' the roof page gives its rafters no width
+            ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
+            Assert.Contains("Breite", StatikBerechnen(frm))
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeSchienen)
+        End Using
+    End Sub
+
+End Class
