@@ -72,11 +72,12 @@ Partial Public Class FrmMain
         NavMainFrame.Controls.Add(m_Navigation)
     End Sub
 
-    ''' <summary>A frame that holds p_Seite under its menu bar p_Menu.</summary>
+    ''' <summary>A frame that holds p_Seite under its menu bar p_Menu, wide enough for all the bar's entries.</summary>
     Private Shared Function MitMenu(ByVal p_Seite As Control, ByVal p_Menu As Control) As Control
         p_Seite.Dock = DockStyle.Fill
         p_Menu.Dock = DockStyle.Top
-        Dim rahmen As New Panel() With {.Size = New Size(Math.Max(p_Seite.Width, p_Menu.Width), p_Seite.Height + p_Menu.Height)}
+        Dim menuBreite As Integer = p_Menu.Controls.OfType(Of ToolStrip)().Select(Function(t) t.PreferredSize.Width).DefaultIfEmpty(p_Menu.Width).Max()
+        Dim rahmen As New Panel() With {.Size = New Size({p_Seite.Width, p_Menu.Width, menuBreite}.Max(), p_Seite.Height + p_Menu.Height)}
         rahmen.Controls.AddRange({p_Seite, p_Menu})
         Return rahmen
     End Function
