@@ -28,10 +28,7 @@ Namespace GUI.Service
             lblStromverbrauchsbudget.AutoSize = True
             lblZaehlerkostenBudget.AutoSize = True
             For Each eingabe As Control In Controls
-                If TypeOf eingabe Is TextBox Then AddHandler eingabe.TextChanged, AddressOf Geaendert
-                If TypeOf eingabe Is ComboBox Then AddHandler DirectCast(eingabe, ComboBox).SelectedIndexChanged, AddressOf Geaendert
-                If TypeOf eingabe Is System.Windows.Forms.NumericUpDown Then AddHandler DirectCast(eingabe, System.Windows.Forms.NumericUpDown).ValueChanged, AddressOf Geaendert
-                If TypeOf eingabe Is CheckBox Then AddHandler DirectCast(eingabe, CheckBox).CheckedChanged, AddressOf Geaendert
+                UserWirtschaftlichkeitsFinanzierung.Melden(eingabe, AddressOf Geaendert)
             Next
         End Sub
 

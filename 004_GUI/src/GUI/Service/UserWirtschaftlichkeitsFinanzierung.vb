@@ -124,7 +124,7 @@ Namespace GUI.Service
             Size = New Size(970, Controls.Cast(Of Control)().Max(Function(c) c.Bottom) + 330)
             For Each gruppe As Control In Controls
                 For Each eingabe As Control In gruppe.Controls
-                    Melden(eingabe)
+                    Melden(eingabe, AddressOf Geaendert)
                 Next
             Next
         End Sub
@@ -224,21 +224,21 @@ Namespace GUI.Service
             Return If(p_Ja, JaNeinTyp.Ja, JaNeinTyp.Nein)
         End Function
 
-        ''' <summary>Hands every change of the page's inputs to Geaendert.</summary>
-        Private Sub Melden(ByVal p_Control As Control)
+        ''' <summary>Hands every change of the input p_Control to p_Geaendert; the economics pages share it.</summary>
+        Friend Shared Sub Melden(ByVal p_Control As Control, ByVal p_Geaendert As EventHandler)
             If TypeOf p_Control Is LabelDescriptionValueUnitLanguage Then Return
             If TypeOf p_Control Is TextBoxDescValueUnitLanguage Then
                 For Each eingabe As TextBox In p_Control.Controls.OfType(Of TextBox)()
-                    AddHandler eingabe.TextChanged, AddressOf Geaendert
+                    AddHandler eingabe.TextChanged, p_Geaendert
                 Next
             ElseIf TypeOf p_Control Is TextBox Then
-                AddHandler p_Control.TextChanged, AddressOf Geaendert
+                AddHandler p_Control.TextChanged, p_Geaendert
             ElseIf TypeOf p_Control Is ComboBox Then
-                AddHandler DirectCast(p_Control, ComboBox).SelectedIndexChanged, AddressOf Geaendert
+                AddHandler DirectCast(p_Control, ComboBox).SelectedIndexChanged, p_Geaendert
             ElseIf TypeOf p_Control Is System.Windows.Forms.NumericUpDown Then
-                AddHandler DirectCast(p_Control, System.Windows.Forms.NumericUpDown).ValueChanged, AddressOf Geaendert
+                AddHandler DirectCast(p_Control, System.Windows.Forms.NumericUpDown).ValueChanged, p_Geaendert
             ElseIf TypeOf p_Control Is CheckBox Then
-                AddHandler DirectCast(p_Control, CheckBox).CheckedChanged, AddressOf Geaendert
+                AddHandler DirectCast(p_Control, CheckBox).CheckedChanged, p_Geaendert
             End If
         End Sub
 
