@@ -14,12 +14,8 @@ Namespace GUI.PVGenerator
     ''' </summary>
     Partial Public Class UserDachZeichnung
 
-        Public Event eventIShadyAnzahlChanged As eventIShadyAnzahlChangedEventHandler
-
         ''' <summary>Part 008's legend of the sun's heights whose shadows the drawing shows; hidden until the user shows it.</summary>
         Public ReadOnly Property LegendeSchatten As New FarbskalaLegende() With {.Dock = DockStyle.Bottom}
-
-        Private m_AnzahlIShady As Integer
 
         Private Sub verbindeVerschattung()
             DirectCast(LegendeSchatten, Control).Visible = False
@@ -56,13 +52,6 @@ Namespace GUI.PVGenerator
             Dach.Dachzeichnung = daten
             LegendeSchatten.Title = String.Empty
             LegendeSchatten.Time = String.Empty
-            setzeAnzahlIShady(0)
-        End Sub
-
-        Private Sub setzeAnzahlIShady(ByVal p_Anzahl As Integer)
-            If p_Anzahl = m_AnzahlIShady Then Return
-            m_AnzahlIShady = p_Anzahl
-            RaiseEvent eventIShadyAnzahlChanged(p_Anzahl)
         End Sub
 
         ''' <summary>
@@ -127,7 +116,6 @@ Namespace GUI.PVGenerator
                 daten.ListeShadows.Add(New Data.Shadow() With {.ID = daten.ListeShadows.Count, .Name = s.Item2.ToString("g"), .Farbe = LegendeSchatten.getColor(s.Item1), .ListeEckpunkteVonLinksUnten_m = Umriss(s.Item3)})
             Next
             Dach.Dachzeichnung = daten
-            setzeAnzahlIShady(objekte.Count)
             Return Nothing
         End Function
 
