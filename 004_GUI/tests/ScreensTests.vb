@@ -33,7 +33,21 @@ Public Class ScreensTests
         Return geoeffnet
     End Function
 
-    Private Shared Function FindeEintrag(ByVal p_Items As ToolStripItemCollection, ByVal p_Name As String) As ToolStripMenuItem
+    ''' <summary>Runs p_Im on the dialog of type T that p_Klick opens, while it is open.</summary>
+    Friend Shared Sub ImDialog(Of T As Form)(ByVal p_Klick As Action, ByVal p_Im As Action(Of T))
+        Using uhr As New Timer() With {.Interval = 50}
+            AddHandler uhr.Tick, Sub()
+                                     Dim dialog As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                     If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                     uhr.Stop()
+                                     p_Im(dialog)
+                                 End Sub
+            uhr.Start()
+            p_Klick()
+        End Using
+    End Sub
+
+    Friend Shared Function FindeEintrag(ByVal p_Items As ToolStripItemCollection, ByVal p_Name As String) As ToolStripMenuItem
         For Each item As ToolStripMenuItem In p_Items.OfType(Of ToolStripMenuItem)()
             If item.Name = p_Name Then Return item
             Dim darin As ToolStripMenuItem = FindeEintrag(item.DropDownItems, p_Name)

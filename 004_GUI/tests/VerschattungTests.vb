@@ -26,24 +26,13 @@ Public Class VerschattungTests
 
     ''' <summary>Enters the shading values in the settings dialog that the main window's menu opens, and confirms them.</summary>
     Private Shared Sub SetzeEinstellungen(ByVal p_Main As FrmMain, ByVal p_Intervall As String, ByVal p_MinHorizont As String, ByVal p_MinGebaeude As String)
-        Using uhr As New Timer() With {.Interval = 50}
-            AddHandler uhr.Tick, Sub()
-                                     Dim dialog = Application.OpenForms.OfType(Of Galnelio.FrmProgrammSetting)().FirstOrDefault()
-                                     If dialog Is Nothing Then Return
-                                     dialog.tbBerechnungsintervall_minuten.ValueText = p_Intervall
-                                     dialog.tbMinimalerSonnenwinkelUeberHorizont_grad.ValueText = p_MinHorizont
-                                     dialog.tbMinimalerSonnenwinkelUeberGebaeude_grad.ValueText = p_MinGebaeude
-                                     dialog.DialogResult = DialogResult.OK
-                                 End Sub
-            uhr.Start()
-            p_Main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(m) m.DropDownItems.OfType(Of ToolStripMenuItem)()).First(Function(m) m.Name = "mIEinstellungenProgramm").PerformClick()
-        End Using
-    End Sub
-
-    Private Shared Sub Eingeben(ByVal p_Seite As Control, ByVal ParamArray p_Werte As String())
-        For i As Integer = 0 To p_Werte.Length - 1 Step 2
-            DirectCast(p_Seite.Controls.Find(p_Werte(i), True).Single(), Galnelio.Controls.TextboxDescValueUnit).TextValue = p_Werte(i + 1)
-        Next
+        ScreensTests.ImDialog(Of Galnelio.FrmProgrammSetting)(Sub() ScreensTests.FindeEintrag(p_Main.MainMenuStrip.Items, "mIEinstellungenProgramm").PerformClick(),
+                                                              Sub(dialog)
+                                                                  dialog.tbBerechnungsintervall_minuten.ValueText = p_Intervall
+                                                                  dialog.tbMinimalerSonnenwinkelUeberHorizont_grad.ValueText = p_MinHorizont
+                                                                  dialog.tbMinimalerSonnenwinkelUeberGebaeude_grad.ValueText = p_MinGebaeude
+                                                                  dialog.DialogResult = DialogResult.OK
+                                                              End Sub)
     End Sub
 
     Private Shared Sub Klicke(ByVal p_Seite As Control, ByVal p_Waehlen As String, ByVal p_Knopf As String)
@@ -62,11 +51,10 @@ Public Class VerschattungTests
         standort.labBreitengrad.Value = (48D).ToString()
         standort.labLaengengrad.Value = (11D).ToString()
         SetzeEinstellungen(p_Main, "60", "5", "5")
-        Dim dach As Control = ScreensTests.ZeigeSeite(p_Main, "Generator- und Dachdaten")
-        Eingeben(dach, "labA", "10000", "labB", "8000", "labErstSparren", "400", "labSparrenAbstand", "800", "labDachNeigung", "30", "labAusrichtung", "180")
-        Klicke(dach, "rbpPultdach", "buDachAktuallisieren")
+        DachzeichnungTests.Eingeben(ScreensTests.ZeigeSeite(p_Main, "Generator- und Dachdaten"), "labDachNeigung", "30", "labAusrichtung", "180")
+        DachzeichnungTests.DachEingeben(p_Main, "rbpPultdach", "10000", "8000")
         Dim stoerobjekte As Control = ScreensTests.ZeigeSeite(p_Main, "Störobjekte")
-        Eingeben(stoerobjekte, "labStartpointX", "4000", "labStartpointY", "2000", "labA", "500", "labB", "500", "labC", "1500")
+        DachzeichnungTests.Eingeben(stoerobjekte, "labStartpointX", "4000", "labStartpointY", "2000", "labA", "500", "labB", "500", "labC", "1500")
         Klicke(stoerobjekte, "picKamin", "buUebernehmen")
         Return ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single()
     End Function

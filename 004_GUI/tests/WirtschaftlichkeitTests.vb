@@ -19,20 +19,6 @@ Public Class WirtschaftlichkeitTests
         Return Decimal.Parse(p_Anzeige.Value, CultureInfo.CurrentCulture)
     End Function
 
-    ''' <summary>Runs p_Im on the credit dialog that p_Klick opens, while it is open.</summary>
-    Private Shared Sub ImDialog(ByVal p_Klick As Action, ByVal p_Im As Action(Of FrmKreditkonditionen))
-        Using uhr As New Timer() With {.Interval = 50}
-            AddHandler uhr.Tick, Sub()
-                                     Dim dialog As FrmKreditkonditionen = Application.OpenForms.OfType(Of FrmKreditkonditionen)().FirstOrDefault()
-                                     If dialog Is Nothing OrElse Not dialog.Visible Then Return
-                                     uhr.Stop()
-                                     p_Im(dialog)
-                                 End Sub
-            uhr.Start()
-            p_Klick()
-        End Using
-    End Sub
-
     ''' <summary>Enters a condition in the dialog: bank, interest, term and repayment-free years.</summary>
     Private Shared Sub Eintragen(ByVal p_Dialog As FrmKreditkonditionen, ByVal p_Bank As String, ByVal p_Zins As Decimal, ByVal p_Laufzeit As Integer)
         p_Dialog.CmbBank.Text = p_Bank
@@ -57,12 +43,12 @@ Public Class WirtschaftlichkeitTests
             seite.CheckBoxUmstatzsteuer.Checked = True
             seite.NumericUpDownUmsatzsteuerAbzugSatz.Value = 19
             seite.NumerisUpDownInterest.Value = 4
-            ImDialog(Sub() seite.buNeuKredit.PerformClick(),
-                     Sub(dialog)
-                         Eintragen(dialog, "Hausbank " & Guid.NewGuid().ToString(), 3, 10)
-                         dialog.BtnNeu.PerformClick()
-                         DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
-                     End Sub)
+            ScreensTests.ImDialog(Of FrmKreditkonditionen)(Sub() seite.buNeuKredit.PerformClick(),
+                                                           Sub(dialog)
+                                                               Eintragen(dialog, "Hausbank " & Guid.NewGuid().ToString(), 3, 10)
+                                                               dialog.BtnNeu.PerformClick()
+                                                               DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
+                                                           End Sub)
             seite.Panel1.Controls.OfType(Of Galnelio.Controls.TextBoxMaskedLanguage)().Single().Value = 8000
 
             Dim erwartet As New Konverter.Projekt() With {.WirtProjektdaten = New Projektdaten() With {.Anlagengroesse = 10, .SpezJahresertrag = 950, .InbetriebnahmeMonat = 4, .InbetriebnahmeJahr = 2013, .EinspeiseverguetungVoreinstellungen = 0.15D},
