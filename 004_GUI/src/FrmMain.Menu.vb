@@ -23,6 +23,10 @@ Partial Public Class FrmMain
 
     Private Shared Sub Unterpunkte(ByVal p_Menu As ToolStripMenuItem, ByVal ParamArray p_Eintraege As ToolStripItem())
         p_Menu.DropDownItems.Clear()
+        ' Each entry leaves the menu that held it: under Mono, adding it here doesn't take it from there.
+        For Each eintrag As ToolStripItem In p_Eintraege
+            eintrag.Owner?.Items.Remove(eintrag)
+        Next
         p_Menu.DropDownItems.AddRange(p_Eintraege)
     End Sub
 
@@ -81,7 +85,6 @@ Partial Public Class FrmMain
         mIEinstellungenAnwenderdaten = Eintrag(ToolStripMenuItemLanguage25, "mIEinstellungenAnwenderdaten", "Anwenderdaten")
         mIEinstellungenSepLanguage = ToolStripSeparator6
         mIEinstellungenLanguage = Eintrag(ToolStripMenuItemLanguageEntry1, "mIEinstellungenLanguage", "Deutsch")
-        ToolStripMenuItemLanguage38.DropDownItems.Remove(mIEinstellungenLanguage) ' out of Hilfe > Lizenzverwaltung: under Mono, adding it to Einstellungen doesn't take it from there
         Unterpunkte(mIEinstellungen, mIEinstellungenProgramm, mIEinstellungenProxy, mIEinstellungenProjekt, mIEinstellungenBenutzer, mIEinstellungenStueckliste,
                     mIEinstellungenAnwenderdaten, mIEinstellungenSepLanguage, mIEinstellungenLanguage)
 
