@@ -13,26 +13,6 @@ Public Class StatikTests
         Return New List(Of PointF) From {New PointF(p_X, p_Y), New PointF(p_X, p_Y + p_H), New PointF(p_X + p_B, p_Y + p_H), New PointF(p_X + p_B, p_Y), New PointF(p_X, p_Y)}
     End Function
 
-    ''' <summary>
-    ''' A roof of mine in the program's roof drawing: p_Reihen rows of p_Spalten modules p_B x p_H m,
-    ''' p_Abstand m apart, the first row at the top, the building p_Hoehe_mm high; rafters 8 cm
-    ''' wide every 80 cm from 36 cm.
-    ''' </summary>
-    Private Shared Sub Dach(ByVal p_Main As FrmMain, ByVal p_Reihen As Integer, ByVal p_Spalten As Integer, ByVal p_B As Single, ByVal p_H As Single, ByVal p_Abstand As Single, ByVal p_X As Single, ByVal p_Y As Single, ByVal p_Hoehe_mm As Decimal)
-        Dim daten As Data.Dachzeichnung = p_Main.Dach.Dachzeichnung
-        daten.ListeRoofPoints.AddRange(Ecken(0, 0, 12, 8).Select(Function(p, i) New Data.RoofPoint(i, p.X, p.Y)))
-        For sparren As Integer = 0 To 14
-            daten.ListeDachkonstruktionen.Add(New Data.Dachkonstruktion With {.Art = ArtDerRegions.Sparren, .ListeEckpunkteVonLinksUnten_m = Ecken(0.36F + sparren * 0.8F, 0, 0.08F, 8)})
-        Next
-        For reihe As Integer = 0 To p_Reihen - 1
-            For spalte As Integer = 0 To p_Spalten - 1
-                daten.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(p_X + spalte * (p_B + p_Abstand), p_Y - reihe * (p_H + p_Abstand), p_B, p_H)})
-            Next
-        Next
-        p_Main.Dach.Dachzeichnung = daten
-        p_Main.Dach.Hoehe = p_Hoehe_mm
-    End Sub
-
     ''' <summary>Shows the roof drawing and presses "Statik berechnen"; gives the text of a message it shows, else Nothing.</summary>
     Private Shared Function StatikBerechnen(ByVal p_Main As FrmMain) As String
         Dim rahmen As Control = ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung")
@@ -107,8 +87,9 @@ Public Class StatikTests
     ''' two modules 2.1 m high further right: the rails and fastening points that 006 gives when
     ''' called itself with the gaps of the drawing and twice the rafter spacing between fastening
     ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
-    ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof is made in the roof's
-    ''' data: its rafters need a width, which no page gives, and the module fill lays no second field.
+    ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof and its rafters
+    ''' 80 mm wide are entered on the roof page; the modules are laid in the roof's data, as the
+    ''' module fill lays no second field.
     ''' </summary>
     <Fact>
     Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
@@ -116,9 +97,13 @@ Public Class StatikTests
             frm.Show()
             Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
             calnovia.comboGestellsystemTyp.SelectedItem = Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM
-            Dach(frm, 1, 3, 1, 1.7F, 0.02F, 2, 1.5F, 0)
-            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(8, 1.5F, 1, 2.1F)})
-            frm.Dach.Dachzeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(9.02F, 1.5F, 1, 2.1F)})
+            DachzeichnungTests.Eingeben(ScreensTests.ZeigeSeite(frm, "Generator- und Dachdaten"), "labDachkonstruktion", "80")
+            DachzeichnungTests.DachEingeben(frm, "rbpPultdach", "12000", "8000")
+            Dim zeichnung As Data.Dachzeichnung = frm.Dach.Dachzeichnung
+            For Each modul As RectangleF In {New RectangleF(2, 1.5F, 1, 1.7F), New RectangleF(3.02F, 1.5F, 1, 1.7F), New RectangleF(4.04F, 1.5F, 1, 1.7F), New RectangleF(8, 1.5F, 1, 2.1F), New RectangleF(9.02F, 1.5F, 1, 2.1F)}
+                zeichnung.ListePVModule.Add(New Data.PVModul With {.ListeEckpunkteVonLinksUnten_m = Ecken(modul.X, modul.Y, modul.Width, modul.Height)})
+            Next
+            frm.Dach.Dachzeichnung = zeichnung
 
             Assert.Null(StatikBerechnen(frm))
 
@@ -127,8 +112,8 @@ Public Class StatikTests
             direkt.GewaehltesGestellsystem.Klemmabstand_mm = 20
             direkt.Befestigungsmittel.MaxAbstand_horizontal_mm = 1600
             direkt.Befestigungsmittel.MaxAbstand_vertikal_mm = 1600
-            For x As Decimal = 360 To 11560 Step 800
-                direkt.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {New PunktGSys(x, 0), New PunktGSys(x, 8000), New PunktGSys(x + 80, 8000), New PunktGSys(x + 80, 0)}))
+            For x As Decimal = 400 To 11600 Step 800
+                direkt.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {New PunktGSys(x, 0), New PunktGSys(x + 80, 0), New PunktGSys(x + 80, 8000), New PunktGSys(x, 8000)}))
             Next
             For Each ecke As PunktGSys In {New PunktGSys(2000, 1700), New PunktGSys(3020, 1700), New PunktGSys(4040, 1700), New PunktGSys(8000, 2100), New PunktGSys(9020, 2100)}
                 direkt.ListeAllerPVmodule.Add(New PVmodulGSys With {.ListeEckpunkteModul_mm = New List(Of PunktGSys) From {New PunktGSys(ecke.X, 1500), New PunktGSys(ecke.X, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500 + ecke.Y), New PunktGSys(ecke.X + 1000, 1500)}})
@@ -166,7 +151,7 @@ Public Class StatikTests
             Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
             Assert.Contains("Systemtyp", StatikBerechnen(frm))
             calnovia.comboGestellsystemTyp.SelectedIndex = 0
-            ' the roof page gives its rafters no width
+            ' no width of the roof construction entered on the roof page
             ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia")
             Assert.Contains("Breite", StatikBerechnen(frm))
             Assert.Empty(frm.Dach.Dachzeichnung.ListeSchienen)

@@ -5,7 +5,8 @@ Namespace Galnelio
 
     ''' <summary>
     ''' The roof: its form, the sides that the form needs, tilt, orientation and height, and the
-    ''' rafters. "Dach aktualisieren" gives the program's one roof drawing its outline and rafters.
+    ''' rafters and their width. "Dach aktualisieren" gives the program's one roof drawing its
+    ''' outline and rafters.
     ''' </summary>
     Partial Public Class UserGeneratorDaten
 
@@ -39,14 +40,15 @@ Namespace Galnelio
             labDachNeigung = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labDachNeigung", "Dachneigung", "°", 240)
             labAusrichtung = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labAusrichtung", "Ausrichtung (Süden 180)", "°", 270)
             labDachHoehe = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labDachHoehe", "Gebäudehöhe", "mm", 300)
-            Controls.AddRange({labA, labB, labC, labD, labE, labDachNeigung, labAusrichtung, labDachHoehe})
+            labDachkonstruktion = Feld(Of Quicktip.TextBoxDescValueUnitLanguage)("labDachkonstruktion", "Breite Dachkonstruktion", "mm", 330)
+            Controls.AddRange({labA, labB, labC, labD, labE, labDachNeigung, labAusrichtung, labDachHoehe, labDachkonstruktion})
             labErstSparren = Feld(Of Galnelio.Controls.TextboxDescValueUnitConverterLanguage)("labErstSparren", "Erster Sparren", "mm", 0)
             labSparrenAbstand = Feld(Of Galnelio.Controls.TextboxDescValueUnitConverterLanguage)("labSparrenAbstand", "Sparrenabstand", "mm", 30)
-            pSparren = New Galnelio.Controls.Panel() With {.Name = "pSparren", .Location = New Point(0, 340), .Size = New Size(400, 60)}
+            pSparren = New Galnelio.Controls.Panel() With {.Name = "pSparren", .Location = New Point(0, 370), .Size = New Size(400, 60)}
             pSparren.Controls.AddRange({labErstSparren, labSparrenAbstand})
-            buDachAktuallisieren = New Galnelio.Controls.ButtonLanguage() With {.Name = "buDachAktuallisieren", .TextKey = "buDachAktuallisieren", .Text = "Dach aktualisieren", .Location = New Point(10, 410), .Size = New Size(150, 28)}
+            buDachAktuallisieren = New Galnelio.Controls.ButtonLanguage() With {.Name = "buDachAktuallisieren", .TextKey = "buDachAktuallisieren", .Text = "Dach aktualisieren", .Location = New Point(10, 440), .Size = New Size(150, 28)}
             Controls.AddRange({pSparren, buDachAktuallisieren})
-            Size = New Size(820, 450)
+            Size = New Size(820, 480)
             zeigeSeiten(Nothing, EventArgs.Empty)
         End Sub
 
@@ -83,8 +85,8 @@ Namespace Galnelio
         End Function
 
         ''' <summary>
-        ''' Gives the roof drawing the outline of the entered sides and a rafter from the first one
-        ''' every spacing across the roof; says what is missing instead.
+        ''' Gives the roof drawing the outline of the entered sides and a rafter as wide as the roof
+        ''' construction from the first one every spacing across the roof; says what is missing instead.
         ''' </summary>
         Private Sub buDachAktuallisieren_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buDachAktuallisieren.Click
             Dim fehlt As New List(Of String)
@@ -100,6 +102,8 @@ Namespace Galnelio
             End If
 
             Dim zeichnung As Galnelio.Dachzeichnung.Data.Dachzeichnung = Dach.Dachzeichnung
+            Dim breite_mm As Decimal
+            If Decimal.TryParse(labDachkonstruktion.TextValue, breite_mm) Then zeichnung.BreiteDachkonstruktion_cm = breite_mm / 10
             zeichnung.erzeugeDachEckpunkte(art.Value, seite(0), seite(1), seite(2), seite(3), seite(4))
             Dim umriss As List(Of PointF) = zeichnung.ListeRoofPoints.Select(Function(p) p.getLinkeUntereEckeBezogenAufUntenLinks_m).ToList()
             Dim breite_m As Single = CSng(zeichnung.BreiteDachkonstruktion_cm / 100)

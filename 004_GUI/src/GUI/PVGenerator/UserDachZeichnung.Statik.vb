@@ -62,7 +62,7 @@ Namespace GUI.PVGenerator
             If p_Gestellsystem.GestellsystemTyp Is Nothing Then Return "Auf der Seite des Gestellsystems ist kein Systemtyp gewählt."
             Dim sparren As List(Of Data.Dachkonstruktion) = daten.ListeDachkonstruktionen.Where(Function(d) d.Art = ArtDerRegions.Sparren).ToList()
             If sparren.Count < 2 Then Return "Das Dach hat keine Sparren: ihren Abstand unter ""Generator- und Dachdaten"" eingeben."
-            If sparren.Any(Function(s) Math.Min(Umriss_mm(s).Width, Umriss_mm(s).Height) <= 0) Then Return "Die Sparren des Daches haben keine Breite (Breite der Dachkonstruktion)."
+            If sparren.Any(Function(s) Math.Min(Umriss_mm(s).Width, Umriss_mm(s).Height) <= 0) Then Return "Die Sparren des Daches haben keine Breite: die Breite der Dachkonstruktion unter ""Generator- und Dachdaten"" eingeben."
             Dim gsys As New Galnelio.Gestellsystem.GSysData
             gsys.GewaehltesGestellsystem.GestellsystemTyp = p_Gestellsystem.GestellsystemTyp
             For Each balken As Data.Dachkonstruktion In sparren
