@@ -86,7 +86,8 @@ Namespace Galnelio
 
         ''' <summary>
         ''' Gives the roof drawing the outline of the entered sides and a rafter as wide as the roof
-        ''' construction from the first one every spacing across the roof; says what is missing instead.
+        ''' construction from the first one every spacing across the roof, each within it; says what is
+        ''' missing instead.
         ''' </summary>
         Private Sub buDachAktuallisieren_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buDachAktuallisieren.Click
             Dim fehlt As New List(Of String)
@@ -109,7 +110,7 @@ Namespace Galnelio
             Dim breite_m As Single = CSng(zeichnung.BreiteDachkonstruktion_cm / 100)
             Dim oben_m As Single = umriss.Max(Function(p) p.Y)
             zeichnung.ListeDachkonstruktionen = New List(Of Galnelio.Dachzeichnung.Data.Dachkonstruktion)
-            For x As Decimal = erster To CDec(umriss.Max(Function(p) p.X)) * 1000 Step abstand
+            For x As Decimal = erster To CDec(umriss.Max(Function(p) p.X)) * 1000 - zeichnung.BreiteDachkonstruktion_cm * 10 Step abstand
                 Dim x_m As Single = CSng(x / 1000)
                 zeichnung.ListeDachkonstruktionen.Add(New Galnelio.Dachzeichnung.Data.Dachkonstruktion() With {
                     .ID = zeichnung.ListeDachkonstruktionen.Count, .Art = Galnelio.Dachzeichnung.ArtDerRegions.Sparren,
