@@ -30,6 +30,13 @@ namespace Galnelio.Practices
             this.BtnUebernehmen = new Button { Name = "BtnUebernehmen", Text = "Übernehmen" };
             this.BtnAbbrechen = new Button { Name = "BtnAbbrechen", Text = "Abbrechen", DialogResult = DialogResult.Cancel };
             this.Controls.AddRange(new Control[] { this.BtnSpeichern, this.BtnUebernehmen, this.BtnAbbrechen });
+
+            // Mono sets a button's text 4 px inside its padding and leaves out a line that doesn't fit there whole:
+            // as in Galnelio.Controls.Button, 2 px of that come back above and below, so the 20 px buttons show theirs.
+            foreach (Control knopf in this.Controls)
+            {
+                knopf.Padding = new Padding(0, -2, 0, -2);
+            }
         }
 
         #region Eigenschaften

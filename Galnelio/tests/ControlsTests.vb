@@ -88,6 +88,21 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ''' <summary>The credit dialog's buttons: its own Neu and its base form's Speichern, 20 px high.</summary>
+    <Fact>
+    Public Sub LowButtonsShowTheirText()
+        Using dialog As New Galnelio.Practices.FrmBase()
+            dialog.Controls.Add(New ButtonLanguage() With {.Text = "Neu"})
+            For Each knopf As Control In dialog.Controls
+                knopf.Size = New Size(96, 20)
+                Dim bild As New Bitmap(96, 20)
+                knopf.DrawToBitmap(bild, New Rectangle(0, 0, 96, 20))
+                Dim schrift = From x In Enumerable.Range(5, 86) From y In Enumerable.Range(3, 14) Where bild.GetPixel(x, y).GetBrightness() < 0.4
+                Assert.True(schrift.Any(), knopf.Text)
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub BaseFormClosesWithOkOrCancel()
         Using dialog As New Dialog(True)

@@ -2,7 +2,7 @@ Namespace Galnelio.Controls
 
     ''' <summary>The small "?" button beside a field that opens its help.</summary>
     Public Class ButtonHelp
-        Inherits System.Windows.Forms.Button
+        Inherits Button
 
         Public Sub New()
             Text = "?"

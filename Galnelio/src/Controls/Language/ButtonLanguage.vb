@@ -7,7 +7,7 @@ Namespace Galnelio.Controls
     ''' BorderColor, and ForeColorHover colours its text under the mouse.
     ''' </summary>
     Public Class ButtonLanguage
-        Inherits System.Windows.Forms.Button
+        Inherits Button
 
         Private m_TextKey As String
         Private m_TextOriginal As String
