@@ -151,4 +151,29 @@ Public Class WirtschaftlichkeitTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SelfConsumptionOfAPlantCommissionedInTheDefaultYearFeedsInWithoutCap()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Eigenverbrauch"), GUI.Service.UserWirtschaftlichkeitEigenverbrauch)
+            Assert.Equal(2011, seite.Projekt.WirtProjektdaten.InbetriebnahmeJahr)
+            seite.nudPVLeistung.Value = 100
+            seite.giEigenverbrauchsanteil.Value = 5
+            ' 009 shows a fault of its first-year figures in a message box: the box is closed, and the fault shows below.
+            Using uhr As New Timer() With {.Interval = 50}
+                AddHandler uhr.Tick, Sub()
+                                         Dim meldung As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f IsNot frm AndAlso f.Visible)
+                                         If meldung IsNot Nothing Then meldung.Close()
+                                     End Sub
+                uhr.Start()
+                seite.ckbBestehendeStromanlage.Checked = True
+            End Using
+
+            ' A plant of 2011 is paid for all that it feeds in, in the years of the cap on the funded share too.
+            Dim p As Galnelio.Wirtschaftlichkeit.Data.Project = seite.Projekt.GetDataProject()
+            Assert.Equal(95D, p.EinspeiseQuote(5))
+            Assert.Equal(GUI.Service.UserWirtschaftlichkeitsFinanzierung.Betrag(p.VermiedeneStrombezugskosten(1)) & " €", seite.lblStromverbrauchsbudget.Text)
+        End Using
+    End Sub
+
 End Class
