@@ -15,13 +15,14 @@ Public Class ScreensTests
         Return OeffnetDialog(p_Main, Sub() FindeEintrag(p_Main.MainMenuStrip.Items, p_Name).PerformClick())
     End Function
 
-    Friend Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Klick As Action) As String
+    ''' <summary>Runs p_Klick and gives what p_Lies reads of the dialog that it opens (its type name without p_Lies), closing it; Nothing where none opens.</summary>
+    Friend Shared Function OeffnetDialog(ByVal p_Main As FrmMain, ByVal p_Klick As Action, Optional ByVal p_Lies As Func(Of Form, String) = Nothing) As String
         Dim geoeffnet As String = Nothing
         Using uhr As New Timer() With {.Interval = 50}
             AddHandler uhr.Tick, Sub()
                                      For Each frm As Form In Application.OpenForms
                                          If frm IsNot p_Main AndAlso frm.Modal Then
-                                             geoeffnet = frm.GetType().FullName
+                                             geoeffnet = If(p_Lies Is Nothing, frm.GetType().FullName, p_Lies(frm))
                                              frm.Close()
                                              Return
                                          End If

@@ -17,22 +17,8 @@ Public Class StatikTests
     Private Shared Function StatikBerechnen(ByVal p_Main As FrmMain) As String
         Dim rahmen As Control = ScreensTests.ZeigeSeite(p_Main, "Dachzeichnung")
         Dim menu = rahmen.Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single()
-        Dim meldung As String = Nothing
-        Using uhr As New Timer() With {.Interval = 50}
-            AddHandler uhr.Tick, Sub()
-                                     For Each frm As Form In Application.OpenForms
-                                         If frm IsNot p_Main AndAlso frm.Modal Then
-                                             Dim texte = frm.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(frm)))
-                                             meldung = String.Join(" ", texte.Concat(frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
-                                             frm.Close()
-                                             Return
-                                         End If
-                                     Next
-                                 End Sub
-            uhr.Start()
-            menu.menuItemStatikBerechnen.PerformClick()
-        End Using
-        Return meldung
+        Return ScreensTests.OeffnetDialog(p_Main, AddressOf menu.menuItemStatikBerechnen.PerformClick,
+                                          Function(frm) String.Join(" ", frm.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(frm))).Concat(frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
     End Function
 
     ''' <summary>A roof entered on the pages, 6 x 4 m with rafters every 800 mm, filled with upright 400 W modules.</summary>
