@@ -604,22 +604,22 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         // year takes the first band whose bound it fits: the manual tariff up to
                         // EinspeiseverguetungManuellCombo, then the preset tariff up to
                         // VoreinstellungenCombo + 1, then the post-EEG tariff up to
-                        // NachEEGZeitraumCombo. A year beyond all three bounds gets no entry. Keys
-                        // here start at 1, while the explicit-detail branch above uses keys
-                        // starting at 0.
+                        // NachEEGZeitraumCombo. A year beyond all three bounds gets no entry. Year
+                        // iJahr is keyed iJahr - 1, as the engine reads the payment of a year and as
+                        // the explicit-detail branch above keys its entries.
                         for (iJahr = 1; iJahr <= WirtProjektdaten.Nutzungsdauer + 1; iJahr++)
                         {
                             if (iJahr <= WirtProjektdaten.EinspeiseverguetungManuellCombo)
                             {
-                                dataProject.Installation.PaymentDetail.Add(iJahr, WirtProjektdaten.EinspeiseverguetungManuell);
+                                dataProject.Installation.PaymentDetail.Add(iJahr - 1, WirtProjektdaten.EinspeiseverguetungManuell);
                             }
                             else if (iJahr <= WirtProjektdaten.EinspeiseverguetungVoreinstellungenCombo + 1)
                             {
-                                dataProject.Installation.PaymentDetail.Add(iJahr, WirtProjektdaten.EinspeiseverguetungVoreinstellungen);
+                                dataProject.Installation.PaymentDetail.Add(iJahr - 1, WirtProjektdaten.EinspeiseverguetungVoreinstellungen);
                             }
                             else if (iJahr <= WirtProjektdaten.EinspeiseverguetungNachEEGZeitraumCombo)
                             {
-                                dataProject.Installation.PaymentDetail.Add(iJahr, WirtProjektdaten.EinspeiseverguetungNachEEGZeitraum);
+                                dataProject.Installation.PaymentDetail.Add(iJahr - 1, WirtProjektdaten.EinspeiseverguetungNachEEGZeitraum);
                             }
                         }
                     }
