@@ -97,6 +97,25 @@ Public Class WirtschaftlichkeitTests
     End Sub
 
     <Fact>
+    Public Sub TariffPeriodsCoverTheYearsTheirCombosName()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Wirtschaftlichkeit"), GUI.Service.UserWirtschaftlichkeitsFinanzierung)
+            seite.tbAnlagengroesse_kWp.TextValue = Zahl(8D)
+            seite.tbSpezifischerErtrag_kWh_pro_kWp.TextValue = Zahl(950D)
+            seite.ComboInbetriebnahmeMonat.SelectedIndex = 3
+            seite.comboInbetriebnahmeJahr.SelectedItem = 2015
+            seite.labPeriode1Value.TextValue = Zahl(0.1D)
+            seite.comboPeriode1Bis.SelectedItem = 2
+            seite.labPeriode2Value.TextValue = Zahl(0.12D)
+            seite.comboPeriode2Bis.SelectedItem = 20
+            ' 8 kWp at 950 kWh/kWp: 7,600 kWh a year, from April 0.811 of it (009's shares of the months), at 0.10 EUR in years 1 and 2, at 0.12 EUR from year 3.
+            Dim plan As Galnelio.Wirtschaftlichkeit.Data.Project = ModWirtschaftlichkeit.Tabelle.Project
+            Assert.Equal({616.36D, 760D, 912D}, {1, 2, 3}.Select(Function(jahr) Math.Round(plan.Income(jahr), 2)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CreditDialogKeepsItsConditions()
         Using dialog As New FrmKreditkonditionen()
             dialog.Show()
