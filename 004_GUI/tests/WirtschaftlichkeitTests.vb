@@ -144,6 +144,9 @@ Public Class WirtschaftlichkeitTests
             Assert.True(finanzierung.grpEigenverbrauch.Enabled)
             Assert.Equal(30D, ModWirtschaftlichkeit.Tabelle.Project.DirektverbauchsQuote(2))
             Assert.Equal(10D, Decimal.Parse(finanzierung.tbAnlagengroesse_kWp.TextValue, CultureInfo.CurrentCulture))
+            finanzierung.comboDirektverbrauchStartJahr.SelectedItem = 2015
+            Assert.Equal(2015, finanzierung.Projekt.WirtEigenstromnutzung.DirektverbrauchJahr)
+            Assert.Equal(2015, finanzierung.comboDirektverbrauchStartJahr.SelectedItem)
 
             ScreensTests.ZeigeSeite(frm, "Eigenverbrauch")
             seite.ckbBestehendeStromanlage.Checked = False

@@ -365,8 +365,8 @@ Namespace GUI.Service
             finanzierung.Kalkulationszinsfuss = NumerisUpDownInterest.Value
             Dim eigen As Eigenstromnutzung = m_Projekt.WirtEigenstromnutzung
             If eigen IsNot Nothing Then
-                StartJahre()
                 If comboDirektverbrauchStartJahr.SelectedItem IsNot Nothing Then eigen.DirektverbrauchJahr = CInt(comboDirektverbrauchStartJahr.SelectedItem)
+                StartJahre()
                 eigen.KostenNetzbezugsstrom = txtKostenNetzbezugsstrom.Value
                 eigen.PreissteigerungNetzbezugsstrom = nudPreissteigerungNetzbezugsstrom.Value
                 eigen.EEGUmlage_CtProkWh = txtEEGUmlage.Value
