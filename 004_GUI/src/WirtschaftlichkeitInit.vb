@@ -10,6 +10,23 @@ Imports Galnelio.Wirtschaftlichkeit
 Public Class WirtschaftlichkeitInit
     Inherits InitKlasse
 
+    ''' <summary>
+    ''' Enters in the program's text table the texts that 009 asks for by their own key: the depreciation
+    ''' methods, yes and no, and the liquidity plan's title, notes and caption row.
+    ''' </summary>
+    Public Sub New()
+        Galnelio.Sprache.Sprache.setText("DSG003033", "Linear")
+        Galnelio.Sprache.Sprache.setText("DSG003034", "Degressiv")
+        Galnelio.Sprache.Sprache.setText("com.Auswahlmoeglichkeiten.Ja", "Ja")
+        Galnelio.Sprache.Sprache.setText("com.Auswahlmoeglichkeiten.Nein", "Nein")
+        Galnelio.Sprache.Sprache.setText("TableWorkingCapital", "Liquiditätsplan")
+        Galnelio.Sprache.Sprache.setText("TableWorkingCapitalInfoHeader", "Die Zahlungen der Anlage je Jahr in Euro.")
+        Galnelio.Sprache.Sprache.setText("TableWorkingCapitalInfo", "Schrittweite: {0} Jahr(e).")
+        Galnelio.Sprache.Sprache.setText("RevenueDivergeFromEstimate", "Die Erlöse können von der Schätzung abweichen.")
+        Galnelio.Sprache.Sprache.setText("EEGRatesRef", "Vergütung nach den Sätzen des EEG.")
+        Galnelio.Sprache.Sprache.setText("ProjectIncome", "Projekterträge")
+    End Sub
+
     Public Overrides Function GetPfadEinspeiseverguetungsdatei() As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Einspeiseverguetungsdaten.xml")
     End Function

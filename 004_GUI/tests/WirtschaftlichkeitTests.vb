@@ -79,6 +79,7 @@ Public Class WirtschaftlichkeitTests
                 Assert.Equal(p.Liquidity(jahr), plan.Liquidity(jahr))
             Next
             Assert.Equal(Math.Round(p.RunningCostsLiq(1), 2), Wert(seite.labBetriebskosten))
+            Assert.Equal({"Linear", "Degressiv"}, seite.comboAbschreibungsmethode.Items.Cast(Of Object)().Select(Function(m) m.ToString()))
         End Using
     End Sub
 
