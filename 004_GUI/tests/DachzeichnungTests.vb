@@ -47,7 +47,7 @@ Public Class DachzeichnungTests
     End Sub
 
     <Fact>
-    Public Sub RectangularAndHippedRoofFromEnteredSides()
+    Public Sub RectangularAndHippedRoofFromEnteredSidesEachWithItsOwnModules()
         Using frm As New FrmMain()
             frm.Show()
             DachEingeben(frm, "rbpSatteldach", "10000", "5000")
@@ -55,9 +55,15 @@ Public Class DachzeichnungTests
             ' Rafters from 0.4 m every 0.8 m up to the right edge at 10 m.
             Assert.Equal(13, frm.Dach.Dachzeichnung.ListeDachkonstruktionen.Count)
             Assert.Equal(10.0F, frm.Dach.Dachzeichnung.ListeDachkonstruktionen.Last().ListeEckpunkteVonLinksUnten_m(0).X)
+            ModulWaehlen(frm, "330 W")
+            Menu(frm).menuItemModulAddLaengs.PerformClick()
+            Assert.NotEmpty(frm.Dach.Dachzeichnung.ListePVModule)
 
             DachEingeben(frm, "rbpWalmdach", "10000", "4000", "3000")
             Assert.Equal({New PointF(0, 0), New PointF(10, 0), New PointF(7, 3), New PointF(3, 3), New PointF(0, 0)}, Umriss(frm))
+            ' The modules of the rectangle, many of them off the hipped roof, go with it.
+            Assert.Empty(frm.Dach.Dachzeichnung.ListePVModule)
+            Assert.Empty(frm.Dach.RoofElemente1.PVModule)
             Dim seite As Control = ScreensTests.ZeigeSeite(frm, "Dachzeichnung")
             Assert.Same(frm.Dach, seite.Controls.OfType(Of GUI.PVGenerator.UserDachZeichnung)().Single().Dach)
         End Using

@@ -86,8 +86,9 @@ Namespace Galnelio
 
         ''' <summary>
         ''' Gives the roof drawing the outline of the entered sides and a rafter as wide as the roof
-        ''' construction from the first one every spacing across the roof, each within it; says what is
-        ''' missing instead.
+        ''' construction from the first one every spacing across the roof, each within it; the modules
+        ''' of the old roof go with what was computed on it (rack and shadows), the obstacles stay.
+        ''' Says what is missing instead.
         ''' </summary>
         Private Sub buDachAktuallisieren_Click(ByVal sender As Object, ByVal e As EventArgs) Handles buDachAktuallisieren.Click
             Dim fehlt As New List(Of String)
@@ -106,6 +107,7 @@ Namespace Galnelio
             Dim breite_mm As Decimal
             If Decimal.TryParse(labDachkonstruktion.TextValue, breite_mm) Then zeichnung.BreiteDachkonstruktion_cm = breite_mm / 10
             zeichnung.erzeugeDachEckpunkte(art.Value, seite(0), seite(1), seite(2), seite(3), seite(4))
+            zeichnung.ListePVModule.Clear() : zeichnung.ListeSchienen.Clear() : zeichnung.ListeRafterPoints.Clear() : zeichnung.ListeShadows.Clear()
             Dim umriss As List(Of PointF) = zeichnung.ListeRoofPoints.Select(Function(p) p.getLinkeUntereEckeBezogenAufUntenLinks_m).ToList()
             Dim breite_m As Single = CSng(zeichnung.BreiteDachkonstruktion_cm / 100)
             Dim oben_m As Single = umriss.Max(Function(p) p.Y)
