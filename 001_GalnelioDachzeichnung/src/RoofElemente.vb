@@ -72,6 +72,7 @@ Public Class RoofElemente
         For Each modul As Data.PVModul In p_Dachzeichnung.ListePVModule
             Dim rechteck As RectangleF = umrechnen(modul, hoehe_m)
             PVModule.Add(New Controls.PVModul(rechteck.Location, m_ScaleFactor, Me, rechteck.Size))
+            AddHandler PVModule.Last.Paint, AddressOf zeichneSchattenAufModul
         Next
         For Each schiene As Data.Rail In p_Dachzeichnung.ListeSchienen
             Dim rechteck As RectangleF = umrechnen(schiene, hoehe_m)
@@ -129,11 +130,7 @@ Public Class RoofElemente
                 dach.AddPolygon(umriss)
                 e.Graphics.SetClip(dach)
             End Using
-            For Each schatten As Tuple(Of PointF(), Color) In m_Schatten_cm
-                Using pinsel As New SolidBrush(schatten.Item2)
-                    e.Graphics.FillPolygon(pinsel, schatten.Item1.Select(Function(p) New PointF(p.X * m_ScaleFactor, p.Y * m_ScaleFactor)).ToArray())
-                End Using
-            Next
+            zeichneSchatten(e.Graphics, Point.Empty)
             e.Graphics.ResetClip()
             e.Graphics.DrawPolygon(Pens.Black, umriss)
         End If
@@ -143,6 +140,25 @@ Public Class RoofElemente
             e.Graphics.FillPolygon(Brushes.DimGray, umriss)
             e.Graphics.DrawPolygon(Pens.Black, umriss)
         Next
+    End Sub
+
+    ''' <summary>
+    ''' The shadows in their colours on a graphics whose upper left corner lies at p_Ecke on the
+    ''' canvas [px].
+    ''' </summary>
+    Private Sub zeichneSchatten(ByVal p_Graphics As Graphics, ByVal p_Ecke As Point)
+        For Each schatten As Tuple(Of PointF(), Color) In m_Schatten_cm
+            Using pinsel As New SolidBrush(schatten.Item2)
+                p_Graphics.FillPolygon(pinsel, schatten.Item1.Select(Function(p) New PointF(p.X * m_ScaleFactor - p_Ecke.X, p.Y * m_ScaleFactor - p_Ecke.Y)).ToArray())
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>The shadows also lie over the modules, each still framed, as they show which modules lie in shade.</summary>
+    Private Sub zeichneSchattenAufModul(ByVal sender As Object, ByVal e As PaintEventArgs)
+        Dim modul As Controls.PVModul = CType(sender, Controls.PVModul)
+        zeichneSchatten(e.Graphics, modul.Location)
+        e.Graphics.DrawRectangle(Pens.Black, 0, 0, modul.Width - 1, modul.Height - 1)
     End Sub
 
 End Class

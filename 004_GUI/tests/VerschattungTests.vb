@@ -82,6 +82,25 @@ Public Class VerschattungTests
 
             seite.MenuDachzeichnung.tsmiSchattenEntfernen.PerformClick()
             Assert.Empty(frm.Dach.Dachzeichnung.ListeShadows)
+            Assert.Equal({0.0, 90.0}, {seite.LegendeSchatten.Minimum, seite.LegendeSchatten.Maximum})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModuleInTheChimneysShadowShowsItsColour()
+        Using frm As New FrmMain()
+            Dim seite = ZeigeDachMitKamin(frm)
+            DachzeichnungTests.ModulWaehlen(frm, "400 W")
+            seite.MenuDachzeichnung.menuItemModulAddQuer.PerformClick()
+            seite.MenuDachzeichnung.mitVerschattungMonatsschattenDezember.PerformClick()
+            ' The first module above the chimney (4 to 4.5 m across, up to 2.5 m), its row from
+            ' 3.40 m, lies in the noon shadow, which reaches 1.3 m up the roof beyond the chimney.
+            Dim i As Integer = frm.Dach.Dachzeichnung.ListePVModule.FindIndex(Function(m) m.ListeEckpunkteVonLinksUnten_m.Min(Function(p) p.X) < 4.25 AndAlso m.ListeEckpunkteVonLinksUnten_m.Max(Function(p) p.X) > 4.25 AndAlso m.ListeEckpunkteVonLinksUnten_m.Min(Function(p) p.Y) > 2.5)
+            Dim modul As Control = frm.Dach.RoofElemente1.PVModule(i)
+            Dim bild As New Bitmap(modul.Width, modul.Height)
+            modul.DrawToBitmap(bild, modul.ClientRectangle)
+            Dim mittag As Integer = frm.Dach.Dachzeichnung.ListeShadows.Last().Farbe.ToArgb()
+            Assert.True(Enumerable.Range(0, bild.Width * bild.Height).Any(Function(p) bild.GetPixel(p Mod bild.Width, p \ bild.Width).ToArgb() = mittag))
         End Using
     End Sub
 

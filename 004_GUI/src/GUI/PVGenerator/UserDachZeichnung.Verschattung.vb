@@ -45,13 +45,15 @@ Namespace GUI.PVGenerator
             If fehlt IsNot Nothing Then MessageBox.Show(Me, fehlt, p_Titel)
         End Sub
 
-        ''' <summary>Removes the shadows from the roof and the period from the legend.</summary>
+        ''' <summary>Removes the shadows from the roof, and the period and its scale from the legend, which shows 008's whole scale of the sun's height again.</summary>
         Public Sub entferneSchatten()
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
             daten.ListeShadows.Clear()
             Dach.Dachzeichnung = daten
             LegendeSchatten.Title = String.Empty
             LegendeSchatten.Time = String.Empty
+            LegendeSchatten.Minimum = Farbskala.MinimumSunHeight
+            LegendeSchatten.Maximum = Farbskala.MaximumSunHeight
         End Sub
 
         ''' <summary>
