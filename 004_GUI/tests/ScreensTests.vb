@@ -133,7 +133,9 @@ Public Class ScreensTests
             Dim menu = verschaltung.Controls.OfType(Of GUI.Auslegung.UserMenuStrangverschaltung)().Single()
             Assert.Equal("FrmVerkabelung", OeffnetDialog(frm, Sub() menu.tsmCable.PerformClick()))
             Dim auswahl = DirectCast(ZeigeSeite(frm, "PV-Modul-Auswahl"), GUI.PVGenerator.UserAuswahlModul)
-            Assert.Equal("GUI.PVGenerator.FrmAuswahlModul", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick()))
+            ' The module dialog's OK button lies free, to be clicked.
+            Assert.Equal("btnOK", OeffnetDialog(frm, Sub() auswahl.ControlButtonNav.PerformClick(),
+                                                Function(dialog) dialog.GetChildAtPoint(DirectCast(dialog.AcceptButton, Control).Location + New Drawing.Size(5, 5), GetChildAtPointSkip.Invisible)?.Name))
         End Using
     End Sub
 

@@ -4,6 +4,16 @@ Namespace GUI.PVGenerator
 
         Public Sub New()
             InitializeComponent()
+            ButtonLanguage1.Text = "Filter"
+            ' The filter lies over OK and Abbrechen; its button shows and hides it, as on the page.
+            UserFilterPVModule1.Visible = False
+            ' Under Mono the empty label over the row of buttons (LabelDescriptionValueUnitLanguage11)
+            ' covers the filter's button until it is brought to the front on the shown dialog.
+            AddHandler Shown, Sub() ButtonLanguage1.BringToFront()
+        End Sub
+
+        Private Sub ButtonLanguage1_Click(sender As Object, e As EventArgs) Handles ButtonLanguage1.Click
+            UserFilterPVModule1.Visible = Not UserFilterPVModule1.Visible
         End Sub
 
         ' The controls that InitializeComponent creates.
