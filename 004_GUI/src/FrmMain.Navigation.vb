@@ -22,8 +22,8 @@ Partial Public Class FrmMain
     ''' <summary>The program's one roof drawing, which the pages of the roof, its drawing, its obstacles and its module share.</summary>
     Friend ReadOnly Dach As New Galnelio.Dachzeichnung.UserRoofComplete() With {.Dachzeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung()}
 
-    ''' <summary>The mounting-system panel whose page the user chose last: the system that the roof drawing's statics lays.</summary>
-    Friend Property GewaehltesGestellsystem As Galnelio.IUserGestellsystemTyp
+    ''' <summary>The mounting-system page ("Gestellsystem ...") that the user chose last: the roof drawing's statics lays the system that it builds, where it is an IUserGestellsystemTyp.</summary>
+    Friend Property GewaehltesGestellsystem As Control
 
     Private Sub Seite(ByVal p_Titel As String, ByVal p_Bauen As Func(Of Control))
         m_SeitenTitel.Add(p_Titel)
@@ -119,7 +119,7 @@ Partial Public Class FrmMain
         p_Seite.Visible = True
         p_Seite.BringToFront()
         m_AktuelleSeite = p_Seite
-        If TypeOf p_Seite Is Galnelio.IUserGestellsystemTyp Then GewaehltesGestellsystem = CType(p_Seite, Galnelio.IUserGestellsystemTyp)
+        If CStr(m_Navigation.SelectedItem).StartsWith("Gestellsystem ") Then GewaehltesGestellsystem = p_Seite
         Dim seiteNeu As IControlUserMainFrame = SeiteIn(p_Seite)
         If seiteNeu IsNot Nothing Then seiteNeu.setAktiv()
         Return True

@@ -23,7 +23,10 @@ Namespace GUI.PVGenerator
             Next
             AddHandler MenuDachzeichnung.menuItemStatikBerechnen.Click, Sub()
                                                                             Dim haupt As FrmMain = TryCast(FindForm(), FrmMain)
-                                                                            Dim fehlt As String = berechneStatik(haupt?.GewaehltesGestellsystem?.erstelleGestellsystemVonGUI(True), haupt?.Standort)
+                                                                            Dim seite As Control = haupt?.GewaehltesGestellsystem
+                                                                            ' A page that builds no system (no IUserGestellsystemTyp) has one that no calculation lays.
+                                                                            Dim system As WelroNo.Dachzeichnung.BaseGestellsystem = If(TryCast(seite, Galnelio.IUserGestellsystemTyp)?.erstelleGestellsystemVonGUI(True), If(seite Is Nothing, Nothing, New WelroNo.Dachzeichnung.BaseGestellsystem()))
+                                                                            Dim fehlt As String = berechneStatik(system, haupt?.Standort)
                                                                             If fehlt IsNot Nothing Then MessageBox.Show(Me, fehlt, MenuDachzeichnung.menuItemStatikBerechnen.Text)
                                                                         End Sub
         End Sub
