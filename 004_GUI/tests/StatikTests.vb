@@ -75,8 +75,9 @@ Public Class StatikTests
     ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
     ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof and its rafters
     ''' 80 mm wide are entered on the roof page; the modules are laid in the roof's data, as the
-    ''' module fill lays no second field. A mounting-system page opened after it that builds no
-    ''' system (MiveTro) lays none, and says so.
+    ''' module fill lays no second field. A new fill of the roof ("Module quer") takes the rack
+    ''' away. A mounting-system page opened after it that builds no system (MiveTro) lays none, and
+    ''' says so.
     ''' </summary>
     <Fact>
     Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
@@ -118,6 +119,11 @@ Public Class StatikTests
             Assert.Equal(daten.ListeRafterPoints.Count, frm.Dach.RoofElemente1.RafterPoints.Count)
             Dim pvModule As List(Of Controls.PVModul) = frm.Dach.RoofElemente1.PVModule
             Assert.Equal({pvModule(3), pvModule(4)}, DirectCast(ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls(0), GUI.PVGenerator.UserDachZeichnung).ModuleMitZuLangemKragarm)
+
+            DachzeichnungTests.ModulWaehlen(frm, "400 W")
+            ScreensTests.ZeigeSeite(frm, "Dachzeichnung").Controls.OfType(Of GUI.PVGenerator.UserMenuDachzeichnung)().Single().menuItemModulAddQuer.PerformClick()
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeSchienen)
+            Assert.Empty(frm.Dach.Dachzeichnung.ListeRafterPoints)
 
             ScreensTests.ZeigeSeite(frm, "Gestellsystem MiveTro")
             Assert.Contains("keine Statik", StatikBerechnen(frm))

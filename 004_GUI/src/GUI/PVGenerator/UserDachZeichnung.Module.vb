@@ -13,8 +13,8 @@ Namespace GUI.PVGenerator
         ''' <summary>
         ''' Fills the roof with the roof drawing's module, upright (längs, p_Hochkant) or across, in
         ''' rows side by side from the lower left corner of the roof outline, wherever a module
-        ''' lies wholly on the roof and off every obstacle; the modules laid before give way. Says
-        ''' what is missing instead.
+        ''' lies wholly on the roof and off every obstacle; the modules laid before give way with the
+        ''' rack computed on them. Says what is missing instead.
         ''' </summary>
         Private Sub fuelleModule(ByVal p_Hochkant As Boolean)
             Dim zeichnung As Data.Dachzeichnung = Dach.Dachzeichnung
@@ -33,6 +33,7 @@ Namespace GUI.PVGenerator
             Dim unten As Single = umriss.Min(Function(p) p.Y)
             Dim flaeche As Single = breite * hoehe
             zeichnung.ListePVModule = New List(Of Data.PVModul)
+            zeichnung.ListeSchienen.Clear() : zeichnung.ListeRafterPoints.Clear()
             For reihe As Integer = 0 To CInt(Math.Floor((umriss.Max(Function(p) p.Y) - unten) / hoehe + 0.0001)) - 1
                 For spalte As Integer = 0 To CInt(Math.Floor((umriss.Max(Function(p) p.X) - links) / breite + 0.0001)) - 1
                     Dim platz As New RectangleF(links + spalte * breite, unten + reihe * hoehe, breite, hoehe)
