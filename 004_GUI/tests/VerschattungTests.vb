@@ -87,7 +87,7 @@ Public Class VerschattungTests
     End Sub
 
     <Fact>
-    Public Sub ModuleInTheChimneysShadowShowsItsColour()
+    Public Sub ModuleInTheChimneysShadowShowsItsColourAndItsFrame()
         Using frm As New FrmMain()
             Dim seite = ZeigeDachMitKamin(frm)
             DachzeichnungTests.ModulWaehlen(frm, "400 W")
@@ -101,6 +101,21 @@ Public Class VerschattungTests
             modul.DrawToBitmap(bild, modul.ClientRectangle)
             Dim mittag As Integer = frm.Dach.Dachzeichnung.ListeShadows.Last().Farbe.ToArgb()
             Assert.True(Enumerable.Range(0, bild.Width * bild.Height).Any(Function(p) bild.GetPixel(p Mod bild.Width, p \ bild.Width).ToArgb() = mittag))
+
+            ' "Legende anzeigen" shrinks the drawing, and the first module shows its frame on its new
+            ' right edge. Under Mono DrawToBitmap paints a module anew, so the screen is read instead.
+            ScreensTests.ZeigeSeite(frm, "Dachzeichnung")
+            Application.DoEvents()
+            Dim ecke As Control = frm.Dach.RoofElemente1.PVModule(0)
+            Dim breite As Integer = ecke.Width
+            seite.MenuDachzeichnung.tsmiSchattenLegendeAnzeigen.PerformClick()
+            Application.DoEvents()
+            Assert.InRange(ecke.Width, 1, breite - 1)
+            Dim schirm As New Bitmap(ecke.Width, ecke.Height)
+            Using g As Graphics = Graphics.FromImage(schirm)
+                g.CopyFromScreen(ecke.PointToScreen(Point.Empty), Point.Empty, ecke.Size)
+            End Using
+            Assert.All(Enumerable.Range(0, schirm.Height), Sub(y) Assert.Equal(Color.Black.ToArgb(), schirm.GetPixel(schirm.Width - 1, y).ToArgb()))
         End Using
     End Sub
 

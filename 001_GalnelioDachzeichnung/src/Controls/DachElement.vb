@@ -13,6 +13,7 @@ Namespace Controls
 
         Protected Sub New(ByVal p_PositionInCM As PointF, ByVal p_ScaleFactor As Single, ByVal p_Groesse_cm As SizeF, Optional ByVal p_RoofElemente As RoofElemente = Nothing)
             Dachflaeche = p_RoofElemente
+            ResizeRedraw = True
             m_PositionInCM = p_PositionInCM
             m_ScaleFactor = p_ScaleFactor
             m_Groesse_cm = p_Groesse_cm
