@@ -306,7 +306,7 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
             {
                 Direktverbrauch = true,
-                DirektverbrauchJahr = 2013,
+                DirektverbrauchJahr = 2015,
                 DirektverbrauchsQuote = 30m,
                 KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
                 KostenNetzbezugsstrom = 25m,
@@ -315,13 +315,19 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
                 PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
             };
             var p = projekt.GetDataProject(false);
-            Assert.Equal(30m, p.DirektverbauchsQuote(2));
-            Assert.Equal(70m, p.EinspeiseQuote(2));
+            // Own use starts in the third year (2015): the first two feed in their whole yield at
+            // 0.10, as without own use (10,310 and 10,000 kWh).
+            Assert.Equal(0m, p.DirektverbauchsQuote(2));
+            Assert.Equal(1031m, p.Income(1));
+            Assert.Equal(1000m, p.Income(2));
+            Assert.Equal(0m, p.VermiedeneStrombezugskosten(2));
+            Assert.Equal(30m, p.DirektverbauchsQuote(3));
+            Assert.Equal(70m, p.EinspeiseQuote(3));
             // 70 % of 10,000 kWh fed in at 0.10; 30 % used instead of grid power at 0.25, 3 % dearer
-            // in the second year: 3000 * 0.2575.
-            Assert.Equal(700m, p.Income(2));
-            Assert.Equal(772.50m, p.VermiedeneStrombezugskosten(2));
-            Assert.Equal(p.Liquidity(2) + 772.50m, p.LiquidityDirektverbrauch(2));
+            // in the second year of own use: 3000 * 0.2575.
+            Assert.Equal(700m, p.Income(3));
+            Assert.Equal(772.50m, p.VermiedeneStrombezugskosten(4));
+            Assert.Equal(p.Liquidity(4) + 772.50m, p.LiquidityDirektverbrauch(4));
         }
 
         [Fact]

@@ -345,11 +345,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 var einspeiseQuote = MaxEinspeiseQuote(p_Year);
 
-                // The monthly share only enters the profile when MonatlicheVerteilung is set,
-                // otherwise 0 is passed.
+                // The self-consumption share only enters the profile in the years that
+                // DirektverbauchsQuote gives one; before own use starts 0 is passed.
                 var jahresProfil =
                     services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(einspeiseQuote,
-                                                                         Eigenstromnutzung.Direktverbrauch
+                                                                         Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                              ? (double)
                                                                                Eigenstromnutzung.DirektverbrauchDetail[p_Year]
                                                                              : 0,
@@ -367,7 +367,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             var profil =
                 services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
-                                                                     Eigenstromnutzung.Direktverbrauch
+                                                                     Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                          ? (double)
                                                                            Eigenstromnutzung.DirektverbrauchsQuote
                                                                          : 0,
@@ -429,7 +429,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                         var profil =
                             services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
-                                                                                 Eigenstromnutzung.Direktverbrauch
+                                                                                 Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                                      ? (double)
                                                                                        Eigenstromnutzung.DirektverbrauchDetail[p_Year]
                                                                                      : 0,
@@ -446,7 +446,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                         var profil =
                             services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
-                                                                                 Eigenstromnutzung.Direktverbrauch
+                                                                                 Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                                      ? (double)
                                                                                        Eigenstromnutzung.DirektverbrauchsQuote
                                                                                      : 0,
