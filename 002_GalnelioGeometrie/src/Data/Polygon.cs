@@ -9,7 +9,7 @@ namespace Galnelio.Geometrie.Data
     public class Polygon
     {
         /// <summary>
-        /// Points are kept in outline order. The outline is closed through getLines, but not
+        /// Points are kept in outline order. The outline is closed through getLines and
         /// through the crossing loop in containsPoint.
         /// </summary>
         private List<Point> _points;
@@ -98,10 +98,12 @@ namespace Galnelio.Geometrie.Data
 
             // Loops through all the edges of the <see cref="Polygon">Polygon</see>
             curr = Points[0];
-            // The loop pairs only consecutive entries and never wraps from last to first. The
-            // crossing count covers a closed outline only when the list repeats its first point at
-            // the end.
-            for (var i = 1; i < Points.Count; ++i)
+            // The loop pairs consecutive entries and wraps from last to first, unless the list
+            // already repeats its first point at the end.
+            var edgeEnd = Points.Count;
+            if (Points[Points.Count - 1].X != Points[0].X || Points[Points.Count - 1].Y != Points[0].Y)
+                edgeEnd++;
+            for (var i = 1; i < edgeEnd; ++i)
             {
                 // == compares references here, so this exits early only for the very same Point
                 // instance.
@@ -109,7 +111,7 @@ namespace Galnelio.Geometrie.Data
                 {
                     return point_on_edge;
                 }
-                // Since i < Count, this is always just Points[i].
+                // The modulo wraps the closing edge back to Points[0].
                 next = Points[i%Points.Count];
 
                 if (p.Y < Math.Min(curr.Y, next.Y) || p.Y > Math.Max(curr.Y, next.Y))
