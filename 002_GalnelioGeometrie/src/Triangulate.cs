@@ -24,8 +24,8 @@ namespace Galnelio.Geometrie
         /// <returns><see cref="Triangle">Triangle</see> list representing the partition</returns>
         public static List<Triangle> doTriangulation(List<Point> pPoints)
         {
-            // Brute force: every combination of three points is built, filtered by midpoint tests,
-            // then thinned by dropping crossing triangles.
+            // Brute force: every combination of three points is built, filtered by midpoint and
+            // outline crossing tests, then thinned by dropping crossing triangles.
             List<Triangle> tris = new List<Triangle>();
 
             // A Polygon with three points is a single Triangle
@@ -53,8 +53,8 @@ namespace Galnelio.Geometrie
             // Creating our Polygon with a list of points
             List<Point> list = new List<Point>();
             list.AddRange(pPoints);
-            // The first point is repeated because Polygon.containsPoint only walks consecutive
-            // pairs and never wraps.
+            // The first point is repeated to close the outline, so Polygon.containsPoint adds no
+            // closing edge of its own.
             list.Add(pPoints[0]);
             Polygon P = new Polygon(list);
 
@@ -70,9 +70,15 @@ namespace Galnelio.Geometrie
                 // check if the midpoints of the Lines of the Triangle are in the Polygon 
                 foreach (var line in tri.getLines())
                 {
-                    // Only the edge midpoints are tested. Points on the outline count as inside,
+                    // The edge midpoints are tested. Points on the outline count as inside,
                     // so polygon edges and diagonals along the border pass.
                     if (!P.containsPoint(line.getMidpoint())) valid = false;
+
+                    // A line that crosses an outline edge leaves the Polygon somewhere
+                    for (var k = 0; k < pPoints.Count; k++)
+                    {
+                        if (line.intersects(new Line(pPoints[k], pPoints[(k + 1) % pPoints.Count]))) valid = false;
+                    }
                 }
 
                 // If all of the Triangles Lines are in the Polygon it is a valid Triangle
