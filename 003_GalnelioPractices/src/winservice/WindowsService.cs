@@ -17,6 +17,8 @@ namespace Galnelio.Practices.winservice
 
 		private System.Timers.Timer timerWindowsService;
 
+		private static ServiceHost s_ServiceHost;
+
 		#endregion
 
 		#region constructors (public)
@@ -52,6 +54,25 @@ namespace Galnelio.Practices.winservice
 		protected override void OnStop()
 		{
 			this.timerWindowsService.Enabled = false;
+
+			ServiceHost serviceHost = WindowsService<T>.s_ServiceHost;
+			WindowsService<T>.s_ServiceHost = null;
+			if (serviceHost != null)
+			{
+				serviceHost.Faulted -= new EventHandler(WindowsService<T>.OnFaulted);
+				try
+				{
+					serviceHost.Close();
+				}
+				catch (CommunicationException)
+				{
+					serviceHost.Abort();
+				}
+				catch (System.TimeoutException)
+				{
+					serviceHost.Abort();
+				}
+			}
 		}
 
 		private static void HostBinaryService()
@@ -66,6 +87,8 @@ namespace Galnelio.Practices.winservice
 				serviceHost.Faulted += new EventHandler(WindowsService<T>.OnFaulted);
 
 				serviceHost.Open();
+
+				WindowsService<T>.s_ServiceHost = serviceHost;
 			}
 			finally
 			{
