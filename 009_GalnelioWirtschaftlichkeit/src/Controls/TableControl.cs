@@ -323,10 +323,11 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 
                 try
                 {
-                    // Any earlier worker is dropped without CancelAsync. Its loop keeps reading
-                    // the bgWorker field, which then refers to the new worker.
+                    // Any earlier worker is cancelled and dropped; its loop and completed handler
+                    // stop once the bgWorker field no longer refers to it.
                     if (bgWorker != null)
                     {
+                        bgWorker.CancelAsync();
                         bgWorker.Dispose();
                         bgWorker = null;
                     }
@@ -355,6 +356,9 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 		private void bgWorker_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
 		{
             if (this.toolTip == null)
+                return;
+
+            if (sender != bgWorker)
                 return;
 
             if (string.IsNullOrEmpty(toolTip.GetToolTip(this).ToString()))
@@ -405,7 +409,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 
                     Thread.Sleep(5);
 
-                    if (bgWorker == null)
+                    if (bgWorker != sender)
                         return;
 
                     // Progress runs from 0 up to 99 and never reaches 100 from this loop.
