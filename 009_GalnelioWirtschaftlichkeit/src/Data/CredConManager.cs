@@ -227,16 +227,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         }
 
         /// <summary>
-        /// Returns the number of credit conditions with the same type as the
-        /// given credit condition, less one.
+        /// Returns the position of the given credit condition among the
+        /// credit conditions with the same type.
         /// </summary>
         /// <param name="condition">The credit condition to look up.</param>
         /// <returns>The index, or -1 if no condition is given.</returns>
         public int IndexWithTyp(CreditCondition condition)
         {
-            // The result starts at -1 and is increased once per condition of the same type. For
-            // example, two Kredit entries give 1, which is the typed index of the last Kredit
-            // entry rather than of the given one.
+            // The result starts at -1 and is increased once per condition of the same type until
+            // the given condition is reached. For example, with two Kredit entries the second one
+            // gives 1.
             int result = -1;
 
             if (condition == null)
@@ -252,6 +252,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 }
 
                 result++;
+
+                if (tempCreditCondition == condition)
+                {
+                    break;
+                }
             }
 
             return result;
