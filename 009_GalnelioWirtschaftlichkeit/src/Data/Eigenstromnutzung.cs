@@ -927,7 +927,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		{
 			decimal EEGUmlage = m_EEGUmlage_CtProkWh;
 			int jahre = 0;
-			while(jahre < year) 
+			while(jahre <= year) 
 			{
 				// The field is never null through the setter. This check only matters if the field
 				// was never initialised.
@@ -935,11 +935,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				{
 					if(m_EEGUmlage_CtProkWhDetail.ContainsKey(jahre))
 					{
-						// Returns the first entry whose key is below year, counting up from 0, not
-						// the entry for year itself. Example: with entries for years 2 and 5, a
-						// call with year 6 returns the value for year 2. With no key below year,
-						// the flat EEGUmlage_CtProkWh is returned.
-						return (decimal) m_EEGUmlage_CtProkWhDetail[jahre];
+						// Keeps the entry for year itself or, without one, the latest entry below
+						// it. Example: with entries for years 2 and 5, a call with year 6 returns
+						// the value for year 5. With no key up to year, the flat
+						// EEGUmlage_CtProkWh is returned.
+						EEGUmlage = (decimal) m_EEGUmlage_CtProkWhDetail[jahre];
 					}
 				}
 				jahre++;
