@@ -906,11 +906,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 else if (reader.IsStartElement("powerlossDetail"))
                 {
                     // The "powerlossDetail" elements written from paymentAfterEegDetails are read
-                    // back into profitDetail, not paymentAfterEegDetails. A year key that already
-                    // came from a "profitdetail" element makes Add throw.
+                    // back into paymentAfterEegDetails.
                     monthIndex = XmlConvert.ToInt32(reader.GetAttribute("year"));
                     detailValue = XmlConvert.ToDecimal(reader.ReadElementString("powerlossDetail"));
-                    profitDetail.Add(monthIndex, detailValue);
+                    paymentAfterEegDetails.Add(monthIndex, detailValue);
                 }
 
                 else if (reader.IsStartElement("powerloss"))
