@@ -346,10 +346,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data{
             PaymentEegRestrictionAfter2009 p_PaymentEegRestrictionAfter2011, 
                    decimal p_plantSize_kWp)
         {
-            decimal	grundverguetung = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.bis30kWp);
-            decimal odp100 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.bis100kWp);
-            decimal odp1000 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.bis1000kWp);
-            decimal odpGroesser1000 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.Groesser1000kWp);
+            // For 2010 the band rates are read unreduced, because the cuts are applied to the
+            // blended result below.
+            int bandMonat = p_jahrDerInbetriebnahme == 2010 ? 1 : p_monatDerInbetriebnahme;
+            decimal	grundverguetung = GetVerguetungsSatz(p_jahrDerInbetriebnahme, bandMonat, AnlagenTyp.bis30kWp);
+            decimal odp100 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, bandMonat, AnlagenTyp.bis100kWp);
+            decimal odp1000 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, bandMonat, AnlagenTyp.bis1000kWp);
+            decimal odpGroesser1000 = GetVerguetungsSatz(p_jahrDerInbetriebnahme, bandMonat, AnlagenTyp.Groesser1000kWp);
             decimal mindestverguetung = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.Mindesverguetung);
             decimal fassadenbonus = GetVerguetungsSatz(p_jahrDerInbetriebnahme, p_monatDerInbetriebnahme, AnlagenTyp.Fasade);
             decimal payment;
