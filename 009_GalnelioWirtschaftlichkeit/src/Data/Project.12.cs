@@ -167,11 +167,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // entries are read as percentage rates from position limit onward.
             if (this.eigenstromnutzung.EEGCommonIndex != null && this.eigenstromnutzung.EEGCommonIndex.Count != 0)
             {
-                // Year 1 takes the first EEGCommonIndex entry as an absolute value rather than a
-                // rate applied to Index.
+                // Year 1 returns the unescalated base index.
                 if (year == 1)
                 {
-                    return (decimal)this.eigenstromnutzung.EEGCommonIndex[0];
+                    return result;
                 }
 
                 // Escalation starts at limit, so only years after the Duration boundary are
@@ -207,8 +206,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal sum = 0;
             if (this.LastYear >= 0)
             {
-                // The loop runs from year 0 and excludes LastYear.
-                for (int year = 0; year < this.LastYear; year++)
+                // The loop runs from year 0 and includes LastYear.
+                for (int year = 0; year <= this.LastYear; year++)
                 {
                     sum += this.VermiedeneStrombezugskosten(year);
                 }
