@@ -320,9 +320,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             decimal capital = 0, lastBalance = 0;
             for (year = 1; year <= LastYear; year++)
             {
-                // Balance2 values are summed year by year with their sign reversed, so lastBalance
-                // tracks the running deficit as a positive amount.
-                lastBalance -= Balance2(year);
+                // Balance2 values are summed year by year, so lastBalance tracks the running
+                // balance and a deficit shows as a negative amount.
+                lastBalance += Balance2(year);
 
                 // Capital keeps the lowest running value reached, starting at 0; the negated
                 // result is the largest extra own capital needed, or 0 if the balance never drops
