@@ -32,7 +32,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             if (p_Year == 1)
             {
-                return preis;
+                return preis + direktverguetung;
             }
 
             // Year n compounds n-1 times, so the increase starts from year 2.
