@@ -327,9 +327,8 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 			// which PaintDiagram sets before drawing.
 			p1.X = (int)GetXPos(this.data.XCount) + 20;
 
-			// The 0 % label is placed at the bottom of the range, while second-scale lines draw 0
-			// at the zero line; both match only when nothing is negative.
-			p1.Y = (int)GetYPos(yRangeMin);
+			// The 0 % label is placed at the zero line, where second-scale lines draw 0.
+			p1.Y = (int)GetYPos(0);
 			text = Galnelio.Wirtschaftlichkeit.Helper.Helper.Decimal2String(0, 0);
 			DrawUnit(graphics, pos, p1, text + "<PERCENT>", Axis.YAxisRight);
 
@@ -647,7 +646,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 		{
 			// Inverse of GetXPos with rounding to the nearest index; it ignores pos.X, so it
 			// matches only when the drawing offset is zero.
-			return (int)((xPos - origin.X) / factorX + 0.5f);
+			return Math.Max(0, Math.Min(data.XCount - 1, (int)((xPos - origin.X) / factorX + 0.5f)));
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
@@ -720,6 +719,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 				{
 					posX = xPos - 1;
 				}
+				posX = Math.Max(0, Math.Min(data.XCount - 1, posX));
 				p2.X = (int)GetXPos(posX) - this.pos.X;
 				p2.Y = (int)GetYPos(data.GetLineData(line, posX)) - this.pos.Y;
 
@@ -772,6 +772,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 				{
 					posX = xPos - 1;
 				}
+				posX = Math.Max(0, Math.Min(data.XCount - 1, posX));
 				p2.X = (int)GetXPos(posX) - this.pos.X;
 				p2.Y = (int)GetYPos(this.yRangeMax * data.GetLineDataZweiteSkala(line, posX)) - this.pos.Y;
 
