@@ -33,9 +33,9 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 			get
 			{
 				if (Project == null) return 1;
-				// Both parts must hold, so an installation from January to March of a later year,
-				// e.g. 2013/2, still passes on to the Direktverbrauch check.
-				if (Project.Installation.Year >= 2012 && Project.Installation.Month >= 4) return 1;
+				// Any installation from April 2012 on, including January to March of a later year,
+				// e.g. 2013/2, shows a single line.
+				if (Project.Installation.Year > 2012 || (Project.Installation.Year == 2012 && Project.Installation.Month >= 4)) return 1;
 				if (!Project.Eigenstromnutzung.Direktverbrauch) return 1;
 
 				// Two lines only when the installation date passes the check above and
@@ -57,7 +57,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 			get
 			{
 				if (Project == null) return 1;
-				if (Project.Installation.Year >= 2012 && Project.Installation.Month >= 4) return 1;
+				if (Project.Installation.Year > 2012 || (Project.Installation.Year == 2012 && Project.Installation.Month >= 4)) return 1;
 				// Mirrors LineCount, so block and line series appear or vanish together.
 				if (Project.Eigenstromnutzung.Direktverbrauch) return 2;
 
