@@ -129,7 +129,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
                 if (step == 0)
                     return 0;
                 else
-                    return (end - begin + 1) / step;
+                    return (end - begin + step) / step;
             }
         }
 
