@@ -160,11 +160,11 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 					stringFormat.LineAlignment = StringAlignment.Center;
 					break;
 				case Axis.YAxisRight:
-					// Right-axis units start two pixels right of the axis but keep far alignment
-					// as given.
+					// Right-axis units start two pixels right of the axis and are left-aligned
+					// so they begin at the axis.
 					pt.X = pos.X + 2;
 					pt.Y = pos.Y;
-					stringFormat.Alignment = StringAlignment.Far;
+					stringFormat.Alignment = StringAlignment.Near;
 					stringFormat.LineAlignment = StringAlignment.Center;
 					break;
 			}
