@@ -6,7 +6,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
         {
             // CurrentInfo is read-only, so a clone is needed before changing any property.
             System.Globalization.NumberFormatInfo nfi = (System.Globalization.NumberFormatInfo)System.Globalization.NumberFormatInfo.CurrentInfo.Clone();
-            nfi.NumberDecimalDigits = digits;
+            nfi.CurrencyDecimalDigits = digits;
             return val.ToString("c", nfi);
         }
     }
