@@ -243,7 +243,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         /// <returns><c>true</c>, wenn beide Objekte gleichen Wert haben, sonst ist der Rückgabewert <c>false</c></returns>
         public bool Equals(BasisKlasse other)
         {
-            return true;
+            return Equals(this, other);
         }
     }
 }
