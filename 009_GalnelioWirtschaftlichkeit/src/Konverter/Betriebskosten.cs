@@ -94,8 +94,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 
     public void ReadXml( XmlReader reader )
     {
-      // Any exception while parsing is swallowed, so a malformed file leaves this object partly
-      // filled with whatever was read before the failure.
+      // Any exception while parsing is passed on to the caller, so a malformed file is not taken
+      // as read.
       try
       {
         // An empty element such as <Betriebskosten/> has no end tag, so it is consumed whole here
@@ -130,6 +130,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
       }
       catch( Exception )
       {
+        throw;
       }
     }
 
