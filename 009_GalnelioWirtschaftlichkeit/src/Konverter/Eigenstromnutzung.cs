@@ -676,8 +676,12 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         }
                         while (p_XmlReader.MoveToNextAttribute());
                     }
-                    // The element itself is not consumed here; the reader is left on its last
-                    // attribute. The caller's loop then moves past it with Read.
+                    else
+                    {
+                        p_XmlReader.Read();
+                    }
+                    // With attributes the element itself is not consumed here; the reader is left
+                    // on its last attribute. The caller's loop then moves past it with Read.
                     break;
 
                 case 12:
@@ -696,6 +700,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         }
                         while (p_XmlReader.MoveToNextAttribute());
                     }
+                    else
+                    {
+                        p_XmlReader.Read();
+                    }
                     break;
 
                 case 13:
@@ -712,6 +720,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                             }
                         }
                         while (p_XmlReader.MoveToNextAttribute());
+                    }
+                    else
+                    {
+                        p_XmlReader.Read();
                     }
                     break;
 
@@ -730,6 +742,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         }
                         while (p_XmlReader.MoveToNextAttribute());
                     }
+                    else
+                    {
+                        p_XmlReader.Read();
+                    }
                     break;
 
                 case 15:
@@ -746,6 +762,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                             }
                         }
                         while (p_XmlReader.MoveToNextAttribute());
+                    }
+                    else
+                    {
+                        p_XmlReader.Read();
                     }
                     break;
 
