@@ -58,10 +58,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             this.Kalkulationszinsfuss = p_Finanzierung.Kalkulationszinsfuss;
             this.Habenzinsfuss = p_Finanzierung.Habenzinsfuss;
 
-            // The copy shares the same list instance as the source, so adding or removing loans on
-            // either object affects both; the investment costs and tax settings, by contrast, are
-            // copied into new instances.
-            this.KreditListe = p_Finanzierung.KreditListe;
+            // The copy gets its own list instance, so adding or removing loans on either object
+            // does not affect the other; the loan objects themselves are still shared, whereas the
+            // investment costs and tax settings are copied into new instances.
+            this.KreditListe = p_Finanzierung.KreditListe == null ? null : new List<Kredit>(p_Finanzierung.KreditListe);
         }
 
         /// <summary>
