@@ -317,7 +317,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter {
 
         /// <summary>
         /// Two nulls count as equal, and exactly one null counts as unequal. After that, all
-        /// seventeen stored values must match, with decimals compared numerically, so 1.0 equals
+        /// eighteen stored values must match, with decimals compared numerically, so 1.0 equals
         /// 1.00.
         /// </summary>
         public static bool Equals(Investitionskosten p_objA, Investitionskosten p_objB) {
@@ -340,6 +340,9 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter {
                 return false;
 
             if (p_objA.GesamtsummePauschal != p_objB.GesamtsummePauschal)
+                return false;
+
+            if (p_objA.GesamtsummeSpezifisch != p_objB.GesamtsummeSpezifisch)
                 return false;
 
             if (p_objA.Zuschuesse != p_objB.Zuschuesse)
