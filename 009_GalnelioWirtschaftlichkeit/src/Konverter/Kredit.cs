@@ -70,8 +70,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         /// <param name="reader">Referenz auf ein XmlReader-Objekt.</param>
         public void ReadXml(System.Xml.XmlReader reader)
         {
-            // Any exception ends reading silently. Values read up to that point stay set, and the
-            // reader may be left inside the element.
+            // Any exception ends reading and is passed on to the caller. Values read up to that
+            // point stay set, and the reader may be left inside the element.
             try
             {
                 if (!reader.IsEmptyElement)
@@ -114,6 +114,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             }
             catch (Exception)
             {
+                throw;
             }
         }
 
