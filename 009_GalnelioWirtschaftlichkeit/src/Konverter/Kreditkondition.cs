@@ -228,7 +228,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     {
                         if (p_objB.VariantenListe == null)
                         {
-                            return true;
+                            return p_objA.VariantenListe.Count == 0;
                         }
                         {
                             // Variant lists of different lengths are unequal. Otherwise, variants
@@ -246,6 +246,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                                 }
                             }
                         }
+                    }
+                    else if (p_objB.VariantenListe != null && p_objB.VariantenListe.Count != 0)
+                    {
+                        return false;
                     }
                 }
                 else
