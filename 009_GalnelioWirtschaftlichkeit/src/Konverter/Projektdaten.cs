@@ -67,8 +67,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 			/// <param name="p_Projektdaten">zu kopierende Projektdaten</param>
 			public Projektdaten(Projektdaten p_Projektdaten)
 			{
-			    // Anlagentyp and Betreiberdaten are assigned by reference, not duplicated, so
-			    // changes through the copy reach the source.
+			    // Anlagentyp is assigned by reference, not duplicated, so changes through the copy
+			    // reach the source. Betreiberdaten is copied as a new contact.
 			    this.Anlagentyp = p_Projektdaten.Anlagentyp;
 			    this.Anlagengroesse = p_Projektdaten.Anlagengroesse;
 			    this.SpezJahresertrag = p_Projektdaten.SpezJahresertrag;
@@ -81,12 +81,13 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 			    this.EinspeiseverguetungNachEEGZeitraum = p_Projektdaten.EinspeiseverguetungNachEEGZeitraum;
 			    this.Projektbezeichnung = p_Projektdaten.Projektbezeichnung;
 			    this.VerguetungBerechnenAus = p_Projektdaten.VerguetungBerechnenAus;
-			    this.Betreiberdaten = p_Projektdaten.Betreiberdaten;
+			    this.Betreiberdaten = p_Projektdaten.Betreiberdaten == null ? null : new Kontakt(p_Projektdaten.Betreiberdaten);
 				this.EinspeiseverguetungManuellCombo = p_Projektdaten.EinspeiseverguetungManuellCombo;
 				this.EinspeiseverguetungVoreinstellungenCombo = p_Projektdaten.EinspeiseverguetungVoreinstellungenCombo;
-			    // Verguetungsdetail is not assigned here, so a copy's table is null. WriteXml then
-			    // writes no VerguetungsDetail element for it.
+			    // Verguetungsdetail is copied as a new table, so the copy and the source do not
+			    // share tariff entries.
 			    this.EinspeiseverguetungNachEEGZeitraumCombo = p_Projektdaten.EinspeiseverguetungNachEEGZeitraumCombo;
+			    this.Verguetungsdetail = p_Projektdaten.Verguetungsdetail == null ? null : (Hashtable)p_Projektdaten.Verguetungsdetail.Clone();
 			}
 			
 			/// <summary>
@@ -606,6 +607,10 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 								}
 							}
 						}
+						else
+						{
+							reader.Skip();
+						}
 						break;
 					default:
 						return false;
@@ -656,14 +661,16 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 						if(Verguetungsdetail.Count > 0)
 						{
 							writer.WriteStartElement("VerguetungsDetail");
-							// Entries are written as Wert0 up to Wert(Count-1), looked up by int
-							// key. Every key from 0 to Count-1 must therefore exist and hold a
-							// decimal. A missing key gives null, and the cast throws. The catch
+							// Entries are written as Wert plus their int key, in ascending key
+							// order, so a table with gaps or not starting at 0 is kept as it is.
+							// Every value must hold a decimal, otherwise the cast throws. The catch
 							// below reports that on the console and the remaining elements are
 							// still written.
-							for(int i=0; i<Verguetungsdetail.Count; i++)
+							ArrayList keys = new ArrayList(Verguetungsdetail.Keys);
+							keys.Sort();
+							foreach(object key in keys)
 							{
-								writer.WriteAttributeString("Wert"+i,XmlConvert.ToString((decimal)Verguetungsdetail[i]));
+								writer.WriteAttributeString("Wert"+key,XmlConvert.ToString((decimal)Verguetungsdetail[key]));
 							}
 							writer.WriteEndElement();
 						}
@@ -762,8 +769,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 			/// <returns>Kopierte Objektreferenz</returns>
 			public object Copy()
 			{
-				// This uses the copy constructor, so the same sharing of Anlagentyp and
-				// Betreiberdaten and the null Verguetungsdetail apply to the result.
+				// This uses the copy constructor, so the same sharing of Anlagentyp and the
+				// copied Betreiberdaten and Verguetungsdetail apply to the result.
 				return new Projektdaten(this);
 			}
 
