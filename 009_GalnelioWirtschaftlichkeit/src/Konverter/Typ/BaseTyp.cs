@@ -60,7 +60,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
                 }
                 reader.ReadEndElement();
             }
-            catch (Exception) { }
+            catch (Exception) { throw; }
         }
 
         public virtual void WriteXml(XmlWriter writer)
