@@ -78,8 +78,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
                 if ((true 
                             == (name == "Anwort")))
                 {
-                    // The element text is parsed as an integer and cast to EnumJaNein.
-                    this.Anwort = ((Galnelio.Wirtschaftlichkeit.Data.EnumJaNein)(Galnelio.Wirtschaftlichkeit.Helper.XML.ToInt32(p_reader.ReadElementString())));
+                    // The element text is parsed as an EnumJaNein name or integer value.
+                    this.Anwort = ((Galnelio.Wirtschaftlichkeit.Data.EnumJaNein)(System.Enum.Parse(typeof(Galnelio.Wirtschaftlichkeit.Data.EnumJaNein), p_reader.ReadElementString())));
                 }
                 else
                 {
@@ -89,7 +89,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             return true;
         }
         
-        public void WriteXml(System.Xml.XmlWriter writer)
+        public override void WriteXml(System.Xml.XmlWriter writer)
         {
             writer.WriteElementString("AuswahlTextKey", this.TextKey);
             writer.WriteElementString("Anwort", this.m_Anwort.ToString());
