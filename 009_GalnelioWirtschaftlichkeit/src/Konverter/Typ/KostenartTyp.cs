@@ -65,7 +65,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             if (localName == Resources.xml_Text)
                 this.TextKey = p_reader.ReadElementString();
             else if (localName == Resources.xml_Art)
-                this.Art = (EnumKosten)xmlHelper.ToInt32(p_reader.ReadElementString());
+                this.Art = (EnumKosten)Enum.Parse(typeof(EnumKosten), p_reader.ReadElementString());
             else
                 return false;
             return true;
@@ -74,8 +74,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
         public void WriteXml(XmlWriter writer)
         {
             writer.WriteElementString(Resources.xml_Text, this.TextKey);
-            // Art is written as its enum name, while reading parses it as an integer through
-            // xmlHelper.ToInt32.
+            // Art is written as its enum name; reading parses the name, or an integer value.
             writer.WriteElementString(Resources.xml_Art, this.Art.ToString());
         }
         #endregion
