@@ -595,9 +595,10 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 
             this.graphics = graphics;
             this.overviewMaxSize = new System.Drawing.SizeF(-1, -1);
-            // The measured full size becomes the width limit, so a single Paint call fits
-            // everything and never has to stop early.
+            // The measured full size, shifted by the start position, becomes the width limit, so a
+            // single Paint call fits everything and never has to stop early.
             this.overviewMaxSize = this.GetSize(graphics);
+            this.overviewMaxSize.Width += pos.X;
             if (this.data != null)
             {
                 curPos.Y = this.DoSection(OverviewSection.Head, curPos, this.maxHeightHead, true).Height;
@@ -624,7 +625,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             this.graphics = graphics;
             // The page size sets the column limit. Columns that would go past this width continue
             // on the next call.
-            this.overviewMaxSize = new System.Drawing.SizeF(rect.Size);
+            this.overviewMaxSize = new System.Drawing.SizeF(rect.Right, rect.Bottom);
             if (this.data == null)
             {
                 return true;
