@@ -58,8 +58,8 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
         {
           // Keys count from 1, so key 1 maps to the installation year itself. For example, key 3
           // with an installation year of 2010 gives 3 + 2010 - 1 = 2012.
-          key = title + "011670" + ((int)kvp.Key + Project.Installation.Year - 1).ToString() +
-                "012760";
+          key = title + StringTable.GetString("011670") + ((int)kvp.Key + Project.Installation.Year - 1).ToString() +
+                StringTable.GetString("012760");
           value = DocDataControl.Decimal2String((decimal)kvp.Value, 2);
           block.AddItem(new OverviewValue(key, value, unit));
         }
