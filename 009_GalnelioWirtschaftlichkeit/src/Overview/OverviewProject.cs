@@ -448,7 +448,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 					cmpVal = (decimal)project.Installation.PaymentDetail[i];
 					beginMonth = i;
 				}
-				else if (i == project.Installation.PaymentDetail.Count - 1)
+				if (i == project.Installation.PaymentDetail.Count - 1)
 				{
 					string s1 = string.Format(StringTable.GetString("Jahr {0} zu {1}"), beginMonth, project.Installation.Duration);
 					string s2 = Decimal2String(cmpVal, 4);
