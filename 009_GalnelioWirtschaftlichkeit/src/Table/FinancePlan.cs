@@ -91,8 +91,11 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             int firstCreditRow = 10;
 
             // The three self-consumption rows move the credit block down.
-            if (Project.Eigenstromnutzung.Direktverbrauch)
-                firstCreditRow += 2;
+            if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+                firstCreditRow += 3;
+
+            if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+                firstCreditRow++;
 
             if (Project.CreditCount <= 0)
                 return null;
