@@ -74,7 +74,13 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             //Anzahl Header+Footer Zeilen
             startLine = 6;
 
-            // With six rows or fewer there can be no credit row, so there is no credit.
+            if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+                startLine += 3; //Eigenstromnutzung, Verringerte Bezugskosten, EEG-Umlage
+
+            if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+                startLine += 1; //Direktvermarktung
+
+            // With no rows beyond the offset there can be no credit row, so there is no credit.
             if (rows <= startLine)
                 return null;
 
