@@ -118,9 +118,17 @@ public class ResultPlan : Plan
 	public override Credit getToolTipCredit(int p_row)
 	{
 		// The first credit interest row sits at index 7 plus one for each of residual, repair
-		// reserve and deconstruction; this only matches CalculatePlan when neither the
-		// self-consumption block nor the direct marketing row is shown.
+		// reserve and deconstruction, plus the self-consumption block and the direct marketing
+		// row when CalculatePlan writes them.
 		int num = 7;
+		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			num += 3;
+		}
+		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
+		{
+			num++;
+		}
 		if (Project.HasResidual())
 		{
 			num++;
