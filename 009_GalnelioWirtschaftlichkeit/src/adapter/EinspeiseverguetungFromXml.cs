@@ -73,7 +73,7 @@ namespace Galnelio.Wirtschaftlichkeit.adapter
             }
             // This runs after the reader is disposed. m_Logging is never cleared, so a second call
             // passes the messages of earlier calls along with its own.
-            Eingelesen(m_Logging);
+            Eingelesen?.Invoke(m_Logging);
         }
 
         /// <summary>
@@ -831,6 +831,11 @@ namespace Galnelio.Wirtschaftlichkeit.adapter
         private static void FillListeErlaubteWerteFromXml(XmlReader p_XmlReader, List<IErlaubterWert> p_ListeErlaubteWerte, List<string> p_Logging)
         {
             string _xmlElementLocalNameExit    =   p_XmlReader.LocalName;
+            if (p_XmlReader.IsEmptyElement)
+            {
+                p_XmlReader.Read();
+                return;
+            }
             p_XmlReader.ReadStartElement(_xmlElementLocalNameExit);
 
             while(p_XmlReader.LocalName != _xmlElementLocalNameExit || p_XmlReader.NodeType != XmlNodeType.EndElement)
@@ -885,6 +890,8 @@ namespace Galnelio.Wirtschaftlichkeit.adapter
         private static void FillListeSchwellenFromXml(XmlReader p_XmlReader, List<ISchwelle> p_ListeSchwellen)
         {
             string _xmlElementLocalNameExit    =   p_XmlReader.LocalName;
+            if (p_XmlReader.IsEmptyElement)
+                return;
             p_XmlReader.ReadStartElement(_xmlElementLocalNameExit);
 
             while (p_XmlReader.LocalName != _xmlElementLocalNameExit || p_XmlReader.NodeType != XmlNodeType.EndElement)
