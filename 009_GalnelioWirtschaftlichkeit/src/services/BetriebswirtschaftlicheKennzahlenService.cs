@@ -120,10 +120,10 @@ namespace Galnelio.Wirtschaftlichkeit.services
 			try
 			{
 				double aktuellerWert = -p_Investitionssumme;
-				// Loop starts at 1 and stops before Length, so the last year's surplus is never
-				// added; the result is the 1-based year in which the running sum first turns
+				// Loop runs from 1 through Length, so every year's surplus is added; the
+				// result is the 1-based year in which the running sum first turns
 				// positive, or 0 if it never does.
-				for (int pos = 1; pos < p_ArrJaehrlicherUeberschuss.Length; pos++)
+				for (int pos = 1; pos <= p_ArrJaehrlicherUeberschuss.Length; pos++)
 				{
 					aktuellerWert += p_ArrJaehrlicherUeberschuss[pos - 1];
 					if (aktuellerWert > 0)
