@@ -592,10 +592,10 @@ namespace Galnelio.Wirtschaftlichkeit.services
                             l_KreditMonatswerte.TilgungsRaten[l_MonatsIndex] = p_Kredithoehe / (l_AnzahlMonatsraten - l_AnzahlMonateTilgungsfrei) * p_Tilgungsfrequenz.MonateBisNaechsteZahlung;
                         }
 
-                        // The first rate is used through the month whose index equals the
-                        // fixed-rate month count. This boundary differs from the annuity branch,
-                        // which switches at that index.
-                        l_KreditMonatswerte.Zinszahlung[l_MonatsIndex] = l_KreditMonatswerte.Darlehensstand[l_MonatsIndex] * ((l_MonatsIndex <= l_AnzahlMonateZinsbindung ? p_KreditZinssatzInProzent : p_KreditZinssatzNachZinsbindungInProzent) / 100) / l_Zeitabschnitt;
+                        // The first rate is used up to, but not including, the month whose index
+                        // equals the fixed-rate month count. This is the same boundary as in the
+                        // annuity branch, which switches at that index.
+                        l_KreditMonatswerte.Zinszahlung[l_MonatsIndex] = l_KreditMonatswerte.Darlehensstand[l_MonatsIndex] * ((l_MonatsIndex < l_AnzahlMonateZinsbindung ? p_KreditZinssatzInProzent : p_KreditZinssatzNachZinsbindungInProzent) / 100) / l_Zeitabschnitt;
                         // For an installment loan the payment is the fixed repayment plus falling
                         // interest, so it decreases over time.
                         l_KreditMonatswerte.Annuitaet[l_MonatsIndex] = l_KreditMonatswerte.TilgungsRaten[l_MonatsIndex] + l_KreditMonatswerte.Zinszahlung[l_MonatsIndex];
