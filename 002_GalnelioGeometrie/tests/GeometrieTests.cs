@@ -73,6 +73,23 @@ namespace Galnelio.Geometrie.Tests
         }
 
         [Fact]
+        public void DoTriangulation_ConcavePolygonKeepsNoTriangleOverTheNotch()
+        {
+            // The left side holds a notch that reaches in to (3,2). The diagonal (0,0)-(10,10)
+            // runs through the notch, though its midpoint lies inside.
+            var notched = new List<Point>
+            {
+                new Point(0, 0), new Point(10, 0), new Point(10, 10), new Point(0, 10),
+                new Point(-2, 4), new Point(3, 2), new Point(-2, 1)
+            };
+
+            List<Triangle> triangles = Triangulate.doTriangulation(notched);
+
+            Assert.DoesNotContain(new Triangle(0, 0, 10, 0, 10, 10), triangles);
+            Assert.Equal(105.5, Area(triangles), 6);
+        }
+
+        [Fact]
         public void DoTriangulation_ThreePointsAreOneTriangle_FewerThrow()
         {
             Assert.Single(Triangulate.doTriangulation(new List<Point> { new Point(0, 0), new Point(1, 0), new Point(0, 1) }));
