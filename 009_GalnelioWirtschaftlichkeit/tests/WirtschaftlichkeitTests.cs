@@ -547,6 +547,38 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ADiagramInStepsOfFiveYearsEndsWithTheLastYear()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Diagram.LiquidityDiagram();
+            daten.Project = TestInit.Projekt(1, 0).GetDataProject(false);
+            daten.YearEnd = 20;
+            daten.YearStep = 5;
+            // Years 0, 5, 10, 15 and 20; year 20 of a plant from 2013 is 2032.
+            Assert.Equal(5, daten.XCount);
+            Assert.Equal("2032", daten.GetXTitle(4));
+        }
+
+        [Fact]
+        public void HoveringPastTheLastYearOfADiagramReadsTheLastYear()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Diagram.LiquidityDiagram();
+            daten.Project = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            daten.YearEnd = daten.Project.LastYear;
+            daten.YearStep = 1;
+            var diagramm = Galnelio.Wirtschaftlichkeit.Diagram.DiagramFactory.CreateStdDiagram();
+            var bild = Leer();
+            using (var g = Graphics.FromImage(bild))
+                diagramm.PaintDiagram(g, new Point(0, 0), daten);
+            // The plot of the screen diagram spans x 70 to 530, y 60 to 390.
+            for (int y = 61; y < 390; y += 2)
+            {
+                var wert = diagramm.GetValueAtPos(new Point(528, y));
+                if (wert != null)
+                    Assert.Equal(daten.XCount - 1, wert.XValue);
+            }
+        }
+
+        [Fact]
         public void TheFacadeShowsTheProgramsProjectInTheTableAndDiagramControls()
         {
             var projekt = TestInit.Projekt(4, 5000m);
@@ -558,6 +590,28 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             var bild = Leer();
             tabelle.DrawToBitmap(bild, new Rectangle(0, 0, 800, 600));
             Assert.True(Gezeichnet(bild) > 1000);
+        }
+
+        [Fact]
+        public void TheOverviewListsTheTariffAfterItsLastChange()
+        {
+            // The manual tariff runs 20 years, the tariff after the EEG period covers year 21.
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.EinspeiseverguetungManuellCombo = 20;
+            projekt.WirtProjektdaten.EinspeiseverguetungNachEEGZeitraum = 0.05m;
+            projekt.WirtProjektdaten.EinspeiseverguetungNachEEGZeitraumCombo = 21;
+            var daten = new Galnelio.Wirtschaftlichkeit.Overview.OverviewShort();
+            daten.Project = projekt.GetDataProject(false);
+            var block = daten.CreateTechDataBlock();
+            var werte = new List<string>();
+            for (int i = 0; i < block.ItemCount; i++)
+            {
+                var wert = block.GetItem(i) as Galnelio.Wirtschaftlichkeit.Overview.OverviewValue;
+                if (wert != null)
+                    werte.Add(wert.Val);
+            }
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(0.10m, 4), werte);
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(0.05m, 4), werte);
         }
 
         [Fact]
