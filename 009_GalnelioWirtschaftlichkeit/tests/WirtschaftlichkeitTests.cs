@@ -158,6 +158,15 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void AnInstalmentLoanTakesTheFollowUpRateRightAfterTheFixedPeriod()
+        {
+            // One year fixed at 3 %, then 6 %: month 12 pays 3 % on 109,000, month 13 6 % on 108,000.
+            var werte = KreditService.Instance.BerechneRatenkredit(120000, 10, 3, 1, 6, 0, K.Typ.Tilgungsfrequenz.Monatlich);
+            Assert.Equal(272.50, werte.Zinszahlung[11], 2);
+            Assert.Equal(540, werte.Zinszahlung[12], 2);
+        }
+
+        [Fact]
         public void AYearlyAnnuityLoanPaysOncePerYear()
         {
             var werte = KreditService.Instance.BerechneAnnuitaetendarlehen(100000, 10, 5, 10, 5, 0, K.Typ.Tilgungsfrequenz.Jaehrlich, 1);
@@ -185,6 +194,13 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             // 9000 a year for 20 years at 4 %: 9000 * 13.590326 - 100000.
             Assert.Equal(22312.94, dienst.CalcKapitalwert(start, 100000, Ueberschuss, 4), 2);
             Assert.Equal(12, dienst.CalcDynamischeAmortisation(100000, Ueberschuss));
+        }
+
+        [Fact]
+        public void TheInvestmentCanBeRecoveredInTheLastYear()
+        {
+            // 19 years bring 171,000, the twentieth 180,000.
+            Assert.Equal(20, BetriebswirtschaftlicheKennzahlenService.Instance.CalcDynamischeAmortisation(175000, Ueberschuss));
         }
     }
 
@@ -271,6 +287,14 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ACreditDearerThanTheIncomeNeedsAdditionalOwnCapital()
+        {
+            // The annuity of 1554.05 exceeds the income (1031, then 1000) for ten years.
+            var p = TestInit.Projekt(1, 12000m).GetDataProject(false);
+            Assert.Equal(523.05m + 9 * 554.05m, Math.Round(p.AdditionalOwnCap(), 1));
+        }
+
+        [Fact]
         public void ACreditIsRepaidWholeForEveryFrequencyAndStartMonth()
         {
             foreach (var frequenz in K.Typ.Tilgungsfrequenz.getAlleTilgungsfrequenzen())
@@ -328,6 +352,26 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Equal(700m, p.Income(3));
             Assert.Equal(772.50m, p.VermiedeneStrombezugskosten(4));
             Assert.Equal(p.Liquidity(4) + 772.50m, p.LiquidityDirektverbrauch(4));
+        }
+
+        [Fact]
+        public void TheDirectMarketingPriceIncludesTheMarketPremiumFromTheFirstYear()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2015;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja,
+                VerguetungDirektvermarktung = 0.05m,
+                PreissteigerungDirektvermarktung = 2m
+            };
+            projekt.WirtEigenstromnutzung.setDirektvermarktungsMarktPraemie(0.02m);
+            var p = projekt.GetDataProject(false);
+            // 0.05 plus 0.02 premium; only the price rises, 2 % a year.
+            Assert.Equal(0.07m, p.GetDirektvermarktungsPreisProkWh(1));
+            Assert.Equal(0.071m, p.GetDirektvermarktungsPreisProkWh(2));
         }
 
         [Fact]
