@@ -561,6 +561,11 @@ namespace Galnelio.Wirtschaftlichkeit.adapter
                         continue;
                     case "Anlagentypen":
                         string _xmlElementLocalNameInnerExit = p_XmlReader.LocalName;
+                        if (p_XmlReader.IsEmptyElement)
+                        {
+                            p_XmlReader.Read();
+                            continue;
+                        }
                         // The wrapper's name bounds the inner loop the same way the outer name
                         // bounds the outer one.
                         p_XmlReader.ReadStartElement(_xmlElementLocalNameInnerExit);
