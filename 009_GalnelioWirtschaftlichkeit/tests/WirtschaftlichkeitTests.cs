@@ -453,6 +453,17 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ATariffTableThatDoesNotStartAtYearZeroIsSavedAndReadBack()
+        {
+            // A file in the older layout gives a single tariff under key 1.
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.Verguetungsdetail = new System.Collections.Hashtable { { 1, 0.2874m } };
+            var gelesen = new K.Projekt();
+            gelesen.ReadXml(Geschrieben("Wirtschaftlichkeit", projekt.WriteXml));
+            Assert.Equal(0.2874m, gelesen.WirtProjektdaten.Verguetungsdetail[1]);
+        }
+
+        [Fact]
         public void AnEngineProjectFileIsReadBackAsWritten()
         {
             var p = TestInit.Projekt(4, 5000m).GetDataProject(false);
