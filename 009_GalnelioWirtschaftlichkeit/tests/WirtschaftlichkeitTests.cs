@@ -158,6 +158,15 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void AnInstalmentLoanTakesTheFollowUpRateRightAfterTheFixedPeriod()
+        {
+            // One year fixed at 3 %, then 6 %: month 12 pays 3 % on 109,000, month 13 6 % on 108,000.
+            var werte = KreditService.Instance.BerechneRatenkredit(120000, 10, 3, 1, 6, 0, K.Typ.Tilgungsfrequenz.Monatlich);
+            Assert.Equal(272.50, werte.Zinszahlung[11], 2);
+            Assert.Equal(540, werte.Zinszahlung[12], 2);
+        }
+
+        [Fact]
         public void AYearlyAnnuityLoanPaysOncePerYear()
         {
             var werte = KreditService.Instance.BerechneAnnuitaetendarlehen(100000, 10, 5, 10, 5, 0, K.Typ.Tilgungsfrequenz.Jaehrlich, 1);
@@ -185,6 +194,13 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             // 9000 a year for 20 years at 4 %: 9000 * 13.590326 - 100000.
             Assert.Equal(22312.94, dienst.CalcKapitalwert(start, 100000, Ueberschuss, 4), 2);
             Assert.Equal(12, dienst.CalcDynamischeAmortisation(100000, Ueberschuss));
+        }
+
+        [Fact]
+        public void TheInvestmentCanBeRecoveredInTheLastYear()
+        {
+            // 19 years bring 171,000, the twentieth 180,000.
+            Assert.Equal(20, BetriebswirtschaftlicheKennzahlenService.Instance.CalcDynamischeAmortisation(175000, Ueberschuss));
         }
     }
 
@@ -271,6 +287,14 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ACreditDearerThanTheIncomeNeedsAdditionalOwnCapital()
+        {
+            // The annuity of 1554.05 exceeds the income (1031, then 1000) for ten years.
+            var p = TestInit.Projekt(1, 12000m).GetDataProject(false);
+            Assert.Equal(523.05m + 9 * 554.05m, Math.Round(p.AdditionalOwnCap(), 1));
+        }
+
+        [Fact]
         public void ACreditIsRepaidWholeForEveryFrequencyAndStartMonth()
         {
             foreach (var frequenz in K.Typ.Tilgungsfrequenz.getAlleTilgungsfrequenzen())
@@ -328,6 +352,26 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Equal(700m, p.Income(3));
             Assert.Equal(772.50m, p.VermiedeneStrombezugskosten(4));
             Assert.Equal(p.Liquidity(4) + 772.50m, p.LiquidityDirektverbrauch(4));
+        }
+
+        [Fact]
+        public void TheDirectMarketingPriceIncludesTheMarketPremiumFromTheFirstYear()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2015;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja,
+                VerguetungDirektvermarktung = 0.05m,
+                PreissteigerungDirektvermarktung = 2m
+            };
+            projekt.WirtEigenstromnutzung.setDirektvermarktungsMarktPraemie(0.02m);
+            var p = projekt.GetDataProject(false);
+            // 0.05 plus 0.02 premium; only the price rises, 2 % a year.
+            Assert.Equal(0.07m, p.GetDirektvermarktungsPreisProkWh(1));
+            Assert.Equal(0.071m, p.GetDirektvermarktungsPreisProkWh(2));
         }
 
         [Fact]
@@ -406,6 +450,17 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Equal(a.Tax.IncomeTax, b.Tax.IncomeTax);
             Assert.Equal(1, b.Financing.CreditCount);
             Assert.Equal(a.Liquidity(3), b.Liquidity(3));
+        }
+
+        [Fact]
+        public void ATariffTableThatDoesNotStartAtYearZeroIsSavedAndReadBack()
+        {
+            // A file in the older layout gives a single tariff under key 1.
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.Verguetungsdetail = new System.Collections.Hashtable { { 1, 0.2874m } };
+            var gelesen = new K.Projekt();
+            gelesen.ReadXml(Geschrieben("Wirtschaftlichkeit", projekt.WriteXml));
+            Assert.Equal(0.2874m, gelesen.WirtProjektdaten.Verguetungsdetail[1]);
         }
 
         [Fact]
@@ -547,6 +602,38 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ADiagramInStepsOfFiveYearsEndsWithTheLastYear()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Diagram.LiquidityDiagram();
+            daten.Project = TestInit.Projekt(1, 0).GetDataProject(false);
+            daten.YearEnd = 20;
+            daten.YearStep = 5;
+            // Years 0, 5, 10, 15 and 20; year 20 of a plant from 2013 is 2032.
+            Assert.Equal(5, daten.XCount);
+            Assert.Equal("2032", daten.GetXTitle(4));
+        }
+
+        [Fact]
+        public void HoveringPastTheLastYearOfADiagramReadsTheLastYear()
+        {
+            var daten = new Galnelio.Wirtschaftlichkeit.Diagram.LiquidityDiagram();
+            daten.Project = TestInit.Projekt(4, 5000m).GetDataProject(false);
+            daten.YearEnd = daten.Project.LastYear;
+            daten.YearStep = 1;
+            var diagramm = Galnelio.Wirtschaftlichkeit.Diagram.DiagramFactory.CreateStdDiagram();
+            var bild = Leer();
+            using (var g = Graphics.FromImage(bild))
+                diagramm.PaintDiagram(g, new Point(0, 0), daten);
+            // The plot of the screen diagram spans x 70 to 530, y 60 to 390.
+            for (int y = 61; y < 390; y += 2)
+            {
+                var wert = diagramm.GetValueAtPos(new Point(528, y));
+                if (wert != null)
+                    Assert.Equal(daten.XCount - 1, wert.XValue);
+            }
+        }
+
+        [Fact]
         public void TheFacadeShowsTheProgramsProjectInTheTableAndDiagramControls()
         {
             var projekt = TestInit.Projekt(4, 5000m);
@@ -558,6 +645,28 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             var bild = Leer();
             tabelle.DrawToBitmap(bild, new Rectangle(0, 0, 800, 600));
             Assert.True(Gezeichnet(bild) > 1000);
+        }
+
+        [Fact]
+        public void TheOverviewListsTheTariffAfterItsLastChange()
+        {
+            // The manual tariff runs 20 years, the tariff after the EEG period covers year 21.
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.EinspeiseverguetungManuellCombo = 20;
+            projekt.WirtProjektdaten.EinspeiseverguetungNachEEGZeitraum = 0.05m;
+            projekt.WirtProjektdaten.EinspeiseverguetungNachEEGZeitraumCombo = 21;
+            var daten = new Galnelio.Wirtschaftlichkeit.Overview.OverviewShort();
+            daten.Project = projekt.GetDataProject(false);
+            var block = daten.CreateTechDataBlock();
+            var werte = new List<string>();
+            for (int i = 0; i < block.ItemCount; i++)
+            {
+                var wert = block.GetItem(i) as Galnelio.Wirtschaftlichkeit.Overview.OverviewValue;
+                if (wert != null)
+                    werte.Add(wert.Val);
+            }
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(0.10m, 4), werte);
+            Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(0.05m, 4), werte);
         }
 
         [Fact]
