@@ -6,7 +6,7 @@ Imports System.Runtime.CompilerServices
 
 #End Region
 
-Imports TRIANGLE = Calnovia.Artikel.Haken.KlickTopVarianten
+Imports KLICKTOPVARIANTE = Calnovia.Artikel.Haken.KlickTopVarianten
 Imports VARIANTE = Calnovia.Artikel.Haken.Variante
 
 Namespace Calnovia.Artikel
