@@ -47,8 +47,8 @@ Partial Public Module ModWelroNo
     End Function
 
     ' Konvertiert akku zu A
-    Private Function ConvertAkkuToArtikel(ByVal p_Profil As Object) As Galnelio.Artikel.Artikel
-        Return DirectCast(p_Profil, Galnelio.Artikel.Artikel)
+    Private Function ConvertAkkuToArtikel(ByVal p_Akku As Object) As Galnelio.Artikel.Artikel
+        Return DirectCast(p_Akku, Galnelio.Artikel.Artikel)
     End Function
 
     ' Konvertiert st zu A
