@@ -36,170 +36,170 @@ Partial Public Module ModWelroNo
         Dim akku = getAkkuDatabase()
         If akku IsNot Nothing Then datenbank.AddRange(akku)
 
-        Dim calnoviadrschieb = ModDatenbankCalnovia.getDatabaseArtikelCalnovia()
-        If calnoviadrschieb IsNot Nothing Then datenbank.AddRange(calnoviadrschieb)
+        Dim artikelCalnovia = ModDatenbankCalnovia.getDatabaseArtikelCalnovia()
+        If artikelCalnovia IsNot Nothing Then datenbank.AddRange(artikelCalnovia)
 
         Dim renusoldb = ModDatenbankRenusol.getDatabaseRenusol(False)
         If renusoldb IsNot Nothing Then datenbank.AddRange(renusoldb)
 
-        Dim scwDB = ModDatenbankSolRif.getDatabaseBuegelSchweizer()
-        If scwDB IsNot Nothing Then datenbank.AddRange(scwDB)
+        Dim buegelSchweizer = ModDatenbankSolRif.getDatabaseBuegelSchweizer()
+        If buegelSchweizer IsNot Nothing Then datenbank.AddRange(buegelSchweizer)
 
-        Dim sdbh = ModDatenbankCalnovia.getDatabaseHakenCalnovia()
-        If sdbh IsNot Nothing Then datenbank.AddRange(sdbh)
+        Dim hakenCalnovia = ModDatenbankCalnovia.getDatabaseHakenCalnovia()
+        If hakenCalnovia IsNot Nothing Then datenbank.AddRange(hakenCalnovia)
 
-        Dim hslhdb = ModDatenbankLANNELIA.getDatabaseHakenLANNELIA()
-        If hslhdb IsNot Nothing Then datenbank.AddRange(hslhdb)
+        Dim hakenLANNELIA = ModDatenbankLANNELIA.getDatabaseHakenLANNELIA()
+        If hakenLANNELIA IsNot Nothing Then datenbank.AddRange(hakenLANNELIA)
 
-        Dim juwhdb = ModDatenbankMiveTro.getDatabaseHakenMiveTro()
-        If juwhdb IsNot Nothing Then datenbank.AddRange(juwhdb)
+        Dim hakenMiveTro = ModDatenbankMiveTro.getDatabaseHakenMiveTro()
+        If hakenMiveTro IsNot Nothing Then datenbank.AddRange(hakenMiveTro)
 
-        Dim mptechdb = ModDatenbankRALLATIX.getDatabaseHakenRALLATIX()
-        If mptechdb IsNot Nothing Then datenbank.AddRange(mptechdb)
+        Dim hakenRALLATIX = ModDatenbankRALLATIX.getDatabaseHakenRALLATIX()
+        If hakenRALLATIX IsNot Nothing Then datenbank.AddRange(hakenRALLATIX)
 
-        Dim thesanhdb = ModDatenbankLanvotra.getDatabaseHakenLanvotra()
-        If thesanhdb IsNot Nothing Then datenbank.AddRange(thesanhdb)
+        Dim hakenLanvotra = ModDatenbankLanvotra.getDatabaseHakenLanvotra()
+        If hakenLanvotra IsNot Nothing Then datenbank.AddRange(hakenLanvotra)
 
-        Dim sdbk = ModDatenbankCalnovia.getDatabaseKlemmenCalnovia()
-        If sdbk IsNot Nothing Then datenbank.AddRange(sdbk)
+        Dim klemmenCalnovia = ModDatenbankCalnovia.getDatabaseKlemmenCalnovia()
+        If klemmenCalnovia IsNot Nothing Then datenbank.AddRange(klemmenCalnovia)
 
-        Dim hslkdb = ModDatenbankLANNELIA.getDatabaseKlemmenLANNELIA()
-        If hslkdb IsNot Nothing Then datenbank.AddRange(hslkdb)
+        Dim klemmenLANNELIA = ModDatenbankLANNELIA.getDatabaseKlemmenLANNELIA()
+        If klemmenLANNELIA IsNot Nothing Then datenbank.AddRange(klemmenLANNELIA)
 
-        Dim juwkdb = ModDatenbankMiveTro.getDatabaseKlemmenMiveTro()
-        If juwkdb IsNot Nothing Then datenbank.AddRange(juwkdb)
+        Dim klemmenMiveTro = ModDatenbankMiveTro.getDatabaseKlemmenMiveTro()
+        If klemmenMiveTro IsNot Nothing Then datenbank.AddRange(klemmenMiveTro)
 
-        Dim mptechkdb = ModDatenbankRALLATIX.getDatabaseKlemmenRALLATIX()
-        If mptechkdb IsNot Nothing Then datenbank.AddRange(mptechkdb)
+        Dim klemmenRALLATIX = ModDatenbankRALLATIX.getDatabaseKlemmenRALLATIX()
+        If klemmenRALLATIX IsNot Nothing Then datenbank.AddRange(klemmenRALLATIX)
 
-        Dim thesankdb = ModDatenbankLanvotra.getDatabaseKlemmenLanvotra()
-        If thesankdb IsNot Nothing Then datenbank.AddRange(thesankdb)
+        Dim klemmenLanvotra = ModDatenbankLanvotra.getDatabaseKlemmenLanvotra()
+        If klemmenLanvotra IsNot Nothing Then datenbank.AddRange(klemmenLanvotra)
 
         Dim pvmoduldb = getPVModulDatabase()
         If pvmoduldb IsNot Nothing Then datenbank.AddRange(pvmoduldb)
 
-        Dim wrdb = getWechselrichterpakete()
-        If wrdb IsNot Nothing Then datenbank.AddRange(wrdb)
+        Dim wechselrichterpakete = getWechselrichterpakete()
+        If wechselrichterpakete IsNot Nothing Then datenbank.AddRange(wechselrichterpakete)
 
-        Dim sdbs = ModDatenbankCalnovia.getDatabaseSchieneCalnovia
-        If sdbs IsNot Nothing Then datenbank.AddRange(sdbs)
+        Dim schieneCalnovia = ModDatenbankCalnovia.getDatabaseSchieneCalnovia
+        If schieneCalnovia IsNot Nothing Then datenbank.AddRange(schieneCalnovia)
 
-        Dim juwsdb = ModDatenbankMiveTro.getDatabaseSchieneMiveTro()
-        If juwsdb IsNot Nothing Then datenbank.AddRange(juwsdb)
+        Dim schieneMiveTro = ModDatenbankMiveTro.getDatabaseSchieneMiveTro()
+        If schieneMiveTro IsNot Nothing Then datenbank.AddRange(schieneMiveTro)
 
-        Dim mptecsdb = ModDatenbankRALLATIX.getDatabaseSchieneRALLATIX()
-        If mptecsdb IsNot Nothing Then datenbank.AddRange(mptecsdb)
+        Dim schieneRALLATIX = ModDatenbankRALLATIX.getDatabaseSchieneRALLATIX()
+        If schieneRALLATIX IsNot Nothing Then datenbank.AddRange(schieneRALLATIX)
 
-        Dim thesansdb = ModDatenbankLanvotra.getDatabaseSchieneLanvotra()
-        If thesansdb IsNot Nothing Then datenbank.AddRange(thesansdb)
+        Dim schieneLanvotra = ModDatenbankLanvotra.getDatabaseSchieneLanvotra()
+        If schieneLanvotra IsNot Nothing Then datenbank.AddRange(schieneLanvotra)
 
-        Dim hslsdb = ModDatenbankLANNELIA.getDatabaseSchieneLANNELIA()
-        If hslsdb IsNot Nothing Then datenbank.AddRange(hslsdb)
+        Dim schieneLANNELIA = ModDatenbankLANNELIA.getDatabaseSchieneLANNELIA()
+        If schieneLANNELIA IsNot Nothing Then datenbank.AddRange(schieneLANNELIA)
 
-        Dim sdbsch = ModDatenbankCalnovia.getDatabaseSchraubenCalnovia()
-        If sdbsch IsNot Nothing Then datenbank.AddRange(sdbsch)
+        Dim schraubenCalnovia = ModDatenbankCalnovia.getDatabaseSchraubenCalnovia()
+        If schraubenCalnovia IsNot Nothing Then datenbank.AddRange(schraubenCalnovia)
 
-        Dim mptecschdb = ModDatenbankRALLATIX.getDatabaseSchraubenRALLATIX()
-        If mptecschdb IsNot Nothing Then datenbank.AddRange(mptecschdb)
+        Dim schraubenRALLATIX = ModDatenbankRALLATIX.getDatabaseSchraubenRALLATIX()
+        If schraubenRALLATIX IsNot Nothing Then datenbank.AddRange(schraubenRALLATIX)
 
-        Dim juwschdb = ModDatenbankMiveTro.getDatabaseSchraubenMiveTro()
-        If juwschdb IsNot Nothing Then datenbank.AddRange(juwschdb)
+        Dim schraubenMiveTro = ModDatenbankMiveTro.getDatabaseSchraubenMiveTro()
+        If schraubenMiveTro IsNot Nothing Then datenbank.AddRange(schraubenMiveTro)
 
-        Dim thesanschdb = ModDatenbankLanvotra.getDatabaseSchraubenLanvotra()
-        If thesanschdb IsNot Nothing Then datenbank.AddRange(thesanschdb)
+        Dim schraubenLanvotra = ModDatenbankLanvotra.getDatabaseSchraubenLanvotra()
+        If schraubenLanvotra IsNot Nothing Then datenbank.AddRange(schraubenLanvotra)
 
-        Dim hslschdb = ModDatenbankLANNELIA.getDatabaseSchraubenLANNELIA()
-        If hslschdb IsNot Nothing Then datenbank.AddRange(hslschdb)
+        Dim schraubenLANNELIA = ModDatenbankLANNELIA.getDatabaseSchraubenLANNELIA()
+        If schraubenLANNELIA IsNot Nothing Then datenbank.AddRange(schraubenLANNELIA)
 
-        Dim sdbst = ModDatenbankCalnovia.getDatabaseStuetzenCalnovia()
-        If sdbst IsNot Nothing Then datenbank.AddRange(sdbst)
+        Dim stuetzenCalnovia = ModDatenbankCalnovia.getDatabaseStuetzenCalnovia()
+        If stuetzenCalnovia IsNot Nothing Then datenbank.AddRange(stuetzenCalnovia)
 
-        Dim mptecstDB = ModDatenbankRALLATIX.getDatabaseStuetzenRALLATIX()
-        If mptecstDB IsNot Nothing Then datenbank.AddRange(mptecstDB)
+        Dim stuetzenRALLATIX = ModDatenbankRALLATIX.getDatabaseStuetzenRALLATIX()
+        If stuetzenRALLATIX IsNot Nothing Then datenbank.AddRange(stuetzenRALLATIX)
 
         '------- sonstige Artikel, Datenbanken
 
         ' Datenbank für Dachkonstruktionsartikel
-        Dim drdb = ModDatenbankCalnovia.getDatabaseDKArtikelCalnovia()
-        If drdb IsNot Nothing Then datenbank.AddRange(drdb)
+        Dim dachkonstruktionsartikelCalnovia = ModDatenbankCalnovia.getDatabaseDKArtikelCalnovia()
+        If dachkonstruktionsartikelCalnovia IsNot Nothing Then datenbank.AddRange(dachkonstruktionsartikelCalnovia)
 
         ' ------------ UNTERKONSTRUKTIONEN ------------
         ' --------------- CALNOVIA -------------------
 
-        Dim sdbui = ModDatenbankCalnovia.getDatabaseUnterkonstruktionCalnovia()
-        If sdbui IsNot Nothing Then datenbank.AddRange(sdbui)
+        Dim unterkonstruktionCalnovia = ModDatenbankCalnovia.getDatabaseUnterkonstruktionCalnovia()
+        If unterkonstruktionCalnovia IsNot Nothing Then datenbank.AddRange(unterkonstruktionCalnovia)
 
         ' --------------- MIVETRO -------------------
 
-        Dim juwudb = ModDatenbankMiveTro.getDatabaseUnterkonstruktionMiveTro()
-        If juwudb IsNot Nothing Then datenbank.AddRange(juwudb)
+        Dim unterkonstruktionMiveTro = ModDatenbankMiveTro.getDatabaseUnterkonstruktionMiveTro()
+        If unterkonstruktionMiveTro IsNot Nothing Then datenbank.AddRange(unterkonstruktionMiveTro)
 
         ' --------------- RALLATIX -------------------
 
-        Dim mptecudb = ModDatenbankRALLATIX.getDatabaseUnterkonstruktionRALLATIX()
-        If mptecudb IsNot Nothing Then datenbank.AddRange(mptecudb)
+        Dim unterkonstruktionRALLATIX = ModDatenbankRALLATIX.getDatabaseUnterkonstruktionRALLATIX()
+        If unterkonstruktionRALLATIX IsNot Nothing Then datenbank.AddRange(unterkonstruktionRALLATIX)
 
         ' --------------- Lanvotra -------------------
 
-        Dim thesanudb = ModDatenbankLanvotra.getDatabaseUnterkonstruktionLanvotra()
-        If thesanudb IsNot Nothing Then datenbank.AddRange(thesanudb)
+        Dim unterkonstruktionLanvotra = ModDatenbankLanvotra.getDatabaseUnterkonstruktionLanvotra()
+        If unterkonstruktionLanvotra IsNot Nothing Then datenbank.AddRange(unterkonstruktionLanvotra)
 
         ' --------------- LANNELIA -------------------
 
-        Dim hsludb = ModDatenbankLANNELIA.getDatabaseUnterkonstruktionLANNELIA()
-        If hsludb IsNot Nothing Then datenbank.AddRange(hsludb)
+        Dim unterkonstruktionLANNELIA = ModDatenbankLANNELIA.getDatabaseUnterkonstruktionLANNELIA()
+        If unterkonstruktionLANNELIA IsNot Nothing Then datenbank.AddRange(unterkonstruktionLANNELIA)
 
-        Dim sdiDB = ModDatenbankSolRif.getDatabaseBlecheSchweizer()
-        If sdiDB IsNot Nothing Then datenbank.AddRange(sdiDB)
+        Dim blecheSchweizer = ModDatenbankSolRif.getDatabaseBlecheSchweizer()
+        If blecheSchweizer IsNot Nothing Then datenbank.AddRange(blecheSchweizer)
 
-        Dim scwspDB = ModDatenbankSolRif.getDatabaseProfileSchweizer()
-        If scwspDB IsNot Nothing Then datenbank.AddRange(scwspDB)
+        Dim profileSchweizer = ModDatenbankSolRif.getDatabaseProfileSchweizer()
+        If profileSchweizer IsNot Nothing Then datenbank.AddRange(profileSchweizer)
 
         ' -------- Laden der Wechselrichter aus normaler Datenbank ----------
-        Dim wrdb1 = getWechselrichterDatabase()
-        If wrdb1 IsNot Nothing Then datenbank.AddRange(wrdb1)
+        Dim wechselrichterDatenbank = getWechselrichterDatabase()
+        If wechselrichterDatenbank IsNot Nothing Then datenbank.AddRange(wechselrichterDatenbank)
 
-        Dim mvDB = modDatenbankObrotor.getDatabaseSchraubenObrotor()
-        If mvDB IsNot Nothing Then datenbank.AddRange(mvDB)
+        Dim schraubenObrotor = modDatenbankObrotor.getDatabaseSchraubenObrotor()
+        If schraubenObrotor IsNot Nothing Then datenbank.AddRange(schraubenObrotor)
 
-        Dim mvSDB = modDatenbankObrotor.getDatabaseSchieneObrotor()
-        If mvSDB IsNot Nothing Then datenbank.AddRange(mvSDB)
+        Dim schieneObrotor = modDatenbankObrotor.getDatabaseSchieneObrotor()
+        If schieneObrotor IsNot Nothing Then datenbank.AddRange(schieneObrotor)
 
-        Dim mvUDB = modDatenbankObrotor.getDatabaseUnterkonstruktionObrotor()
-        If mvUDB IsNot Nothing Then datenbank.AddRange(mvUDB)
+        Dim unterkonstruktionObrotor = modDatenbankObrotor.getDatabaseUnterkonstruktionObrotor()
+        If unterkonstruktionObrotor IsNot Nothing Then datenbank.AddRange(unterkonstruktionObrotor)
 
-        Dim mvKDB = modDatenbankObrotor.getDatabaseKlemmenObrotor()
-        If mvKDB IsNot Nothing Then datenbank.AddRange(mvKDB)
+        Dim klemmenObrotor = modDatenbankObrotor.getDatabaseKlemmenObrotor()
+        If klemmenObrotor IsNot Nothing Then datenbank.AddRange(klemmenObrotor)
 
         ' -------- Laden der Komponenten von Renvotro in die Datenbank -------------
-        Dim twDB = Renvotro.Datenbank.ModDatenbank.GetDatabaseSchrauben()
-        If twDB IsNot Nothing Then datenbank.AddRange(twDB)
+        Dim schraubenRenvotro = Renvotro.Datenbank.ModDatenbank.GetDatabaseSchrauben()
+        If schraubenRenvotro IsNot Nothing Then datenbank.AddRange(schraubenRenvotro)
 
-        Dim twSDB = Renvotro.Datenbank.ModDatenbank.GetDatabaseSchiene()
-        If twSDB IsNot Nothing Then datenbank.AddRange(twSDB)
+        Dim schieneRenvotro = Renvotro.Datenbank.ModDatenbank.GetDatabaseSchiene()
+        If schieneRenvotro IsNot Nothing Then datenbank.AddRange(schieneRenvotro)
 
-        Dim twKDB = Renvotro.Datenbank.ModDatenbank.GetDatabaseKlemmen()
-        If twKDB IsNot Nothing Then datenbank.AddRange(twKDB)
+        Dim klemmenRenvotro = Renvotro.Datenbank.ModDatenbank.GetDatabaseKlemmen()
+        If klemmenRenvotro IsNot Nothing Then datenbank.AddRange(klemmenRenvotro)
 
 
-        Dim twUDB = Renvotro.Datenbank.ModDatenbank.GetDatabaseUnterkonstruktion()
-        If twUDB IsNot Nothing Then datenbank.AddRange(twUDB)
+        Dim unterkonstruktionRenvotro = Renvotro.Datenbank.ModDatenbank.GetDatabaseUnterkonstruktion()
+        If unterkonstruktionRenvotro IsNot Nothing Then datenbank.AddRange(unterkonstruktionRenvotro)
 
         ' --------------- BALLAST ----------------
-        Dim wsSDB = ModDatenbankZenlalio.getDatabaseSchraubenZenlalio()
-        If wsSDB IsNot Nothing Then datenbank.AddRange(wsSDB)
+        Dim schraubenZenlalio = ModDatenbankZenlalio.getDatabaseSchraubenZenlalio()
+        If schraubenZenlalio IsNot Nothing Then datenbank.AddRange(schraubenZenlalio)
 
-        Dim wsscDB = ModDatenbankZenlalio.getDatabaseSchieneZenlalio()
-        If wsscDB IsNot Nothing Then datenbank.AddRange(wsscDB)
+        Dim schieneZenlalio = ModDatenbankZenlalio.getDatabaseSchieneZenlalio()
+        If schieneZenlalio IsNot Nothing Then datenbank.AddRange(schieneZenlalio)
 
-        Dim wskDB = ModDatenbankZenlalio.getDatabaseKlemmenZenlalio()
-        If wskDB IsNot Nothing Then datenbank.AddRange(wskDB)
+        Dim klemmenZenlalio = ModDatenbankZenlalio.getDatabaseKlemmenZenlalio()
+        If klemmenZenlalio IsNot Nothing Then datenbank.AddRange(klemmenZenlalio)
 
-        Dim wsUnterDB = ModDatenbankZenlalio.getDatabaseUnterkonstruktionZenlalio()
-        If wsUnterDB IsNot Nothing Then datenbank.AddRange(wsUnterDB)
+        Dim unterkonstruktionZenlalio = ModDatenbankZenlalio.getDatabaseUnterkonstruktionZenlalio()
+        If unterkonstruktionZenlalio IsNot Nothing Then datenbank.AddRange(unterkonstruktionZenlalio)
 
-        Dim wshDB = ModDatenbankZenlalio.getDatabaseHakenZenlalio()
-        If wshDB IsNot Nothing Then datenbank.AddRange(wshDB)
+        Dim hakenZenlalio = ModDatenbankZenlalio.getDatabaseHakenZenlalio()
+        If hakenZenlalio IsNot Nothing Then datenbank.AddRange(hakenZenlalio)
 
         Return datenbank
     End Function
