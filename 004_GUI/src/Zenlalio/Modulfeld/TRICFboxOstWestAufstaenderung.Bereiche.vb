@@ -26,18 +26,18 @@ Namespace Zenlalio.Modulfeld
                          Order By Senkrecht).ToDictionary(Function(f) CSng(f.Senkrecht), Function(f) f.Group.ToList)
 
             For reihenSchleife = 0 To reihe.Count - 1
-                Dim bsm = reihe.Values.ElementAtOrDefault(reihenSchleife)
+                Dim moduleDerReihe = reihe.Values.ElementAtOrDefault(reihenSchleife)
                 ' Count includes entries that are not PVModulTRICF, so skipped ones still raise
                 ' AnzahlModuleWaagrecht and shift IndexSpalte.
-                For modulSchleife = 0 To bsm.Count - 1
-                    If TypeOf bsm(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
-                        Dim pvModul = CType(bsm(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
+                For modulSchleife = 0 To moduleDerReihe.Count - 1
+                    If TypeOf moduleDerReihe(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
+                        Dim pvModul = CType(moduleDerReihe(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
                         ' Indices are 1-based: with 3 rows and 4 modules in the second row, its
                         ' second module gets IndexReihe 2, IndexSpalte 2, AnzahlModuleSenkrecht 3
                         ' and AnzahlModuleWaagrecht 4.
                         Dim neu As New BasisGestellZenlalio.Modulfelddaten With {
                             .AnzahlModuleSenkrecht = reihe.Count,
-                            .AnzahlModuleWaagrecht = bsm.Count,
+                            .AnzahlModuleWaagrecht = moduleDerReihe.Count,
                             .IndexReihe = reihenSchleife + 1,
                             .IndexSpalte = modulSchleife + 1}
                         setzeBereich(pvModul, neu)
@@ -46,13 +46,13 @@ Namespace Zenlalio.Modulfeld
             Next
 
             For reihenSchleife = 0 To reihe.Count - 1
-                Dim bsm = reihe.Values.ElementAtOrDefault(reihenSchleife)
-                For modulSchleife = 0 To bsm.Count - 1
-                    If TypeOf bsm(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
-                        Dim pvModul = CType(bsm(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
+                Dim moduleDerReihe = reihe.Values.ElementAtOrDefault(reihenSchleife)
+                For modulSchleife = 0 To moduleDerReihe.Count - 1
+                    If TypeOf moduleDerReihe(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
+                        Dim pvModul = CType(moduleDerReihe(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
                         Dim neu As New BasisGestellZenlalio.Modulfelddaten With {
                             .AnzahlModuleSenkrecht = reihe.Count,
-                            .AnzahlModuleWaagrecht = bsm.Count,
+                            .AnzahlModuleWaagrecht = moduleDerReihe.Count,
                             .IndexReihe = reihenSchleife + 1,
                             .IndexSpalte = modulSchleife + 1}
                         setzeBereich(pvModul, neu)
@@ -61,13 +61,13 @@ Namespace Zenlalio.Modulfeld
             Next
 
             For reihenSchleife = 0 To reihe.Count - 1
-                Dim bsm = reihe.Values.ElementAtOrDefault(reihenSchleife)
-                For modulSchleife = 0 To bsm.Count - 1
-                    If TypeOf bsm(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
-                        Dim pvModul = CType(bsm(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
+                Dim moduleDerReihe = reihe.Values.ElementAtOrDefault(reihenSchleife)
+                For modulSchleife = 0 To moduleDerReihe.Count - 1
+                    If TypeOf moduleDerReihe(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
+                        Dim pvModul = CType(moduleDerReihe(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
                         Dim neu As New BasisGestellZenlalio.Modulfelddaten With {
                             .AnzahlModuleSenkrecht = reihe.Count,
-                            .AnzahlModuleWaagrecht = bsm.Count,
+                            .AnzahlModuleWaagrecht = moduleDerReihe.Count,
                             .IndexReihe = reihenSchleife + 1,
                             .IndexSpalte = modulSchleife + 1}
                         setzeBereich(pvModul, neu)
@@ -83,16 +83,16 @@ Namespace Zenlalio.Modulfeld
                           Order By Waagrecht).ToDictionary(Function(f) CSng(f.Waagrecht), Function(f) f.Group.ToList)
 
             For zeilenSchleife = 0 To zeilen.Count - 1
-                Dim sw = zeilen.Values.ElementAtOrDefault(zeilenSchleife)
-                For modulSchleife = 0 To sw.Count - 1
-                    If TypeOf sw(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
-                        Dim pvModul = CType(sw(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
+                Dim moduleDerZeile = zeilen.Values.ElementAtOrDefault(zeilenSchleife)
+                For modulSchleife = 0 To moduleDerZeile.Count - 1
+                    If TypeOf moduleDerZeile(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
+                        Dim pvModul = CType(moduleDerZeile(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
                         ' Axes are swapped here: IndexReihe is the position within the line,
                         ' IndexSpalte the line's position, and AnzahlModuleSenkrecht the number of
                         ' lines.
                         Dim neu As New BasisGestellZenlalio.Modulfelddaten With {
                             .AnzahlModuleSenkrecht = zeilen.Count,
-                            .AnzahlModuleWaagrecht = sw.Count,
+                            .AnzahlModuleWaagrecht = moduleDerZeile.Count,
                             .IndexReihe = modulSchleife + 1,
                             .IndexSpalte = zeilenSchleife + 1}
                         setzeBereich(pvModul, neu)
