@@ -57,13 +57,13 @@ Module GestellsystemFunktionen
                             For Each tr In getModultraegerUnterModul(Schienen, modul)
                                 'Nur die trägerstücke bekommen, deren Linkskante links der Balkenanfang liegt (oder in Summe innerhalb der Dachkonstruktion und dann doch aufgrund einer Korrektur ein bißschen raus überstehen)
                                 'Balkenanfang darf nicht über Trägeranfang hinausgehen!
-                                If CSng(balkenanfang.left_cm) < tr.Left_cm OrElse Math.Abs(tr.Left_cm - CSng(balkenanfang.left_cm)) < 1 Then
+                                If balkenanfang.left_cm < tr.Left_cm OrElse Math.Abs(tr.Left_cm - balkenanfang.left_cm) < 1 Then
                                     ' The gap is measured from the module edge, not the rail edge.
                                     ' Example: module left 250, beam left 200, end clamp distance
                                     ' 5 gives 50 - 5 = 45, so the rail moves 45 left. If the gap
                                     ' is smaller than the clamp distance, the result is negative
                                     ' and the rail gets shorter.
-                                    differenzZuBalkenanfang = Math.Abs(modul.Left_cm - CSng(balkenanfang.left_cm))
+                                    differenzZuBalkenanfang = Math.Abs(modul.Left_cm - balkenanfang.left_cm)
                                     'Differenz minus p_endklemmenabstand_cm
                                     differenzZuBalkenanfang = differenzZuBalkenanfang - p_endklemmenabstand_cm
                                     'Nach links verschieben:
@@ -94,11 +94,11 @@ Module GestellsystemFunktionen
                             For Each tr In getModultraegerUnterModul(Schienen, modul)
                                 'Nur die trägerstücke bekommen, deren Rechtskante rechts der Balken liegt
                                 'Balkenende darf nicht über Trägerende hinausgehen!
-                                If tr.Right_cm < CSng(balkenende.right_cm) OrElse Math.Abs(tr.Right_cm - CSng(balkenende.right_cm)) < 1 Then
+                                If tr.Right_cm < balkenende.right_cm OrElse Math.Abs(tr.Right_cm - balkenende.right_cm) < 1 Then
                                     ' Only the width grows, because extending to the right leaves
                                     ' the left end in place. Rails whose edge lies within 1 cm of
                                     ' the beam edge are also extended.
-                                    differenzZuBalkenende = Math.Abs(modul.Right_cm - CSng(balkenende.right_cm))
+                                    differenzZuBalkenende = Math.Abs(modul.Right_cm - balkenende.right_cm)
                                     'Differenz minus p_endklemmenabstand_cm
                                     differenzZuBalkenende = differenzZuBalkenende - p_endklemmenabstand_cm
                                     'Zu breit nach rechts verschieben:
@@ -124,9 +124,9 @@ Module GestellsystemFunktionen
                             For Each tr In getModultraegerUnterModul(Schienen, modul)
                                 'Nur die trägerstücke bekommen, deren Oberkante oberhalb der Balkenanfang liegt (oder in Summe innerhalb der Dachkonstruktion und dann doch aufgrund einer Korrektur ein bißschen raus überstehen)
                                 'Balkenanfang darf nicht über Trägeranfang hinausgehen!
-                                If CSng(balkenanfang.top_cm(True)) < tr.Top_cm OrElse Math.Abs(tr.Top_cm - CSng(balkenanfang.top_cm(True))) < 1 Then
+                                If balkenanfang.top_cm(True) < tr.Top_cm OrElse Math.Abs(tr.Top_cm - balkenanfang.top_cm(True)) < 1 Then
                                     'Modul Oberkante - Balken Oberkante
-                                    differenzZuBalkenanfang = Math.Abs(modul.Top_cm - CSng(balkenanfang.top_cm(True)))
+                                    differenzZuBalkenanfang = Math.Abs(modul.Top_cm - balkenanfang.top_cm(True))
                                     'Differenz minus p_endklemmenabstand_cm
                                     differenzZuBalkenanfang = differenzZuBalkenanfang - p_endklemmenabstand_cm
                                     'Nach oben verschieben:
@@ -156,11 +156,11 @@ Module GestellsystemFunktionen
                             For Each tr In getModultraegerUnterModul(Schienen, modul)
                                 'Nur die trägerstücke bekommen, deren Unterkante unter dem Balken liegt
                                 'Balkenende darf nicht über Trägerende hinausgehen!
-                                If tr.Bottom_cm < CSng(balkenende.Bottom_cm(True)) OrElse Math.Abs(tr.Bottom_cm - CSng(balkenende.Bottom_cm(True))) < 1 Then
+                                If tr.Bottom_cm < balkenende.Bottom_cm(True) OrElse Math.Abs(tr.Bottom_cm - balkenende.Bottom_cm(True)) < 1 Then
                                     ' The gap is measured from the module's bottom edge. As above,
                                     ' it goes negative when the gap is smaller than the clamp
                                     ' distance.
-                                    differenzZuBalkenende = Math.Abs(modul.Bottom_cm - CSng(balkenende.Bottom_cm(True)))
+                                    differenzZuBalkenende = Math.Abs(modul.Bottom_cm - balkenende.Bottom_cm(True))
                                     'Differenz minus p_endklemmenabstand_cm
                                     differenzZuBalkenende = differenzZuBalkenende - p_endklemmenabstand_cm
                                     'Zu breit nach unten verschieben:

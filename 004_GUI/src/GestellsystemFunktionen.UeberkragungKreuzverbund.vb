@@ -67,12 +67,12 @@ Partial Friend Module GestellsystemFunktionen
                             For Each MTS As Rail In getModultraegerUnterModul(ModultraegerSchienen, Modul)
                                 ' A rail is extended only when the beam lies left of it or within
                                 ' 1 cm of its left edge.
-                                If CType(Dk.left_cm, Single) < MTS.Left_cm OrElse Math.Abs(MTS.Left_cm - CType(Dk.left_cm, Single)) < 1 Then
+                                If Dk.left_cm < MTS.Left_cm OrElse Math.Abs(MTS.Left_cm - Dk.left_cm) < 1 Then
                                     ' The offset is measured from the module edge, not the rail
                                     ' edge. For example, a module at 250 cm and a beam at 180 cm
                                     ' give 70 cm. The rail moves 70 left and grows 70, so its
                                     ' right end stays fixed.
-                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Left_cm - CType(Dk.left_cm, Single))
+                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Left_cm - Dk.left_cm)
                                     'Position einer Schiene verändern
                                     MTS.positionInCM = New PointF(MTS.positionInCM.X - VersatzX_cm, MTS.positionInCM.Y)
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width + VersatzX_cm, MTS.RailSize.Height)
@@ -98,10 +98,10 @@ Partial Friend Module GestellsystemFunktionen
                             For Each MTS As Rail In getModultraegerUnterModul(ModultraegerSchienen, Modul)
                                 ' A rail is extended only when its right end lies short of the
                                 ' beam's right edge or within 1 cm of it.
-                                If MTS.Right_cm < CType(Dk.right_cm, Single) OrElse Math.Abs(MTS.Right_cm - CType(Dk.right_cm, Single)) < 1 Then
+                                If MTS.Right_cm < Dk.right_cm OrElse Math.Abs(MTS.Right_cm - Dk.right_cm) < 1 Then
                                     ' Only the width grows here, because the left end stays where
                                     ' it is.
-                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - CType(Dk.right_cm, Single))
+                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - Dk.right_cm)
                                     'Größe der Schiene verändern
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width + VersatzX_cm, MTS.RailSize.Height)
                                     If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm * 10
@@ -122,10 +122,10 @@ Partial Friend Module GestellsystemFunktionen
                             For Each Gtr As Rail In getGrundtraegerUnterModul(GrundtraegerSchienen, Modul, p_Richtung, 1.1)
                                 ' A base rail whose top is already within 1 cm of the beam top is
                                 ' left as is.
-                                If Math.Abs(Gtr.Top_cm - CType(Dk.top_cm(True), Single)) > 1 Then
+                                If Math.Abs(Gtr.Top_cm - Dk.top_cm(True)) > 1 Then
                                     ' The rail moves up by the offset and grows by the same
                                     ' amount, so its bottom end stays fixed.
-                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Top_cm - CType(Dk.top_cm(True), Single))
+                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Top_cm - Dk.top_cm(True))
                                     'Position einer Schiene verändern
                                     Gtr.positionInCM = New PointF(Gtr.positionInCM.X, Gtr.positionInCM.Y - VersatzY_cm)
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width, Gtr.RailSize.Height + VersatzY_cm)
@@ -145,8 +145,8 @@ Partial Friend Module GestellsystemFunktionen
                             For Each Gtr As Rail In getGrundtraegerUnterModul(GrundtraegerSchienen, Modul, p_Richtung, 1.1)
                                 ' A base rail whose bottom is already within 1 cm of the beam
                                 ' bottom is left as is.
-                                If Math.Abs(Gtr.Bottom_cm - CType(Dk.Bottom_cm(True), Single)) > 1 Then
-                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Bottom_cm - CType(Dk.Bottom_cm(True), Single))
+                                If Math.Abs(Gtr.Bottom_cm - Dk.Bottom_cm(True)) > 1 Then
+                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Bottom_cm - Dk.Bottom_cm(True))
                                     ' Extending downward keeps the top fixed, so only the height
                                     ' grows.
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width, Gtr.RailSize.Height + VersatzY_cm)
@@ -171,8 +171,8 @@ Partial Friend Module GestellsystemFunktionen
                             For Each MTS As Rail In getModultraegerUnterModul(ModultraegerSchienen, Modul)
                                 ' A rail is extended only when the beam top lies above it or
                                 ' within 1 cm of it.
-                                If CType(Dk.top_cm(True), Single) < MTS.Top_cm OrElse Math.Abs(MTS.Top_cm - CType(Dk.top_cm(True), Single)) < 1 Then
-                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Top_cm - CType(Dk.top_cm(True), Single))
+                                If Dk.top_cm(True) < MTS.Top_cm OrElse Math.Abs(MTS.Top_cm - Dk.top_cm(True)) < 1 Then
+                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Top_cm - Dk.top_cm(True))
                                     ' Moving up by the offset while growing the height by the same
                                     ' amount keeps the rail's lower end in place.
                                     MTS.positionInCM = New PointF(MTS.positionInCM.X, MTS.positionInCM.Y - VersatzY_cm)
@@ -195,8 +195,8 @@ Partial Friend Module GestellsystemFunktionen
                             For Each MTS As Rail In getModultraegerUnterModul(ModultraegerSchienen, Modul)
                                 ' A rail is extended only when its lower end lies short of the
                                 ' beam bottom or within 1 cm of it.
-                                If MTS.Bottom_cm < CType(Dk.Bottom_cm(True), Single) OrElse Math.Abs(MTS.Bottom_cm - CType(Dk.Bottom_cm(True), Single)) < 1 Then
-                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Bottom_cm - CType(Dk.Bottom_cm(True), Single))
+                                If MTS.Bottom_cm < Dk.Bottom_cm(True) OrElse Math.Abs(MTS.Bottom_cm - Dk.Bottom_cm(True)) < 1 Then
+                                    Dim VersatzY_cm As Single = Math.Abs(Modul.Bottom_cm - Dk.Bottom_cm(True))
                                     MTS.RailSize = New SizeF(MTS.RailSize.Width, MTS.RailSize.Height + VersatzY_cm)
                                     If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.BottomNachSchienenVerlaengerung_mm += VersatzY_cm * 10
                                 End If
@@ -215,8 +215,8 @@ Partial Friend Module GestellsystemFunktionen
                             For Each Gtr As Rail In getGrundtraegerUnterModul(GrundtraegerSchienen, Modul, p_Richtung, 1.1)
                                 ' A base rail whose left end is already within 1 cm of the beam is
                                 ' left as is.
-                                If Math.Abs(Gtr.Left_cm - CType(Dk.left_cm, Single)) > 1 Then
-                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Left_cm - CType(Dk.left_cm, Single))
+                                If Math.Abs(Gtr.Left_cm - Dk.left_cm) > 1 Then
+                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Left_cm - Dk.left_cm)
                                     'Position einer Schiene verändern
                                     Gtr.positionInCM = New PointF(Gtr.positionInCM.X - VersatzX_cm, Gtr.positionInCM.Y)
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width + VersatzX_cm, Gtr.RailSize.Height)
@@ -236,8 +236,8 @@ Partial Friend Module GestellsystemFunktionen
                             For Each Gtr As Rail In getGrundtraegerUnterModul(GrundtraegerSchienen, Modul, p_Richtung, 1.1)
                                 ' A base rail whose right end is already within 1 cm of the beam
                                 ' is left as is.
-                                If Math.Abs(Gtr.Right_cm - CType(Dk.right_cm, Single)) > 1 Then
-                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - CType(Dk.right_cm, Single))
+                                If Math.Abs(Gtr.Right_cm - Dk.right_cm) > 1 Then
+                                    Dim VersatzX_cm As Single = Math.Abs(Modul.Right_cm - Dk.right_cm)
                                     'Größe der Schiene verändern
                                     Gtr.RailSize = New SizeF(Gtr.RailSize.Width + VersatzX_cm, Gtr.RailSize.Height)
                                     If Not p_betroffenesModulfeld Is Nothing Then p_betroffenesModulfeld.RightNachSchienenVerlaengerung_mm += VersatzX_cm * 10

@@ -216,7 +216,7 @@ Partial Public Class TRICFboxOstWestAufstaenderung
     End Function
 
     Public Sub setzeModulschienen()
-        setzeModulschienen(Schienen, Me.ZusammenhaengendePvGeneratorEinheitenVonLinks, Gestellsystem.PVModulQuerAusrichtung_m, Gestellsystem.PVModulLaengsAusrichtung_m(False), CType(Me.Dachflaeche, RoofElemente), Me.Skalierung)
+        setzeModulschienen(Schienen, Me.ZusammenhaengendePvGeneratorEinheitenVonLinks, Gestellsystem.PVModulQuerAusrichtung_m, Gestellsystem.PVModulLaengsAusrichtung_m(False), Me.Dachflaeche, Me.Skalierung)
     End Sub
 End Class
 
