@@ -16,7 +16,7 @@ Namespace Sonnenstandsalgorithmus
         Public Overrides Sub SunPosition(ByRef r_SunAzimuth As Double, ByRef r_SunHeight As Double, p_td As Date, p_lat As Double, p_lon As Double, p_timezone As Double)
 
             Dim l_declination As Double                   '    Deklination
-            Dim horuangle As Double
+            Dim hourAngle As Double
             Dim DNo As Double
             Dim HEL As Double
             Dim l_daysOfYear As Double
@@ -25,7 +25,7 @@ Namespace Sonnenstandsalgorithmus
             Dim l_sunAzimuth As Double
             Dim l_cosAzimuth As Double
             Dim E As Double
-            Dim l_sundec As Double
+            Dim l_equationOfTime As Double
 
             l_daysOfYear = 365
             If DateTime.IsLeapYear(p_td.Year) Then
@@ -44,14 +44,14 @@ Namespace Sonnenstandsalgorithmus
 
             l_declination = 0.3948 - 23.2559 * Math.Cos(Helper.Math.rad(DNo + 9.1)) - 0.3915 * Math.Cos(Helper.Math.rad(2 * DNo + 5.4)) - 0.1764 * Math.Cos(Helper.Math.rad(3 * DNo + 26))
 
-            l_sundec = 0.0066 + 7.3525 * Math.Cos(Helper.Math.rad(DNo + 85.9)) + 9.9359 * Math.Cos(Helper.Math.rad(2 * DNo + 108.9)) + 0.3387 * Math.Cos(Helper.Math.rad(3 * DNo + 105.2))
+            l_equationOfTime = 0.0066 + 7.3525 * Math.Cos(Helper.Math.rad(DNo + 85.9)) + 9.9359 * Math.Cos(Helper.Math.rad(2 * DNo + 108.9)) + 0.3387 * Math.Cos(Helper.Math.rad(3 * DNo + 105.2))
 
             ' The series above yields minutes, and dividing by 60 matches HEL's hours.
-            l_trueLocalTime = HEL + l_sundec / 60
+            l_trueLocalTime = HEL + l_equationOfTime / 60
 
             ' 15° per hour away from true noon, positive before noon.
-            horuangle = (12 - l_trueLocalTime) * 15
-            E = Math.Cos(Helper.Math.rad(horuangle)) * Math.Cos(Helper.Math.rad(p_lat)) * Math.Cos(Helper.Math.rad(l_declination)) + Math.Sin(Helper.Math.rad(p_lat)) * Math.Sin(Helper.Math.rad(l_declination))
+            hourAngle = (12 - l_trueLocalTime) * 15
+            E = Math.Cos(Helper.Math.rad(hourAngle)) * Math.Cos(Helper.Math.rad(p_lat)) * Math.Cos(Helper.Math.rad(l_declination)) + Math.Sin(Helper.Math.rad(p_lat)) * Math.Sin(Helper.Math.rad(l_declination))
             ' Rounding can push E slightly past ±1, where Asin would return NaN.
             If E > 1 Then
                 E = 1
