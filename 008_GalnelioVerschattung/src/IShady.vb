@@ -65,18 +65,18 @@ Public MustInherit Class IShady
         ' This reverses the clockwise outline but keeps the same starting point. For example,
         ' [P0, P1, P2, P3] becomes [P0, P3, P2, P1], so index 0 means the same corner in both
         ' orders.
-        Dim temp_pts() As Point3D = getPoints3DClockwise_m(p_HauptDachFirstHoehe_m, p_HauptDachBreite_m, p_HauptDachTiefe_m, p_Neigung_bogenmass)
+        Dim clockwise_pts() As Point3D = getPoints3DClockwise_m(p_HauptDachFirstHoehe_m, p_HauptDachBreite_m, p_HauptDachTiefe_m, p_Neigung_bogenmass)
         ' A missing outline stays missing instead of becoming an empty list.
-        If temp_pts Is Nothing Then Return Nothing
+        If clockwise_pts Is Nothing Then Return Nothing
         Dim anticlockwise_pts As New List(Of Point3D)
         ' An empty array gives an empty result, and a single point gives just that point.
-        For i As Integer = 0 To temp_pts.Length - 1
+        For i As Integer = 0 To clockwise_pts.Length - 1
             If i = 0 Then
-                anticlockwise_pts.Add(temp_pts(0))
+                anticlockwise_pts.Add(clockwise_pts(0))
             Else
                 ' For i = 1 this takes the last element, and for i = Length - 1 it takes
                 ' element 1. Together these walk the tail backwards.
-                anticlockwise_pts.Add(temp_pts(temp_pts.Length - i))
+                anticlockwise_pts.Add(clockwise_pts(clockwise_pts.Length - i))
             End If
         Next
         Return anticlockwise_pts.ToArray()
