@@ -159,18 +159,15 @@ Public Class Point3D
     ''' 1234567.875. A Nothing argument throws.
     ''' </summary>
     Public Shared Function Point3DtoPointFxy(ByVal p_point3D As Point3D) As PointF
-        Dim l_pointF As New System.Drawing.PointF(Convert.ToSingle(p_point3D.X), Convert.ToSingle(p_point3D.Y))
-        Return l_pointF
+        Return New System.Drawing.PointF(Convert.ToSingle(p_point3D.X), Convert.ToSingle(p_point3D.Y))
     End Function
 
     Public Shared Function Point3DtoPointFyz(ByVal p_point3D As Point3D) As PointF
-        Dim l_pointF As New System.Drawing.PointF(Convert.ToSingle(p_point3D.Y), Convert.ToSingle(p_point3D.Z))
-        Return l_pointF
+        Return New System.Drawing.PointF(Convert.ToSingle(p_point3D.Y), Convert.ToSingle(p_point3D.Z))
     End Function
 
     Public Shared Function Point3DtoPointFxz(ByVal p_point3D As Point3D) As PointF
-        Dim l_pointF As New System.Drawing.PointF(Convert.ToSingle(p_point3D.X), Convert.ToSingle(p_point3D.Z))
-        Return l_pointF
+        Return New System.Drawing.PointF(Convert.ToSingle(p_point3D.X), Convert.ToSingle(p_point3D.Z))
     End Function
 
     ''' <summary>

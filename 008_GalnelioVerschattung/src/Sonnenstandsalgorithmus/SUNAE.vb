@@ -17,8 +17,7 @@ Public Class SUNAE
     ''' </remarks>
     Overrides Function Copy() As Sonnenstandsalgorithmus
         ' SUNAE has no fields, so a fresh instance is a complete copy.
-        Dim algo As New SUNAE()
-        Return algo
+        Return New SUNAE()
     End Function
 
     ''' <summary>
