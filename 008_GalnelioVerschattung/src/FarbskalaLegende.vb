@@ -21,10 +21,10 @@ Public Class FarbskalaLegende
 
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
 
-        Minimum = 0
+        Minimum = Farbskala.MinimumSunHeight
         ' Minimum is set first while Maximum is still 0, so the middle label is briefly 0°.
         ' Setting Maximum afterwards corrects it: 0 and 90 give 45°.
-        Maximum = 90
+        Maximum = Farbskala.MaximumSunHeight
     End Sub
 
     ''' <summary>
