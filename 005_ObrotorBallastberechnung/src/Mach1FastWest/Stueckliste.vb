@@ -396,27 +396,27 @@ Namespace Mach1FastWest
 
         Private Function getKlammer(ByVal p_Artikeloptionen As ArtikelOption) As Obrotor.Ballastberechnung.Hilfsklasse.StuecklisteAusgabeElement
             Dim _StuecklistenZuordnung As Obrotor.Ballastberechnung.Hilfsklasse.StuecklistenZuordnung = Nothing
-            Dim _Modulbreite As Double
+            Dim _Moduldicke As Double
 
-            ' The variable holds the module thickness, which is what selects the clamp size.
-            _Modulbreite = PvModul.Moduldicke_mm
+            ' The module thickness selects the clamp size.
+            _Moduldicke = PvModul.Moduldicke_mm
 
             ' All bounds are inclusive. A thickness between two bands (for example 31.5 or 35.5),
             ' below 30 or above 50 matches no branch. It then falls through to the empty element
             ' below.
-            If _Modulbreite >= 30 AndAlso _Modulbreite <= 31 Then
+            If _Moduldicke >= 30 AndAlso _Moduldicke <= 31 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme30bis31)
-            ElseIf _Modulbreite >= 32 AndAlso _Modulbreite <= 35 Then
+            ElseIf _Moduldicke >= 32 AndAlso _Moduldicke <= 35 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme32bis35)
-            ElseIf _Modulbreite >= 36 AndAlso _Modulbreite <= 38 Then
+            ElseIf _Moduldicke >= 36 AndAlso _Moduldicke <= 38 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme36bis38)
-            ElseIf _Modulbreite >= 39 AndAlso _Modulbreite <= 40 Then
+            ElseIf _Moduldicke >= 39 AndAlso _Moduldicke <= 40 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme39bis40)
-            ElseIf _Modulbreite >= 41 AndAlso _Modulbreite <= 45 Then
+            ElseIf _Moduldicke >= 41 AndAlso _Moduldicke <= 45 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme41bis45)
-            ElseIf _Modulbreite = 46 Then
+            ElseIf _Moduldicke = 46 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme46bis50)
-            ElseIf _Modulbreite >= 47 AndAlso _Modulbreite <= 50 Then
+            ElseIf _Moduldicke >= 47 AndAlso _Moduldicke <= 50 Then
                 _StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.mittelKlemme47bis51)
             End If
 
