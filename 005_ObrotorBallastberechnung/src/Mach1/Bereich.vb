@@ -13,29 +13,29 @@ Friend Class Bereich
   Shared Function getBereich(p_Reihenbreich As ReihenBereich, p_Spaltenbereich As SpaltenBereich) As BereichKombiniert
     ' Left unassigned on purpose: a pairing outside the nine below, such as an undefined enum
     ' value, keeps the default, the BereichKombiniert value 0.
-    Dim l_Reihebereich2 As BereichKombiniert
+    Dim l_BereichKombiniert As BereichKombiniert
     ' Row zone N, M or S paired with column eins, zwei or drei gives the member named by the row
     ' letter plus the column digit, for example M with zwei gives M2.
     If p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
-      l_Reihebereich2 = BereichKombiniert.N1
+      l_BereichKombiniert = BereichKombiniert.N1
     ElseIf p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
-      l_Reihebereich2 = BereichKombiniert.N2
+      l_BereichKombiniert = BereichKombiniert.N2
     ElseIf p_Reihenbreich = ReihenBereich.N AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
-      l_Reihebereich2 = BereichKombiniert.N3
+      l_BereichKombiniert = BereichKombiniert.N3
     ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
-      l_Reihebereich2 = BereichKombiniert.M1
+      l_BereichKombiniert = BereichKombiniert.M1
     ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
-      l_Reihebereich2 = BereichKombiniert.M2
+      l_BereichKombiniert = BereichKombiniert.M2
     ElseIf p_Reihenbreich = ReihenBereich.M AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
-      l_Reihebereich2 = BereichKombiniert.M3
+      l_BereichKombiniert = BereichKombiniert.M3
     ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.eins Then
-      l_Reihebereich2 = BereichKombiniert.S1
+      l_BereichKombiniert = BereichKombiniert.S1
     ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.zwei Then
-      l_Reihebereich2 = BereichKombiniert.S2
+      l_BereichKombiniert = BereichKombiniert.S2
     ElseIf p_Reihenbreich = ReihenBereich.S AndAlso p_Spaltenbereich = SpaltenBereich.drei Then
-      l_Reihebereich2 = BereichKombiniert.S3
+      l_BereichKombiniert = BereichKombiniert.S3
     End If
-    Return l_Reihebereich2
+    Return l_BereichKombiniert
   End Function
 
 
