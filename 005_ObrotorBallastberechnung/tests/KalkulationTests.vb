@@ -34,7 +34,7 @@ Public Class KalkulationTests
         Assert.Equal(50.7, eckeOhneNachbar, 1)
         Assert.True(eckeOhneNachbar > eckeMitNachbar)
         ' Ohne Wind trägt das Eigengewicht, es ist kein Ballast nötig.
-        kalkulation.Windgeschwindigkeit = 0
+        kalkulation.Winddruck = 0
         Assert.Equal(0, kalkulation.getBallastGewicht(WerteBereich.EinzelWerte, Mach1.BereichKombiniert.N1, Richtungen(Himmelsrichtung.Nord, Himmelsrichtung.West), True, True))
     End Sub
 

@@ -7,13 +7,13 @@ Namespace Mach1
 #Region " Felder "
 
         Private m_Modul As Modul
-        Private m_Windgeschwindigkeit As Double
+        Private m_Winddruck As Double
         Private m_Gestellsystem As Gestellsystem
         Private m_Dach As Dach
         ''' <summary>
         ''' The four cp tables are built lazily by the matching read-only properties, once, from the
         ''' Dach, Modul and Gestellsystem set at that moment. Setting those three properties
-        ''' afterwards does not rebuild them. Windgeschwindigkeit is not passed to them and takes
+        ''' afterwards does not rebuild them. Winddruck is not passed to them and takes
         ''' effect on every call.
         ''' </summary>
         Private m_DachBlockWerte As CpWerte.DachBlockWerte
@@ -34,13 +34,13 @@ Namespace Mach1
             Me.New(Nothing, Nothing, Nothing, 0)
         End Sub
 
-        Public Sub New(p_Dach As Dach, p_Modul As Modul, p_Gestellsystem As Gestellsystem, p_Windgeschwindigkeit As Double)
+        Public Sub New(p_Dach As Dach, p_Modul As Modul, p_Gestellsystem As Gestellsystem, p_Winddruck As Double)
             m_Dach = p_Dach
             m_DachBlockWerte = Nothing
             m_DachReihenWerte = Nothing
             m_Modul = p_Modul
             m_Gestellsystem = p_Gestellsystem
-            m_Windgeschwindigkeit = p_Windgeschwindigkeit
+            m_Winddruck = p_Winddruck
         End Sub
 
 #Region " Eigenschaften "
@@ -128,12 +128,12 @@ Namespace Mach1
         ''' Enters every force linearly. It is multiplied by 100 in the uplift formulas and by 1000
         ''' / 9.81 in the sliding checks.
         ''' </summary>
-        Public Property Windgeschwindigkeit() As Double
+        Public Property Winddruck() As Double
             Get
-                Return m_Windgeschwindigkeit
+                Return m_Winddruck
             End Get
-            Set(p_Windgeschwindigkeitneu As Double)
-                m_Windgeschwindigkeit = p_Windgeschwindigkeitneu
+            Set(p_Winddruckneu As Double)
+                m_Winddruck = p_Winddruckneu
             End Set
         End Property
 
@@ -238,14 +238,14 @@ Namespace Mach1
            ByVal p_LinksOderRechtsKeinNachbar As Boolean, _
            ByVal p_SpaltenposSued As Boolean) As Double
 
-            ' Equals yQ_A / yG_Stb_A × |cp| × Windgeschwindigkeit × 100 × system length × system
+            ' Equals yQ_A / yG_Stb_A × |cp| × Winddruck × 100 × system length × system
             ' width, minus getGewichtSystem() (module weight plus getBemessungsgewicht_kg). Only
             ' the magnitude of the cp counts, so a positive coefficient also acts as uplift.
             ' Example: length 1.655 m and width 1.062 m give 1.758 m². With |cp| 0.5 and a wind
             ' value of 0.5, the product before the factors is 43.9.
             Dim Ballast_kg As Double = (modFunktionenen.get_yQ_A() * _
                 Math.Abs(get_cp_Wert(p_WerteBereich, p_BereichKombiniert, p_Himmelsrichtungen)) * _
-                Windgeschwindigkeit * 100 * _
+                Winddruck * 100 * _
                 getLaengeSystem_m(Modul) * _
                 getBreiteSystem_m(Modul, Modulneigung_grad) - _
                 modFunktionenen.get_yG_Stb_A() * _
@@ -277,7 +277,7 @@ Namespace Mach1
                 Return Math.Round(modFunktionenen.get_yQ_A() * _
                     getCpKorrekturAmReihenendeZusaetzlichZurAllgemeinenCpBKorrektur(p_BereichKombiniert, _
                         p_Himmelsrichtungen) * _
-                    Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * _
+                    Winddruck * 100 * getLaengeSystem_m(Modul) * _
                     getBreiteSystem_m(Modul, Modulneigung_grad) / modFunktionenen.get_yG_Stb_A(), 1)
             End If
         End Function
@@ -394,12 +394,12 @@ Namespace Mach1
         ''' </summary>
         Private Function getZulDifferenzReihenZuBlockCpInnerhalbFeld() As Double
             ' Turns the allowed force in kg into an allowed cp difference. It divides by the same
-            ' product that turns a cp into kg in the uplift formula: yQ_A × Windgeschwindigkeit ×
+            ' product that turns a cp into kg in the uplift formula: yQ_A × Winddruck ×
             ' 100 × system length × system width. A wind value or system size of 0 makes the
             ' divisor 0. The result is then Infinity, or NaN when the allowed force is 0 as well,
             ' and no exception is raised.
             Return getZulDifferenzkraftAbhebenImFeld_kg() / _
-                (modFunktionenen.get_yQ_A() * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * _
+                (modFunktionenen.get_yQ_A() * Winddruck * 100 * getLaengeSystem_m(Modul) * _
                  getBreiteSystem_m(Modul, Modulneigung_grad))
         End Function
 
@@ -440,7 +440,7 @@ Namespace Mach1
         Private Function getZulDifferenzReihenZuBlockCpAmReihenende() As Double
             ' Same kg-to-cp conversion as getZulDifferenzReihenZuBlockCpInnerhalbFeld, applied to
             ' the row-end allowance of 14.7 kg, or 0 without a row spacing.
-            Return getZulDifferenzkraftAbhebenAmReihenende() / (modFunktionenen.get_yQ_A() * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul, Modulneigung_grad))
+            Return getZulDifferenzkraftAbhebenAmReihenende() / (modFunktionenen.get_yQ_A() * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul, Modulneigung_grad))
         End Function
 
         ''' <summary>
@@ -600,7 +600,7 @@ Namespace Mach1
             ' Horizontal force in kg over all modules: |cp| × wind value × system height × system
             ' length × module count × 101.9367991845056, which is 1000 / 9.81. Example: |cp| 0.5,
             ' wind 0.5, 10° (0.209 m), length 1.655 m and 10 modules give about 88.1 kg.
-            Dim yF_H As Double = Math.Abs(ycp_H) * Windgeschwindigkeit * _
+            Dim yF_H As Double = Math.Abs(ycp_H) * Winddruck * _
                 getHoeheSystem_m(Gestellsystem.AufstaenderungsWinkel) * _
                 getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
 
@@ -678,7 +678,7 @@ Namespace Mach1
             End If
 
             ' Vertical force over the same count, with the system width in place of the height.
-            Dim yF_V As Double = Math.Abs(ycp_V) * Windgeschwindigkeit * _
+            Dim yF_V As Double = Math.Abs(ycp_V) * Winddruck * _
                 getBreiteSystem_m(Modul, Gestellsystem.AufstaenderungsWinkel) * _
                 getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
 
@@ -798,7 +798,7 @@ Namespace Mach1
                 ycp_H = getGlobaleCpWerte_H(p_anzModuleGesamt)
             End If
 
-            Dim yF_H As Double = Math.Abs(ycp_H) * Windgeschwindigkeit * _
+            Dim yF_H As Double = Math.Abs(ycp_H) * Winddruck * _
                 getHoeheSystem_m(Gestellsystem.AufstaenderungsWinkel) * _
                 getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
 
@@ -873,7 +873,7 @@ Namespace Mach1
                 ycp_V = getGlobaleCpWerte_V()
             End If
 
-            Dim yF_V As Double = Math.Abs(ycp_V) * Windgeschwindigkeit * _
+            Dim yF_V As Double = Math.Abs(ycp_V) * Winddruck * _
                 getBreiteSystem_m(Modul, Gestellsystem.AufstaenderungsWinkel) * _
                 getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
 
@@ -959,7 +959,7 @@ Namespace Mach1
             ' when GewaehlteReihenEinteilung_mm is 0, and then it is 2 × 47.0 kg.
             Dim yZusatzballast_kg As Double = modFunktionenen.get_yQ_A() * _
                 Math.Abs(getCpWertFuergetZusatzBallastGrossesDeltaCp_kg(p_BereichKombiniert, p_S1Sonder)) * _
-                Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * _
+                Winddruck * 100 * getLaengeSystem_m(Modul) * _
                 getBreiteSystem_m(Modul, Modulneigung_grad) / modFunktionenen.get_yG_Stb_A() - _
                 14.7 - 2 * getZulDifferenzkraftREIV_kg()
 

@@ -22,7 +22,7 @@ Public Class Stueckliste
 #End Region
 
 #Region "Konstruktor"
-    Public Sub New(p_Gestellsystem As Hilfsklasse.Gestellsystem, p_Modul As Hilfsklasse.Modul, p_Windgeschwindigkeit As Double, p_PfadZuordnungsdatei As String, p_StuecklistenZuordnung As Dictionary(Of String, StuecklistenZuordnung), p_AnzModule As Double, p_AnzReihe As Double, p_AnzReihenVerbinder As Integer, p_AnzSicherungsClip As Integer, p_AnzVerstaerkteModule As Integer, p_Artikeloptionen As ArtikelOption)
+    Public Sub New(p_Gestellsystem As Hilfsklasse.Gestellsystem, p_Modul As Hilfsklasse.Modul, p_Winddruck As Double, p_PfadZuordnungsdatei As String, p_StuecklistenZuordnung As Dictionary(Of String, StuecklistenZuordnung), p_AnzModule As Double, p_AnzReihe As Double, p_AnzReihenVerbinder As Integer, p_AnzSicherungsClip As Integer, p_AnzVerstaerkteModule As Integer, p_Artikeloptionen As ArtikelOption)
         m_Gestellsystem = p_Gestellsystem
         m_PvModul = p_Modul
         m_PfadZuordnungsdatei = p_PfadZuordnungsdatei
@@ -31,7 +31,7 @@ Public Class Stueckliste
         m_AnzReihenVerbinder = p_AnzReihenVerbinder
         m_AnzSicherungsClip = p_AnzSicherungsClip
         m_AnzVerstaerkteModule = p_AnzVerstaerkteModule
-        m_winddruck = p_Windgeschwindigkeit
+        m_winddruck = p_Winddruck
 
         ' The mapping file is read only when no filled dictionary is passed in and a path is
         ' given. Otherwise the passed dictionary is used as is and may be Nothing, in which case

@@ -6,14 +6,14 @@ Imports Obrotor.Ballastberechnung.Mach1FastWest.CpWerte
 Namespace Mach1FastWest
 
 ''' <summary>
-''' Ballast calculation for one roof, module and mounting system at a given wind speed. It covers
+''' Ballast calculation for one roof, module and mounting system at a given wind pressure. It covers
 ''' uplift ballast per module position with row-end and field-edge surcharges, the two sliding
 ''' checks Gebrauchstauglichkeit and Tragsicherheit, and the coloured cp tables for display.
 ''' </summary>
 Public Class Kalkulation
 
     Private m_Modul As Modul
-    Private m_Windgeschwindigkeit As Double
+    Private m_Winddruck As Double
     Private m_Gestellsystem As Gestellsystem
     Private m_Dach As Dach
     Private m_DachBlockWerte As DachBlockWerte
@@ -22,18 +22,18 @@ Public Class Kalkulation
     Private m_DachHorizontalWerteFuerKleineFelder As DachHorizontalWerteFuerKleineFelder
 
     ''' <summary>
-    ''' Leaves Dach, Modul and Gestellsystem as Nothing and the wind speed at 0. Set them before any
+    ''' Leaves Dach, Modul and Gestellsystem as Nothing and the wind pressure at 0. Set them before any
     ''' calculation, since nearly every method reads them.
     ''' </summary>
     Public Sub New()
         MyClass.New(Nothing, Nothing, Nothing, 0)
     End Sub
 
-    Public Sub New(p_Dach As Dach, p_Modul As Modul, p_Gestellsystem As Gestellsystem, p_Windgeschwindigkeit As Double)
+    Public Sub New(p_Dach As Dach, p_Modul As Modul, p_Gestellsystem As Gestellsystem, p_Winddruck As Double)
         m_Dach = p_Dach
         m_Modul = p_Modul
         m_Gestellsystem = p_Gestellsystem
-        m_Windgeschwindigkeit = p_Windgeschwindigkeit
+        m_Winddruck = p_Winddruck
         m_DachBlockWerte = Nothing
         m_DachReihenWerte = Nothing
     End Sub
@@ -116,12 +116,12 @@ Public Class Kalkulation
         End Set
     End Property
 
-    Public Property Windgeschwindigkeit As Double
+    Public Property Winddruck As Double
         Get
-            Return m_Windgeschwindigkeit
+            Return m_Winddruck
         End Get
         Set(value As Double)
-            m_Windgeschwindigkeit = value
+            m_Winddruck = value
         End Set
     End Property
 
@@ -244,10 +244,10 @@ Public Class Kalkulation
         Dim Ballastgewicht_kg As Double
 
         ' The cp sign is dropped, so the load depends only on the magnitude of cp. The chain
-        ' get_yQ_A() * Windgeschwindigkeit * 100 * length * width is the load per unit cp. It
+        ' get_yQ_A() * Winddruck * 100 * length * width is the load per unit cp. It
         ' appears in every kg/cp conversion in this class and must stay identical everywhere, or
         ' tolerances in cp and ballast in kg stop matching.
-        Dim Nutzlast As Double = get_yQ_A() * Math.Abs(get_cp_Wert(p_WerteBereich, p_BereichKombiniert, p_Himmelsrichtungen)) * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul)
+        Dim Nutzlast As Double = get_yQ_A() * Math.Abs(get_cp_Wert(p_WerteBereich, p_BereichKombiniert, p_Himmelsrichtungen)) * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul)
 
         ' Algebraically this is Nutzlast / yG minus the system weight. Example: yG 0.9, Nutzlast
         ' 45 kg, system weight 20 kg gives (45 − 18) / 0.9 = 30 kg.
@@ -340,7 +340,7 @@ Public Class Kalkulation
     ''' load per unit cp. Example: 25 kg over a load per unit cp of 250 kg gives 0.10.
     ''' </summary>
     Private Function getZulDifferenzReihenZuBlockCpInnerhalbFeld() As Double
-        Return getZulDifferenzkraftAbhebenImFeld_kg() / (get_yQ_A() * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul))
+        Return getZulDifferenzkraftAbhebenImFeld_kg() / (get_yQ_A() * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul))
     End Function
 
     ''' <summary>
@@ -376,7 +376,7 @@ Public Class Kalkulation
     ''' getRestNachAbzugCpRZusätzlZuBallastieren reports no rest.
     ''' </summary>
     Private Function getZusatzballastFeldrandWundO(p_bereich As BereichKombiniert) As Double
-        Dim x As Double = (get_yQ_A() * Math.Abs(getRestNachAbzugCpRZusätzlZuBallastieren(p_bereich)) * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A())
+        Dim x As Double = (get_yQ_A() * Math.Abs(getRestNachAbzugCpRZusätzlZuBallastieren(p_bereich)) * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A())
         Return Math.Round(x, 1)
     End Function
 
@@ -434,7 +434,7 @@ Public Class Kalkulation
         Dim Vu As Double
         Dim IstVuKleinerNull As Boolean
 
-        Vu = get_yQ_A() * Math.Abs(getAnteilNochNichtDurchCpBKorrUndCpReKorrkomp(p_BereichKombiniert, p_HimmelsrichtungBereichKomb, p_WerteBereich)) * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A() _
+        Vu = get_yQ_A() * Math.Abs(getAnteilNochNichtDurchCpBKorrUndCpReKorrkomp(p_BereichKombiniert, p_HimmelsrichtungBereichKomb, p_WerteBereich)) * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A() _
         - getUebertragbareVertLastModulZuModulInReihenrichtungEinseitig() - 2 * getZulDifferenzkraftREIV_kg()
 
         ' Zero or less means the connections carry the whole force; the value is rounded only when
@@ -562,7 +562,7 @@ Public Class Kalkulation
     ''' of 25 kg.
     ''' </summary>
     Private Function getZulDifferenzReihenZuBlockCpAmReihenende() As Double
-        Return getUebertragbareVertLastModulZuModulInReihenrichtungEinseitig() / (get_yQ_A() * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul))
+        Return getUebertragbareVertLastModulZuModulInReihenrichtungEinseitig() / (get_yQ_A() * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul))
     End Function
 
     Private Function getUebertragbareVertLastModulZuModulInReihenrichtungEinseitig() As Double
@@ -584,7 +584,7 @@ Public Class Kalkulation
 
         CpZusatzBallastieren = get_yQ_A() _
             * getCpKorrekturAmReihenendeZusaetzlichZurAllgemeinenCpBKorrektur(p_BereichKombiniert, p_Himmelsrichtungen) _
-            * Windgeschwindigkeit * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) _
+            * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) _
             / get_yG_Stb_A()
 
         Return Math.Round(CpZusatzBallastieren, 1)
@@ -1108,7 +1108,7 @@ Public Class Kalkulation
         End If
 
         ' Uses breadth × length as the area per module, where H_Gesamt uses height × length.
-        Ergebnis = Math.Abs(cpMin) * Windgeschwindigkeit * getBreiteSystem_m(Modul) * getLaengeSystem_m(Modul) * (p_AnzRmodule + p_AnzBmodule) * 101.9367991845056
+        Ergebnis = Math.Abs(cpMin) * Winddruck * getBreiteSystem_m(Modul) * getLaengeSystem_m(Modul) * (p_AnzRmodule + p_AnzBmodule) * 101.9367991845056
 
         Return Ergebnis
     End Function
@@ -1212,7 +1212,7 @@ Public Class Kalkulation
 
         ' Uses system height × length as the area per module, where V_Gesamt uses breadth ×
         ' length.
-        Ergebnis = Math.Abs(cp_gT) * Windgeschwindigkeit * getHoeheSystem_m() * getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
+        Ergebnis = Math.Abs(cp_gT) * Winddruck * getHoeheSystem_m() * getLaengeSystem_m(Modul) * (p_AnzBmodule + p_AnzRmodule) * 101.9367991845056
 
         Return Ergebnis
     End Function

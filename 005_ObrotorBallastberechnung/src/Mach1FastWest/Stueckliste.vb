@@ -27,7 +27,7 @@ Namespace Mach1FastWest
         Public Sub New( _
            ByVal p_Gestellsystem As Obrotor.Ballastberechnung.Hilfsklasse.Gestellsystem, _
            ByVal p_Modul As Obrotor.Ballastberechnung.Hilfsklasse.Modul, _
-           ByVal p_Windgeschwindigkeit As Double, _
+           ByVal p_Winddruck As Double, _
            ByVal p_PfadZuordnungsdatei As String, _
            ByVal p_StuecklistenZuordnung As Dictionary(Of String, Obrotor.Ballastberechnung.Hilfsklasse.StuecklistenZuordnung), _
            ByVal p_AnzModule As Double, _
@@ -45,7 +45,7 @@ Namespace Mach1FastWest
             m_AnzReihenVerbinder = p_AnzReihenVerbinder
             m_AnzSicherungsClip = p_AnzSicherungsClip
             m_AnzVerstaerkteModule = p_AnzVerstaerkteModule
-            m_winddruck = p_Windgeschwindigkeit
+            m_winddruck = p_Winddruck
 
             ' A non-empty dictionary from the caller is kept as the same object and is not
             ' rebuilt. The file is read only when no entries were passed in and a path is set.
