@@ -40,8 +40,7 @@ Namespace Hilfsklasse
                 If m_ModulGewicht_kg = 0 Then
                     ' Area in m² times 12.5 kg/m², rounded to one decimal. Thickness is not used.
                     ' Example: 1650 × 992 mm gives 1.6368 m² and 20.46 kg, returned as 20.5.
-                    Dim _ModulGewicht_kg = Math.Round((m_Modulaenge_mm / 1000) * Modulbreite_mm / 1000 * 12.5, 1)
-                    Return _ModulGewicht_kg
+                    Return Math.Round((m_Modulaenge_mm / 1000) * Modulbreite_mm / 1000 * 12.5, 1)
                 Else
                     Return m_ModulGewicht_kg
                 End If

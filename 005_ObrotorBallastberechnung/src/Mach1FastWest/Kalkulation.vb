@@ -376,8 +376,7 @@ Public Class Kalkulation
     ''' getRestNachAbzugCpRZusätzlZuBallastieren reports no rest.
     ''' </summary>
     Private Function getZusatzballastFeldrandWundO(p_bereich As BereichKombiniert) As Double
-        Dim x As Double = (get_yQ_A() * Math.Abs(getRestNachAbzugCpRZusätzlZuBallastieren(p_bereich)) * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A())
-        Return Math.Round(x, 1)
+        Return Math.Round(get_yQ_A() * Math.Abs(getRestNachAbzugCpRZusätzlZuBallastieren(p_bereich)) * Winddruck * 100 * getLaengeSystem_m(Modul) * getBreiteSystem_m(Modul) / get_yG_Stb_A(), 1)
     End Function
 
     ''' <summary>

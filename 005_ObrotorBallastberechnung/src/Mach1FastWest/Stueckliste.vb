@@ -521,7 +521,7 @@ Namespace Mach1FastWest
             Dim _StuecklistenZuordnung As Obrotor.Ballastberechnung.Hilfsklasse.StuecklistenZuordnung = getStuecklistenzuordnung(p_Artikeloptionen, Global.Obrotor.Ballastberechnung.My.Resources.Res.BiegeWerkzeugXpl01)
             ' The quantity comes only from Gestellsystem.AnzahlBiegeWerkzeug. The module, row,
             ' connector, clip and reinforced-module counts and the mapping factors play no part.
-            Return New Obrotor.Ballastberechnung.Hilfsklasse.StuecklisteAusgabeElement(_StuecklistenZuordnung.Artikelnummer, CDbl(Gestellsystem.AnzahlBiegeWerkzeug))
+            Return New Obrotor.Ballastberechnung.Hilfsklasse.StuecklisteAusgabeElement(_StuecklistenZuordnung.Artikelnummer, Gestellsystem.AnzahlBiegeWerkzeug)
         End Function
     End Class
 End Namespace
