@@ -386,16 +386,16 @@ Public Class Kalkulation
     ''' </summary>
     Private Function getRestNachAbzugCpRZusätzlZuBallastieren(p_bereich As BereichKombiniert) As Double
         Dim erg As Double
-        Dim himmRavariabel As List(Of Himmelsrichtung)
+        Dim himmelsrichtungenReihe As List(Of Himmelsrichtung)
         Dim istRestPositiv As Boolean
 
         erg = 0.0
-        himmRavariabel = New List(Of Himmelsrichtung)
-        himmRavariabel.Add(Himmelsrichtung.Sued)
-        himmRavariabel.Add(Himmelsrichtung.West)
-        himmRavariabel.Add(Himmelsrichtung.Ost)
+        himmelsrichtungenReihe = New List(Of Himmelsrichtung)
+        himmelsrichtungenReihe.Add(Himmelsrichtung.Sued)
+        himmelsrichtungenReihe.Add(Himmelsrichtung.West)
+        himmelsrichtungenReihe.Add(Himmelsrichtung.Ost)
 
-        erg = getCpDifferenzWundOModuleinnerhalbModulpaar(p_bereich) - DachReihenWerte.getCpWertAusBereich(p_bereich, himmRavariabel)
+        erg = getCpDifferenzWundOModuleinnerhalbModulpaar(p_bereich) - DachReihenWerte.getCpWertAusBereich(p_bereich, himmelsrichtungenReihe)
         istRestPositiv = Not (erg < 0)
 
         If istRestPositiv Then
