@@ -13,7 +13,7 @@ namespace Galnelio.Contracts.Tests
     public class MehrsprachlichkeitTests
     {
         /// <summary>
-        /// Reads every attribute of the first element the way 009 reads an ErlaubterWert.
+        /// Reads every attribute of the first element the way EinspeiseverguetungFromXml reads an ErlaubterWert.
         /// </summary>
         private static List<string> Lesen(string p_Xml, Mehrsprachlichkeit p_Name)
         {
