@@ -96,8 +96,8 @@ namespace Galnelio.Geometrie
             var removeLines = firstRemove.getLines();
 
             // New List to store the Triangles that are kept
-            var krimeCrime = new List<Triangle>();
-            krimeCrime.Add(firstRemove);
+            var keptTris = new List<Triangle>();
+            keptTris.Add(firstRemove);
 
             /*
              * This removes all the Triangles that overlap the first valid Triangle
@@ -120,7 +120,7 @@ namespace Galnelio.Geometrie
                     }
                     if (intersects) break;
                 }
-                if (!intersects) krimeCrime.Add(validTris[i]);
+                if (!intersects) keptTris.Add(validTris[i]);
             }
             
             /*
@@ -140,24 +140,24 @@ namespace Galnelio.Geometrie
             while (!remove)
             {
                 // Get Lines of the current iterated Triangle
-                var krimeLines = krimeCrime[point].getLines();
+                var keptLines = keptTris[point].getLines();
 
                 // List that controls the Triangles that are overlapping the current iterated Triangle 
                 var toBeRemoved = new List<int>();
                 toBeRemoved.Clear();
 
                 // This loop iterates trough all the remaining Triangles left in the list and all their Lines
-                for (var i = point + 1; i < krimeCrime.Count; i++)
+                for (var i = point + 1; i < keptTris.Count; i++)
                 {
                     var intersects = false;
 
                     // Iterating through all the Lines of the current iterated Triangle
-                    foreach (var krimeLineOne in krimeLines)
+                    foreach (var keptLineOne in keptLines)
                     {
                         // Iterating through all the Lines of the compared Triangle
-                        foreach (var krimeLineTwo in krimeCrime[i].getLines())
+                        foreach (var keptLineTwo in keptTris[i].getLines())
                         {
-                            if (krimeLineOne.intersects(krimeLineTwo))
+                            if (keptLineOne.intersects(keptLineTwo))
                             {
                                 intersects = true;
                                 break;
@@ -170,7 +170,7 @@ namespace Galnelio.Geometrie
                 }
  
                 // End the loop if all the Triangles in the list have been iterated
-                if (point == krimeCrime.Count - 1)
+                if (point == keptTris.Count - 1)
                 {
                     remove = true;
                 }
@@ -186,12 +186,12 @@ namespace Galnelio.Geometrie
                         // The indices in toBeRemoved refer to the list before removal. Rebuilding
                         // in one pass avoids the index shifts that repeated RemoveAt would cause.
                         var safeList = new List<Triangle>();
-                        safeList.AddRange(krimeCrime);
-                        krimeCrime.Clear();
+                        safeList.AddRange(keptTris);
+                        keptTris.Clear();
                         for (var i = 0; i < safeList.Count; i++)
                         {
                             if (!toBeRemoved.Contains(i))
-                                krimeCrime.Add(safeList[i]);
+                                keptTris.Add(safeList[i]);
                         }
                         /*
                          * Since the switch of two Triangles (to the order where the second overlapping triangle is 
@@ -211,15 +211,15 @@ namespace Galnelio.Geometrie
                 // Degenerate triangles have two corners within 0.0001 of each other.
                 bool eureka = false;
 
-                for (int i = 0; i < krimeCrime.Count; i++)
+                for (int i = 0; i < keptTris.Count; i++)
                 {
                     //two points are the same => the triangle is degenerated
-                    if (krimeCrime[i].PointA.Equals(krimeCrime[i].PointB) ||
-                        krimeCrime[i].PointA.Equals(krimeCrime[i].PointC) ||
-                        krimeCrime[i].PointB.Equals(krimeCrime[i].PointC))
+                    if (keptTris[i].PointA.Equals(keptTris[i].PointB) ||
+                        keptTris[i].PointA.Equals(keptTris[i].PointC) ||
+                        keptTris[i].PointB.Equals(keptTris[i].PointC))
                     {
                         eureka = true;
-                        krimeCrime.RemoveAt(i);
+                        keptTris.RemoveAt(i);
                         // RemoveAt shifts later indices, so the scan restarts from the beginning
                         // after each removal.
                         break;
@@ -233,7 +233,7 @@ namespace Galnelio.Geometrie
             }
             
             // Surviving triangles keep the order in which candidates were generated.
-            return krimeCrime;
+            return keptTris;
         }
     }
 }
