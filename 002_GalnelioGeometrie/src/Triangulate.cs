@@ -130,24 +130,24 @@ namespace Galnelio.Geometrie
 
             /*
              * Variables 
-             * point controls on which object in the Triangle list we are currently iterating on
-             * remove is to cancel the while loops when we reach the end of the list
+             * current controls on which object in the Triangle list we are currently iterating on
+             * done is to cancel the while loops when we reach the end of the list
              */
-            var point = 0;
-            var remove = false;
+            var current = 0;
+            var done = false;
 
             // This loop runs trough the list of all the remaining Triangles 
-            while (!remove)
+            while (!done)
             {
                 // Get Lines of the current iterated Triangle
-                var keptLines = keptTris[point].getLines();
+                var keptLines = keptTris[current].getLines();
 
                 // List that controls the Triangles that are overlapping the current iterated Triangle 
                 var toBeRemoved = new List<int>();
                 toBeRemoved.Clear();
 
                 // This loop iterates trough all the remaining Triangles left in the list and all their Lines
-                for (var i = point + 1; i < keptTris.Count; i++)
+                for (var i = current + 1; i < keptTris.Count; i++)
                 {
                     var intersects = false;
 
@@ -170,16 +170,16 @@ namespace Galnelio.Geometrie
                 }
  
                 // End the loop if all the Triangles in the list have been iterated
-                if (point == keptTris.Count - 1)
+                if (current == keptTris.Count - 1)
                 {
-                    remove = true;
+                    done = true;
                 }
                 //else the Triangles overlapping the current iterated Triangle will be removed
                 else
                 {
                     if (toBeRemoved.Count == 0)
                     {
-                        point++;
+                        current++;
                     }
                     else
                     {
@@ -198,7 +198,7 @@ namespace Galnelio.Geometrie
                          * on a point bigger than one of the already checked triangles) cant be ruled
                          * out, it's gonna do a overall simple renewal check 
                          */
-                        point = 0;
+                        current = 0;
                     }
                 }
             }
@@ -209,7 +209,7 @@ namespace Galnelio.Geometrie
             while (true)
             {
                 // Degenerate triangles have two corners within 0.0001 of each other.
-                bool eureka = false;
+                bool removedOne = false;
 
                 for (int i = 0; i < keptTris.Count; i++)
                 {
@@ -218,7 +218,7 @@ namespace Galnelio.Geometrie
                         keptTris[i].PointA.Equals(keptTris[i].PointC) ||
                         keptTris[i].PointB.Equals(keptTris[i].PointC))
                     {
-                        eureka = true;
+                        removedOne = true;
                         keptTris.RemoveAt(i);
                         // RemoveAt shifts later indices, so the scan restarts from the beginning
                         // after each removal.
@@ -226,7 +226,7 @@ namespace Galnelio.Geometrie
                     }
                 }
 
-                if (!eureka)
+                if (!removedOne)
                 {
                     break;
                 }
