@@ -123,15 +123,15 @@ namespace Galnelio.Geometrie.Data
         {
             // These six values describe each line as a*x + b*y + c = 0. The values for one line
             // are a = y1-y0, b = x0-x1 and c = x1*y0 - x0*y1.
-            var deltaA = EndPoint.Y - StartPoint.Y;
-            var deltaB = StartPoint.X - EndPoint.X;
-            var c = EndPoint.X*StartPoint.Y - StartPoint.X*EndPoint.Y;
-            var deltaC = pLine.EndPoint.Y - pLine.StartPoint.Y;
-            var deltaD = pLine.StartPoint.X - pLine.EndPoint.X;
-            var deltaE = pLine.EndPoint.X*pLine.StartPoint.Y - pLine.StartPoint.X*pLine.EndPoint.Y;
+            var a1 = EndPoint.Y - StartPoint.Y;
+            var b1 = StartPoint.X - EndPoint.X;
+            var c1 = EndPoint.X*StartPoint.Y - StartPoint.X*EndPoint.Y;
+            var a2 = pLine.EndPoint.Y - pLine.StartPoint.Y;
+            var b2 = pLine.StartPoint.X - pLine.EndPoint.X;
+            var c2 = pLine.EndPoint.X*pLine.StartPoint.Y - pLine.StartPoint.X*pLine.EndPoint.Y;
 
             // find the denominator 
-            var denominator = deltaA*deltaD - deltaC*deltaB;
+            var denominator = a1*b2 - a2*b1;
 
             // if denom is zero, then lines are parallel and dont intersect
             if (denominator == 0)
@@ -142,10 +142,10 @@ namespace Galnelio.Geometrie.Data
             var intersectPoint = new Point();
 
             // calculate intersection point x position) 
-            intersectPoint.X = (deltaB*deltaE - deltaD*c)/denominator;
+            intersectPoint.X = (b1*c2 - b2*c1)/denominator;
 
             // calculate intersection point y position)
-            intersectPoint.Y = (deltaC*c - deltaA*deltaE)/denominator;
+            intersectPoint.Y = (a2*c1 - a1*c2)/denominator;
 
             // The crossing must lie inside both segments; touching at an end point does not count.
             if (liesWithin(intersectPoint) && pLine.liesWithin(intersectPoint))
