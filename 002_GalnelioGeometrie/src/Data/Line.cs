@@ -181,9 +181,8 @@ namespace Galnelio.Geometrie.Data
 
             // Corner order does not matter, because Rectangle.containsPoint uses only the min and
             // max of its corners.
-            var rect = new Rectangle(new Point(minX, minY), new Point(minX, maxY), new Point(maxX, minY),
-                                     new Point(maxX, maxY));
-            return rect;
+            return new Rectangle(new Point(minX, minY), new Point(minX, maxY), new Point(maxX, minY),
+                                 new Point(maxX, maxY));
         }
 
         /// <summary>
