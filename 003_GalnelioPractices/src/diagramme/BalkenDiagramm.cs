@@ -137,8 +137,7 @@ namespace Galnelio.Practices.diagramme
                         intLeftWidth + (intNrAxValues * intBarWidth * intnXscaleBar),
                         (float)(intPosMinYAch - (((i - 0) * intAbstand) * floatFaktor)));
 
-                    double dTmp = (i - 0) * intAbstand;
-                    stringXYText = dTmp.ToString(format);
+                    stringXYText = ((i - 0) * intAbstand).ToString(format);
                     graphics.DrawString(
                         stringXYText,
                         p_FontSkalierung,
@@ -166,7 +165,7 @@ namespace Galnelio.Practices.diagramme
                         formatCenter);
                 }
 
-                graphics.DrawRectangle(pen, new Rectangle((int)intLeftWidth, intYWidth, (int)(p_Arr12PositiveMonatsWerte.Count * intBarWidth * intnXscaleBar), (int)(intBuWidth - intYWidth)));
+                graphics.DrawRectangle(pen, new Rectangle((int)intLeftWidth, intYWidth, p_Arr12PositiveMonatsWerte.Count * intBarWidth * intnXscaleBar, intBuWidth - intYWidth));
 
                 DrawBarChart(ref graphics, p_Arr12PositiveMonatsWerte.ToArray(), (int)intLeftWidth, intPosMinYAch, p_ColorBalken, intnXscaleBar, intBarWidth, floatFaktor);
 
