@@ -80,38 +80,38 @@ public class ResultPlan : Plan
 		{
 			return 0;
 		}
-		int num = 0;
+		int rows = 0;
 		// The base of 16 counts the rows CalculatePlan always writes, one per credit is added;
 		// every optional row below must match a conditional write in CalculatePlan or the array is
 		// too short or has null rows.
-		num += 16 + Project.CreditCount;
+		rows += 16 + Project.CreditCount;
 		if (Project.HasResidual())
 		{
-			num++;
+			rows++;
 		}
 		if (Project.HasRepairReserve())
 		{
-			num++;
+			rows++;
 		}
 		if (Project.HasDeconstruction())
 		{
-			num++;
+			rows++;
 		}
 		if (Project.HasTaxBusiness())
 		{
-			num++;
+			rows++;
 		}
 		// The three self-consumption rows are counted together, matching the three rows written as
 		// a block in CalculatePlan.
 		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			num += 3;
+			rows += 3;
 		}
 		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			num++;
+			rows++;
 		}
-		return num;
+		return rows;
 	}
 
 	[MethodImpl(MethodImplOptions.NoInlining)]
@@ -120,26 +120,26 @@ public class ResultPlan : Plan
 		// The first credit interest row sits at index 7 plus one for each of residual, repair
 		// reserve and deconstruction, plus the self-consumption block and the direct marketing
 		// row when CalculatePlan writes them.
-		int num = 7;
+		int firstCreditRow = 7;
 		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			num += 3;
+			firstCreditRow += 3;
 		}
 		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			num++;
+			firstCreditRow++;
 		}
 		if (Project.HasResidual())
 		{
-			num++;
+			firstCreditRow++;
 		}
 		if (Project.HasRepairReserve())
 		{
-			num++;
+			firstCreditRow++;
 		}
 		if (Project.HasDeconstruction())
 		{
-			num++;
+			firstCreditRow++;
 		}
 		if (Project.CreditCount <= 0)
 		{
@@ -147,7 +147,7 @@ public class ResultPlan : Plan
 		}
 		// A table with no rows beyond the offset has no credit rows to map, so the loop would find
 		// nothing valid.
-		if (m_Rows <= num)
+		if (m_Rows <= firstCreditRow)
 		{
 			return null;
 		}
@@ -155,7 +155,7 @@ public class ResultPlan : Plan
 		{
 			// Example: with residual and repair reserve shown the offset is 9, so row 9 maps to
 			// credit 0 and row 10 to credit 1.
-			if (i + num == p_row)
+			if (i + firstCreditRow == p_row)
 			{
 				return Project.GetCredit(i);
 			}
@@ -166,7 +166,7 @@ public class ResultPlan : Plan
 	[MethodImpl(MethodImplOptions.NoInlining)]
 	protected override void CalculatePlan()
 	{
-		int num = 0;
+		int count = 0;
 		if (Project == null)
 		{
 			return;
@@ -175,52 +175,52 @@ public class ResultPlan : Plan
 		// conditions in the same order.
 		m_Rows = CalcRows();
 		data = new CellData[m_Rows][];
-		data[num++] = CalcYear();
-		data[num++] = CalcPeriod();
-		data[num++] = CalcIncome();
+		data[count++] = CalcYear();
+		data[count++] = CalcPeriod();
+		data[count++] = CalcIncome();
 		if (Project.Eigenstromnutzung.Direktverbrauch || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			data[num++] = CalcErloeseEigenstromnutzung();
-			data[num++] = CalcEntnahmeStromBewertet();
-			data[num++] = CalcEegUmlage();
+			data[count++] = CalcErloeseEigenstromnutzung();
+			data[count++] = CalcEntnahmeStromBewertet();
+			data[count++] = CalcEegUmlage();
 		}
 		if (DirektvermarktungEinblenden() || InitKlasse.Init.NichtgefuellteTabellenzeilenSichtbar())
 		{
-			data[num++] = CalcErloeseDirektvermarktung();
+			data[count++] = CalcErloeseDirektvermarktung();
 		}
 		if (Project.HasResidual())
 		{
-			data[num++] = CalcResidual();
+			data[count++] = CalcResidual();
 		}
-		data[num++] = CalcIncomeForTax();
-		data[num++] = EmptyRow();
-		data[num++] = CalcRunningCosts();
+		data[count++] = CalcIncomeForTax();
+		data[count++] = EmptyRow();
+		data[count++] = CalcRunningCosts();
 		if (Project.HasRepairReserve())
 		{
-			data[num++] = CalcRepairReserve();
+			data[count++] = CalcRepairReserve();
 		}
 		if (Project.HasDeconstruction())
 		{
-			data[num++] = CalcDeconstruction();
+			data[count++] = CalcDeconstruction();
 		}
 		for (int i = 0; i < Project.CreditCount; i++)
 		{
-			data[num++] = CalcCreditInterest(i);
+			data[count++] = CalcCreditInterest(i);
 		}
-		data[num++] = CalcDepreciation();
-		data[num++] = CalcSpecialDepreciation();
-		data[num++] = CalcExpensesForTax();
-		data[num++] = EmptyRow();
+		data[count++] = CalcDepreciation();
+		data[count++] = CalcSpecialDepreciation();
+		data[count++] = CalcExpensesForTax();
+		data[count++] = EmptyRow();
 		if (Project.HasTaxBusiness())
 		{
-			data[num++] = CalcTaxBusiness();
+			data[count++] = CalcTaxBusiness();
 		}
-		data[num++] = CalcBalanceAfterTax();
-		data[num++] = EmptyRow();
-		data[num++] = CalcTaxIncomePer();
-		data[num++] = CalcTaxIncome();
-		data[num++] = EmptyRow();
-		data[num++] = CalcTaxPayment();
+		data[count++] = CalcBalanceAfterTax();
+		data[count++] = EmptyRow();
+		data[count++] = CalcTaxIncomePer();
+		data[count++] = CalcTaxIncome();
+		data[count++] = EmptyRow();
+		data[count++] = CalcTaxPayment();
 		// Runs after every row is filled so that the ignored years are dropped from all rows
 		// alike.
 		removeIgnoredYears();
@@ -229,20 +229,20 @@ public class ResultPlan : Plan
 	[MethodImpl(MethodImplOptions.NoInlining)]
 	protected override CellData[] CalcExpensesForTax()
 	{
-		int num = 1;
+		int i = 1;
 		CellData[] array = new CellData[Columns];
-		string str = (array[0].str = StringTable.GetString("wirtschaftlichkeit_1022"));
+		array[0].str = StringTable.GetString("wirtschaftlichkeit_1022");
 		array[0].cellType = CellType.Sum;
 		array[0].valueType = ValueType.String;
 		array[0].caption = true;
-		for (num = 1; num < Columns; num++)
+		for (i = 1; i < Columns; i++)
 		{
-			int year = GetYear(num - 1);
-			array[num].cellType = CellType.Sum;
-			array[num].caption = false;
-			array[num].valueType = ValueType.Currency;
+			int year = GetYear(i - 1);
+			array[i].cellType = CellType.Sum;
+			array[i].caption = false;
+			array[i].valueType = ValueType.Currency;
 			// Expenses are stored positive by the project and negated so they show as outflows.
-			array[num].val = -Project.ExpensesForTax_ResultPlan(year);
+			array[i].val = -Project.ExpensesForTax_ResultPlan(year);
 		}
 		return array;
 	}
@@ -278,19 +278,19 @@ public class ResultPlan : Plan
 	[MethodImpl(MethodImplOptions.NoInlining)]
 	protected override CellData[] CalcBalanceAfterTax()
 	{
-		int num = 1;
+		int i = 1;
 		CellData[] array = new CellData[Columns];
 		array[0].str = StringTable.GetString("wirtschaftlichkeit_1023");
 		array[0].cellType = CellType.Sum;
 		array[0].valueType = ValueType.String;
 		array[0].caption = true;
-		for (num = 1; num < Columns; num++)
+		for (i = 1; i < Columns; i++)
 		{
-			int year = GetYear(num - 1);
-			array[num].cellType = CellType.Sum;
-			array[num].caption = false;
-			array[num].valueType = ValueType.Currency;
-			array[num].val = Project.BalanceAfterTax(year);
+			int year = GetYear(i - 1);
+			array[i].cellType = CellType.Sum;
+			array[i].caption = false;
+			array[i].valueType = ValueType.Currency;
+			array[i].val = Project.BalanceAfterTax(year);
 		}
 		return array;
 	}
