@@ -543,10 +543,11 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             int _index;
             if (_strCtKey == null)
                 return false;
-            // The name-to-index map is built once and kept in the shared g.dm. Each number
-            // here must match its case in the switch below.
-            if (g.dm == null)
-                g.dm = new System.Collections.Generic.Dictionary<string, int>(21){
+            // The name-to-index map is built once and kept in the shared
+            // Global.EigenstromnutzungElementIndex. Each number here must match its case in the
+            // switch below.
+            if (Global.EigenstromnutzungElementIndex == null)
+                Global.EigenstromnutzungElementIndex = new System.Collections.Generic.Dictionary<string, int>(21){
                     {"Direktverbrauch", 0},
                     {"DirektverbrauchJahr", 1},
                     {"KostenArtNetzbezug", 2},
@@ -569,7 +570,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     {"PreissteigerungDirektvermarktung", 19},
                     {"DirektvermarktungsQuote", 20}
                 };
-            if (!g.dm.TryGetValue(_strCtKey, out _index))
+            if (!Global.EigenstromnutzungElementIndex.TryGetValue(_strCtKey, out _index))
                 return false;
             switch (_index)
             {

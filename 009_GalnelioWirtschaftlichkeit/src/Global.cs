@@ -4,12 +4,12 @@ using System.Collections.Generic;
 /// Keyed string-to-int lookup tables; nothing here fills them, so every one is null until assigned
 /// elsewhere.
 /// </summary>
-internal class g
+internal class Global
 {
 
     internal static Dictionary<string, int> dk;
     internal static Dictionary<string, int> dl;
-    internal static Dictionary<string, int> dm;
+    internal static Dictionary<string, int> EigenstromnutzungElementIndex;
     internal static Dictionary<string, int> dn;
 
     internal static Dictionary<string, int> dp;
