@@ -100,30 +100,30 @@ namespace Galnelio.Wirtschaftlichkeit.datacontracts
                 return 0;
             }
 
-            string s_Wert = (string)((ISchwelle)p_Schwelle).Value;
+            string s_Wert = ((ISchwelle)p_Schwelle).Value;
             // Only a value holding both '#' and '|' is a dated list; anything else is read as one
             // number.
             if (!(s_Wert.Split('#').Length > 1 && s_Wert.Split('|').Length > 1))
             {
                 try
                 {
-                    float num2;
+                    float wert;
                     if (s_Wert.Split('|').Length > 1)
                     {
-                        num2 = GetWertAusValue(s_Wert);
+                        wert = GetWertAusValue(s_Wert);
                     }
                     else
                     {
-                        num2 = XmlConvert.ToSingle(s_Wert);
+                        wert = XmlConvert.ToSingle(s_Wert);
                     }
-                    if (p_Inbetriebnahme.Year >= 2014 && !(num2 > 20f))
+                    if (p_Inbetriebnahme.Year >= 2014 && !(wert > 20f))
                     {
                         // From 2014 on, a plain rate is cut by 0.5 percent per month after
                         // January; values above 20 are left as they are. Example: 12.0 in a June
                         // commissioning becomes 12.0 - 0.12 * 2.5 = 11.7.
-                        num2 -= num2 / 100f * ((float)(p_Inbetriebnahme.Month - 1) * 0.5f);
+                        wert -= wert / 100f * ((float)(p_Inbetriebnahme.Month - 1) * 0.5f);
                     }
-                    return (double)num2;
+                    return wert;
                 }
                 catch
                 {
