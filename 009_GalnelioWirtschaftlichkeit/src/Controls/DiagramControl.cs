@@ -311,7 +311,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 		{
 			get
 			{
-				return project as DocData;
+				return project;
 			}
 		}
 
@@ -359,7 +359,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 		{
 			// The diagram is painted at diaPos, so the mouse position is shifted by that offset
 			// into diagram coordinates before the hit test. A null result clears the tooltip.
-			DiagramData data = (DiagramData)diagram.GetValueAtPos(new Point(e.X - diaPos.X, e.Y - diaPos.Y));
+			DiagramData data = diagram.GetValueAtPos(new Point(e.X - diaPos.X, e.Y - diaPos.Y));
 
 			if(data == null)
 			{

@@ -160,13 +160,13 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 				// Empty text and any text that fails to parse both give 0, so callers cannot tell
 				// a typed zero from bad input.
 				if (String.IsNullOrEmpty(text))
-					val = (decimal)0;
+					val = 0;
 				else
 					val = decimal.Parse(text, style);
 			}
 			catch(Exception)
 			{
-				val = (decimal)0;
+				val = 0;
 			}
 
 			return val;
@@ -178,13 +178,13 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			try
 			{
 				if (String.IsNullOrEmpty(text))
-					val = (decimal)0;
+					val = 0;
 				else
 					val = decimal.Parse(text);
 			}
 			catch(Exception)
 			{
-				val = (decimal)0;
+				val = 0;
 			}
 
 			return val;
@@ -338,8 +338,8 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			// controls keep their current state.
 			if (hashtable.Count > 0)
 			{
-				questionText =(string) StringTable.GetString("msgboxDeleteDetailsQuestion");
-				sucessText = (string) StringTable.GetString("msgboxDeleteDetailsAnswer");
+				questionText = StringTable.GetString("msgboxDeleteDetailsQuestion");
+				sucessText = StringTable.GetString("msgboxDeleteDetailsAnswer");
 				DialogResult result = 
 					MessageBox.Show(questionText, 
 					sucessText, 
@@ -390,7 +390,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 				{
 					((TextBox)ctrl).TextAlign = HorizontalAlignment.Left;
 					((TextBox)ctrl).ReadOnly = true;
-					((TextBox)ctrl).Text = (string) StringTable.GetString("msgboxNoData");
+					((TextBox)ctrl).Text = StringTable.GetString("msgboxNoData");
 				}
 				else if (ctrl is NumericUpDown)
 				{
@@ -412,8 +412,8 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 
 			if (hashtable.Count > 0)
 			{
-				questionText =(string) StringTable.GetString("msgboxDeleteDetailsQuestion");
-				sucessText = (string) StringTable.GetString("msgboxDeleteDetailsAnswer");
+				questionText = StringTable.GetString("msgboxDeleteDetailsQuestion");
+				sucessText = StringTable.GetString("msgboxDeleteDetailsAnswer");
 				DialogResult result = 
 					MessageBox.Show(questionText, 
 					sucessText, 
@@ -500,7 +500,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 
 				// A field showing the "no data" placeholder is read-only detail output; returning
 				// early keeps that text from being parsed and replaced with zero.
-				if (tb.Text.Equals((string) StringTable.GetString("msgboxNoData")))
+				if (tb.Text.Equals(StringTable.GetString("msgboxNoData")))
 					return;
 
 				// Negative, empty or unparsable input is reset to zero formatted with two
@@ -534,7 +534,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			{
 				tb = (TextBox)sender;
 
-				if (tb.Text.Equals((string) StringTable.GetString("msgboxNoData")))
+				if (tb.Text.Equals(StringTable.GetString("msgboxNoData")))
 					return;
 
 				// Unlike the currency handler, the zero written here uses the plain decimal
@@ -567,7 +567,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			{
 				tb = (TextBox)sender;
 
-				if (tb.Text.Equals((string) StringTable.GetString("msgboxNoData")))
+				if (tb.Text.Equals(StringTable.GetString("msgboxNoData")))
 					return;
 
 				if (tb.Text == "" || !IsPositiveDecimal(tb.Text, System.Globalization.NumberStyles.Any))

@@ -207,11 +207,11 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
             }
 
             if (tableData.GetType() == typeof(Galnelio.Wirtschaftlichkeit.Table.FinancePlan))
-                credit = ((Galnelio.Wirtschaftlichkeit.Data.Credit)financePlan.getToolTipCredit(row));
+                credit = financePlan.getToolTipCredit(row);
             if (tableData.GetType() == typeof(Galnelio.Wirtschaftlichkeit.Table.ResultPlan))
-                credit = ((Galnelio.Wirtschaftlichkeit.Data.Credit)resultPlan.getToolTipCredit(row));
+                credit = resultPlan.getToolTipCredit(row);
             if (tableData.GetType() == typeof(Galnelio.Wirtschaftlichkeit.Table.LiquidityPlan))
-                credit = ((Galnelio.Wirtschaftlichkeit.Data.Credit)liquidityPlan.getToolTipCredit(row));
+                credit = liquidityPlan.getToolTipCredit(row);
 
             // Rows without a loan, or a loan without conditions, clear the tooltip and stop the
             // worker, so an earlier loan's text does not linger.

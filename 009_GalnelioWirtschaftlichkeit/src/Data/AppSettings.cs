@@ -175,7 +175,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			// The cast to PaymentEegYear relies on this GetPayment overload returning that type or
 			// null; null yields 0.
-			PaymentEegYear peg = (PaymentEegYear)PaymentEegApplication.GetPayment(jahrDerInbetriebnahme, type, p_PaymentEegRestrictionAfter2009,
+			PaymentEegYear peg = PaymentEegApplication.GetPayment(jahrDerInbetriebnahme, type, p_PaymentEegRestrictionAfter2009,
 			                                        p_PaymentEegRestrictionAfter2010,
 			                                        p_PaymentEegRestrictionAfter2011,
 				                                    monatDerInbetriebnahme);

@@ -104,7 +104,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                 foreach (CreditCondition curCondition in this.creditConditions)
                 {
-                    if (((CreditCondition)curCondition).ConditionTyp == CreditConditionTyp.Bausparer)
+                    if (curCondition.ConditionTyp == CreditConditionTyp.Bausparer)
                     {
                         result++;
                     }
@@ -125,7 +125,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
                 foreach (CreditCondition curCondition in this.creditConditions)
                 {
-                    if (((CreditCondition)curCondition).ConditionTyp == CreditConditionTyp.Leasing)
+                    if (curCondition.ConditionTyp == CreditConditionTyp.Leasing)
                     {
                         result++;
                     }

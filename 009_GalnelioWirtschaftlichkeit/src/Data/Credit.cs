@@ -68,14 +68,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// stops getting its change notifications in DocDataChanged.
 				if (this.condition != null)
 				{
-					((Document)this.condition.Doc).RemoveControl(this);
+					this.condition.Doc.RemoveControl(this);
 				}
 
 				this.condition = value;
 
 				if (value != null)
 				{
-					((Document)value.Doc).AddControl(this);
+					value.Doc.AddControl(this);
 				}
 
 				isModified = true;
@@ -305,19 +305,19 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 								// The first loan entry takes the whole loan sum and zeroes it.
 								// Later entries carry the previous debt minus its repayment, never
 								// below 0.
-								if (ListeBausparer[ListeBausparer.Count - 1].Kreditsumme == (decimal)0)
+								if (ListeBausparer[ListeBausparer.Count - 1].Kreditsumme == 0)
 								{
 									LDarlehen.Kreditsumme = summeDarlehen;
-									summeDarlehen = (decimal)0;
+									summeDarlehen = 0;
 								}
 								else
 								{
-									LDarlehen.Kreditsumme = Math.Max(ListeBausparer[ListeBausparer.Count - 1].Kreditsumme - ListeBausparer[ListeBausparer.Count - 1].Tilgung, (decimal)0);
+									LDarlehen.Kreditsumme = Math.Max(ListeBausparer[ListeBausparer.Count - 1].Kreditsumme - ListeBausparer[ListeBausparer.Count - 1].Tilgung, 0);
 								}
 
 								// Once the debt reaches 0, interest and repayment are left at
 								// their initial values.
-								if (LDarlehen.Kreditsumme > (decimal)0)
+								if (LDarlehen.Kreditsumme > 0)
 								{
 									LDarlehen.Zins = LDarlehen.Kreditsumme * this.Condition.GetVariant(1).Interest / (1 / this.Condition.AmortisationFreq) / 100;
 									LDarlehen.Tilgung = this.Annuitaet() - LDarlehen.Zins;
@@ -346,7 +346,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			if (this.Condition == null)
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			else if (this.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
 			{
@@ -356,7 +356,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			}
 			else
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			return result;
 		}
@@ -367,7 +367,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			if (this.Condition == null)
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			else if (this.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
 			{
@@ -378,7 +378,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			}
 			else
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			return result;
 		}
@@ -390,7 +390,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			if (this.Condition == null)
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			else if (this.Condition.ConditionTyp == CreditConditionTyp.Bausparer)
 			{
@@ -410,13 +410,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				}
 				catch (Exception e)
 				{
-					result = (decimal)0;
+					result = 0;
 					Console.WriteLine(e.Message + "\n" + e.StackTrace);
 				}
 			}
 			else
 			{
-				result = (decimal)0;
+				result = 0;
 			}
 			return result;
 		}
@@ -430,11 +430,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal LZwFinanz;
 			int lLoop;
 
-			LZinss = (decimal)0;
-			LAnsparrate = (decimal)0;
-			LGuthaben = (decimal)0;
-			LTilgung = (decimal)0;
-			LZwFinanz = (decimal)0;
+			LZinss = 0;
+			LAnsparrate = 0;
+			LGuthaben = 0;
+			LTilgung = 0;
+			LZwFinanz = 0;
 
 			// Builds the schedule only if it does not exist yet. The other getters rebuild it only
 			// when called with year 0.
@@ -480,13 +480,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lLoop;
 
-			result = (decimal)0;
+			result = 0;
 			// Year 0 recomputes the schedule and returns 0. Callers must query year 0 first, or
 			// ListeBausparer may still be null.
 			if (year == 0)
 			{
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 
 			for (lLoop = 0; lLoop < ListeBausparer.Count; lLoop++)
@@ -509,12 +509,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lBausparerLoop;
 
-			result = (decimal)0;
+			result = 0;
 
 			if (year == 0)
 			{
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 			else
 			{
@@ -539,11 +539,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lLoop;
 
-			result = (decimal)0;
+			result = 0;
 			if (year == 0)
 			{
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 			else
 			{
@@ -568,11 +568,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lLoop;
 
-			result = (decimal)0;
+			result = 0;
 			if (year == 0)
 			{
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 			else
 			{
@@ -598,12 +598,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lLoop;
 
-			result = (decimal)0;
+			result = 0;
 			if (year == 0)
 			{
 				// Berechne alle Bausparer
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 			else
 			{
@@ -631,14 +631,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal LZinsGuthaben;
 			int lLoop;
 
-			LZinsGuthaben = (decimal)0;
-			LZinsZwFinanz = (decimal)0;
-			LZins = (decimal)0;
+			LZinsGuthaben = 0;
+			LZinsZwFinanz = 0;
+			LZins = 0;
 
 			if (year == 0)
 			{
 				this.CalcBausparer(MonthBegin);
-				return (decimal)0;
+				return 0;
 			}
 			else
 			{
@@ -669,7 +669,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			decimal result;
 			int lLoop;
 
-			result = (decimal)0;
+			result = 0;
 
 			// Outside the credit's term the remaining debt is 0. Condition types other than the
 			// two handled here always give 0.

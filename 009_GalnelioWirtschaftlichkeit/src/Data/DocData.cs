@@ -28,7 +28,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     // The cast goes through object first so the type test is allowed from this
                     // abstract base class.
-                    if ((object)this is Document)
+                    if (this is Document)
                     {
                         return (Document)(object)this;
                     }

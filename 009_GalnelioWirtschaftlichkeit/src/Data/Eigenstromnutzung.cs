@@ -502,7 +502,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				// Marktprämie erst bei Inbetriebnahme ab September
 				if(p_inbetriebnahmeMonat <= 8) 
 				{
-					return (decimal) 0;
+					return 0;
 				}
 				else
 				{
@@ -515,7 +515,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			}
 			else 
 			{ // vor 2014 keine gesetzlich geregelte Marktprämie
-				return (decimal) 0;
+				return 0;
 			}
 
 		}

@@ -366,7 +366,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // Hashtable order is unspecified, so the ZINSUMLAGE elements may come out in any year
             // order. Read does not depend on that order. Each value is cast to decimal, so a
             // non-decimal entry throws InvalidCastException here.
-            IDictionaryEnumerator intDetailEnum = (IDictionaryEnumerator)this.interestDetail.GetEnumerator();
+            IDictionaryEnumerator intDetailEnum = this.interestDetail.GetEnumerator();
             while (intDetailEnum.MoveNext())
             {
                 p_Writer.WriteStartElement("ZINSUMLAGE");
@@ -399,7 +399,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             p_Writer.WriteEndElement();
 
             // Same rules as the interest table: any order, decimal values only, integer year keys.
-            IDictionaryEnumerator creDetailEnum = (IDictionaryEnumerator)this.creditInterestDetail.GetEnumerator();
+            IDictionaryEnumerator creDetailEnum = this.creditInterestDetail.GetEnumerator();
             while (creDetailEnum.MoveNext())
             {
                 p_Writer.WriteStartElement("ZINSUMLAGEANSTROM");

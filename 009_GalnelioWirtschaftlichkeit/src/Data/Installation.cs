@@ -711,7 +711,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // and paymentAfterEegDetails to be non-null, and each value to be boxed as a decimal,
             // or the cast throws. Hashtable order is not stable, so element order in the file can
             // vary.
-            IDictionaryEnumerator info = (IDictionaryEnumerator)profitDetail.GetEnumerator();
+            IDictionaryEnumerator info = profitDetail.GetEnumerator();
 
             while (info.MoveNext())
             {
@@ -737,7 +737,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             p_Writer.WriteString(XmlConvert.ToString(payment));
             p_Writer.WriteEndElement();
 
-            info = (IDictionaryEnumerator)PaymentDetail.GetEnumerator();
+            info = PaymentDetail.GetEnumerator();
 
             while (info.MoveNext())
             {
@@ -753,7 +753,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             // Entries of paymentAfterEegDetails are written under the element name
             // "powerlossDetail", which Read routes by that name.
-            info = (IDictionaryEnumerator)paymentAfterEegDetails.GetEnumerator();
+            info = paymentAfterEegDetails.GetEnumerator();
 
             while (info.MoveNext())
             {
@@ -1022,7 +1022,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 {
                     // Reverses the replacement made in Write, so "TextIstDatei" in the file
                     // becomes "Enter" again. An empty element yields string.Empty, not null.
-                    Projektnotiz = ErsatzZeichenfolgeZuEnter((string)reader.ReadElementString("Projektnotiz"));
+                    Projektnotiz = ErsatzZeichenfolgeZuEnter(reader.ReadElementString("Projektnotiz"));
                 }
 
                 else if (reader.IsStartElement("verguetungsModell"))

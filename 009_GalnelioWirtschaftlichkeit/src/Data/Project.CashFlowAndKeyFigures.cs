@@ -44,12 +44,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 if (y == this.LastYear)
                 {
                     // if its the last year count only for this last months the interest percentage
-                    interest *= (decimal)this.MonthEnd() / (decimal)12;
+                    interest *= this.MonthEnd() / (decimal)12;
                 }
                 else if (y == 1)
                 {
                     // the first year we count only the months from the begin of operation
-                    interest *= (decimal)(13 - this.MonthBegin()) / (decimal)12;
+                    interest *= (13 - this.MonthBegin()) / (decimal)12;
                 }
                 else if (y <= 0)
                 {
@@ -497,7 +497,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 else
                 {
                     // if we cross 0, the current year is the amortisation year
-                    return (decimal)(i);
+                    return i;
                 }
             } while (true);
         }

@@ -8,7 +8,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public Credit GetCredit(int creditNum)
         {
-            Credit credit = (Credit)Financing.GetCredit(creditNum);
+            Credit credit = Financing.GetCredit(creditNum);
 
             if (credit == null || credit.Condition == null || credit.Variant == null)
                 return null;
@@ -18,7 +18,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         public string GetCreditName(int creditNum)
         {
-            Credit credit = (Credit)Financing.GetCredit(creditNum);
+            Credit credit = Financing.GetCredit(creditNum);
 
             if (credit == null || credit.Condition == null || credit.Variant == null)
                 return "";
@@ -52,7 +52,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
         private decimal CreditNominalInterest(int creditNum, int yearCredit)
         {
-            Credit credit = (Credit)Financing.GetCredit(creditNum);
+            Credit credit = Financing.GetCredit(creditNum);
             if (null == credit)
                 return 0;
 
@@ -63,7 +63,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         public decimal CreditPayment(int creditNum, int year)
         {
             decimal payment = 0;
-            Credit credit = (Credit)Financing.GetCredit(creditNum);
+            Credit credit = Financing.GetCredit(creditNum);
 
             if (credit == null || credit.Condition == null || credit.Variant == null)
                 return 0;
@@ -240,7 +240,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             for (i = 0; i < CreditCount; i++)
             {
-                credit = (Credit)Financing.GetCredit(i);
+                credit = Financing.GetCredit(i);
 
                 if (credit == null || credit.Condition == null || credit.Variant == null)
                 {

@@ -86,7 +86,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 		{
 			// Berechnet die Tilgung des Kredits für das gegebene Jahr
 
-			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			Credit credit = Financing.GetCredit(creditNum);
 			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
 			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
@@ -117,7 +117,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public decimal CreditInterest_ResultPlan(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			Credit credit = Financing.GetCredit(creditNum);
 			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
 			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
@@ -165,7 +165,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public decimal CreditInterest(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			Credit credit = Financing.GetCredit(creditNum);
 			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return new decimal(0);
 			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {
@@ -205,7 +205,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 		public decimal CreditResidualDebt(int creditNum, int year)
 		{
-			Credit credit = (Credit)Financing.GetCredit(creditNum);
+			Credit credit = Financing.GetCredit(creditNum);
 			if (credit == null || credit.Variant == null || credit.Condition == null)
 				return 0;
 			if (credit.Condition.ConditionTyp != CreditConditionTyp.Kredit) {

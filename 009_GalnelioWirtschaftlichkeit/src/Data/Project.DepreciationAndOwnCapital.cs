@@ -306,7 +306,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // Every financing entry is cast to Credit here; an entry of another type would
                 // give null and throw, unlike in IsConditionUsed, which skips such entries.
-                capital -= (financing.GetCredit(i) as Credit).Amount;
+                capital -= financing.GetCredit(i).Amount;
             }
             if (capital < 0)
                 capital = 0;
@@ -346,7 +346,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             for (i = 0; i < Financing.CreditCount; i++)
             {
                 //get credit object
-                credit = Financing.GetCredit(i) as Credit;
+                credit = Financing.GetCredit(i);
 
                 //is this credit object missing?
                 if (credit == null)
@@ -371,7 +371,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             for (i = 0; i < Financing.CreditCount; i++)
             {
                 //get credit object
-                credit = Financing.GetCredit(i) as Credit;
+                credit = Financing.GetCredit(i);
 
                 //is this credit object missing?
                 if (credit == null)

@@ -208,7 +208,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 // Weighted average tariff over the size bands, each band weighted by the kWp it
                 // covers: 30 kWp, 70 kWp, 400 kWp, and the rest above 500. Example for 600 kWp:
                 // (30*a + 70*b + 400*c + 100*d) / 600.
-                result = ((decimal)30 * EigenverbrauchKleiner30kWp + (decimal)70 * EigenverbrauchGroeßer30Kleiner100kWp
+                result = (30 * EigenverbrauchKleiner30kWp + 70 * EigenverbrauchGroeßer30Kleiner100kWp
                     + 400 * EigenverbrauchGroeßer100Kleiner500kWp + (this.installation.Size - 500) * EigenverbrauchGroeßer500kWp)
                     / this.installation.Size;
             }
@@ -216,14 +216,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // Between 100 and 500 kWp only the part above 100 kWp is weighted with the third
                 // band. Example for 200 kWp: (30*a + 70*b + 100*c) / 200.
-                result = ((decimal)30 * EigenverbrauchKleiner30kWp + 70 * EigenverbrauchGroeßer30Kleiner100kWp
+                result = (30 * EigenverbrauchKleiner30kWp + 70 * EigenverbrauchGroeßer30Kleiner100kWp
                     + (this.installation.Size - 100) * EigenverbrauchGroeßer100Kleiner500kWp) / this.installation.Size;
             }
             else if (this.installation.Size > 30)
             {
                 // Example for 50 kWp with bands a and b: (30*a + 20*b) / 50. The divisor here and
                 // above is always greater than 30, so it is never zero.
-                result = ((decimal)30 * EigenverbrauchKleiner30kWp
+                result = (30 * EigenverbrauchKleiner30kWp
                     + (this.installation.Size - 30) * EigenverbrauchGroeßer30Kleiner100kWp) / this.installation.Size;
             }
             else
@@ -246,7 +246,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             // The payment is only taken when a building-savings amount is set and the credit
             // condition is of type Bausparer. Otherwise the result is 0.
-            var credit = (Credit)Financing.GetCredit(creditNum);
+            var credit = Financing.GetCredit(creditNum);
             if (credit != null)
             {
                 if (credit.Amount != 0)

@@ -162,7 +162,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     if (i == count)
                     {
                         // Betrachtung des letzte Jahres
-                        werte[i - 1] -= (TaxSum((int)(count)) / 2); // Durschnittsberechnung.
+                        werte[i - 1] -= (TaxSum(count) / 2); // Durschnittsberechnung.
                     }
                     else if (i > 0)
                     {
@@ -171,7 +171,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                 }
                 // Endjahr
-                werte[count - 1] -= (TaxSum((int)(count)) / 2m); // Durschnittsberechnung.
+                werte[count - 1] -= (TaxSum(count) / 2m); // Durschnittsberechnung.
 
                 // When there are no investment costs, or the day count is not positive, result
                 // stays 0 and only the mid-year correction below may change it.
@@ -278,7 +278,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     if (i == count)
                     {
                         // Betrachtung des letzte Jahres
-                        werte[i - 1] -= (TaxSum((int)(count)) / 2); // Durschnittsberechnung.
+                        werte[i - 1] -= (TaxSum(count) / 2); // Durschnittsberechnung.
                     }
                     else if (i > 0)
                     {
@@ -287,7 +287,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                 }
                 // Endjahr
-                werte[count - 1] -= (TaxSum((int)(count)) / 2m); // Durschnittsberechnung.
+                werte[count - 1] -= (TaxSum(count) / 2m); // Durschnittsberechnung.
 
                 if (InvestCostsWithoutSub() > 0 && Galnelio.Helper.EndOfYearWorker.GetTwelweWithAdditionalDaysDay(Installation) > 0)
                 {

@@ -133,7 +133,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         {
             // Computed through double, so the result carries double rounding and a very large n
             // can overflow the decimal conversion.
-            decimal q = (decimal)Math.Pow((double)(1 + (decimal)z), (double)n);
+            decimal q = (decimal)Math.Pow((double)(1 + z), (double)n);
 
             // q is 1 when z or n is 0; the formula would divide by zero, so 0 is returned instead.
             if (q == 1)
@@ -161,7 +161,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     {
                         // The EEG duration is fixed at 20 years regardless of the installation's
                         // own settings.
-                        return (decimal)20;
+                        return 20;
                     }
                 default:
                     {
@@ -171,7 +171,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         {
                             this.Installation.Duration = 1;
                         }
-                        return (decimal)this.Installation.Duration;
+                        return this.Installation.Duration;
                     }
 
             }
@@ -188,10 +188,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 // With the fixed EEG duration the last year runs to December.
                 case DurationType.EegDuration:
-                    { return (int)12; }
+                    { return 12; }
                 default:
                     {
-                        return (int)this.Installation.Month - 1;
+                        return this.Installation.Month - 1;
                     }
             }
         }
@@ -211,7 +211,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 }
                 else
                 {
-                    r *= (1 + (decimal)installation.RunningCosts.AnnualIncrease / 100);
+                    r *= (1 + installation.RunningCosts.AnnualIncrease / 100);
                 }
             }
 
@@ -233,11 +233,11 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 case RunningCostsType.Detailed:
                     {
-                        running = (decimal)installation.RunningCosts.Repair
-                            + (decimal)installation.RunningCosts.Service
-                            + (decimal)installation.RunningCosts.Counter
-                            + (decimal)installation.RunningCosts.Administration
-                            + (decimal)installation.RunningCosts.Misc;
+                        running = installation.RunningCosts.Repair
+                            + installation.RunningCosts.Service
+                            + installation.RunningCosts.Counter
+                            + installation.RunningCosts.Administration
+                            + installation.RunningCosts.Misc;
 
 
                         // Without input-tax deduction the VAT-bearing items are raised to gross;
@@ -249,13 +249,13 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 
                         running = running
-                            + ((decimal)installation.RunningCosts.Rent + (decimal)installation.RunningCosts.Insurance);
+                            + (installation.RunningCosts.Rent + installation.RunningCosts.Insurance);
 
                         // The average of the detailed cost list is added only on request, so
                         // callers using per-year values do not count it twice.
                         if (p_mitDurchschnittderBetirebskostenDetails)
                         {
-                            running = running + (decimal)installation.RunningCosts.TotalDurchschnitt();
+                            running = running + installation.RunningCosts.TotalDurchschnitt();
                         }
 
                         return running;
@@ -264,7 +264,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     {
                         // Percentage model: PermanentCosts percent of the investment costs per
                         // year.
-                        return ((decimal)installation.RunningCosts.Percentage * this.InvestmentCosts() / 100);
+                        return (installation.RunningCosts.Percentage * this.InvestmentCosts() / 100);
                     }
                 default:
                     { return 0; }
@@ -283,26 +283,26 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             {
                 case RunningCostsType.Detailed:
                     {
-                        running = (decimal)installation.RunningCosts.Repair
-                            + (decimal)installation.RunningCosts.Service
-                            + (decimal)installation.RunningCosts.Counter
-                            + (decimal)installation.RunningCosts.Administration
-                            + (decimal)installation.RunningCosts.Misc;
+                        running = installation.RunningCosts.Repair
+                            + installation.RunningCosts.Service
+                            + installation.RunningCosts.Counter
+                            + installation.RunningCosts.Administration
+                            + installation.RunningCosts.Misc;
 
 
                         running = running
-                            + ((decimal)installation.RunningCosts.Rent + (decimal)installation.RunningCosts.Insurance);
+                            + (installation.RunningCosts.Rent + installation.RunningCosts.Insurance);
 
                         if (p_mitDurchschnittderBetirebskostenDetails)
                         {
-                            running = running + (decimal)installation.RunningCosts.TotalDurchschnitt();
+                            running = running + installation.RunningCosts.TotalDurchschnitt();
                         }
                         break;
 
                     }
                 case RunningCostsType.Percentage:
                     {
-                        return ((decimal)installation.RunningCosts.Percentage * this.InvestmentCostsNet() / 100);
+                        return (installation.RunningCosts.Percentage * this.InvestmentCostsNet() / 100);
                     }
                 default:
                     { return 0; }

@@ -330,7 +330,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     // Each value must be a boxed decimal, otherwise the unboxing cast throws.
                     sum += ((decimal)ide.Value);
                 }
-                sum = sum / ((decimal)TotalCostsDetail.Count);
+                sum = sum / TotalCostsDetail.Count;
             }
             return sum;
         }

@@ -240,7 +240,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 
 			this.origin.X = DiagramRect.Left;
 			// One equal slot per X value; XCount 0 makes this infinity.
-			factorX = (float)DiagramRect.Width / (float)(data.XCount);
+			factorX = DiagramRect.Width / (float)(data.XCount);
 		}
 
 		[MethodImpl(MethodImplOptions.NoInlining)]
@@ -941,7 +941,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
 			if(startYFooter == float.MinValue)
 			{
 				// Der untere Rand des Diagramms + Puffer...
-				barRect = new RectangleF(pos.X, (float)(DiagramRect.Top + DiagramRect.Height + 40), barSize.Width, barSize.Height);
+				barRect = new RectangleF(pos.X, DiagramRect.Top + DiagramRect.Height + 40, barSize.Width, barSize.Height);
 			}
 			else
 			{

@@ -10,19 +10,19 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
         public override string Title
         {
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            get { return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt für Eigenverbrauch"); }
+            get { return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt für Eigenverbrauch"); }
         }
 
         public override string TitleXAxis
         {
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            get { return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Abrechnungsjahr"); }
+            get { return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Abrechnungsjahr"); }
         }
 
         public override string TitleYAxis
         {
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)]
-            get { return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt in Euro pro KWH"); }
+            get { return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt in Euro pro KWH"); }
         }
 
         public override int LineCount
@@ -132,7 +132,7 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
             {
                 case 0:
                     {
-                        return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt für Eigenverbrauch");
+                        return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Entgelt für Eigenverbrauch");
                     }
                 default:
                     {
@@ -221,11 +221,11 @@ namespace Galnelio.Wirtschaftlichkeit.Diagram
             {
                 case 0:
                     {
-                        return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Kosten Netzstrombezug für Verbrauch");
+                        return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Kosten Netzstrombezug für Verbrauch");
                     }
                 case 1:
                     {
-                        return (String)Galnelio.Wirtschaftlichkeit.StringTable.GetString("Gewinn/Verlust aus Eigenstromnutzung");
+                        return Galnelio.Wirtschaftlichkeit.StringTable.GetString("Gewinn/Verlust aus Eigenstromnutzung");
                     }
                 default:
                     {

@@ -221,7 +221,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
         /// </summary>
         public static int ikv_prozent(int p_Eigenkapital, int[] p_ArrZahlungen)
         {
-            return (int)ikv_prozent((decimal)p_Eigenkapital, p_ArrZahlungen.Select(p_Zahlung => (decimal)p_Zahlung).ToArray(), c_Epsilon);
+            return (int)ikv_prozent(p_Eigenkapital, p_ArrZahlungen.Select(p_Zahlung => (decimal)p_Zahlung).ToArray(), c_Epsilon);
         }
     }
 }

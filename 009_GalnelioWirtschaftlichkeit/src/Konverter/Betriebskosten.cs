@@ -108,7 +108,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 
         // The element's own name is remembered so that the loop below stops at its matching end
         // tag, whatever name the caller used for it.
-        string StartTag = ( string )reader.LocalName;
+        string StartTag = reader.LocalName;
 
         reader.ReadStartElement( StartTag );                      // Skip the start tag of the object.
 

@@ -539,7 +539,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         /// </summary>
         public bool ReadXMLSelect(XmlReader p_XmlReader)
         {
-            string _strCtKey = (string)p_XmlReader.LocalName;
+            string _strCtKey = p_XmlReader.LocalName;
             int _index;
             if (_strCtKey == null)
                 return false;
@@ -668,7 +668,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         // integer is ignored, and a repeated key would make Add throw.
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri))
+                            if (int.TryParse(p_XmlReader.Name, out _attri))
                             {
                                 // Keys are stored as int and values as raw strings. No numeric
                                 // conversion happens here.
@@ -694,7 +694,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_EEGUmlage_CtProkWhDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri1))
+                            if (int.TryParse(p_XmlReader.Name, out _attri1))
                             {
                                 m_EEGUmlage_CtProkWhDetail.Add(_attri1, p_XmlReader.Value);
                             }
@@ -715,7 +715,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_DirektverbrauchDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri2))
+                            if (int.TryParse(p_XmlReader.Name, out _attri2))
                             {
                                 m_DirektverbrauchDetail.Add(_attri2, p_XmlReader.Value);
                             }
@@ -736,7 +736,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_RegelmaessigeKostenDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri3))
+                            if (int.TryParse(p_XmlReader.Name, out _attri3))
                             {
                                 m_RegelmaessigeKostenDetail.Add(_attri3, p_XmlReader.Value);
                             }
@@ -757,7 +757,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_EinmaligeKostenDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri4))
+                            if (int.TryParse(p_XmlReader.Name, out _attri4))
                             {
                                 m_EinmaligeKostenDetail.Add(_attri4, p_XmlReader.Value);
                             }

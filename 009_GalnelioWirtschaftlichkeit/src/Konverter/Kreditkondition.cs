@@ -78,13 +78,13 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             switch (num)
             {
                 case 0:
-                    Bezeichnung = (String)p_reader.ReadElementString();
+                    Bezeichnung = p_reader.ReadElementString();
                     break;
                 case 1:
                     Auszahlungskurs = XML.ToDecimal(p_reader.ReadElementString());
                     break;
                 case 2:
-                    Beschreibung = (String)p_reader.ReadElementString();
+                    Beschreibung = p_reader.ReadElementString();
                     break;
                 case 3:
                     Zinssteigerung = XML.ToBoolean(p_reader.ReadElementString());
@@ -118,7 +118,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     Tilgungsfrequenz.ReadXMLSelect(p_reader);
                     break;
                 case 8:
-                    Bezeichnung = (String)p_reader.ReadElementString();
+                    Bezeichnung = p_reader.ReadElementString();
                     break;
                 case 9:
                     Auszahlungskurs = XML.ToDecimal(p_reader.ReadElementString());
@@ -138,7 +138,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     ZinssteigerungsRate = XML.ToDecimal(p_reader.ReadElementString());
                     break;
                 case 14:
-                    Beschreibung = (String)p_reader.ReadElementString();
+                    Beschreibung = p_reader.ReadElementString();
                     break;
                 case 15:
                     if (VariantenListe == null)

@@ -27,7 +27,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         {
             // Throws NullReferenceException until PanelTabelleFuellen has created the table;
             // reflects the project last put on the table, not on the diagram.
-            get { return (Data.Project)Tabelle.Project; }
+            get { return Tabelle.Project; }
         }
 
         /// <summary>

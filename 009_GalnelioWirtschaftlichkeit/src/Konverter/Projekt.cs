@@ -395,7 +395,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
             }
             else
             {
-                return (decimal) 0;
+                return 0;
             }
         }
 
@@ -405,7 +405,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         public decimal GetEinspeiseverguetungAufdach_ct_pro_kWh()
         { // Calculate tarif depending on the building year
             Galnelio.Wirtschaftlichkeit.Data.PaymentEeg paymentObj = null;
-            decimal decPayment = (decimal) 0;
+            decimal decPayment = 0;
         
             // Any exception from the tariff lookup is written to the console and swallowed, so the
             // caller gets 0, as it also does when WirtProjektdaten is null. The engine's rate is
@@ -754,7 +754,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                             // = 0.25, monthly (1) gives 1/12 and yearly (12) gives 1. Without a
                             // frequency object the value is 1. A MonateBisNaechsteZahlung of zero
                             // makes the inner division throw DivideByZeroException.
-                            CreditCond.AmortisationFreq = curkredit.KreditKonditionen.Tilgungsfrequenz != null ? new decimal(1) / (new decimal(12) / (decimal)curkredit.KreditKonditionen.Tilgungsfrequenz.MonateBisNaechsteZahlung) : new decimal(1);
+                            CreditCond.AmortisationFreq = curkredit.KreditKonditionen.Tilgungsfrequenz != null ? new decimal(1) / (new decimal(12) / curkredit.KreditKonditionen.Tilgungsfrequenz.MonateBisNaechsteZahlung) : new decimal(1);
                             CreditCond.PreAmort = false;
                             CreditCond.HasInterestInc = curkredit.KreditKonditionen.Zinssteigerung;
                             CreditCond.InterestInc = curkredit.KreditKonditionen.ZinssteigerungsRate;
@@ -780,7 +780,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                                 dataProject.Financing.AddCredit(credit);
 
                                 // Solvency is reset to 0 each time a credit is added.
-                                dataProject.Financing.Solvency = (decimal) 0;
+                                dataProject.Financing.Solvency = 0;
                             }
                         }
 

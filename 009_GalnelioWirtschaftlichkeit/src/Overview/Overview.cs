@@ -445,7 +445,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             if (state.Count > 0)
             {
                 object tempVar = state.Pop();
-                i = (int)((int)tempVar);
+                i = (int)tempVar;
             }
             else
             {
@@ -494,7 +494,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             if (this.state.Count > 0)
             {
                 object tempVar = this.state.Pop();
-                blockIndex = (int)((int)tempVar);
+                blockIndex = (int)tempVar;
             }
             else
             {
@@ -505,7 +505,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             {
                 // Top-level blocks use curPos as overPos. When a column breaks, the new column
                 // starts at the top of this section, not at the top of the page.
-                blockArea = this.DoBlock((OverviewBlock)this.data.GetBlock(section, blockIndex), blockArea.Location, curPos, 0, maxHeight, paint);
+                blockArea = this.DoBlock(this.data.GetBlock(section, blockIndex), blockArea.Location, curPos, 0, maxHeight, paint);
                 if (blockArea.Width > size.Width)
                 {
                     size.Width = blockArea.Width;

@@ -995,7 +995,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
 
 			label = StringTable.GetString("Rückbaurücklage aufgezinst in");
 			// The year count is cast to decimal only to use the shared formatter with no decimals.
-			s = Decimal2String((decimal)project.Installation.InvestmentCosts.Years, 0);
+			s = Decimal2String(project.Installation.InvestmentCosts.Years, 0);
 			eval = StringTable.GetString("Jahre");
 
 			return new OverviewValue(label, s, eval);

@@ -43,7 +43,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
       // count can be smaller than CreditCount.
       for (int i = 0; i < Project.CreditCount; i++)
       {
-        Credit cr = (Credit)Project.Financing.GetCredit(i);
+        Credit cr = Project.Financing.GetCredit(i);
         if (cr.Condition == null) { continue; }
         if (cr.Variant == null) { continue; }
 

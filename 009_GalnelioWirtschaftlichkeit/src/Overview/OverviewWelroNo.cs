@@ -72,7 +72,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             bz = (13 - Project.Installation.Month).ToString();
 
             // EEG
-            val1 = (String)DocDataControl.Decimal2String(Project.PaymentEegSum(), 0);
+            val1 = DocDataControl.Decimal2String(Project.PaymentEegSum(), 0);
 
             // The arguments fill the localized text in this order: the index where payments
             // change, the remaining months, then the EEG payment total rounded to whole units.
@@ -185,7 +185,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             Credit cre;
             for (int i = 0; Project.CreditCount > i; i++)
             {
-                cre = (Credit)Project.Financing.GetCredit(i);
+                cre = Project.Financing.GetCredit(i);
 
                 // Credits missing a condition or a variant are left out of the overview without
                 // notice.
@@ -362,9 +362,9 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             string val = DocDataControl.Decimal2String(Project.Duration(),0);
             // The production sum is scaled by 0.0008 and rounded to whole units. A sum of 10000
             // gives "8".
-            string val1 = (String)DocDataControl.Decimal2String((Project.ProductionSum() * 0.0008m), 0);
+            string val1 = DocDataControl.Decimal2String((Project.ProductionSum() * 0.0008m), 0);
             // The localized line takes the duration first, then the scaled production figure.
-            string name = (String)String.Format(StringTable.GetString("OverviewClimateBlockLine1"), val,val1);
+            string name = String.Format(StringTable.GetString("OverviewClimateBlockLine1"), val, val1);
 
             block.AddItem(new OverviewInfo(name));
 

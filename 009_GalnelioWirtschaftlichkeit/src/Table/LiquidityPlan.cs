@@ -21,7 +21,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
-                return (string)StringTable.GetString("TableWorkingCapital");
+                return StringTable.GetString("TableWorkingCapital");
             }
         }
 
@@ -30,7 +30,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
-                return (string)string.Concat((string)StringTable.GetString("TableWorkingCapitalInfoHeader"), "\r\n", (string)string.Format(StringTable.GetString("TableWorkingCapitalInfo"), (object)YearStep));
+                return string.Concat(StringTable.GetString("TableWorkingCapitalInfoHeader"), "\r\n", string.Format(StringTable.GetString("TableWorkingCapitalInfo"), YearStep));
             }
         }
 
@@ -40,7 +40,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             get
             {
                 string result = string.Empty;
-                result = (string)string.Concat(result, Info);
+                result = string.Concat(result, Info);
 
                 // Without a project or installation, only the plain Info text is returned and no
                 // tariff note is added.
@@ -51,9 +51,9 @@ namespace Galnelio.Wirtschaftlichkeit.Table
                 // that revenue may differ from the estimate. Earlier dates get the EEG rate
                 // reference.
                 if (Project.Installation.Year > 2012 || (Project.Installation.Year == 2012 && Project.Installation.Month >= 4))
-                    result = (string)string.Concat(result, "\r\n", (string)StringTable.GetString("RevenueDivergeFromEstimate"));
+                    result = string.Concat(result, "\r\n", StringTable.GetString("RevenueDivergeFromEstimate"));
                 else
-                    result = (string)string.Concat(result, "\r\n", (string)StringTable.GetString("EEGRatesRef"));
+                    result = string.Concat(result, "\r\n", StringTable.GetString("EEGRatesRef"));
 
                 return result;
             }
@@ -194,7 +194,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 
             // The caption row appears only when at least one of the two rows below it is shown.
             if (Project.HasRepairReserve() || Project.HasDeconstrAndResidual())
-                data[line++] = CaptionRow((string) StringTable.GetString("ProjectIncome"));
+                data[line++] = CaptionRow(StringTable.GetString("ProjectIncome"));
 
             if (Project.HasRepairReserve())
                 data[line++] = CalcRepairReserve();

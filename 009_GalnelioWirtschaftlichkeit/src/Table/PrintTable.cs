@@ -113,18 +113,18 @@ namespace Galnelio.Wirtschaftlichkeit.Table
             switch (data.cellType)
             {
                 case CellType.Heading:
-                    str = (string) CellDataToString(data);
+                    str = CellDataToString(data);
                     // Caption headings and column headings share colours and font, and differ only
                     // in alignment.
                     format = data.caption ? formatCaption : formatHeader;
                     DrawStdCell(graphics, str, brushHeading, backBrushHeading, fontInfo, rect, format);
                     return;
                 case CellType.Info:
-                    str = (string) CellDataToString(data);
+                    str = CellDataToString(data);
                     DrawOutCell(graphics, str, brushStdData, backBrushSum, fontInfo, rect, formatCaption);
                     return;
                 case CellType.Sum:
-                    str = (string)CellDataToString(data);
+                    str = CellDataToString(data);
                     format = data.caption ? formatCaption : formatStd;
                     DrawOutCell(graphics, str, brushStdData, backBrushSum, fontSum, rect, format);
                     return;
@@ -136,7 +136,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
                 case CellType.Negative:
                 case CellType.PosNeg:
                 default:
-                    str = (string)CellDataToString(data);
+                    str = CellDataToString(data);
                     // The shading alternates by row parity, so even rows get backBrushEven and odd
                     // rows get backBrushOdd.
                     backBrush = (row % 2 == 0) ? backBrushEven : backBrushOdd;

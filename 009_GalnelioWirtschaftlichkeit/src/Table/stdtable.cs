@@ -66,20 +66,20 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 			rect = new RectangleF(pos.X, pos.Y, size.Width, size.Height);
 			// The measured height applies only to the footer rectangle; the branch at pos keeps
 			// the fixed height of 80.
-			size.Height = (int)graphics.MeasureString((string)data.Info, fontNormal, size.Width).Height;
+			size.Height = (int)graphics.MeasureString(data.Info, fontNormal, size.Width).Height;
 
 			// float.MinValue means no footer start is set, so the note goes at pos; otherwise it
 			// is placed at startYFooter.
 			if (startYFooter == float.MinValue)
 			{
-				graphics.DrawString((string)data.Info,
+				graphics.DrawString(data.Info,
 						   fontNormal, brushStdData, rect,
 						   formatInfo);
 			}
 			else
 			{
 				rect = new RectangleF(pos.X, startYFooter, size.Width, size.Height);
-				graphics.DrawString((string)data.Info, fontNormal, brushStdData, rect, formatInfo);
+				graphics.DrawString(data.Info, fontNormal, brushStdData, rect, formatInfo);
 			}
 
 		}
@@ -92,7 +92,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 
 			size = GetInfoSize(data);
 			rect = new RectangleF(pos.X, pos.Y, size.Width, size.Height);
-			graphics.DrawString((string)data.InfoWithEEGInfo, fontNormal, brushStdData, rect, formatInfo);
+			graphics.DrawString(data.InfoWithEEGInfo, fontNormal, brushStdData, rect, formatInfo);
 		}
 
 
@@ -148,7 +148,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 
 			LinearGradientBrush drawingBrush;
 
-			str = (string)CellDataToString(data);
+			str = CellDataToString(data);
 			// Heading rectangle sits one pixel up and left of the inner cell area so the border
 			// drawn below lines up with the filled gradient.
 			headerRect = new RectangleF(rect.X + cellMargin - 1,
@@ -218,7 +218,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 			switch (cellType)
 			{
 				case CellType.Info:
-					str = (string)CellDataToString(data);
+					str = CellDataToString(data);
 					// Info and sum cells draw text only; the back brush passed here is not used by
 					// DrawOutCell.
 					DrawOutCell(graphics, str, brushStdData, backBrushSum, fontInfo, rect, formatCaption);
@@ -231,7 +231,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 					DrawHeading(graphics, data, rect, format);
 					return;
 				case CellType.Sum:
-					str = (string)CellDataToString(data);
+					str = CellDataToString(data);
 					if (data.caption)
 						format = formatCaption;
 					else
@@ -245,7 +245,7 @@ namespace Galnelio.Wirtschaftlichkeit.Table
 				case CellType.Positive:
 				case CellType.Negative:
 				case CellType.PosNeg:
-					str = (string)(CellDataToString(data));
+					str = CellDataToString(data);
 					break;
 			}
 			#endregion

@@ -50,7 +50,7 @@ namespace Galnelio.Wirtschaftlichkeit.datacontracts{
 				// gives "2012".
 				foreach(IJahr l_Jahr in l_Land.Jahre.Where(p_Jahr => p_Jahr.Name == p_Inbetriebnahmedatum.ToString("yyyy"))){
 
-					l_SchwellenReturnValue = (ISchwelleList) l_Jahr.MaximalerProzentsatzDerFoerderung;
+					l_SchwellenReturnValue = l_Jahr.MaximalerProzentsatzDerFoerderung;
 					// Leaves only the year loop; if several countries share the key, the last
 					// match wins.
 					break;

@@ -121,7 +121,7 @@ namespace Galnelio.Wirtschaftlichkeit.datacontracts
                         // From 2014 on, a plain rate is cut by 0.5 percent per month after
                         // January; values above 20 are left as they are. Example: 12.0 in a June
                         // commissioning becomes 12.0 - 0.12 * 2.5 = 11.7.
-                        wert -= wert / 100f * ((float)(p_Inbetriebnahme.Month - 1) * 0.5f);
+                        wert -= wert / 100f * ((p_Inbetriebnahme.Month - 1) * 0.5f);
                     }
                     return wert;
                 }
@@ -197,7 +197,7 @@ namespace Galnelio.Wirtschaftlichkeit.datacontracts
         private static bool LiegtNennleistungInnerhalbDerGrenzen(object p_Schwelle, double p_NennleistungSolargenerator_kWp)
         {
             ISchwelle schwelle = (ISchwelle)p_Schwelle;
-            string s_Grenze = (string)schwelle.Grenze;
+            string s_Grenze = schwelle.Grenze;
             if (s_Grenze == null)
             {
                 return false;

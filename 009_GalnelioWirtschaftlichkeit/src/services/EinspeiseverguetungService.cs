@@ -34,7 +34,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
 		
 		internal static XmlReader ToXmlReader(string p_Dateiname)
 		{
-			byte[] l_ByteArrayReadFromFile = (Byte[]) File.ReadAllBytes(p_Dateiname);
+			byte[] l_ByteArrayReadFromFile = File.ReadAllBytes(p_Dateiname);
 			ByteTransformation l_CryptClass = EinspeiseverguetungByteTransformation.Singleton;
 			// Decrypt first, then decompress. The file holds compressed data that was encrypted
 			// afterwards, so this order cannot be swapped.
@@ -67,7 +67,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
 				l_Model.Inject(p_Einspeiseverguetungsdaten);
 
 				// Without the transformation, the file is read as plain XML.
-				l_Model.Einlesen(p_UseByteTransformation ? ToXmlReader(p_Dateiname.FullName) : (XmlReader) new XmlTextReader(p_Dateiname.FullName), 0);
+				l_Model.Einlesen(p_UseByteTransformation ? ToXmlReader(p_Dateiname.FullName) : new XmlTextReader(p_Dateiname.FullName), 0);
 			}
 			else
 			{

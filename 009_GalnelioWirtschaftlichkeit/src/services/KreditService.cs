@@ -157,7 +157,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
                 throw new ArgumentNullException("p_KreditDefinition");
             }
 
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Annuitaetendarlehen, p_KreditDefinition.Kredithoehe, p_KreditDefinition.LaufzeitInJahren, p_KreditDefinition.ZinssatzInProzent, p_KreditDefinition.ZinsbindungInJahre, p_KreditDefinition.ZinssatzNachZinsbindungInProzent, p_KreditDefinition.TilgungsfreieJahre, p_KreditDefinition.Tilgungsfrequenz, p_KreditDefinition.Startmonat));
+            return BerechneKredit(Kreditart.Annuitaetendarlehen, p_KreditDefinition.Kredithoehe, p_KreditDefinition.LaufzeitInJahren, p_KreditDefinition.ZinssatzInProzent, p_KreditDefinition.ZinsbindungInJahre, p_KreditDefinition.ZinssatzNachZinsbindungInProzent, p_KreditDefinition.TilgungsfreieJahre, p_KreditDefinition.Tilgungsfrequenz, p_KreditDefinition.Startmonat);
         }
 
         /// <summary>
@@ -171,7 +171,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
                 throw new ArgumentNullException("p_KreditDefinition");
             }
 
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Ratenkredit, p_KreditDefinition.Kredithoehe, p_KreditDefinition.LaufzeitInJahren, p_KreditDefinition.ZinssatzInProzent, p_KreditDefinition.ZinsbindungInJahre, p_KreditDefinition.ZinssatzNachZinsbindungInProzent, p_KreditDefinition.TilgungsfreieJahre, p_KreditDefinition.Tilgungsfrequenz, p_KreditDefinition.Startmonat));
+            return BerechneKredit(Kreditart.Ratenkredit, p_KreditDefinition.Kredithoehe, p_KreditDefinition.LaufzeitInJahren, p_KreditDefinition.ZinssatzInProzent, p_KreditDefinition.ZinsbindungInJahre, p_KreditDefinition.ZinssatzNachZinsbindungInProzent, p_KreditDefinition.TilgungsfreieJahre, p_KreditDefinition.Tilgungsfrequenz, p_KreditDefinition.Startmonat);
         }
 
         /// <summary>
@@ -187,7 +187,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
         public IKreditMonatswerte BerechneAnnuitaetendarlehen(double p_Kredithoehe, int p_KreditLaufzeitInJahren, double p_KreditZinssatzInProzent, int p_KreditZinsbindungInJahre, double p_KreditZinssatzNachZinsbindungInProzent, int p_KreditTilgungsfreieJahre)
         {
             // This overload always uses monthly payments and a start in month 1.
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Annuitaetendarlehen, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, Konverter.Typ.Tilgungsfrequenz.Monatlich, 1));
+            return BerechneKredit(Kreditart.Annuitaetendarlehen, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, Konverter.Typ.Tilgungsfrequenz.Monatlich, 1);
         }
 
         /// <summary>
@@ -204,7 +204,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
         public IKreditMonatswerte BerechneRatenkredit(double p_Kredithoehe, int p_KreditLaufzeitInJahren, double p_KreditZinssatzInProzent, int p_KreditZinsbindungInJahre, double p_KreditZinssatzNachZinsbindungInProzent, int p_KreditTilgungsfreieJahre, Konverter.Typ.Tilgungsfrequenz p_Tilgungsfrequenz)
         {
             // This overload always starts in month 1.
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Ratenkredit, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, 1));
+            return BerechneKredit(Kreditart.Ratenkredit, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, 1);
         }
 
         /// <summary>
@@ -221,7 +221,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
         /// <returns>Die Monatsraten.</returns>
         public IKreditMonatswerte BerechneAnnuitaetendarlehen(double p_Kredithoehe, int p_KreditLaufzeitInJahren, double p_KreditZinssatzInProzent, int p_KreditZinsbindungInJahre, double p_KreditZinssatzNachZinsbindungInProzent, int p_KreditTilgungsfreieJahre, Konverter.Typ.Tilgungsfrequenz p_Tilgungsfrequenz, int p_Startmonat)
         {
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Annuitaetendarlehen, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, p_Startmonat));
+            return BerechneKredit(Kreditart.Annuitaetendarlehen, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, p_Startmonat);
         }
 
         /// <summary>
@@ -238,7 +238,7 @@ namespace Galnelio.Wirtschaftlichkeit.services
         /// <returns>Die Monatsraten.</returns>
         public IKreditMonatswerte BerechneRatenkredit(double p_Kredithoehe, int p_KreditLaufzeitInJahren, double p_KreditZinssatzInProzent, int p_KreditZinsbindungInJahre, double p_KreditZinssatzNachZinsbindungInProzent, int p_KreditTilgungsfreieJahre, Konverter.Typ.Tilgungsfrequenz p_Tilgungsfrequenz, int p_Startmonat)
         {
-            return (IKreditMonatswerte) (BerechneKredit(Kreditart.Ratenkredit, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, p_Startmonat));
+            return BerechneKredit(Kreditart.Ratenkredit, p_Kredithoehe, p_KreditLaufzeitInJahren, p_KreditZinssatzInProzent, p_KreditZinsbindungInJahre, p_KreditZinssatzNachZinsbindungInProzent, p_KreditTilgungsfreieJahre, p_Tilgungsfrequenz, p_Startmonat);
         }
 
         /// <summary>

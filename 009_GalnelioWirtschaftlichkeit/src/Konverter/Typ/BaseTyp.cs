@@ -118,7 +118,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
                 return ReferenceEquals(objB, null);
 
             // A null right operand reaches Equals(BaseTyp) and gives false.
-            return ((BaseTyp)objA).Equals((BaseTyp)objB);
+            return objA.Equals(objB);
         }
 
         public static bool operator !=(BaseTyp objA, BaseTyp objB)
@@ -126,7 +126,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             if (ReferenceEquals(objA, null))
                 return !ReferenceEquals(objB, null);
 
-            return !((BaseTyp)objA).Equals((BaseTyp)objB);
+            return !objA.Equals(objB);
         }
 
         /// <summary>

@@ -71,7 +71,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             if ((true 
                         == (name == "AuswahlTextKey")))
             {
-                this.TextKey = ((string)(p_reader.ReadElementString()));
+                this.TextKey = p_reader.ReadElementString();
             }
             else
             {
@@ -151,7 +151,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             {
                 return false;
             }
-            return base.Equals(((BaseTyp)(p_Obj)));
+            return base.Equals(p_Obj);
         }
         
         public static bool Equals(JaNeinTyp p_objA, JaNeinTyp p_objB)

@@ -104,7 +104,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
             // Methode is compared before the base state; both must match for equality.
             if (p_Obj.Methode != Methode)
                 return false;
-            if (!base.Equals((BaseTyp)p_Obj))
+            if (!base.Equals(p_Obj))
                 return false;
             return true;
         }

@@ -97,7 +97,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter.Typ
 		{
 			if (p_Obj.MonateBisNaechsteZahlung != MonateBisNaechsteZahlung)
 				return false;
-			if (!base.Equals((BaseTyp)p_Obj))
+			if (!base.Equals(p_Obj))
 				return false;
 			return true;
 		}
