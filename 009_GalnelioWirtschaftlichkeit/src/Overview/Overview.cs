@@ -444,8 +444,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             // resumed page the title is drawn again.
             if (state.Count > 0)
             {
-                object tempVar = state.Pop();
-                i = (int)tempVar;
+                i = (int)state.Pop();
             }
             else
             {
@@ -493,8 +492,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             int blockIndex;
             if (this.state.Count > 0)
             {
-                object tempVar = this.state.Pop();
-                blockIndex = (int)tempVar;
+                blockIndex = (int)this.state.Pop();
             }
             else
             {
