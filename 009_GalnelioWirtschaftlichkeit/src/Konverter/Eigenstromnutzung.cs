@@ -539,14 +539,15 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
         /// </summary>
         public bool ReadXMLSelect(XmlReader p_XmlReader)
         {
-            string _strCtKey = (string)p_XmlReader.LocalName;
+            string _strCtKey = p_XmlReader.LocalName;
             int _index;
             if (_strCtKey == null)
                 return false;
-            // The name-to-index map is built once and kept in the shared g.dm. Each number
-            // here must match its case in the switch below.
-            if (g.dm == null)
-                g.dm = new System.Collections.Generic.Dictionary<string, int>(21){
+            // The name-to-index map is built once and kept in the shared
+            // Global.EigenstromnutzungElementIndex. Each number here must match its case in the
+            // switch below.
+            if (Global.EigenstromnutzungElementIndex == null)
+                Global.EigenstromnutzungElementIndex = new System.Collections.Generic.Dictionary<string, int>(21){
                     {"Direktverbrauch", 0},
                     {"DirektverbrauchJahr", 1},
                     {"KostenArtNetzbezug", 2},
@@ -569,7 +570,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                     {"PreissteigerungDirektvermarktung", 19},
                     {"DirektvermarktungsQuote", 20}
                 };
-            if (!g.dm.TryGetValue(_strCtKey, out _index))
+            if (!Global.EigenstromnutzungElementIndex.TryGetValue(_strCtKey, out _index))
                 return false;
             switch (_index)
             {
@@ -667,7 +668,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         // integer is ignored, and a repeated key would make Add throw.
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri))
+                            if (int.TryParse(p_XmlReader.Name, out _attri))
                             {
                                 // Keys are stored as int and values as raw strings. No numeric
                                 // conversion happens here.
@@ -693,7 +694,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_EEGUmlage_CtProkWhDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri1))
+                            if (int.TryParse(p_XmlReader.Name, out _attri1))
                             {
                                 m_EEGUmlage_CtProkWhDetail.Add(_attri1, p_XmlReader.Value);
                             }
@@ -714,7 +715,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_DirektverbrauchDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri2))
+                            if (int.TryParse(p_XmlReader.Name, out _attri2))
                             {
                                 m_DirektverbrauchDetail.Add(_attri2, p_XmlReader.Value);
                             }
@@ -735,7 +736,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_RegelmaessigeKostenDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri3))
+                            if (int.TryParse(p_XmlReader.Name, out _attri3))
                             {
                                 m_RegelmaessigeKostenDetail.Add(_attri3, p_XmlReader.Value);
                             }
@@ -756,7 +757,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
                         m_EinmaligeKostenDetail = new Hashtable();
                         do
                         {
-                            if (int.TryParse((string)p_XmlReader.Name, out _attri4))
+                            if (int.TryParse(p_XmlReader.Name, out _attri4))
                             {
                                 m_EinmaligeKostenDetail.Add(_attri4, p_XmlReader.Value);
                             }

@@ -444,8 +444,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             // resumed page the title is drawn again.
             if (state.Count > 0)
             {
-                object tempVar = state.Pop();
-                i = (int)((int)tempVar);
+                i = (int)state.Pop();
             }
             else
             {
@@ -493,8 +492,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             int blockIndex;
             if (this.state.Count > 0)
             {
-                object tempVar = this.state.Pop();
-                blockIndex = (int)((int)tempVar);
+                blockIndex = (int)this.state.Pop();
             }
             else
             {
@@ -505,7 +503,7 @@ namespace Galnelio.Wirtschaftlichkeit.Overview
             {
                 // Top-level blocks use curPos as overPos. When a column breaks, the new column
                 // starts at the top of this section, not at the top of the page.
-                blockArea = this.DoBlock((OverviewBlock)this.data.GetBlock(section, blockIndex), blockArea.Location, curPos, 0, maxHeight, paint);
+                blockArea = this.DoBlock(this.data.GetBlock(section, blockIndex), blockArea.Location, curPos, 0, maxHeight, paint);
                 if (blockArea.Width > size.Width)
                 {
                     size.Width = blockArea.Width;
