@@ -585,6 +585,7 @@ namespace Galnelio.Wirtschaftlichkeit.Controls
 			this.Controls.Add(this.columnSB);
 
 			this.SizeChanged += new EventHandler(this.TableControl_SizeChanged);
+			this.MouseMove += new System.Windows.Forms.MouseEventHandler(this.TableControl_MouseMove);
 		}
 		#endregion
 		
