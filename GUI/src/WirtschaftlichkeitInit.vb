@@ -12,7 +12,8 @@ Public Class WirtschaftlichkeitInit
 
     ''' <summary>
     ''' Enters in the program's text table the texts that 009 asks for by their own key: the depreciation
-    ''' methods, yes and no, and the liquidity plan's title, notes and caption row.
+    ''' methods, yes and no, the liquidity plan's title, notes and caption row, and the titles and lines of
+    ''' the tooltip that names a credit row's credit.
     ''' </summary>
     Public Sub New()
         Galnelio.Sprache.Sprache.setText("DSG003033", "Linear")
@@ -25,6 +26,21 @@ Public Class WirtschaftlichkeitInit
         Galnelio.Sprache.Sprache.setText("RevenueDivergeFromEstimate", "Die Erlöse können von der Schätzung abweichen.")
         Galnelio.Sprache.Sprache.setText("EEGRatesRef", "Vergütung nach den Sätzen des EEG.")
         Galnelio.Sprache.Sprache.setText("ProjectIncome", "Projekterträge")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit", "Kreditkondition")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Payment_Variant", "Zahlungsvariante")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Interest", "Zinssatz")
+        Galnelio.Sprache.Sprache.setText("sTab_Percent", "%")
+        Galnelio.Sprache.Sprache.setText("sTab_Payment", "Auszahlung")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Amortisation", "Tilgungsart")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Year", "Kreditaufnahme im Jahr")
+        Galnelio.Sprache.Sprache.setText("sTab_Year", "des Projekts")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Nominal", "Nominalbetrag")
+        Galnelio.Sprache.Sprache.setText("sTab_Currency", "€")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Payment", "Auszahlungsbetrag")
+        Galnelio.Sprache.Sprache.setText("sTab_Credit_Share", "Anteil an der Investition")
+        Galnelio.Sprache.Sprache.setText("sTab_CreditInfo", "Angaben zum Kredit")
+        Galnelio.Sprache.Sprache.setText("sTab_BausparerInfo", "Angaben zum Bausparvertrag")
+        Galnelio.Sprache.Sprache.setText("sTab_LeasingHeader", "Angaben zum Leasing")
     End Sub
 
     Public Overrides Function GetPfadEinspeiseverguetungsdatei() As String
