@@ -84,6 +84,35 @@ Public Class WirtschaftlichkeitTests
     End Sub
 
     <Fact>
+    Public Sub PointerOnTheCreditRowOfThePlanShowsTheCreditInWords()
+        Using frm As New FrmMain()
+            frm.Show()
+            Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Wirtschaftlichkeit"), GUI.Service.UserWirtschaftlichkeitsFinanzierung)
+            Dim bank As String = "Hausbank " & Guid.NewGuid().ToString()
+            ScreensTests.ImDialog(Of FrmKreditkonditionen)(Sub() seite.buNeuKredit.PerformClick(),
+                                                           Sub(dialog)
+                                                               Eintragen(dialog, bank, 3.5D, 10)
+                                                               dialog.BtnNeu.PerformClick()
+                                                               DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
+                                                           End Sub)
+            seite.Panel1.Controls.OfType(Of Galnelio.Controls.TextBoxMaskedLanguage)().Single().Value = 6000
+
+            Dim tabelle As Galnelio.Wirtschaftlichkeit.Controls.TableControl = ModWirtschaftlichkeit.Tabelle
+            Dim feld = Function(name As String) GetType(Galnelio.Wirtschaftlichkeit.Controls.TableControl).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(tabelle)
+            Dim raster = DirectCast(feld("table"), Galnelio.Wirtschaftlichkeit.Table.Table)
+            Dim tipp = DirectCast(feld("toolTip"), ToolTip)
+            ' The handler gives the row under the pointer less one to getToolTipCredit: the credit's row r is drawn as row r + 1.
+            Dim zeile As Integer = Enumerable.Range(0, tabelle.LiquidityPlan.Rows).First(Function(r) tabelle.LiquidityPlan.getToolTipCredit(r) IsNot Nothing) + 1
+            Dim bewegen = Sub(x As Integer) GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabelle, {New MouseEventArgs(MouseButtons.None, 0, x, zeile * raster.GetRowHeight(0) + 1, 0)})
+            bewegen(1)
+            Assert.Contains("Kreditkondition: " & bank, tipp.GetToolTip(tabelle))
+            Assert.Contains("Auszahlungsbetrag: 6 000", tipp.GetToolTip(tabelle))
+            bewegen(raster.GetColumnWidth(0))
+            Assert.Equal("", tipp.GetToolTip(tabelle))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TariffButtonTakesTheStatutoryTariffOfTheTariffFile()
         Using frm As New FrmMain()
             frm.Show()
