@@ -27,6 +27,17 @@ Public Class WirtschaftlichkeitTests
         p_Dialog.CmbTilgungsfrei.SelectedItem = 0
     End Sub
 
+    ''' <summary>Takes a new credit on the page: a new condition of 10 years in the credit dialog, saved, and the credit's amount.</summary>
+    Private Shared Sub NeuerKredit(ByVal p_Seite As GUI.Service.UserWirtschaftlichkeitsFinanzierung, ByVal p_Bank As String, ByVal p_Zins As Decimal, ByVal p_Betrag As Decimal)
+        ScreensTests.ImDialog(Of FrmKreditkonditionen)(Sub() p_Seite.buNeuKredit.PerformClick(),
+                                                       Sub(dialog)
+                                                           Eintragen(dialog, p_Bank, p_Zins, 10)
+                                                           dialog.BtnNeu.PerformClick()
+                                                           DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
+                                                       End Sub)
+        p_Seite.Panel1.Controls.OfType(Of Galnelio.Controls.TextBoxMaskedLanguage)().Single().Value = p_Betrag
+    End Sub
+
     <Fact>
     Public Sub PageFilledAsAUserShowsTheFiguresAndPlanOfPart009()
         Using frm As New FrmMain()
@@ -43,13 +54,7 @@ Public Class WirtschaftlichkeitTests
             seite.CheckBoxUmstatzsteuer.Checked = True
             seite.NumericUpDownUmsatzsteuerAbzugSatz.Value = 19
             seite.NumerisUpDownInterest.Value = 4
-            ScreensTests.ImDialog(Of FrmKreditkonditionen)(Sub() seite.buNeuKredit.PerformClick(),
-                                                           Sub(dialog)
-                                                               Eintragen(dialog, "Hausbank " & Guid.NewGuid().ToString(), 3, 10)
-                                                               dialog.BtnNeu.PerformClick()
-                                                               DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
-                                                           End Sub)
-            seite.Panel1.Controls.OfType(Of Galnelio.Controls.TextBoxMaskedLanguage)().Single().Value = 8000
+            NeuerKredit(seite, "Hausbank " & Guid.NewGuid().ToString(), 3, 8000)
 
             Dim erwartet As New Konverter.Projekt() With {.WirtProjektdaten = New Projektdaten() With {.Anlagengroesse = 10, .SpezJahresertrag = 950, .InbetriebnahmeMonat = 4, .InbetriebnahmeJahr = 2013, .EinspeiseverguetungVoreinstellungen = 0.15D},
                                                           .WirtBetriebskosten = New Betriebskosten() With {.Betrieskostenart = BetriebskostenAngabe.Pauschal, .PauschalKosten = 1.5D, .Reparaturrueckstellung = 100},
@@ -89,13 +94,7 @@ Public Class WirtschaftlichkeitTests
             frm.Show()
             Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Wirtschaftlichkeit"), GUI.Service.UserWirtschaftlichkeitsFinanzierung)
             Dim bank As String = "Hausbank " & Guid.NewGuid().ToString()
-            ScreensTests.ImDialog(Of FrmKreditkonditionen)(Sub() seite.buNeuKredit.PerformClick(),
-                                                           Sub(dialog)
-                                                               Eintragen(dialog, bank, 3.5D, 10)
-                                                               dialog.BtnNeu.PerformClick()
-                                                               DirectCast(dialog.Controls("BtnSpeichern"), Button).PerformClick()
-                                                           End Sub)
-            seite.Panel1.Controls.OfType(Of Galnelio.Controls.TextBoxMaskedLanguage)().Single().Value = 6000
+            NeuerKredit(seite, bank, 3.5D, 6000)
 
             Dim tabelle As Galnelio.Wirtschaftlichkeit.Controls.TableControl = ModWirtschaftlichkeit.Tabelle
             Dim feld = Function(name As String) GetType(Galnelio.Wirtschaftlichkeit.Controls.TableControl).GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(tabelle)
