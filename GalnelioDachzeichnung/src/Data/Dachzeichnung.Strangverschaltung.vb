@@ -117,6 +117,8 @@ Partial Public Class Dachzeichnung
             Dim strangindex As Integer = 0
             'für jedes Modul in dem Strang
             For modulIndex As Integer = 1 To strangverschaltungKombinationsDetail.anzahlModule
+                ' Once every module is wired, the walkers have no module left to go on to.
+                If p_ModuleGleicherAusrichtung.All(Function(m) m.IstStrangverschaltet) Then Exit Sub
                 Select Case p_Richtung
                     Case Richtung.UNTEN
                         modul = getNextModulFuerStrangVonLinksUntenNachOben(modul, neuerStrang, p_PVModulLaenge_mm, p_PVModulBreite_mm, p_ModuleGleicherAusrichtung)
@@ -132,7 +134,7 @@ Partial Public Class Dachzeichnung
                 ' only counts newly marked modules. Positions within a string therefore stay
                 ' gapless, but a string may end with fewer than anzahlModule modules. The list
                 ' spans all strings of this call, so a module joins at most one of them.
-                If bereitsVerwendeteComponentIDs.IndexOf(modul.ID) < 0 Then
+                If Not modul Is Nothing AndAlso bereitsVerwendeteComponentIDs.IndexOf(modul.ID) < 0 Then
                     bereitsVerwendeteComponentIDs.Add(modul.ID)
                     ' The colour is handed over as an ARGB integer.
                     modul.setStrangverschaltung(strangverschaltungKombinationsDetail.stangFarbe.ToArgb(), strangverschaltungKombinationsDetail.StrangFortlaufend, strangverschaltungKombinationsDetail.wechselRichter, strangverschaltungKombinationsDetail.strangWr, strangverschaltungKombinationsDetail.wrNummer, strangindex, p_Richtung)
@@ -510,9 +512,9 @@ Partial Public Class Dachzeichnung
             End If
             If Not modulUnterhalbDasNochNcihtImStrangIst Is Nothing Then
                 ' Measures from the current lower edge moved down by one module height. Example,
-                ' upright with Laenge 1.65 m: current module at Y 1.65 and the module below at Y 0
-                ' give 0, which is under the tolerance.
-                VerticalKleinerMinY = modulUnterhalbDasNochNcihtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.Y - (modulPos.Y - modul_Breite_m)
+                ' landscape with Breite 1.0 m: current module at Y 1.02 and the module below at Y 0
+                ' give 0.02, which is under the tolerance.
+                VerticalKleinerMinY = (modulPos.Y - modul_Breite_m) - modulUnterhalbDasNochNcihtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.Y
             End If
             If Not modulRechtsDanenAberNochNichtImStrangIst Is Nothing Then
                 modulHorizontalKleinerMaxX = modulRechtsDanenAberNochNichtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.X - (modulPos.X + modul_Laenge_m)
@@ -525,7 +527,7 @@ Partial Public Class Dachzeichnung
                 VerticalKleinerMaxY = modulPos.Y - (modulUnterhalbDasNochNcihtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.Y + modul_Laenge_m)
             End If
             If Not modulUnterhalbDasNochNcihtImStrangIst Is Nothing Then
-                VerticalKleinerMinY = modulUnterhalbDasNochNcihtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.Y - (modulPos.Y - modul_Laenge_m)
+                VerticalKleinerMinY = (modulPos.Y - modul_Laenge_m) - modulUnterhalbDasNochNcihtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.Y
             End If
             If Not modulRechtsDanenAberNochNichtImStrangIst Is Nothing Then
                 modulHorizontalKleinerMaxX = modulRechtsDanenAberNochNichtImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m.X - (modulPos.X + modul_Breite_m)
