@@ -55,8 +55,8 @@ Partial Public Class Dachzeichnung
         Dim AbstandNaechstesModulUnten As Single = -1
         ' -1 marks a gap that was never computed. Because -1 is below
         ' Abstand_Mindest_zum_naechsten_Modul, a found neighbour whose direct gap stays unset
-        ' passes the touching test below. With Hochkant False this holds for the left neighbour,
-        ' since AbstandDirektModulLinks is only set in the other branch.
+        ' passes the touching test below. Both branches therefore set the direct gap of every
+        ' found neighbour.
         Dim AbstandDirektModulRechts As Single = -1
         Dim AbstandDirektModulLinks As Single = -1
         Dim AbstandNaechstesModulOben As Single = -1
@@ -139,8 +139,8 @@ Partial Public Class Dachzeichnung
             If ModulUnterhalbMitMaxYPos IsNot Nothing Then
                 AbstandDirektModulUnten = LinkeUntereEckeAusgangsModul.Y - (ModulUnterhalbMitMaxYPos.getLinkeUntereEckeBezogenAufUntenLinks_m.Y + _B)
             End If
-            If ModulUnterhalbMitMaxYPos IsNot Nothing Then
-                AbstandDirektModulUnten = ModulUnterhalbMitMaxYPos.getLinkeUntereEckeBezogenAufUntenLinks_m.Y - (LinkeUntereEckeAusgangsModul.Y - _B)
+            If ModulLinksDanebenMitMaxXPos IsNot Nothing Then
+                AbstandDirektModulLinks = LinkeUntereEckeAusgangsModul.X - _L - ModulLinksDanebenMitMaxXPos.getLinkeUntereEckeBezogenAufUntenLinks_m.X
             End If
 
             If ModulRechtsDanebenMitMinXPos IsNot Nothing Then
@@ -622,7 +622,7 @@ Partial Public Class Dachzeichnung
         Dim ModulMitMinXundMinyKeinBlindmodul As PVModul = Nothing
         For Each pruefmodul As PVModul In p_ModuleGleicherAusrichtung
             If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y <= MinYPos Then
-                If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X <= MinXPos Then
+                If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y < MinYPos OrElse pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X <= MinXPos Then
                     MinYPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y
                     MinXPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X
                     ModulMitMinXundMinyKeinBlindmodul = pruefmodul
