@@ -101,7 +101,7 @@ Partial Class FrmAusdruckErweiterung
         'btnAbbrechen
         '
         Me.btnAbbrechen.BackgroundImage = CType(resources.GetObject("btnAbbrechen.BackgroundImage"), System.Drawing.Image)
-        Me.btnAbbrechen.Location = New System.Drawing.Point(589, 647)
+        Me.btnAbbrechen.Location = New System.Drawing.Point(367, 647)
         '
         'tlpHaupt
         '
