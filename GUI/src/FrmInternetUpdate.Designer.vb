@@ -156,7 +156,7 @@ Partial Class FrmInternetUpdate
         Me.RichTextBoxLog.BackColor = System.Drawing.Color.White
         Me.RichTextBoxLog.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.RichTextBoxLog.ForeColor = System.Drawing.Color.FromArgb(108, 111, 112)
-        Me.RichTextBoxLog.Location = New System.Drawing.Point(-846, 102)
+        Me.RichTextBoxLog.Location = New System.Drawing.Point(3, 16)
         Me.RichTextBoxLog.Name = "RichTextBoxLog"
         Me.RichTextBoxLog.ReadOnly = True
         Me.RichTextBoxLog.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
