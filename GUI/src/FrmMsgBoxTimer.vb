@@ -28,6 +28,7 @@ Partial Public Class FrmMsgBoxTimer
         End If
 
         showMsgBox = Dialog.MsgBoxResult
+        Dialog.Dispose()
     End Function
 
     Protected Overrides Sub initMsgBoxButtonsText()
