@@ -58,6 +58,7 @@ Partial Class UserPVSpeicherErgebnis
         Me.panelSize.Controls.Add(Me.lblBezeichner)
         Me.panelSize.Controls.Add(Me.panelNaordYD)
         Me.panelSize.Controls.Add(Me.LabelDescriptionValueUnitLanguage6)
+        Me.panelSize.Controls.Add(Me.ButtonLanguage2)
         Me.panelSize.Controls.Add(Me.ButtonLanguage1)
         Me.panelSize.Controls.Add(Me.LabelDescriptionValueUnitLanguage5)
         Me.panelSize.Controls.Add(Me.panelSensitivist)
