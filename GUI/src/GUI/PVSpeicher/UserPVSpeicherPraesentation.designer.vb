@@ -327,7 +327,7 @@ Namespace GUI.PVSpeicher
             Me.Zentral_Chart.Name = "Zentral_Chart"
             RadarChartAppearance.StartAngle = 0.0!
             Me.Zentral_Chart.RadarChart = RadarChartAppearance
-            Me.Zentral_Chart.Size = New System.Drawing.Size(669, 266)
+            Me.Zentral_Chart.Size = New System.Drawing.Size(669, 164)
             Me.Zentral_Chart.SplineAreaChart3D = SplineAreaChart3DAppearance
             Me.Zentral_Chart.SplineChart3D = SplineChart3DAppearance
             Me.Zentral_Chart.TabIndex = 22
