@@ -71,8 +71,8 @@ Partial Module GestellsystemFunktionen
                   Dim pos1 As PointF = New PointF((schiene.positionInCM.X - differenz) * 10, schiene.positionInCM.Y * 10)
                   Dim size = New SizeF(CSng((schiene.RailSize.Width + differenz) * 9.9), schiene.RailSize.Height * 10)
                   If Not LiegtObjektOutOfRoofOrOnObject(roofelemente, New RectangleF(pos1, size), outofroof) Then
-                     ' Once NichtMöglich is set, a later free rail never lifts it.
-                     If module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.NichtMöglich Then Continue For
+                     ' Once NichtMöglich or a blocked left side is set, a later free rail never lifts it.
+                     If module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.NichtMöglich OrElse module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.rechtsLeidlichGeht Then Continue For
                      module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.linksErlaubt
                   Else
                      'sollte RR überschreiten oder ein Hindernis fällt unter das Modul
@@ -142,7 +142,7 @@ Partial Module GestellsystemFunktionen
                   Dim pos1 As PointF = New PointF(schiene.positionInCM.X * 10, (schiene.positionInCM.Y - differenz) * 10)
                   Dim size = New SizeF(schiene.RailSize.Width * 10, CSng((schiene.RailSize.Height + differenz) * 9.9))
                   If Not LiegtObjektOutOfRoofOrOnObject(roofelemente, New RectangleF(pos1, size), outofroof) Then
-                     If module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.NichtMöglich Then Continue For
+                     If module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.NichtMöglich OrElse module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.unterhalbLeidlichGeht Then Continue For
                      module1.VerlaengernMoeglich = VerlaengerungsMoeglichkeiten.oberhalbErlaubt
                   Else
                      'sollte RR überschreiten oder ein Hindernis fällt unter das Modul
