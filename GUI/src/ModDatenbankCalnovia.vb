@@ -83,6 +83,7 @@ Partial Module ModDatenbankCalnovia
             p_result = My.Resources.Resources.Artikelnummer
             p_result += My.Resources.Resources.Verfuegbar_Ja_Nein
             p_result += My.Resources.Resources.Beschreibung1_Deutsch_Beschreibung1_Enlish_Beschreibung_Spanisch_Beschre
+            p_result += My.Resources.Resources.Beschreibung2_Deutsch_Beschreibung2_Enlish_Beschreibung_Spanisch_Beschr
             datei.WriteLine(p_result)
 
             Dim zeile As String
