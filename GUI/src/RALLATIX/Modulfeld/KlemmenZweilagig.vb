@@ -378,7 +378,7 @@ Namespace RALLATIX.Modulfeld
             ''' is exclusive.
             ''' </summary>
             Public Function myRechteModule(ByVal p1 As PVModul) As Boolean
-                Return (CInt(p1.Top_cm) >= Me.posRef _
+                Return (p1.Top_cm >= Me.posRef _
                             AndAlso p1.Top_cm < Me.posRef + CInt(Konstanten_Statik.LaengeEinesPVModuls))
             End Function
 
