@@ -101,7 +101,7 @@ Partial Public Class Kraftbeiwerte
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.ErsteUndZweiteNordreihe, Modul.ErstesBisViertesModul, 0.12, 0.01, 0.38, 0.4))
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.ErsteUndZweiteNordreihe, Modul.InnereModule, 0.11, 0.01, 0.39, 0.4))
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.Innerereihe, Modul.ErstesBisViertesModul, 0.08, 0.01, 0.31, 0.31))
-            kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.Innerereihe, Modul.InnereModule, 0.08, 0.01, 0.32, 0.22))
+            kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.Innerereihe, Modul.InnereModule, 0.08, 0.01, 0.21, 0.22))
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.Südreihe, Modul.ErstesBisViertesModul, 0.09, 0.01, 0.31, 0.31))
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Randzone, Reihe.Südreihe, Modul.InnereModule, 0.07, 0.01, 0.24, 0.24))
             kraftbeiwerte.Add(New Kraftbeiwerte(neigung, anzahlDachhaken, Zone.Zwischenzone, Reihe.ErsteUndZweiteNordreihe, Modul.ErstesBisViertesModul, 0.09, 0.01, 0.28, 0.33))
