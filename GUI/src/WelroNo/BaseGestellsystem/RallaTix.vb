@@ -109,7 +109,7 @@ Partial Public Class RallaTix
                                     If gp.PathPoints(p1_2) = gpFix1.PathPoints(p1_2) Then blnListeContainsObject = True
                                 Next
                             Next
-                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1)
+                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1) Else gpFix1.Dispose()
 
                         End If
 
@@ -148,7 +148,7 @@ Partial Public Class RallaTix
                                     If gp.PathPoints(p1_2) = gpFix1.PathPoints(p1_2) Then blnListeContainsObject = True
                                 Next
                             Next
-                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1)
+                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1) Else gpFix1.Dispose()
 
                         End If
 
@@ -249,7 +249,7 @@ Partial Public Class RallaTix
                                     If gp.PathPoints(p1_2) = gpFix1.PathPoints(p1_2) Then blnListeContainsObject = True
                                 Next
                             Next
-                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1)
+                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1) Else gpFix1.Dispose()
 
                         End If
 
@@ -287,7 +287,7 @@ Partial Public Class RallaTix
                                     If gp.PathPoints(p1_2) = gpFix1.PathPoints(p1_2) Then blnListeContainsObject = True
                                 Next
                             Next
-                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1)
+                            If Not blnListeContainsObject Then listeGraphicsPaths.Add(gpFix1) Else gpFix1.Dispose()
 
                         End If
 
