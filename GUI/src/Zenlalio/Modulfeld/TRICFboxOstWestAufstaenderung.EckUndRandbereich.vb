@@ -185,7 +185,7 @@ Partial Public Class TRICFboxOstWestAufstaenderung
                         ' Neighbours are set to Rand without checking their current zone, so this
                         ' overwrites a neighbour already marked Eck.
                         pvmNachbar.Bereich = BasisGestellZenlalio.Bereich.Rand
-                        SetzeBereich(IndexRand, pvmNachbar.Bereich, pvmNachbar.Ausrichtung)
+                        SetzeBereich(New Point(IndexRand.X, IndexRand.Y + (i + 1)), pvmNachbar.Bereich, pvmNachbar.Ausrichtung)
                     End If
                 Next
             ElseIf ModuleDarunter.Count = 0 Then
@@ -197,7 +197,7 @@ Partial Public Class TRICFboxOstWestAufstaenderung
                     If TypeOf ModuleDarueber(i) Is PVModulTRICF Then
                         pvmNachbar = CType(ModuleDarueber(i), PVModulTRICF)
                         pvmNachbar.Bereich = BasisGestellZenlalio.Bereich.Rand
-                        SetzeBereich(IndexRand, pvmNachbar.Bereich, pvmNachbar.Ausrichtung)
+                        SetzeBereich(New Point(IndexRand.X, IndexRand.Y - (i + 1)), pvmNachbar.Bereich, pvmNachbar.Ausrichtung)
                     End If
                 Next
             End If
