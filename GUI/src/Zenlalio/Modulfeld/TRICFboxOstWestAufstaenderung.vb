@@ -87,7 +87,7 @@ Partial Public Class TRICFboxOstWestAufstaenderung
                     ' 0–500 and 2100–2600 (gap 1600) become one rail, 0–2600. Because of Math.Abs,
                     ' a next segment starting up to that much before the current end also merges.
                     If Math.Abs(naechsteStrecke.Anfang - aktuelleStrecke.Ende) <= Gestellsystem.PVModulLaengsAusrichtung_m(True) * 1000 Then
-                        aktuelleStrecke = New Strecke(aktuelleStrecke.Anfang, naechsteStrecke.Ende)
+                        aktuelleStrecke = New Strecke(aktuelleStrecke.Anfang, Math.Max(aktuelleStrecke.Ende, naechsteStrecke.Ende))
                     Else
                         zusammengefassteStrecken.Add(aktuelleStrecke)
                         aktuelleStrecke = naechsteStrecke
