@@ -187,7 +187,8 @@ Namespace Zenlalio.Modulfeld
             ' Module im normalen Bereich werden als Stoerbereich deklariert, Module im Stoerbereich als Rand
             For Each modul As PVModul In umgebendeModule.Values
                 ' Normal becomes Stoer and Stoer becomes Rand. Rand and Eck stay as they are.
-                Dim nachbarModul As PVModulTRICF = CType(gibModulAnPosition(modul.PosX, modul.PosY), PVModulTRICF)
+                Dim nachbarModul As PVModulTRICF = TryCast(gibModulAnPosition(modul.PosX, modul.PosY), PVModulTRICF)
+                If nachbarModul Is Nothing Then Continue For
                 If nachbarModul.Bereich = BasisGestellZenlalio.Bereich.Normal Then
                     nachbarModul.Bereich = BasisGestellZenlalio.Bereich.Stoer
                 ElseIf nachbarModul.Bereich = BasisGestellZenlalio.Bereich.Stoer Then
