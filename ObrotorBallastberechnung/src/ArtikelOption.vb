@@ -250,7 +250,10 @@ Public Class ArtikelOption
 			If opA Is Nothing OrElse opB Is Nothing Then
 				erg = False
 			Else
-				erg = True
+				erg = System.Object.Equals(opA.m_Version_Aktivieren, opB.m_Version_Aktivieren) AndAlso
+					System.Object.Equals(opA.m_Version_Rueckwandblech, opB.m_Version_Rueckwandblech) AndAlso
+					System.Object.Equals(opA.m_Version_Blechaufhaengung, opB.m_Version_Blechaufhaengung) AndAlso
+					System.Object.Equals(opA.m_Version_Reihenverbinder, opB.m_Version_Reihenverbinder)
 			End If
 		End If
 
