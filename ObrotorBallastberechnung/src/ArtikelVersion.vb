@@ -77,7 +77,7 @@ Public Class ArtikelVersion
                     Else
 
                         'unbekanntes Element überspringen
-                        reader.ReadElementString()
+                        reader.Skip()
 
                     End If
 
@@ -96,7 +96,7 @@ Public Class ArtikelVersion
             reader.ReadEndElement()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
