@@ -108,8 +108,8 @@ Namespace Hilfsklasse
 
             Dim alleZeilen As New List(Of String)
             Dim objReader As System.IO.StreamReader = Nothing
-            ' Any exception ends reading and is swallowed. The lines read so far are returned, or
-            ' an empty list if the file cannot be opened.
+            ' Any exception ends reading and is passed on to the caller once the reader has been
+            ' closed.
             Try
                 objReader = New System.IO.StreamReader(DirectCast(dateiname, String), System.Text.Encoding.UTF8)
                 Dim sLine As String = ""
@@ -121,7 +121,6 @@ Namespace Hilfsklasse
                     sLine = objReader.ReadLine
                 End While
 
-            Catch ex As Exception
             Finally
                 If Not objReader Is Nothing Then
                     objReader.Close()
