@@ -77,8 +77,8 @@ Public Class Kabelzubehoer
     End Function
 
     ''' <summary>
-    ''' Any exception here is caught, so a caller never sees a read failure and the object may
-    ''' be left with only some values replaced.
+    ''' Any exception here is logged and passed on to the caller, and the object may be left
+    ''' with only some values replaced.
     ''' </summary>
     Sub ReadXml(ByVal p_reader As XmlReader) Implements IXmlSerializable.ReadXml
 
@@ -162,9 +162,9 @@ Public Class Kabelzubehoer
 
             'Fehler abfangen
             Console.WriteLine(ex.Message & ex.StackTrace)
-            ' The failure is only written to the console. Fields assigned before the error
-            ' keep their new values.
-            Return
+            ' The failure is written to the console and passed on to the caller. Fields assigned
+            ' before the error keep their new values.
+            Throw
 
         End Try
 
@@ -292,7 +292,12 @@ Public Class Kabelzubehoer
             Return False
         End If
 
-        Return True
+        Return objA.m_AnzahlDeckel = objB.m_AnzahlDeckel AndAlso
+            objA.m_AnzahlKabelklemmen = objB.m_AnzahlKabelklemmen AndAlso
+            objA.m_AnzahlReihenverbinder380 = objB.m_AnzahlReihenverbinder380 AndAlso
+            objA.m_AnzahlReihenverbinder680 = objB.m_AnzahlReihenverbinder680 AndAlso
+            objA.m_AnzahlReihenverbinder1020 = objB.m_AnzahlReihenverbinder1020 AndAlso
+            objA.m_VerwendeWerte = objB.m_VerwendeWerte
 
     End Function
 
