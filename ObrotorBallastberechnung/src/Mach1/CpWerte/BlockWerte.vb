@@ -61,16 +61,13 @@ Namespace Mach1.CpWerte
         ''' </summary>
         Public ReadOnly Property N1_1500mm() As Double
             Get
-                ' Each assignment replaces the one before it, so only the last call, GRRA_ATH,
-                ' decides the result. The instance's own edge distance and parapet height play no
-                ' part here.
                 Dim ergebnis As Double = 0.0
                 ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.KLRA_ATT)
                 ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.KLRA_ATM)
                 ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.KLRA_ATH)
                 ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATT)
                 ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATM)
-                ergebnis = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATH)
+                ergebnis = getN1_1500mm(kombiSysWahl)
                 Return ergebnis
             End Get
         End Property
