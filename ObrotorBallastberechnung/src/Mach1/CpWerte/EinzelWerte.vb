@@ -56,7 +56,7 @@ Public Class EinzelWerte
             mN1_1500mm = getN1_1500mm(KombinationSystemWahlRandAttika.KLRA_ATH)
             mN1_1500mm = getN1_1500mm(KombinationSystemWahlRandAttika.GRRA_ATT)
             mN1_1500mm = getN1_1500mm(KombinationSystemWahlRandAttika.GRRA_ATM)
-            mN1_1500mm = getN1_1500mm(KombinationSystemWahlRandAttika.GRRA_ATH)
+            mN1_1500mm = getN1_1500mm(kombiSysWahl)
             Return mN1_1500mm
 
         End Get
