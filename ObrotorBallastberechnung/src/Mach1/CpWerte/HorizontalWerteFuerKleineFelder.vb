@@ -45,7 +45,7 @@ Public Class HorizontalWerteFuerKleineFelder
             wert = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.KLRA_ATH)
             wert = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATT)
             wert = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATM)
-            wert = getN1_1500mm(modEnum.KombinationSystemWahlRandAttika.GRRA_ATH)
+            wert = getN1_1500mm(kombiSysWahl)
             Return wert
         End Get
     End Property
