@@ -218,8 +218,10 @@ Public Class Stueckliste
         'Reihenverbbinder Diagonal ist nur für Aufstaenderungsgestelle bis + 1600 mm   Reihenverbbinder nur Diagonal für Aufstaenderungswinkel (>= 10) bei Mittlerenabststand <= 1600 mm, weil dann 2 Quertröger verwendet werden
         kandidat = getStandartStuecklistenElement("Reihenverbinder-Stahl-Hinterwand-FS70", p_Artikeloptionen)
         If Not (kandidat Is Nothing) AndAlso kandidat.Artikelnummer <> "" AndAlso kandidat.Anzahl > 0 Then liste.Add(kandidat)
-        kandidat = getStandartStuecklistenElement("Reihenverbinder-Stahl-diagonal-HUT-FS70", p_Artikeloptionen)
-        If Not (kandidat Is Nothing) AndAlso kandidat.Artikelnummer <> "" AndAlso kandidat.Anzahl > 0 Then liste.Add(kandidat)
+        If Gestellsystem.GewaehlteReihenEinteilung_mm <= 1600 Then
+            kandidat = getStandartStuecklistenElement("Reihenverbinder-Stahl-diagonal-HUT-FS70", p_Artikeloptionen)
+            If Not (kandidat Is Nothing) AndAlso kandidat.Artikelnummer <> "" AndAlso kandidat.Anzahl > 0 Then liste.Add(kandidat)
+        End If
 
 
 
