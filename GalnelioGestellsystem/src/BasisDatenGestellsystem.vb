@@ -100,7 +100,7 @@ Public Class BasisDatenGestellsystem
             reader.ReadEndElement()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
