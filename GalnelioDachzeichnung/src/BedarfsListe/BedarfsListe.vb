@@ -104,15 +104,15 @@ Namespace BedarfsListe
 
             ' This list is read through its property, which replaces a Nothing field with an empty
             ' list before the comparison.
-            If Not objA.ListeQuerMontageSchienen.Equals(objB.ListeQuerMontageSchienen) Then
+            If Not ListenGleich(objA.ListeQuerMontageSchienen, objB.ListeQuerMontageSchienen) Then
                 Return False
             End If
 
-            If Not objA.ListeGrundMontageSchienen.Equals(objB.ListeGrundMontageSchienen) Then
+            If Not ListenGleich(objA.ListeGrundMontageSchienen, objB.ListeGrundMontageSchienen) Then
                 Return False
             End If
 
-            If Not objA.ListeMittelQuerSchienen.Equals(objB.ListeMittelQuerSchienen) Then
+            If Not ListenGleich(objA.ListeMittelQuerSchienen, objB.ListeMittelQuerSchienen) Then
                 Return False
             End If
 
@@ -152,6 +152,21 @@ Namespace BedarfsListe
                 Return False
             End If
 
+            Return True
+        End Function
+
+        Private Shared Function ListenGleich(ByVal listeA As List(Of BedarfslisteItem), ByVal listeB As List(Of BedarfslisteItem)) As Boolean
+            If listeA Is Nothing OrElse listeB Is Nothing Then
+                Return listeA Is listeB
+            End If
+            If listeA.Count <> listeB.Count Then
+                Return False
+            End If
+            For i As Integer = 0 To listeA.Count - 1
+                If Not BedarfslisteItem.Equals(listeA(i), listeB(i)) Then
+                    Return False
+                End If
+            Next
             Return True
         End Function
 
@@ -445,8 +460,7 @@ Namespace BedarfsListe
                             Case "AnzahlDerSchnittpunkteDerSchienen"
                                 ' XmlConvert parses independently of culture, which matches the
                                 ' text WriteXml produces; for example "12" gives 12. A non-number
-                                ' or a value outside the Int32 range ends reading, and fields
-                                ' already read keep their new values.
+                                ' or a value outside the Int32 range ends reading with an error.
                                 m_AnzahlDerSchnittpunkteDerSchienen = Xml.XmlConvert.ToInt32(p_reader.ReadElementString())
                             Case "AnzahlDerSchnittpunkteMittelschieneGrundschiene"
                                 m_AnzahlDerSchnittpunkteMittelschieneGrundschiene = Xml.XmlConvert.ToInt32(p_reader.ReadElementString())
@@ -480,6 +494,7 @@ Namespace BedarfsListe
                 ' after it.
                 p_reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
