@@ -7,8 +7,7 @@ Namespace BedarfsListe
         Implements System.Xml.Serialization.IXmlSerializable
 #Region "Variables"
         ''' <summary>
-        ''' Stays -1 for an item created with New() whose XML has no ID element or whose element is
-        ''' empty.
+        ''' Stays -1 for an item created with New() whose XML has no ID element.
         ''' </summary>
         Private m_ID As Integer = -1
         Private m_Anzahl As Integer = 0
@@ -144,7 +143,7 @@ Namespace BedarfsListe
                                 m_Anzahl = Xml.XmlConvert.ToInt32(reader.ReadElementString())
                             Case "Verpackungseinheit"
                                 ' Decimal text is parsed independently of culture, so "2.5" is
-                                ' accepted and "2,5" ends reading with the fields read so far.
+                                ' accepted and "2,5" ends reading with an error.
                                 m_Verpackungseinheit = Xml.XmlConvert.ToDecimal(reader.ReadElementString())
                             Case Else
                                 reader.Read()
@@ -157,6 +156,7 @@ Namespace BedarfsListe
                 Loop
                 reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
