@@ -185,13 +185,14 @@ Namespace Data
             getAbmessungen_mm = New SizeF(0, 0)
 
             If ListeEckpunkteVonLinksUnten_m.Count > 0 Then
-                Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
+                Using myPath As New System.Drawing.Drawing2D.GraphicsPath
                 myPath.AddPolygon(ListeEckpunkteVonLinksUnten_m.ToArray)
 
                 With myPath.GetBounds
                     ' Bounds in metres times 1000. Example: 0.04 × 2.5 m gives 40 × 2500 mm.
                     getAbmessungen_mm = New SizeF(CType(.Width * 1000, Single), CType(.Height * 1000, Single))
                 End With
+                End Using
             End If
         End Function
 
