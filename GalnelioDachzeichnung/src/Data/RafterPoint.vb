@@ -55,7 +55,7 @@ Namespace Data
                 ' read past the end element
                 reader.ReadEndElement()
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
 
@@ -196,6 +196,11 @@ Namespace Data
         Public Shadows Function Copy() As RafterPoint
             Dim newObj As New RafterPoint
             CopyTo(CObj(newObj))
+            newObj.ItemMitBildDarstellen = ItemMitBildDarstellen
+            newObj.m_Selected = m_Selected
+            newObj.m_ModulfeldId = m_ModulfeldId
+            newObj.m_RafterId = m_RafterId
+            newObj.m_RoofbeamId = m_RoofbeamId
             Return newObj
         End Function
 
