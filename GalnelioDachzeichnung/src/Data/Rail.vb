@@ -38,7 +38,7 @@ Namespace Data
         Public ReadOnly Property RailSize As SizeF
             Get
                 ' Millimetres divided by 10 give centimetres. Example: a height of 40 mm gives 4.
-                Return New SizeF(getAbmessungen_mm().Height / 10.0F, getAbmessungen_mm().Height / 10.0F)
+                Return New SizeF(getAbmessungen_mm().Width / 10.0F, getAbmessungen_mm().Height / 10.0F)
             End Get
         End Property
 
@@ -157,13 +157,19 @@ Namespace Data
 
         Public Function istHorizontal() As Boolean
             ' When width equals height, the rail counts as neither horizontal nor vertical.
-            If GetGraphicsPath_mm().GetBounds().Width > GetGraphicsPath_mm().GetBounds().Height Then Return True
+            Using gp As System.Drawing.Drawing2D.GraphicsPath = GetGraphicsPath_mm()
+                Dim bounds As RectangleF = gp.GetBounds()
+                If bounds.Width > bounds.Height Then Return True
+            End Using
 
             Return False
         End Function
 
         Public Function IstVertikal() As Boolean
-            If GetGraphicsPath_mm().GetBounds().Height > GetGraphicsPath_mm().GetBounds().Width Then Return True
+            Using gp As System.Drawing.Drawing2D.GraphicsPath = GetGraphicsPath_mm()
+                Dim bounds As RectangleF = gp.GetBounds()
+                If bounds.Height > bounds.Width Then Return True
+            End Using
 
             Return False
         End Function
@@ -244,6 +250,10 @@ Namespace Data
                 Case "ModulfeldListe"
                     ' Replaces any list read or set before.
                     ModulfeldIDList = New List(Of Integer)
+                    If p_reader.IsEmptyElement Then
+                        p_reader.Read()
+                        Return True
+                    End If
                     p_reader.ReadStartElement("ModulfeldListe")
 
                     ' The loop stops at any end element, not only the end of this list.
