@@ -226,9 +226,15 @@ Public Module BefestigungsMittelFunktionen
 
                 ctrl = New Control
                 '
-                If modGSys.IsGraphicsPathInGraphicsPath(ctrl.CreateGraphics, sch1Lage.GetGraphicsPath_mm(), sch2Lage.GetGraphicsPath_mm(), False) Then
-                    result = result + 1
-                End If
+                Try
+                    Using g As System.Drawing.Graphics = ctrl.CreateGraphics
+                        If modGSys.IsGraphicsPathInGraphicsPath(g, sch1Lage.GetGraphicsPath_mm(), sch2Lage.GetGraphicsPath_mm(), False) Then
+                            result = result + 1
+                        End If
+                    End Using
+                Finally
+                    ctrl.Dispose()
+                End Try
                 '
             Next
         Next
