@@ -122,11 +122,16 @@ Public Module ModuleAufsplitten
                     ' twice is counted only once.
                     pvModul.ListeZugehoerigerPVmodulTeile = deleteDoppelteFlaechen(pvModul.ListeZugehoerigerPVmodulTeile)
 
-                    ' Ends only when checkIfFinish returns True; there is no limit on the number
-                    ' of passes.
+                    ' Ends when checkIfFinish returns True; a pass that adds no new piece marks
+                    ' the module as faulty and ends the passes.
                     Do Until checkIfFinish(pvModul)
+                        Dim anzahlTeile As Integer = pvModul.ListeZugehoerigerPVmodulTeile.Count
                         fehlendeStuecke(pvModul, p_ListeDachBereiche)
                         pvModul.ListeZugehoerigerPVmodulTeile = deleteDoppelteFlaechen(pvModul.ListeZugehoerigerPVmodulTeile)
+                        If pvModul.ListeZugehoerigerPVmodulTeile.Count = anzahlTeile Then
+                            p_me.ListePVmoduleMitFehlerhafterStatik.Add(pvModul)
+                            Exit Do
+                        End If
                     Loop
 
                 End If
@@ -375,9 +380,9 @@ Public Module ModuleAufsplitten
         Dim listeFachteile As New List(Of GrafikElementGSys)
         listeFachteile.Clear()
 
-        ' Tries one edge after another until a probe point yields at least one piece. An edge
-        ' whose probes on both sides already lie in pieces is skipped.
-        Do Until listeFachteile.Count <> 0
+        ' Tries one edge after another until a probe point yields at least one piece or no edge
+        ' is left. An edge whose probes on both sides already lie in pieces is skipped.
+        Do Until listeFachteile.Count <> 0 OrElse linienZaehler >= listeLinien.Count
 
             ' soll ein Punkt gefunden werden, der nicht von PV-Modul abgedeckt ist
             punkt = getUngenutzetenPunkt(listeLinien(linienZaehler), _
@@ -390,9 +395,9 @@ Public Module ModuleAufsplitten
                 Dim dachTeil As GrafikElementGSys = Nothing
                 Dim i As Integer = 0
 
-                ' Assumes the probe point lies in one of the zones; this search has no end check
-                ' on i.
-                Do Until dachTeil IsNot Nothing
+                ' dachTeil stays Nothing when no zone holds the probe point, and the edge is
+                ' skipped.
+                Do Until dachTeil IsNot Nothing OrElse i >= p_ListeDachBereiche.Count
                     If p_ListeDachBereiche(i).enthaeltPunkt(punkt) Then
                         dachTeil = p_ListeDachBereiche(i)
                     End If
@@ -407,7 +412,7 @@ Public Module ModuleAufsplitten
                 ' The whole overlap of module and zone is added, even where parts of it are
                 ' already covered. Pieces equal to existing ones are removed afterwards by
                 ' deleteDoppelteFlaechen in split.
-                listeFachteile = getSchnittflaeche(modulRechteck, dachTeil)
+                If dachTeil IsNot Nothing Then listeFachteile = getSchnittflaeche(modulRechteck, dachTeil)
 
                 ' Dachteile zu PVLine hinzufügen
                 For Each stueck As GrafikElementGSys In listeFachteile
