@@ -40,14 +40,13 @@ Public Module ModulfeldFunktionen
                 If Not dic_pvM_parallelerLinie_rail_distance.ContainsKey(parallelLine.ID) Then
                     dic_pvM_parallelerLinie_rail_distance.Add(parallelLine.ID, New Dictionary(Of Integer, Decimal))
                 End If
-                ' Distances are taken to every rail of the module, not only to the rails parallel
-                ' to this edge.
+                ' Distances are taken only to the rails parallel to this edge.
                 For Each rail As SchienenteilGSys In pvMG.ListeZugehoerigerSchienen
                     Dim railLine = New Line(rail.Startpunkt, rail.Endpunkt)
-                    ' The distance runs midpoint to midpoint, not perpendicular to the edge.
-                    Dim distanceLine = New Line(parallelLine.getMidpoint, railLine.getMidpoint)
+                    If Not parallelLine.isParallel(railLine) Then Continue For
+                    ' The distance runs perpendicular from the edge midpoint to the rail line.
                     ' Rail IDs must be distinct within a module, or Add throws.
-                    dic_pvM_parallelerLinie_rail_distance(parallelLine.ID).Add(rail.ID, distanceLine.getLength)
+                    dic_pvM_parallelerLinie_rail_distance(parallelLine.ID).Add(rail.ID, rail.getAbstandVonPunkt_mm(parallelLine.getMidpoint))
                 Next
             Next
 
