@@ -89,7 +89,7 @@ Partial Public Module SchienenFunktionen
                     p_GSysData.ListeSchienen.Add(New GesamtSchieneGSys(schiene))
 
                     'Anzahl der Schienen berechnen
-                    nSchienen = Convert.ToInt32(Math.Max(System.Math.Ceiling((field.Hoehe_mm - 2 * field(field.IstHochkant)) / p_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm), 2D))
+                    nSchienen = Convert.ToInt32(Math.Max(System.Math.Ceiling((field.Hoehe_mm - 2 * field(field.IstHochkant)) / p_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm) + 1, 2D))
                     offset = (field.Hoehe_mm - 2 * field(field.IstHochkant)) / (nSchienen - 1)
                     ' From here nSchienen counts only the inner rails between the two outer ones.
                     ' When the span is zero or negative it becomes 0 and no inner rail is added.
@@ -150,12 +150,12 @@ Partial Public Module SchienenFunktionen
 
                     Dim sum As Integer = 0
                     ' Puts rails on every counter-th member, starting at index counter. The loop
-                    ' ends through Exit For once the index passes the last member; 10000 only caps
-                    ' it. In the example above, rails go on indices 2, 4 and 6, and index 6 is the
-                    ' member that already holds rail 2.
+                    ' ends through Exit For once the index reaches the last member; 10000 only caps
+                    ' it. In the example above, rails go on indices 2 and 4, since index 6 already
+                    ' holds rail 2.
                     For i As Integer = 3 To 10000
                         sum = sum + counter
-                        If sum > kompletteListe.Count - 1 Then
+                        If sum >= kompletteListe.Count - 1 Then
                             Exit For
                         Else
                             schiene = New SchienenteilGSys(i, New PunktGSys(field.MinPoint_mm.X, ((kompletteListe.Item(sum).getMinPoint.Y + kompletteListe.Item(sum).getMaxPoint.Y) / 2)), New PunktGSys(field.MaxPoint_mm.X, ((kompletteListe.Item(sum).getMinPoint.Y + kompletteListe.Item(sum).getMaxPoint.Y) / 2)), CDec(0), CDec(1), enumArtDerSchiene.Grundschiene)
@@ -206,7 +206,7 @@ Partial Public Module SchienenFunktionen
                     Dim sum As Integer = 0
                     For i As Integer = 3 To 10000
                         sum = sum + counter
-                        If sum > kompletteListeHochformat.Count - 1 Then
+                        If sum >= kompletteListeHochformat.Count - 1 Then
                             Exit For
                         Else
                             schiene = New SchienenteilGSys(i, New PunktGSys(((kompletteListeHochformat.Item(sum).getMinPoint.X + kompletteListeHochformat.Item(sum).getMaxPoint.X) / 2), field.MinPoint_mm.Y), New PunktGSys(((kompletteListeHochformat.Item(sum).getMinPoint.X + kompletteListeHochformat.Item(sum).getMaxPoint.X) / 2), field.MaxPoint_mm.Y), CDec(0), CDec(1), enumArtDerSchiene.Grundschiene)
@@ -230,7 +230,7 @@ Partial Public Module SchienenFunktionen
 
                     ' Same count rule as for the Hochkant field on a rafter roof, applied to the
                     ' width.
-                    nSchienen = Convert.ToInt32(Math.Max(System.Math.Ceiling((field.Breite_mm - 2 * field(field.IstHochkant)) / p_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm), 2D))
+                    nSchienen = Convert.ToInt32(Math.Max(System.Math.Ceiling((field.Breite_mm - 2 * field(field.IstHochkant)) / p_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm) + 1, 2D))
                     offset = (field.Breite_mm - 2 * field(field.IstHochkant)) / (nSchienen - 1)
                     nSchienen = nSchienen - 2 'Wegen der Indexierung, hier nochmal um 1 verringert.
 
@@ -376,24 +376,23 @@ Partial Public Module SchienenFunktionen
 
         hinzufuegen = True
 
-        ' Only base rails block. The new rail is dropped when one of its end Y values lies in an
-        ' existing rail's Y range and one of its end X values lies in that rail's X range. Those
-        ' ranges run from Startpunkt_mm to Endpunkt_mm, so a stored rail whose start is greater
-        ' than its end never matches.
+        ' Only base rails block. The new rail is dropped when its Y span overlaps an existing
+        ' rail's Y range and its X span overlaps that rail's X range. Those ranges run from
+        ' Startpunkt_mm to Endpunkt_mm.
         For Each vorhandeneSchiene In r_GSysData.ListeSchienen
             If vorhandeneSchiene.ArtDerSchiene = enumArtDerSchiene.Grundschiene Then
                 ' Both branches test the same two conditions in swapped order, so the slope test
                 ' does not change the outcome. A new rail whose ends both lie beyond an existing
-                ' one is still added.
+                ' one is also dropped.
                 If Convert.ToDouble(Math.Abs(schiene.toLine.getSteigung)) < 0.1 AndAlso vorhandeneSchiene.istHorizontal Then
-                    If (schiene.Startpunkt.Y >= vorhandeneSchiene.Startpunkt_mm.Y AndAlso schiene.Startpunkt.Y <= vorhandeneSchiene.Endpunkt_mm.Y) OrElse (schiene.Endpunkt.Y >= vorhandeneSchiene.Startpunkt_mm.Y AndAlso schiene.Endpunkt.Y <= vorhandeneSchiene.Endpunkt_mm.Y) Then
-                        If (schiene.Startpunkt.X >= vorhandeneSchiene.Startpunkt_mm.X AndAlso schiene.Startpunkt.X <= vorhandeneSchiene.Endpunkt_mm.X) OrElse (schiene.Endpunkt.X >= vorhandeneSchiene.Startpunkt_mm.X AndAlso schiene.Endpunkt.X <= vorhandeneSchiene.Endpunkt_mm.X) Then
+                    If Math.Min(schiene.Startpunkt.Y, schiene.Endpunkt.Y) <= vorhandeneSchiene.Endpunkt_mm.Y AndAlso Math.Max(schiene.Startpunkt.Y, schiene.Endpunkt.Y) >= vorhandeneSchiene.Startpunkt_mm.Y Then
+                        If Math.Min(schiene.Startpunkt.X, schiene.Endpunkt.X) <= vorhandeneSchiene.Endpunkt_mm.X AndAlso Math.Max(schiene.Startpunkt.X, schiene.Endpunkt.X) >= vorhandeneSchiene.Startpunkt_mm.X Then
                             hinzufuegen = False
                         End If
                     End If
                 Else
-                    If (schiene.Startpunkt.X >= vorhandeneSchiene.Startpunkt_mm.X AndAlso schiene.Startpunkt.X <= vorhandeneSchiene.Endpunkt_mm.X) OrElse (schiene.Endpunkt.X >= vorhandeneSchiene.Startpunkt_mm.X AndAlso schiene.Endpunkt.X <= vorhandeneSchiene.Endpunkt_mm.X) Then
-                        If (schiene.Startpunkt.Y >= vorhandeneSchiene.Startpunkt_mm.Y AndAlso schiene.Startpunkt.Y <= vorhandeneSchiene.Endpunkt_mm.Y) OrElse (schiene.Endpunkt.Y >= vorhandeneSchiene.Startpunkt_mm.Y AndAlso schiene.Endpunkt.Y <= vorhandeneSchiene.Endpunkt_mm.Y) Then
+                    If Math.Min(schiene.Startpunkt.X, schiene.Endpunkt.X) <= vorhandeneSchiene.Endpunkt_mm.X AndAlso Math.Max(schiene.Startpunkt.X, schiene.Endpunkt.X) >= vorhandeneSchiene.Startpunkt_mm.X Then
+                        If Math.Min(schiene.Startpunkt.Y, schiene.Endpunkt.Y) <= vorhandeneSchiene.Endpunkt_mm.Y AndAlso Math.Max(schiene.Startpunkt.Y, schiene.Endpunkt.Y) >= vorhandeneSchiene.Startpunkt_mm.Y Then
                             hinzufuegen = False
                         End If
                     End If
