@@ -193,10 +193,10 @@ Partial Public Module SchienenFunktionen
                 r_GSysData.ListeSchienen.Add(New GesamtSchieneGSys(rechteKonstruktion))
 
                 ' The rail count, edge rails included, is the field width divided by the maximum
-                ' spacing, rounded up, and at least 2. The rails are then spread evenly. Example:
-                ' a width of 3000 mm and a limit of 1300 mm give ceil(2.31) = 3 rails, 1500 mm
+                ' spacing, rounded up, plus one, and at least 2. The rails are then spread evenly. Example:
+                ' a width of 3000 mm and a limit of 1300 mm give ceil(2.31) + 1 = 4 rails, 1000 mm
                 ' apart.
-                AnzahlSiKo = Math.Max(Math.Ceiling(aktuellesFeld.Breite_mm / r_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm), 2)
+                AnzahlSiKo = Math.Max(Math.Ceiling(aktuellesFeld.Breite_mm / r_GSysData.GewaehltesGestellsystem.GestellsystemTyp.max_Abstand_zw_zwei_Dachnahen_Schienen_bei_Doppellagig_in_mm) + 1, 2)
                 AbstandSiKo = aktuellesFeld.Breite_mm / (AnzahlSiKo - 1)
 
                 ' The two edge rails are already in the list, so only inner rails remain. With a
