@@ -99,16 +99,19 @@ Partial Public Module SchienenFunktionen
                 For i = 0 To p_GSysData.ListeSchienen.Count - 1
 
                     ' Collects horizontal rails whose Y lies within the structure's Y range,
-                    ' limits included.
+                    ' limits included, and whose X span overlaps the module's.
                     If p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y = p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y AndAlso _
                                     p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y >= minDachk.getMinPoint.Y AndAlso _
-                                    p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y <= minDachk.getMaxPoint.Y Then
+                                    p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y <= minDachk.getMaxPoint.Y AndAlso _
+                                    p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X < pModul.getMaxPoint_mm.X AndAlso p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X > pModul.getMinPoint_mm.X Then
 
                         listeSchienenIndizes.Add(i)
                     End If
 
 
                 Next
+
+                If listeSchienenIndizes.Count > 0 Then Return
 
                 'Erzeugung der verbindenden Schiene
                 Dim tempSchiene As SchienenteilGSys
