@@ -74,11 +74,13 @@ Partial Public Module SchienenFunktionen
 				For iSchiene = 0 To p_GSysData.ListeSchienen.Count - 1
 					If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.Y = p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.Y Then
 						' The match with the beam centre is an exact Decimal comparison.
-						If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.Y = (nearestDach.getMinPoint.Y + nearestDach.getMaxPoint.Y) / 2 Then
+						If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.Y = (nearestDach.getMinPoint.Y + nearestDach.getMaxPoint.Y) / 2 AndAlso p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X < pModul.getMaxPoint_mm.X AndAlso p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.X > pModul.getMinPoint_mm.X Then
 							lstIndexSchienen.Add(iSchiene)
 						End If
 					End If
 				Next
+				' A rail already on the beam centre along this module is kept, and none is added.
+				If lstIndexSchienen.Count > 0 Then Return
 
 				' A landscape field outside EINLAGIG_KLEMMSYSTEM gets a horizontal rail along the
 				' beam centre, spanning the module's X range.
@@ -158,11 +160,12 @@ Partial Public Module SchienenFunktionen
 			lstIndexSchienen.Clear()
 			For iSchiene = 0 To p_GSysData.ListeSchienen.Count - 1
 				If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.X Then
-					If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = (nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2 Then
+					If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = (nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2 AndAlso p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.Y < pModul.getMaxPoint_mm.Y AndAlso p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.Y > pModul.getMinPoint_mm.Y Then
 						lstIndexSchienen.Add(iSchiene)
 					End If
 				End If
 			Next
+			If lstIndexSchienen.Count > 0 Then Return
 
 			Dim tmpSchiene As New SchienenteilGSys(p_GSysData.ListeSchienen.Count,
 			 New PunktGSys((nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2, pModul.getMinPoint_mm.Y),
@@ -236,11 +239,12 @@ Partial Public Module SchienenFunktionen
 			lstIndexSchienen.Clear()
 			For iSchiene = 0 To p_GSysData.ListeSchienen.Count - 1
 				If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.X Then
-					If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = (nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2 Then
+					If p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.X = (nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2 AndAlso p_GSysData.ListeSchienen(iSchiene).Startpunkt_mm.Y < pModul.getMaxPoint_mm.Y AndAlso p_GSysData.ListeSchienen(iSchiene).Endpunkt_mm.Y > pModul.getMinPoint_mm.Y Then
 						lstIndexSchienen.Add(iSchiene)
 					End If
 				End If
 			Next
+			If lstIndexSchienen.Count > 0 Then Return
 
 			Dim tmpSchiene As New SchienenteilGSys(p_GSysData.ListeSchienen.Count,
 			 New PunktGSys((nearestDach.getMinPoint.X + nearestDach.getMaxPoint.X) / 2, pModul.getMinPoint_mm.Y),
