@@ -152,7 +152,7 @@ Public Class GesamtSchieneGSys
             ' 4000, the foot is (2000,2000), and the distance is about 1414.2.
             l_Steigung = -1 / l_Steigung
             Dim l_y_LR As Decimal = p_Punkt.Y - l_Steigung * p_Punkt.X
-            l_LotGerade = New Line(p_Punkt, New PunktGSys(0, l_y_LR))
+            l_LotGerade = New Line(p_Punkt, New PunktGSys(p_Punkt.X + 1000, l_y_LR + l_Steigung * (p_Punkt.X + 1000)))
 
             Dim l_SchnittpunktZwischen_Referenzlinie_und_LotGerade As PunktGSys = l_Referenzlinie.getSchnittpunkt(l_LotGerade)
 
