@@ -22,9 +22,8 @@ Public MustInherit Class GrafikElementGSys
     End Function
 
     ''' <summary>
-    ''' Reads the wrapper element and all of its children. Any exception is swallowed, so broken
-    ''' input leaves the object with whatever was read up to that point and the caller gets no
-    ''' error.
+    ''' Reads the wrapper element and all of its children. Any exception is passed on to the
+    ''' caller.
     ''' </summary>
     Public Overridable Sub ReadXml(ByVal reader As System.Xml.XmlReader) Implements System.Xml.Serialization.IXmlSerializable.ReadXml
         Try
@@ -71,7 +70,7 @@ Public MustInherit Class GrafikElementGSys
 
             reader.ReadEndElement()
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
