@@ -248,6 +248,7 @@ Namespace GSysDatas
 
                 reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
@@ -465,10 +466,13 @@ Namespace GSysDatas
                 If Not objA.Modulausrichtung = objB.Modulausrichtung Then
                     Return False
                 End If
+                If Not objA.AnKurzerSeiteKlemmbar = objB.AnKurzerSeiteKlemmbar Then
+                    Return False
+                End If
                 ' List(Of T) does not override Equals, so these three checks compare references.
                 ' Two modules are equal only when they share the same list instances, as an
                 ' original and its Copy() do, never when separate lists merely hold equal points.
-                If Not objA.ListeEckpunkteModul_mm.Equals(objB.ListeEckpunkteModul_mm) Then
+                If Not Object.ReferenceEquals(objA.ListeEckpunkteModul_mm, objB.ListeEckpunkteModul_mm) Then
                     Return False
                 End If
                 If Not objA.ListeZugehoerigerSchienen.Equals(objB.ListeZugehoerigerSchienen) Then
@@ -731,6 +735,7 @@ Namespace GSysDatas
 
                 p_reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
