@@ -86,7 +86,7 @@ Namespace GSysDatas
 
 
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
 
