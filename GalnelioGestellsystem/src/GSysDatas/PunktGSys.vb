@@ -71,7 +71,7 @@ Namespace GSysDatas
 
 
             Catch ex As Exception
-
+                Throw
             End Try
         End Sub
 
