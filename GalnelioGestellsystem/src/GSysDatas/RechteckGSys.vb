@@ -65,7 +65,7 @@ Partial Public Class RechteckGSys
             reader.ReadEndElement()
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -110,9 +110,10 @@ Partial Public Class RechteckGSys
             ' The value comes from the bounds of the polygon, so for a rotated rectangle it is the
             ' bounding-box extent, not a side length. A unit square turned by 45° gives about
             ' 1.414. Coordinates pass through Single, so Decimal precision is lost.
-            Dim myGraphicsPath As GraphicsPath = GetGraphicsPath_mm()
-            If myGraphicsPath Is Nothing Then Return 0
-            Return New Decimal(myGraphicsPath.GetBounds.Height)
+            Using myGraphicsPath As GraphicsPath = GetGraphicsPath_mm()
+                If myGraphicsPath Is Nothing Then Return 0
+                Return New Decimal(myGraphicsPath.GetBounds.Height)
+            End Using
         End Get
     End Property
 
@@ -121,9 +122,10 @@ Partial Public Class RechteckGSys
     Public ReadOnly Property Width() As Decimal
         Get
             ' The same bounding-box rule as Height applies, along X.
-            Dim myGraphicsPath As GraphicsPath = GetGraphicsPath_mm()
-            If myGraphicsPath Is Nothing Then Return 0
-            Return New Decimal(myGraphicsPath.GetBounds.Width)
+            Using myGraphicsPath As GraphicsPath = GetGraphicsPath_mm()
+                If myGraphicsPath Is Nothing Then Return 0
+                Return New Decimal(myGraphicsPath.GetBounds.Width)
+            End Using
         End Get
     End Property
 
@@ -150,12 +152,12 @@ Partial Public Class RechteckGSys
     ' generates a new copy of this object and returns this as a reference.
     Public Function Copy() As RechteckGSys
         Dim myCopy As New RechteckGSys
-        ' Corner references are assigned, not duplicated, so the copy shares its PunktGSys objects
-        ' with this rectangle. Changing a point's coordinates affects both.
-        myCopy.PunktA = PunktA
-        myCopy.PunktB = PunktB
-        myCopy.PunktC = PunktC
-        myCopy.PunktD = PunktD
+        ' Corners are duplicated, so the copy owns its own PunktGSys objects. Changing a point's
+        ' coordinates affects only one rectangle.
+        myCopy.PunktA = If(PunktA IsNot Nothing, PunktA.Copy, Nothing)
+        myCopy.PunktB = If(PunktB IsNot Nothing, PunktB.Copy, Nothing)
+        myCopy.PunktC = If(PunktC IsNot Nothing, PunktC.Copy, Nothing)
+        myCopy.PunktD = If(PunktD IsNot Nothing, PunktD.Copy, Nothing)
         myCopy.Hacken_pro_qm = Hacken_pro_qm
         Return myCopy
     End Function
@@ -628,6 +630,7 @@ Partial Public Class RechteckGSys
                                            myGraphicsPath.GetBounds.Y + CType(p_vertikalerOffset, Single),
                                            myGraphicsPath.GetBounds.Width - CType(p_horizontalerOffset * 2, Single),
                                            myGraphicsPath.GetBounds.Height - CType(p_vertikalerOffset * 2, Single))
+        myGraphicsPath.Dispose()
 
         ' lege einen neuen Grafikpfad an und füge diesem das Rechteck hinzu
         Dim myGraphics As New GraphicsPath
