@@ -350,10 +350,10 @@ Namespace GSysDatas
             myMySteigungBZuC = -1 / myMySteigungBZuC
 
             Dim myMyPunktZoB As PunktGSys
-            ' Y intercept of the perpendicular; the point (0, intercept) is used as the second
-            ' point of that line.
+            ' Y intercept of the perpendicular; the point one unit further in X on that line is
+            ' used as its second point.
             Dim myMyAbschnittBZuC As Decimal = p_Punkt.Y - myMySteigungBZuC * p_Punkt.X
-            myMyLineBZuC = New Line(p_Punkt, New PunktGSys(0, myMyAbschnittBZuC))
+            myMyLineBZuC = New Line(p_Punkt, New PunktGSys(p_Punkt.X + 1, myMyAbschnittBZuC + myMySteigungBZuC * (p_Punkt.X + 1)))
 
             myMyPunktZoB = mySchiene.getSchnittpunkt(myMyLineBZuC)
 
@@ -529,6 +529,7 @@ Namespace GSysDatas
                 reader.ReadEndElement()
             Catch ex As Exception
                 'Wahrscheinlich ist beim einlesen des Wertes etwas nicht ok -> Im aufrufenden Programm muss das behandelt werden.
+                Throw
             End Try
         End Sub
 
@@ -666,13 +667,14 @@ Namespace GSysDatas
                             ' Only a child named ArrayOfPunktGSys fills the point list; other
                             ' children are skipped.
                             Case "ArrayOfPunktGSys"
-                                ' A point list that fails to read becomes an empty list instead of
-                                ' ending the rest of the element.
+                                ' A point list that fails to read leaves an empty list, and the
+                                ' error is passed on to the caller.
                                 Try
                                     Me.m_PunkteListe = Galnelio.Helper.XML.ReadListFromXML(Of PunktGSys)(reader)
                                 Catch ex As Exception
                                     'Wahrscheinlich ist beim einlesen des Wertes etwas „Unerwartetes“ geschehen -> Im aufrufenden Programm muss das behandelt werden.
                                     m_PunkteListe = New List(Of PunktGSys)
+                                    Throw
                                 End Try
 
 
@@ -689,6 +691,7 @@ Namespace GSysDatas
                 reader.ReadEndElement()
             Catch ex As Exception
                 'Wahrscheinlich ist beim einlesen des Wertes etwas „Unerwartetes“ geschehen -> Im aufrufenden Programm muss das behandelt werden.
+                Throw
             End Try
         End Sub
 
@@ -752,9 +755,11 @@ Namespace GSysDatas
             If objA IsNot Nothing And objB Is Nothing Then Return False
             If objA Is Nothing And objB IsNot Nothing Then Return False
 
-            ' List(Of T).Equals compares references, so this is true only when both polygons hold
-            ' the same list instance, not when two lists contain equal points.
-            If objA.PunkteListe.Equals(objB.PunkteListe) = False Then Return False
+            ' The point lists are compared point by point in list order.
+            If objA.PunkteListe.Count <> objB.PunkteListe.Count Then Return False
+            For i As Integer = 0 To objA.PunkteListe.Count - 1
+                If objA.PunkteListe(i) <> objB.PunkteListe(i) Then Return False
+            Next
 
             Return True
 
