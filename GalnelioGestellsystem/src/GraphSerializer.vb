@@ -99,9 +99,9 @@ Friend Module GraphSerializer
     Public Sub serializePoints(ByVal points As System.Collections.Generic.List(Of PunktGSys),
                               ByVal filePath As String)
 
-        ' The writer is closed only at the end of the method. An exception while writing leaves
-        ' the file open.
+        ' The writer is closed in the Finally block, also when writing fails.
         Dim tw As IO.TextWriter = getWriter(filePath)
+        Try
         writeHeader(tw)
         ' Achsen
         writeAxes(tw, points)
@@ -119,14 +119,16 @@ Friend Module GraphSerializer
         Dim ps As New Text.StringBuilder
         ps.Append("Points = ")
         For Each point As PunktGSys In points
-            ' Points are scaled by 1000 to match the scaled axes from writeAxes.
-            ps.AppendFormat("{0},{1};", (point.X * 1000D).ToString.Replace(",", "."),
-                            (point.Y * 1000D).ToString.Replace(",", "."))
+            ' Points are written unscaled to match the axes from writeAxes.
+            ps.AppendFormat("{0},{1};", point.X.ToString.Replace(",", "."),
+                            point.Y.ToString.Replace(",", "."))
         Next
         tw.WriteLine(ps.ToString)
         tw.WriteLine("LegendText = Punkte")
         tw.Flush()
+        Finally
         tw.Close()
+        End Try
 
     End Sub
 
@@ -206,12 +208,12 @@ Friend Module GraphSerializer
                           ByVal points As System.Collections.Generic.List(Of PunktGSys))
 
         ' Achsen in Graph ausgeben
+        If points.Count = 0 Then Return
         Dim xmax As Decimal = Decimal.MinValue, xmin As Decimal = Decimal.MaxValue
         For Each point As PunktGSys In points
             If point.X > xmax Then xmax = point.X
             ' X and Y feed one shared minimum and maximum, so both axes get the same range and the
-            ' plot keeps its aspect ratio. With an empty list, xmax stays at Decimal.MinValue and
-            ' xmin at Decimal.MaxValue, so the subtraction for zehntel throws OverflowException.
+            ' plot keeps its aspect ratio. An empty list returns earlier without an [Axes] section.
             If point.Y > xmax Then xmax = point.Y
             If point.X < xmin Then xmin = point.X
             If point.Y < xmin Then xmin = point.Y
@@ -224,22 +226,20 @@ Friend Module GraphSerializer
         xmin -= zehntel
         ' Achsen schreiben
         tw.WriteLine("[Axes]")
-        ' Axis values are written as the range times 1000. Points in serializePoints are scaled
-        ' the same way, but the series in serializeGSysData and serializeFehlerhafteModule are
-        ' written unscaled.
-        tw.WriteLine(String.Format("xMin = {0}", (xmin * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("xMax = {0}", (xmax * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("xTickUnit = {0}", (zehntel * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("xGridUnit = {0}", (zehntel * 1000D).ToString.Replace(",", ".")))
+        ' Axis values are written unscaled, in the same units as the series of all serializers.
+        tw.WriteLine(String.Format("xMin = {0}", xmin.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("xMax = {0}", xmax.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("xTickUnit = {0}", zehntel.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("xGridUnit = {0}", zehntel.ToString.Replace(",", ".")))
         tw.WriteLine("xShowGrid = 1")
         tw.WriteLine("xAutoTick = 0")
         tw.WriteLine("xAutoGrid = 0")
         ' The y limits reuse xmin and xmax on purpose, because both already hold the shared X/Y
         ' range.
-        tw.WriteLine(String.Format("yMin = {0}", (xmin * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("yMax = {0}", (xmax * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("yTickUnit = {0}", (zehntel * 1000D).ToString.Replace(",", ".")))
-        tw.WriteLine(String.Format("yGridUnit = {0}", (zehntel * 1000D).ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("yMin = {0}", xmin.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("yMax = {0}", xmax.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("yTickUnit = {0}", zehntel.ToString.Replace(",", ".")))
+        tw.WriteLine(String.Format("yGridUnit = {0}", zehntel.ToString.Replace(",", ".")))
         tw.WriteLine("yAutoTick = 0")
         tw.WriteLine("yAutoGrid = 0")
         tw.WriteLine("AxesColor = clBlue")
@@ -254,6 +254,7 @@ Friend Module GraphSerializer
                                  ByVal filePath As String)
 
         Dim tw As IO.TextWriter = getWriter(filePath)
+        Try
         writeHeader(tw)
         ' Achsen
         writeAxes(tw, data)
@@ -478,9 +479,11 @@ Friend Module GraphSerializer
 
         Next
 
-        ' Flush and Close run only after all series have been written.
+        ' Flush runs only after all series have been written; Close runs in any case.
         tw.Flush()
+        Finally
         tw.Close()
+        End Try
     End Sub
 
 End Module
