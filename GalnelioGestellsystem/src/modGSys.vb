@@ -165,7 +165,7 @@ Public Module modGSys
             ' nothing.
             For Each x As Decimal In listeAllex
                 For Each pvmScenario As GSysDatas.PVmodulGSys In p_listePVModuleGSyS
-                    If pvmScenario.ListeEckpunkteModul_mm(0).X = x AndAlso pvmScenario.ListeEckpunkteModul_mm(0).Y = y Then
+                    If pvmScenario.ListeEckpunkteModul_mm.Count > 0 AndAlso pvmScenario.ListeEckpunkteModul_mm(0).X = x AndAlso pvmScenario.ListeEckpunkteModul_mm(0).Y = y Then
                         listeSortiertPvmodule.Add(pvmScenario)
                         ' Only one module is taken per position. A second module with the same
                         ' first corner is left out.
@@ -221,6 +221,11 @@ Public Module modGSys
             End If
         Next
 
+        If p_Graphics Is Nothing Then
+            graphics.Dispose()
+            control.Dispose()
+        End If
+
         ' SortedDictionary enumerates keys in ascending order.
         For Each kp As KeyValuePair(Of Decimal, GSysDatas.DachKonstruktionGSys) In listeSortieren
             kandidaten.Add(kp.Value)
@@ -245,7 +250,8 @@ Public Module modGSys
         For Each dkGSys As GSysDatas.DachKonstruktionGSys In p_listeDachkonstruktion
             ' Each construction gets its own Control, disposed at the end of the iteration.
             control = New System.Windows.Forms.Control
-            If modGSys.IsGraphicsPathInGraphicsPath(control.CreateGraphics, p_Bereich, dkGSys.GetGraphicsPath_mm, False) Then
+            Dim dkGraphics As System.Drawing.Graphics = control.CreateGraphics
+            If modGSys.IsGraphicsPathInGraphicsPath(dkGraphics, p_Bereich, dkGSys.GetGraphicsPath_mm, False) Then
                 If dkGSys.GetGraphicsPath_mm.GetBounds.Width > dkGSys.GetGraphicsPath_mm.GetBounds.Height Then
                     If listeSortieren.ContainsKey(dkGSys.GetGraphicsPath_mm.GetBounds.Top) = False Then
                         listeSortieren.Add(dkGSys.GetGraphicsPath_mm.GetBounds.Top, dkGSys)
@@ -258,6 +264,7 @@ Public Module modGSys
 
 
             End If
+            dkGraphics.Dispose()
             control.Dispose()
         Next
 
@@ -290,6 +297,9 @@ Public Module modGSys
         End If
         ' Intersect changes region1, which is why both regions are built fresh on each call.
         region1.Intersect(region2)
-        Return Not region1.IsEmpty(p_g)
+        Dim ergebnis As Boolean = Not region1.IsEmpty(p_g)
+        region1.Dispose()
+        region2.Dispose()
+        Return ergebnis
     End Function
 End Module
