@@ -60,8 +60,8 @@ Partial Public Class AssistentWarteAufErgebnisDerOnlineAktivitaeten
     Sub startProgressbar()
         If Not bgwProgressBar.IsBusy Then
             Me.Cursor = Cursors.WaitCursor
-            bgwProgressBar.RunWorkerAsync()
             m_stopp = False
+            bgwProgressBar.RunWorkerAsync()
         End If
     End Sub
     Sub stoppProgressbar()
@@ -81,7 +81,7 @@ Partial Public Class AssistentWarteAufErgebnisDerOnlineAktivitaeten
             If m_stopp Then
                 ' Reporting 100 fills the bar once the server call has finished.
                 Me.bgwProgressBar.ReportProgress(100)
-                Me.Cursor = Cursors.Default
+                Me.BeginInvoke(New MethodInvoker(AddressOf stoppProgressbar))
                 Exit While
             End If
             System.Threading.Thread.Sleep(75)
