@@ -153,7 +153,9 @@ Partial Public Class Farbskala
         ' Each strip covers one degree, and dValue / dWidthPerUnit turns the pixel position back
         ' into degrees. Summing a fractional step can stop short of the right edge.
         For dValue = 0 To Farbskala.MaximumSunHeight * dWidthPerUnit Step dWidthPerUnit
-            gpxBuffer.FillRectangle(New SolidBrush(getColor(dValue / dWidthPerUnit, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight)), New RectangleF(CSng(dLeft), 0, CSng(dWidthPerUnit), Me.Height))
+            Using brushStrip As New SolidBrush(getColor(dValue / dWidthPerUnit, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight))
+                gpxBuffer.FillRectangle(brushStrip, New RectangleF(CSng(dLeft), 0, CSng(dWidthPerUnit), Me.Height))
+            End Using
 
             dLeft += dWidthPerUnit
         Next
@@ -161,10 +163,18 @@ Partial Public Class Farbskala
         ' letzte Farbe.. Wert kann derart nicht erreicht werden
         If dLeft < Me.Width Then
             ' Fills any gap left at the right edge with the colour for 90 degrees.
-            gpxBuffer.FillRectangle(New SolidBrush(getColor(Farbskala.MaximumSunHeight, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight)), New RectangleF(CSng(dLeft), 0, CSng(Me.Width - dLeft), Me.Height))
+            Using brushLast As New SolidBrush(getColor(Farbskala.MaximumSunHeight, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight))
+                gpxBuffer.FillRectangle(brushLast, New RectangleF(CSng(dLeft), 0, CSng(Me.Width - dLeft), Me.Height))
+            End Using
         End If
 
+        gpxBuffer.Dispose()
+
+        Dim imgOld As Image = Me.BackgroundImage
         Me.BackgroundImage = bitBuffer
+        If imgOld IsNot Nothing Then
+            imgOld.Dispose()
+        End If
 
     End Sub
 
