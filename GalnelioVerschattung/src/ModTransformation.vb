@@ -286,8 +286,7 @@ Public Module ModTransformation
         ' The footprint takes X and Y as they are and drops Z. Only spitze goes through the
         ' sun projection.
         Dim grundflaeche(anzahlObjektPunkte - 1, 1) As Single
-        ' If either sun check below fails, spitze keeps its default zeros and the result is
-        ' still built from them.
+        ' If either sun check below fails, no shadow is cast and an empty list is returned.
         Dim spitze(anzahlObjektPunkte - 1, 1) As Single
         For i As Integer = 0 To anzahlObjektPunkte - 1
             grundflaeche(i, 0) = Convert.ToSingle(p_ptsSchattenObjekt(i).X)
@@ -309,7 +308,11 @@ Public Module ModTransformation
                     spitze(i, 0) = CType(a_bogenmass(p_SonnenHoehe_bogenmass, p_SonnenAzimut_bogenmass, p_Ausrichtung_bogenmass, p_Neigung_bogenmass, Convert.ToSingle(p_ptsSchattenObjekt(i).X), Convert.ToSingle(p_ptsSchattenObjekt(i).Y), Convert.ToSingle(p_ptsSchattenObjekt(i).Z)), Single)
                     spitze(i, 1) = CType(b_bogenmass(p_SonnenHoehe_bogenmass, p_SonnenAzimut_bogenmass, p_Ausrichtung_bogenmass, p_Neigung_bogenmass, Convert.ToSingle(p_ptsSchattenObjekt(i).X), Convert.ToSingle(p_ptsSchattenObjekt(i).Y), Convert.ToSingle(p_ptsSchattenObjekt(i).Z)), Single)
                 Next
+            Else
+                Return New List(Of PointF)
             End If
+        Else
+            Return New List(Of PointF)
         End If
 
         ' For every outline edge i → i+1 this adds four points: base i, base i+1, tip i+1, tip
