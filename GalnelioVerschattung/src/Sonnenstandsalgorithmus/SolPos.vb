@@ -48,9 +48,6 @@ Namespace Sonnenstandsalgorithmus
             Iminute = p_td.Minute
             Isecond = p_td.Second
 
-            If p_timezone < -12 Then p_timezone += 12
-            If p_timezone > 12 Then p_timezone -= 12
-
             ' Fixed atmosphere for the refraction step, since the caller cannot supply other
             ' values.
             Temperature = 25
@@ -106,7 +103,7 @@ Namespace Sonnenstandsalgorithmus
             If EclipticLongitude < 0 Then EclipticLongitude += 360
 
             'Schiefe der Ekliptik
-            EclipticObliquity = 23.439 + 0.0000004 * EcTime
+            EclipticObliquity = 23.439 - 0.0000004 * EcTime
 
             'Deklination
             Declination = Helper.Math.grad(Asin(Sin(Helper.Math.rad(EclipticObliquity)) * Sin(Helper.Math.rad(EclipticLongitude))))
