@@ -124,9 +124,10 @@ Public Class ArtikelOption
 			p_reader.ReadEndElement()
 
 		Catch ex As Exception
-			' Errors are only written to the console and not rethrown, so fields read before
+			' Errors are written to the console and passed on to the caller; fields read before
 			' the failure keep their new values and the rest keep their previous ones.
 			Console.WriteLine(ex.Message & vbNewLine & ex.StackTrace)
+			Throw
 		End Try
 	End Sub
 
