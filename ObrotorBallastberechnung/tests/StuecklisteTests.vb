@@ -10,12 +10,12 @@ Public Class StuecklisteTests
     Private Shared ReadOnly Modul As New Modul(1650, 992, 35, 19)
     Private Shared ReadOnly Zuordnungsdatei As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Artikelzuordnung.csv")
 
-    Private Shared Function Gestell() As Gestellsystem
-        Return New Gestellsystem(10, 1500, False, False, False, False, False, False, 0)
+    Private Shared Function Gestell(Optional p_Reihenabstand_mm As Double = 1500) As Gestellsystem
+        Return New Gestellsystem(10, p_Reihenabstand_mm, False, False, False, False, False, False, 0)
     End Function
 
-    Private Shared Function Mach1Liste(p_Pfad As String, p_Optionen As ArtikelOption) As Dictionary(Of String, Double)
-        Dim stueckliste As New Mach1.Stueckliste(Gestell(), Modul, 0.5, p_Pfad, Nothing, 100, 10, 9, 0, 0, p_Optionen)
+    Private Shared Function Mach1Liste(p_Pfad As String, p_Optionen As ArtikelOption, Optional p_Reihenabstand_mm As Double = 1500) As Dictionary(Of String, Double)
+        Dim stueckliste As New Mach1.Stueckliste(Gestell(p_Reihenabstand_mm), Modul, 0.5, p_Pfad, Nothing, 100, 10, 9, 0, 0, p_Optionen)
         Return stueckliste.getArtikelliste(p_Optionen, False).ToDictionary(Function(e) e.Artikelnummer, Function(e) e.Anzahl)
     End Function
 
@@ -45,6 +45,17 @@ Public Class StuecklisteTests
         Dim fastWestListe = fastWest.getArtikelliste(optionen, False)
         Assert.Equal(100, fastWestListe.Single(Function(e) e.Artikelnummer = "100046").Anzahl)   ' Leichtbau25_mm
         Assert.Equal(55, fastWestListe.Single(Function(e) e.Artikelnummer = "100066").Anzahl)    ' Stützenkonsole, Vorgabe 0.5 je Modul und Reihe
+    End Sub
+
+    ''' <summary>
+    ''' Der diagonale Reihenverbinder gilt nur bis 1600 mm Reihenabstand, der an der Hinterwand bei jedem.
+    ''' </summary>
+    <Fact>
+    Public Sub Reihenverbinder_diagonal_nur_bis_1600_mm()
+        Assert.Equal(9, Mach1Liste(Zuordnungsdatei, New ArtikelOption(), 1600)("100033"))
+        Dim ueber1600 As Dictionary(Of String, Double) = Mach1Liste(Zuordnungsdatei, New ArtikelOption(), 1700)
+        Assert.Equal(9, ueber1600("100032"))
+        Assert.False(ueber1600.ContainsKey("100033"))
     End Sub
 
     <Fact>
