@@ -74,6 +74,8 @@ Public Class StuecklisteTests
         Finally
             File.Delete(pfad)
         End Try
+        ' Fehlt die Datei selbst, meldet Mach1 das, statt eine leere Liste zu liefern.
+        Assert.Throws(Of FileNotFoundException)(Sub() Mach1Liste(pfad, New ArtikelOption()))
     End Sub
 
 End Class
