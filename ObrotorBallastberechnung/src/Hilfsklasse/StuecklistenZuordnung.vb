@@ -104,14 +104,14 @@ Namespace Hilfsklasse
 
         End Function
 
-        Private Shared Function get_alle_Zeilen(ByVal dateiname) As List(Of String)
+        Private Shared Function get_alle_Zeilen(ByVal dateiname As String) As List(Of String)
 
             Dim alleZeilen As New List(Of String)
             Dim objReader As System.IO.StreamReader = Nothing
             ' Any exception ends reading and is passed on to the caller once the reader has been
             ' closed.
             Try
-                objReader = New System.IO.StreamReader(DirectCast(dateiname, String), System.Text.Encoding.UTF8)
+                objReader = New System.IO.StreamReader(dateiname, System.Text.Encoding.UTF8)
                 Dim sLine As String = ""
                 sLine = objReader.ReadLine
                 ' Reading stops at the first empty line, so any rows after a blank line are
@@ -154,15 +154,12 @@ Namespace Hilfsklasse
             Return result
         End Function
 
-        Private Shared Function getStuecklistenZuordnung(ByVal s, p_artikelOption) As StuecklistenZuordnung
-            Dim zeilen As New List(Of String)
-            Dim kultur As New System.Globalization.CultureInfo("de-at")
-
+        Private Shared Function getStuecklistenZuordnung(ByVal s As String, p_artikelOption As ArtikelOption) As StuecklistenZuordnung
             Dim sz As New StuecklistenZuordnung
             ' The fields are read by position: article number, general name, then the quantities
             ' per module, row, row connector, safety clip and reinforced module. A row with fewer
             ' than seven fields throws.
-            Dim daten() As String = DirectCast(s, String).Split(";"c)
+            Dim daten() As String = s.Split(";"c)
             sz.Artikelnummer = daten(0)
             sz.ArtikelNameAllgemein = daten(1)
             ' Numeric text is converted with the current culture. Anything else, including an
@@ -211,15 +208,15 @@ Namespace Hilfsklasse
             ' A typed row is kept only when its version equals the option's version for that type.
             ' Otherwise Nothing is returned and the caller drops the row.
             If sz.m_ArtikelversionTyp.Contains(ArtikelVersion_Typ.OBROTOR_ARTIKELOPTION_TYP_RUECKWANDBLECH) Then
-                If sz.ArtikelVersion = DirectCast(p_artikelOption, ArtikelOption).Version_Rueckwandblech Then
+                If sz.ArtikelVersion = p_artikelOption.Version_Rueckwandblech Then
                     Return sz
                 End If
             ElseIf sz.m_ArtikelversionTyp.Contains(ArtikelVersion_Typ.OBROTOR_ARTIKELOPTION_TYP_REIHENVERBINDER) Then
-                If sz.ArtikelVersion = DirectCast(p_artikelOption, ArtikelOption).Version_Reihenverbinder Then
+                If sz.ArtikelVersion = p_artikelOption.Version_Reihenverbinder Then
                     Return sz
                 End If
             ElseIf sz.m_ArtikelversionTyp.Contains(ArtikelVersion_Typ.OBROTOR_ARTIKELOPTION_TYP_BLECHAUFHAENGUNG) Then
-                If sz.ArtikelVersion = DirectCast(p_artikelOption, ArtikelOption).Version_Blechaufhaengung Then
+                If sz.ArtikelVersion = p_artikelOption.Version_Blechaufhaengung Then
                     Return sz
                 End If
             End If
