@@ -120,6 +120,8 @@ Namespace WelroNo.BaseGestellsystem
 
                                 If Not doppelt Then
                                     listeClicks.Add(gp)
+                                Else
+                                    gp.Dispose()
                                 End If
                             End If
 
@@ -159,6 +161,8 @@ Namespace WelroNo.BaseGestellsystem
                                 Next
                                 If Not doppelt Then
                                     listeClicks.Add(gp)
+                                Else
+                                    gp.Dispose()
                                 End If
                             End If
                         End If
@@ -279,6 +283,8 @@ Namespace WelroNo.BaseGestellsystem
 
                                 If Not doppelt Then
                                     listeClicks.Add(gp)
+                                Else
+                                    gp.Dispose()
                                 End If
                             End If
 
@@ -318,6 +324,8 @@ Namespace WelroNo.BaseGestellsystem
                                 Next
                                 If Not doppelt Then
                                     listeClicks.Add(gp)
+                                Else
+                                    gp.Dispose()
                                 End If
                             End If
                         End If
