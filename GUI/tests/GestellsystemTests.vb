@@ -157,6 +157,17 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
+    Public Sub KlemmenZweilagig_NimmtEinModulMitGebrochenerOberkanteInSeinBand()
+        Dim roof As RoofElemente = Dach()
+        Modul(roof, 0, 0.4F, 170, 100)
+        Dim system As New RALLATIX.Modulfeld.KlemmenZweilagig(roof, New WelroNo.Dachzeichnung.BaseGestellsystem With {.SchienenbreiteZweindimensional_m = 0.04D}) With {
+            .DatenZeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung With {.BreiteDachkonstruktion_cm = 8}}
+
+        system.setzeGestellsystem()
+        Assert.Equal(0.4F, Assert.Single(system.GrundSchienen).Top_cm, 3)
+    End Sub
+
+    <Fact>
     Public Sub TritonSued_SetztSchienenUndBallastJeZone()
         Dim roof As RoofElemente = Dach(2000)
         For y As Integer = 0 To 5
