@@ -219,6 +219,19 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
+    Public Sub TricfDuo_UebergehtFremdeModuleEinerEinheit()
+        Dim roof As RoofElemente = Dach()
+        Dim feld As List(Of PVModulTRICF) = TricfFeld(roof, 3, 3)
+        Dim fremd As PVModul = Modul(roof, 300, 0, 100, 100)
+        fremd.ModulNummer = 10
+        Dim einheit As New GeneratorEinheitControl(10, New List(Of PVModul) From {feld(2), fremd})
+
+        Call New Zenlalio.Modulfeld.TRICFduoOstWestAufstaenderung(roof, New BasisGestellZenlalio).setzeGestellsystem()
+
+        Assert.Equal(BasisGestellZenlalio.Bereich.Eck, feld(0).Bereich)
+    End Sub
+
+    <Fact>
     Public Sub TricfBoxOstWest_SetztZonenStuetzenUndModulschienen()
         Dim roof As RoofElemente = Dach()
         Dim feld As List(Of PVModulTRICF) = TricfFeld(roof, 6, 6)
