@@ -62,10 +62,10 @@ Partial Module GestellsystemFunktionen
                For Each schiene As Rail In getModultraegerUnterModul(Schienen, module1)
                   ' A rail already within 1.5 cm of the beam edge needs no extension and does not
                   ' change the state.
-                  If Math.Abs(schiene.Left_cm - CSng(nearestDachkonstruktion.left_cm)) < 1.5 Then Continue For
+                  If Math.Abs(schiene.Left_cm - nearestDachkonstruktion.left_cm) < 1.5 Then Continue For
                   ' Gap from the module edge to the beam, less the end clamp distance. Example:
                   ' module left 200, beam left 150, clamp distance 5 gives 45 cm.
-                  Dim differenz As Single = CSng(Math.Abs(module1.Left_cm - CSng(nearestDachkonstruktion.left_cm)) - p_endklemmenabstand_cm)
+                  Dim differenz As Single = CSng(Math.Abs(module1.Left_cm - nearestDachkonstruktion.left_cm) - p_endklemmenabstand_cm)
                   ' Extending to the left moves the start back by the gap and widens the rail by
                   ' the same amount.
                   Dim pos1 As PointF = New PointF((schiene.positionInCM.X - differenz) * 10, schiene.positionInCM.Y * 10)
@@ -93,8 +93,8 @@ Partial Module GestellsystemFunktionen
                If nearestDachkonstruktion Is Nothing Then Continue For
 
                For Each schiene As Rail In getModultraegerUnterModul(Schienen, module1)
-                  If Math.Abs(schiene.Right_cm - CSng(nearestDachkonstruktion.right_cm)) < 1.5 Then Continue For
-                  Dim differenz As Single = CSng(Math.Abs(module1.Right_cm - CSng(nearestDachkonstruktion.right_cm)) - p_endklemmenabstand_cm)
+                  If Math.Abs(schiene.Right_cm - nearestDachkonstruktion.right_cm) < 1.5 Then Continue For
+                  Dim differenz As Single = CSng(Math.Abs(module1.Right_cm - nearestDachkonstruktion.right_cm) - p_endklemmenabstand_cm)
                   ' Extending to the right keeps the start and only widens the rail.
                   Dim pos1 As PointF = New PointF(schiene.positionInCM.X * 10, schiene.positionInCM.Y * 10)
                   Dim size = New SizeF(CSng((schiene.RailSize.Width + differenz) * 9.9), schiene.RailSize.Height * 10)
@@ -137,8 +137,8 @@ Partial Module GestellsystemFunktionen
                If nearestDachkonstruktion Is Nothing Then Continue For
 
                For Each schiene As Rail In getModultraegerUnterModul(Schienen, module1)
-                  If Math.Abs(schiene.Top_cm - CSng(nearestDachkonstruktion.top_cm(True))) < 1.5 Then Continue For
-                  Dim differenz As Single = CSng(Math.Abs(module1.Top_cm - CSng(nearestDachkonstruktion.top_cm(True))) - p_endklemmenabstand_cm)
+                  If Math.Abs(schiene.Top_cm - nearestDachkonstruktion.top_cm(True)) < 1.5 Then Continue For
+                  Dim differenz As Single = CSng(Math.Abs(module1.Top_cm - nearestDachkonstruktion.top_cm(True)) - p_endklemmenabstand_cm)
                   Dim pos1 As PointF = New PointF(schiene.positionInCM.X * 10, (schiene.positionInCM.Y - differenz) * 10)
                   Dim size = New SizeF(schiene.RailSize.Width * 10, CSng((schiene.RailSize.Height + differenz) * 9.9))
                   If Not LiegtObjektOutOfRoofOrOnObject(roofelemente, New RectangleF(pos1, size), outofroof) Then
@@ -160,8 +160,8 @@ Partial Module GestellsystemFunktionen
                If nearestDachkonstruktion Is Nothing Then Continue For
 
                For Each schiene As Rail In getModultraegerUnterModul(Schienen, module1)
-                  If Math.Abs(schiene.Bottom_cm - CSng(nearestDachkonstruktion.Bottom_cm(True))) < 1.5 Then Continue For
-                  Dim differenz As Single = CSng(Math.Abs(module1.Bottom_cm - CSng(nearestDachkonstruktion.Bottom_cm(True))) - p_endklemmenabstand_cm)
+                  If Math.Abs(schiene.Bottom_cm - nearestDachkonstruktion.Bottom_cm(True)) < 1.5 Then Continue For
+                  Dim differenz As Single = CSng(Math.Abs(module1.Bottom_cm - nearestDachkonstruktion.Bottom_cm(True)) - p_endklemmenabstand_cm)
                   Dim pos1 As PointF = New PointF(schiene.positionInCM.X * 10, schiene.positionInCM.Y * 10)
                   Dim size = New SizeF(schiene.RailSize.Width * 10, CSng((schiene.RailSize.Height + differenz) * 9.9))
                   If Not LiegtObjektOutOfRoofOrOnObject(roofelemente, New RectangleF(pos1, size), outofroof) Then
@@ -226,8 +226,8 @@ Partial Module GestellsystemFunktionen
 
          ' The first and last row keys are collected; with only one row both are the same key and
          ' its rails are added twice, which only repeats the selection.
-         myFirstAndLast.AddRange(From zw In sortedSchienen.Keys.OrderBy(Function(t) t) Take 1 Select CSng(zw))
-         myFirstAndLast.AddRange(From zw In sortedSchienen.Keys.OrderByDescending(Function(t) t) Take 1 Select CSng(zw))
+         myFirstAndLast.AddRange(From zw In sortedSchienen.Keys.OrderBy(Function(t) t) Take 1 Select zw)
+         myFirstAndLast.AddRange(From zw In sortedSchienen.Keys.OrderByDescending(Function(t) t) Take 1 Select zw)
 
 
          For Each mySchieneSortenFirstAndLast As Single In myFirstAndLast
@@ -237,7 +237,7 @@ Partial Module GestellsystemFunktionen
          ' The row index parity shifts the pattern between neighbouring rows, which gives the
          ' zigzag.
          For keepCounter = 0 To sortedSchienen.Keys.Count - 1
-            Dim mySortedSchienen = CSng(sortedSchienen.Keys(keepCounter))
+            Dim mySortedSchienen = sortedSchienen.Keys(keepCounter)
             For Each schiene As Rail In sortedSchienen(mySortedSchienen)
 
                ' The pattern follows the order of BefestigungsPunkte, so the points must already
@@ -270,7 +270,7 @@ Partial Module GestellsystemFunktionen
 
          ' The outermost rows keep every fastening point, regardless of the zigzag above.
          For Each schiene As Rail In sortedSchienenWithAsadRafterpoints
-            sortedRafterpoints = BefestigungsPunkte.Where(Function(x) schiene.schiene_an_position(x, 0.2)).Select(Function(z) z).ToList
+            sortedRafterpoints = BefestigungsPunkte.Where(Function(x) schiene.schiene_an_position(x, 0.2)).ToList
             For Each rafterpoint In sortedRafterpoints
                rafterpoint.Selected = True
             Next
