@@ -56,8 +56,8 @@ Namespace RALLATIX.Modulfeld
                                     ' Rails already within 3 cm of the support edge are skipped.
                                     ' Delta is measured from the module edge, not from the rail
                                     ' edge.
-                                    If Math.Abs(GT.Left_cm - CSng(firstKomponente.left_cm)) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Left_cm - CSng(firstKomponente.left_cm))
+                                    If Math.Abs(GT.Left_cm - firstKomponente.left_cm) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Left_cm - firstKomponente.left_cm)
                                         ' Moving left and widening by the same delta keeps the
                                         ' right end fixed. Example: module left 100, support left
                                         ' 80, rail X 102 width 300 gives delta 20, rail X 82 width
@@ -83,8 +83,8 @@ Namespace RALLATIX.Modulfeld
                             For Each pvm As PVModul In zumAendernliste
                                 'Grundträger nach hinten verschieben wenn es zu nahe an der Komp ist. ( Deck-Fall1.2 )
                                 For Each GT As Dachzeichnung.Controls.Rail In getModultraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Right_cm - CSng(firstKomponente.right_cm)) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Right_cm - CSng(firstKomponente.right_cm))
+                                    If Math.Abs(GT.Right_cm - firstKomponente.right_cm) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Right_cm - firstKomponente.right_cm)
                                         ' Only the width grows, so the left end stays and the
                                         ' right end moves out by delta. Example: module right 500,
                                         ' support right 530 gives delta 30, and width 300 becomes
@@ -113,8 +113,8 @@ Namespace RALLATIX.Modulfeld
                             For Each pvm As PVModul In zumAendernliste
                                 'Grundträger nach hinten verschieben wenn es zu nahe an der Komp ist. ( Deck-Fall1.2 )
                                 For Each GT As Dachzeichnung.Controls.Rail In getGrundtraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Top_cm - CSng(firstKomponente.top_cm(True))) > 1 Then    'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Top_cm - CSng(firstKomponente.top_cm(True)))
+                                    If Math.Abs(GT.Top_cm - firstKomponente.top_cm(True)) > 1 Then    'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Top_cm - firstKomponente.top_cm(True))
                                         ' Moving up and growing in height by the same delta keeps
                                         ' the bottom end fixed. Example: module top 50, support
                                         ' top 40, rail Y 52 height 200 gives delta 10, Y 42 height
@@ -137,8 +137,8 @@ Namespace RALLATIX.Modulfeld
 
                             For Each pvm As PVModul In zumAendernliste
                                 For Each GT As Dachzeichnung.Controls.Rail In getGrundtraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Bottom_cm - CSng(firstKomponente.Bottom_cm(True))) > 1 Then    'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Bottom_cm - CSng(firstKomponente.Bottom_cm(True)))
+                                    If Math.Abs(GT.Bottom_cm - firstKomponente.Bottom_cm(True)) > 1 Then    'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Bottom_cm - firstKomponente.Bottom_cm(True))
                                         ' Only the height grows, so the top stays and the bottom
                                         ' moves down by delta.
                                         GT.RailSize = New SizeF(GT.RailSize.Width, GT.RailSize.Height + deltaUeberkragung)
@@ -168,8 +168,8 @@ Namespace RALLATIX.Modulfeld
                             For Each pvm As PVModul In zumAendernliste
                                 'Grundträger nach hinten verschieben wenn es zu nahe an der Komp ist. ( Deck-Fall1.2 )
                                 For Each GT As Dachzeichnung.Controls.Rail In getModultraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Top_cm - CSng(firstKomponente.top_cm(True))) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Top_cm - CSng(firstKomponente.top_cm(True)))
+                                    If Math.Abs(GT.Top_cm - firstKomponente.top_cm(True)) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Top_cm - firstKomponente.top_cm(True))
                                         GT.positionInCM = New PointF(GT.positionInCM.X, GT.positionInCM.Y - deltaUeberkragung)
                                         GT.RailSize = New SizeF(GT.RailSize.Width, GT.RailSize.Height + deltaUeberkragung)
                                     End If
@@ -189,8 +189,8 @@ Namespace RALLATIX.Modulfeld
                             For Each pvm As PVModul In zumAendernliste
                                 'Grundträger nach hinten verschieben wenn es zu nahe an der Komp ist. ( Deck-Fall1.2 )
                                 For Each GT As Dachzeichnung.Controls.Rail In getModultraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Bottom_cm - CSng(firstKomponente.Bottom_cm(True))) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Bottom_cm - CSng(firstKomponente.Bottom_cm(True)))
+                                    If Math.Abs(GT.Bottom_cm - firstKomponente.Bottom_cm(True)) > 3 Then 'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Bottom_cm - firstKomponente.Bottom_cm(True))
                                         GT.RailSize = New SizeF(GT.RailSize.Width, GT.RailSize.Height + deltaUeberkragung)
                                     End If
                                 Next
@@ -212,8 +212,8 @@ Namespace RALLATIX.Modulfeld
                         If Not firstKomponente Is Nothing Then
                             For Each pvm As PVModul In zumAendernliste
                                 For Each GT As Dachzeichnung.Controls.Rail In getGrundtraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Left_cm - CSng(firstKomponente.left_cm)) > 1 Then   'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Left_cm - CSng(firstKomponente.left_cm))
+                                    If Math.Abs(GT.Left_cm - firstKomponente.left_cm) > 1 Then   'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Left_cm - firstKomponente.left_cm)
                                         GT.positionInCM = New PointF(GT.positionInCM.X - deltaUeberkragung, GT.positionInCM.Y)
                                         GT.RailSize = New SizeF(GT.RailSize.Width + deltaUeberkragung, GT.RailSize.Height)
                                     End If
@@ -230,8 +230,8 @@ Namespace RALLATIX.Modulfeld
                         If Not firstKomponente Is Nothing Then
                             For Each pvm As PVModul In zumAendernliste
                                 For Each GT As Dachzeichnung.Controls.Rail In getGrundtraegerUnterModul(pvm)
-                                    If Math.Abs(GT.Right_cm - CSng(firstKomponente.right_cm)) > 1 Then   'Abstand zur DK muss größer als Toleranz sein.
-                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Right_cm - CSng(firstKomponente.right_cm))
+                                    If Math.Abs(GT.Right_cm - firstKomponente.right_cm) > 1 Then   'Abstand zur DK muss größer als Toleranz sein.
+                                        Dim deltaUeberkragung As Single = Math.Abs(pvm.Right_cm - firstKomponente.right_cm)
                                         GT.RailSize = New SizeF(GT.RailSize.Width + deltaUeberkragung, GT.RailSize.Height)
                                     End If
                                 Next
