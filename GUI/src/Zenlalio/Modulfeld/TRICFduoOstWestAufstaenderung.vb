@@ -109,12 +109,12 @@ Namespace Zenlalio.Modulfeld
                     End If
                     If generator.HatNachbarLinks Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarLinks.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarLinks.Nummer, CType(generator.NachbarLinks, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarLinks.Nummer, generator.NachbarLinks)
                         End If
                     End If
                     If generator.HatNachbarRechts Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarRechts.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarRechts.Nummer, CType(generator.NachbarRechts, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarRechts.Nummer, generator.NachbarRechts)
                         End If
                     End If
                 Next
@@ -128,7 +128,7 @@ Namespace Zenlalio.Modulfeld
                     ' neighbours. Units further up are not reached.
                     If generator.HatNachbarOben Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarOben.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarOben.Nummer, CType(generator.NachbarOben, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarOben.Nummer, generator.NachbarOben)
                         End If
                     End If
                 Next
@@ -154,12 +154,12 @@ Namespace Zenlalio.Modulfeld
                     End If
                     If generator.HatNachbarLinks Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarLinks.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarLinks.Nummer, CType(generator.NachbarLinks, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarLinks.Nummer, generator.NachbarLinks)
                         End If
                     End If
                     If generator.HatNachbarRechts Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarRechts.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarRechts.Nummer, CType(generator.NachbarRechts, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarRechts.Nummer, generator.NachbarRechts)
                         End If
                     End If
                 Next
@@ -170,7 +170,7 @@ Namespace Zenlalio.Modulfeld
                     ' Same as above, but one step down.
                     If generator.HatNachbarUnten Then
                         If Not tempRowModuleGenerator.ContainsKey(generator.NachbarUnten.Nummer) Then
-                            tempRowModuleGenerator.Add(generator.NachbarUnten.Nummer, CType(generator.NachbarUnten, GeneratorEinheitControl))
+                            tempRowModuleGenerator.Add(generator.NachbarUnten.Nummer, generator.NachbarUnten)
                         End If
                     End If
                 Next
