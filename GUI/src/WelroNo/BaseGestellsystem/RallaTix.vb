@@ -307,24 +307,24 @@ Partial Public Class RallaTix
 
         For Each gp_schiene As Drawing2D.GraphicsPath In listeSchienen
             ' Starting values let the first point set the maximum and minimum.
-            Dim y As Single = 0.0F
+            Dim xSchiene As Single = 0.0F
             Dim ymax As Single = Single.MinValue
             Dim ymin As Single = Single.MaxValue
             For Each pt_schiene As PointF In gp_schiene.PathPoints
-                ' Despite its name, y ends up with the X of the last path point. The rail's
-                ' position in X comes from that one point, while ymin and ymax hold its Y extent.
-                y = pt_schiene.X
+                ' xSchiene ends up with the X of the last path point. The rail's position in X
+                ' comes from that one point, while ymin and ymax hold its Y extent.
+                xSchiene = pt_schiene.X
                 If ymax < pt_schiene.Y Then ymax = pt_schiene.Y
                 If ymin > pt_schiene.Y Then ymin = pt_schiene.Y
             Next
             For Each gp_Querschiene As Drawing2D.GraphicsPath In listeQuerschienen
-                Dim x As Single = 0.0F
+                Dim yQuerschiene As Single = 0.0F
                 Dim xmax As Single = Single.MinValue
                 Dim xmin As Single = Single.MaxValue
                 For Each pt_qschiene As PointF In gp_Querschiene.PathPoints
-                    ' Likewise, x ends up with the Y of the last point of the cross rail, and xmin
-                    ' and xmax hold its X extent.
-                    x = pt_qschiene.Y
+                    ' Likewise, yQuerschiene ends up with the Y of the last point of the cross
+                    ' rail, and xmin and xmax hold its X extent.
+                    yQuerschiene = pt_qschiene.Y
                     If xmax < pt_qschiene.X Then xmax = pt_qschiene.X
                     If xmin > pt_qschiene.X Then xmin = pt_qschiene.X
                 Next
@@ -332,11 +332,11 @@ Partial Public Class RallaTix
                 ' lie within the rail's Y span, widened by 0.01 at both ends, so a cross rail
                 ' lying exactly on a rail end still counts. A rail with an empty path never
                 ' matches, because ymin stays at Single.MaxValue.
-                If y >= xmin AndAlso y <= xmax AndAlso x + 0.01 >= ymin AndAlso x <= ymax + 0.01 Then
+                If xSchiene >= xmin AndAlso xSchiene <= xmax AndAlso yQuerschiene + 0.01 >= ymin AndAlso yQuerschiene <= ymax + 0.01 Then
                     Dim safeClick As New Drawing2D.GraphicsPath
                     Dim breiteSC As Single = 0.1F
                     ' Circle of diameter 0.1 centred on the crossing point (rail X, cross rail Y).
-                    safeClick.AddEllipse(y - breiteSC / 2, x - breiteSC / 2, breiteSC, breiteSC)
+                    safeClick.AddEllipse(xSchiene - breiteSC / 2, yQuerschiene - breiteSC / 2, breiteSC, breiteSC)
                     listeSafeClick.Add(safeClick)
                 End If
             Next
