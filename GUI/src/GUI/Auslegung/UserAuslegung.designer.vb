@@ -52,6 +52,8 @@ Partial Class UserAuslegung
         Me.GroupBoxLanguage_Auslegung.AutoScroll = True
         Me.GroupBoxLanguage_Auslegung.BackColor = System.Drawing.Color.FromArgb(CType(CType(245, Byte), Integer), CType(CType(245, Byte), Integer), CType(CType(245, Byte), Integer))
         Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.LabelDescriptionValueUnitLanguage_Links4)
+        Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.ButtonLanguage_Mitte)
+        Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.ButtonLanguage_Unten)
         Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.ButtonLanguage_Oben)
         Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.LabelDescriptionValueUnitLanguage_Rechts2)
         Me.GroupBoxLanguage_Auslegung.Controls.Add(Me.Panel_Liste)
