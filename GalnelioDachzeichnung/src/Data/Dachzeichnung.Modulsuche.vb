@@ -672,8 +672,8 @@ Partial Public Class Dachzeichnung
     End Function
 
     ''' <summary>
-    ''' A free module replaces the candidate when it is no higher and no further left. The result is
-    ''' Nothing for an empty list or when every module is wired.
+    ''' A free module replaces the candidate when it is lower, or in the same row and no further
+    ''' left. The result is Nothing for an empty list or when every module is wired.
     ''' </summary>
     Private Shared Function getErstesModulVonRechtsUntenKeinBlindmodul(p_Module As List(Of PVModul)) As PVModul
         Dim ModulMitMinYPosUndMaxXPos As PVModul = Nothing
@@ -683,7 +683,7 @@ Partial Public Class Dachzeichnung
         For Each pruefmodul As PVModul In p_Module
             Dim LinkeUntereEckePruefmodulSng As PointF = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m
             If LinkeUntereEckePruefmodulSng.Y <= MinYPos Then
-                If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X >= MaxXPos Then
+                If LinkeUntereEckePruefmodulSng.Y < MinYPos OrElse pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X >= MaxXPos Then
                     If pruefmodul.IstStrangverschaltet = False Then
                         MinYPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y
                         MaxXPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X
