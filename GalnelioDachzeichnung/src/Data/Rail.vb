@@ -231,6 +231,7 @@ Namespace Data
                 ' read past the end element
                 p_reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
