@@ -42,6 +42,19 @@ Public Class DachzeichnungTests
         Assert.Equal(New PointF(0.4F, 0.8F), gelesen.ListeSchienen(0).getLinkeUntereEckeBezogenAufUntenLinks_m)
     End Sub
 
+    <Fact>
+    Public Sub XmlRoundTripOfRailWithEmptyModuleFieldList()
+        Dim schiene As New Rail With {.ArtDerSchiene = enumArtDerSchiene.Bodenschiene, .ModulfeldIDList = New List(Of Integer), .ListeEckpunkteVonLinksUnten_m = Rechteck(0.4F, 0.8F, 3.5F, 0.04F)}
+
+        Dim serializer As New XmlSerializer(GetType(Rail))
+        Dim text As New StringWriter()
+        serializer.Serialize(text, schiene)
+        Dim gelesen As Rail = CType(serializer.Deserialize(New StringReader(text.ToString())), Rail)
+
+        Assert.Empty(gelesen.ModulfeldIDList)
+        Assert.Equal(enumArtDerSchiene.Bodenschiene, gelesen.ArtDerSchiene)
+    End Sub
+
     Public Shared ReadOnly Property Dacharten As TheoryData(Of Galnelio.Typ.Dachart, Boolean, Single())
         Get
             ' Sides in mm, then the expected corners in m (x, y, ...) from the lower left corner.
@@ -158,6 +171,26 @@ Public Class DachzeichnungTests
         Assert.Equal(erwartet, sortiert.Select(Function(m) m.StrangNummerFortlaufend))
         ' Each string of two holds positions 0 and 1.
         Assert.All(sortiert.GroupBy(Function(m) m.StrangNummerFortlaufend), Sub(g) Assert.Equal({0, 1}, g.Select(Function(m) m.IndexImStrang).OrderBy(Function(i) i)))
+    End Sub
+
+    ''' <summary>
+    ''' Landscape modules at the given lower left corners (x, y in m), wired with anzahlStraenge
+    ''' strings of anzahlModule; the expected string number of each module in list order, 0 for
+    ''' unwired. The string starts in the lowest row, keeps to touching modules and ends when no
+    ''' module is left.
+    ''' </summary>
+    <Theory>
+    <InlineData(Galnelio.Typ.Richtung.Links, 2, 1, New Single() {0, 1.02F, 1.67F, 0, 3.34F, 0}, New Integer() {0, 1, 1})>
+    <InlineData(Galnelio.Typ.Richtung.Rechts, 2, 1, New Single() {5, 1.02F, 1.67F, 0, 0, 0}, New Integer() {0, 1, 1})>
+    <InlineData(Galnelio.Typ.Richtung.Links, 3, 1, New Single() {5, 0, 0, 1.02F, 5, 1.02F, 5, 2.04F}, New Integer() {1, 0, 1, 1})>
+    <InlineData(Galnelio.Typ.Richtung.Links, 2, 3, New Single() {0, 0, 1.67F, 0}, New Integer() {1, 1})>
+    Public Sub StringWiringOfUnevenModuleField(ByVal richtung As Galnelio.Typ.Richtung, ByVal anzahlModule As Integer, ByVal anzahlStraenge As Integer, ByVal ecken As Single(), ByVal erwartet As Integer())
+        Dim straenge = Enumerable.Range(1, anzahlStraenge).Select(Function(i) New stangVerschaltungKombinationsDetailObjekt With {.anzahlModule = anzahlModule, .StrangFortlaufend = i}).ToList()
+        Dim pvModule = Enumerable.Range(0, ecken.Length \ 2).Select(Function(i) Modul(i + 1, ecken(2 * i), ecken(2 * i + 1))).ToList()
+
+        Dachzeichnung.strangVerschaltungSchreibeKombination(straenge, richtung, pvModule, 1650, 1000)
+
+        Assert.Equal(erwartet, pvModule.Select(Function(m) m.StrangNummerFortlaufend))
     End Sub
 
 End Class
