@@ -358,15 +358,15 @@ Namespace BedarfsListe
                                 ' element with content replaces it.
                                 If Not p_reader.IsEmptyElement Then
 
-                                    Dim Server As String = p_reader.LocalName
-                                    p_reader.ReadStartElement(Server)
+                                    Dim ListenName As String = p_reader.LocalName
+                                    p_reader.ReadStartElement(ListenName)
 
                                     ' A new list is created here, so a second
                                     ' ListeQuerMontageSchienen element in the same input discards
                                     ' the items of the first.
                                     m_ListeQuerMontageSchienen = New List(Of BedarfslisteItem)
 
-                                    Do Until p_reader.LocalName = Server And p_reader.NodeType = Xml.XmlNodeType.EndElement
+                                    Do Until p_reader.LocalName = ListenName And p_reader.NodeType = Xml.XmlNodeType.EndElement
                                         If p_reader.NodeType = Xml.XmlNodeType.Element Then
                                             Select Case p_reader.LocalName
                                                 Case "BedarfslisteItem"
@@ -400,12 +400,12 @@ Namespace BedarfsListe
 
                                     ' Same steps as for ListeQuerMontageSchienen, including
                                     ' keeping the current list when the element is empty.
-                                    Dim Server As String = p_reader.LocalName
-                                    p_reader.ReadStartElement(Server)
+                                    Dim ListenName As String = p_reader.LocalName
+                                    p_reader.ReadStartElement(ListenName)
 
                                     m_ListeGrundMontageSchienen = New List(Of BedarfslisteItem)
 
-                                    Do Until p_reader.LocalName = Server And p_reader.NodeType = Xml.XmlNodeType.EndElement
+                                    Do Until p_reader.LocalName = ListenName And p_reader.NodeType = Xml.XmlNodeType.EndElement
                                         If p_reader.NodeType = Xml.XmlNodeType.Element Then
                                             Select Case p_reader.LocalName
                                                 Case "BedarfslisteItem"
@@ -431,12 +431,12 @@ Namespace BedarfsListe
 
                                     ' Same steps as for ListeQuerMontageSchienen, including
                                     ' keeping the current list when the element is empty.
-                                    Dim Server As String = p_reader.LocalName
-                                    p_reader.ReadStartElement(Server)
+                                    Dim ListenName As String = p_reader.LocalName
+                                    p_reader.ReadStartElement(ListenName)
 
                                     m_ListeMittelQuerSchienen = New List(Of BedarfslisteItem)
 
-                                    Do Until p_reader.LocalName = Server And p_reader.NodeType = Xml.XmlNodeType.EndElement
+                                    Do Until p_reader.LocalName = ListenName And p_reader.NodeType = Xml.XmlNodeType.EndElement
                                         If p_reader.NodeType = Xml.XmlNodeType.Element Then
                                             Select Case p_reader.LocalName
                                                 Case "BedarfslisteItem"
