@@ -225,7 +225,7 @@ Partial Public Class Dachzeichnung
         Dim ModulUnterhalbMitMaxYPos As PVModul = getModulUnterhalb(LinkeUntereEckeAusgangsModul, p_Module)
         If ModulOberhalbMitMinYPos IsNot Nothing AndAlso ModulOberhalbMitMinYPos.IstStrangverschaltet = False AndAlso
             ModulUnterhalbMitMaxYPos IsNot Nothing AndAlso ModulUnterhalbMitMaxYPos.IstStrangverschaltet = False Then
-            Dim ModulOberhalbMitMinYPosDasnochImStrangIst As PVModul = Nothing
+            Dim ModulMitMinYPos As PVModul = Nothing
             Dim MinYPos As Single = Single.MaxValue
             Dim LinkeUntereEckePruefmodul As PointF
 
@@ -237,32 +237,32 @@ Partial Public Class Dachzeichnung
                     If modul.getLinkeUntereEckeBezogenAufUntenLinks_m.X = LinkeUntereEckeAusgangsModul.X Then
                         If modul.IstStrangverschaltet = False Then
                             MinYPos = modul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y
-                            ModulOberhalbMitMinYPosDasnochImStrangIst = modul
+                            ModulMitMinYPos = modul
                         End If
                     End If
                 End If
             Next
             Dim MaxYPos As Single = Single.MinValue
-            Dim ModulUnterhalbMitMaxYPosInStrang As PVModul = Nothing
+            Dim ModulMitMaxYPos As PVModul = Nothing
             For Each modul As PVModul In p_Module
                 LinkeUntereEckePruefmodul = modul.getLinkeUntereEckeBezogenAufUntenLinks_m
                 If LinkeUntereEckePruefmodul.Y > MaxYPos Then
                     If LinkeUntereEckePruefmodul.X = LinkeUntereEckeAusgangsModul.X Then
                         If modul.IstStrangverschaltet = False Then
                             MaxYPos = LinkeUntereEckePruefmodul.Y
-                            ModulUnterhalbMitMaxYPosInStrang = modul
+                            ModulMitMaxYPos = modul
                         End If
                     End If
                 End If
             Next
 
-            If ModulOberhalbMitMinYPosDasnochImStrangIst IsNot Nothing AndAlso getModulLinksDaneben(ModulOberhalbMitMinYPosDasnochImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
-                getModulLinksDaneben(ModulOberhalbMitMinYPosDasnochImStrangIst.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
-                getNextModulRechtsInAbhaengigkeitVonLage = ModulOberhalbMitMinYPosDasnochImStrangIst
+            If ModulMitMinYPos IsNot Nothing AndAlso getModulLinksDaneben(ModulMitMinYPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
+                getModulLinksDaneben(ModulMitMinYPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
+                getNextModulRechtsInAbhaengigkeitVonLage = ModulMitMinYPos
                 Exit Function
             End If
-            If ModulUnterhalbMitMaxYPosInStrang IsNot Nothing AndAlso getModulLinksDaneben(ModulUnterhalbMitMaxYPosInStrang.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso getModulLinksDaneben(ModulUnterhalbMitMaxYPosInStrang.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
-                getNextModulRechtsInAbhaengigkeitVonLage = ModulUnterhalbMitMaxYPosInStrang
+            If ModulMitMaxYPos IsNot Nothing AndAlso getModulLinksDaneben(ModulMitMaxYPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso getModulLinksDaneben(ModulMitMaxYPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
+                getNextModulRechtsInAbhaengigkeitVonLage = ModulMitMaxYPos
                 Exit Function
             End If
 
@@ -272,11 +272,11 @@ Partial Public Class Dachzeichnung
                 If (LinkeUntereEckeAusgangsModul.Y - MinYPos) < (MaxYPos - LinkeUntereEckeAusgangsModul.Y) Then
 
                     'Passendes Modul Befindet sich Oberhalb
-                    getNextModulRechtsInAbhaengigkeitVonLage = ModulOberhalbMitMinYPosDasnochImStrangIst
+                    getNextModulRechtsInAbhaengigkeitVonLage = ModulMitMinYPos
                 Else
                     'Passendes Modul Befindet sich Unterhalb
 
-                    getNextModulRechtsInAbhaengigkeitVonLage = ModulUnterhalbMitMaxYPosInStrang
+                    getNextModulRechtsInAbhaengigkeitVonLage = ModulMitMaxYPos
                 End If
                 Exit Function
             End If
@@ -303,7 +303,7 @@ Partial Public Class Dachzeichnung
             ' fails, and p_ModulOberhalb is returned as it is.
             If Math.Abs(getModulRechtsDaneben(LinkeUntereEckeAusgangsModul, p_Module).getLinkeUntereEckeBezogenAufUntenLinks_m.X - DirectCast(p_ModulOberhalb, Item).getLinkeUntereEckeBezogenAufUntenLinks_m.X - (DirectCast(p_ModulOberhalb, Item).getLinkeUntereEckeBezogenAufUntenLinks_m.X - getModulLinksDaneben(LinkeUntereEckeAusgangsModul, p_Module).getLinkeUntereEckeBezogenAufUntenLinks_m.X)) < 0.1 Then
 
-                Dim ModulLinksDanebenMitMinXPosIstStrangverschaltet As PVModul = Nothing
+                Dim ModulMitMinXPos As PVModul = Nothing
                 Dim MinXPos As Single = Single.MaxValue
                 ' Leftmost free module in the same row, matched by exact Y. MinXPos stays
                 ' Single.MaxValue when none is found.
@@ -312,13 +312,13 @@ Partial Public Class Dachzeichnung
                         If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y = LinkeUntereEckeAusgangsModul.Y Then
                             If pruefmodul.IstStrangverschaltet = False Then
                                 MinXPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X
-                                ModulLinksDanebenMitMinXPosIstStrangverschaltet = pruefmodul
+                                ModulMitMinXPos = pruefmodul
                             End If
                         End If
                     End If
                 Next
 
-                Dim ModulRechtsDanebenMitMaxXPosIstStrangverschaltet As PVModul = Nothing
+                Dim ModulMitMaxXPos As PVModul = Nothing
                 Dim MaxXPos As Single = Single.MinValue
 
                 For Each pruefmodul As PVModul In p_Module
@@ -326,20 +326,20 @@ Partial Public Class Dachzeichnung
                         If pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.Y = LinkeUntereEckeAusgangsModul.Y Then
                             If pruefmodul.IstStrangverschaltet = False Then
                                 MaxXPos = pruefmodul.getLinkeUntereEckeBezogenAufUntenLinks_m.X
-                                ModulRechtsDanebenMitMaxXPosIstStrangverschaltet = pruefmodul
+                                ModulMitMaxXPos = pruefmodul
                             End If
                         End If
                     End If
                 Next
 
-                If ModulLinksDanebenMitMinXPosIstStrangverschaltet IsNot Nothing AndAlso getModulUnterhalb(ModulLinksDanebenMitMinXPosIstStrangverschaltet.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
-                    getModulUnterhalb(ModulLinksDanebenMitMinXPosIstStrangverschaltet.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
-                    getNextModulOberhalbInAbhaengigkeitVonLage = ModulLinksDanebenMitMinXPosIstStrangverschaltet
+                If ModulMitMinXPos IsNot Nothing AndAlso getModulUnterhalb(ModulMitMinXPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
+                    getModulUnterhalb(ModulMitMinXPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
+                    getNextModulOberhalbInAbhaengigkeitVonLage = ModulMitMinXPos
                     Exit Function
                 End If
-                If ModulRechtsDanebenMitMaxXPosIstStrangverschaltet IsNot Nothing AndAlso getModulUnterhalb(ModulRechtsDanebenMitMaxXPosIstStrangverschaltet.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
-                    getModulUnterhalb(ModulRechtsDanebenMitMaxXPosIstStrangverschaltet.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
-                    getNextModulOberhalbInAbhaengigkeitVonLage = ModulRechtsDanebenMitMaxXPosIstStrangverschaltet
+                If ModulMitMaxXPos IsNot Nothing AndAlso getModulUnterhalb(ModulMitMaxXPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module) IsNot Nothing AndAlso
+                    getModulUnterhalb(ModulMitMaxXPos.getLinkeUntereEckeBezogenAufUntenLinks_m, p_Module).StrangNummerFortlaufend = p_StrangNummerFortlaufend Then
+                    getNextModulOberhalbInAbhaengigkeitVonLage = ModulMitMaxXPos
                     Exit Function
                 End If
 
@@ -347,10 +347,10 @@ Partial Public Class Dachzeichnung
                     ' The nearer end in X wins; on a tie the rightmost module is taken.
                     If (LinkeUntereEckeAusgangsModul.X - MinXPos) < (MaxXPos - LinkeUntereEckeAusgangsModul.X) Then
                         'Passendes Modul Befindet sich Links
-                        getNextModulOberhalbInAbhaengigkeitVonLage = ModulLinksDanebenMitMinXPosIstStrangverschaltet
+                        getNextModulOberhalbInAbhaengigkeitVonLage = ModulMitMinXPos
                     Else
                         'Passendes Modul Befindet sich Rechts
-                        getNextModulOberhalbInAbhaengigkeitVonLage = ModulRechtsDanebenMitMaxXPosIstStrangverschaltet
+                        getNextModulOberhalbInAbhaengigkeitVonLage = ModulMitMaxXPos
                     End If
                     Exit Function
                 End If
