@@ -30,8 +30,7 @@ Namespace GSysDatas
         End Function
 
         Public Sub ReadXml(reader As System.Xml.XmlReader) Implements System.Xml.Serialization.IXmlSerializable.ReadXml
-            ' Any exception is swallowed: fields read before the failure keep their new values,
-            ' the rest keep their earlier ones, and the caller gets no exception.
+            ' Any exception is passed on to the caller.
             Try
                 ' An empty element carries no fields, so it is consumed and the values from Sub
                 ' New stay.
@@ -84,6 +83,7 @@ Namespace GSysDatas
                 reader.ReadEndElement()
             Catch ex As Exception
                 'Wahrscheinlich ist beim einlesen des Wertes etwas nicht ok -> Im aufrufenden Programm muss das behandelt werden.
+                Throw
             End Try
         End Sub
 
