@@ -214,24 +214,27 @@ Namespace GSysDatas
                                 m_Modulausrichtung = CType([Enum].Parse(GetType(enumModulmontage), reader.ReadElementString()), enumModulmontage)
                             ' These case labels must match the element names that
                             ' Galnelio.Helper.XML writes for each list type. A failed list read
-                            ' leaves an empty list instead of Nothing.
+                            ' leaves an empty list, and the error is passed on to the caller.
                             Case "ArrayOfPunktGSys"
                                 Try
                                     m_ListeEckpunkteModul_mm = Galnelio.Helper.XML.ReadListFromXML(Of PunktGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeEckpunkteModul_mm = New List(Of PunktGSys)
+                                    Throw
                                 End Try
                             Case "ArrayOfSchienenteilGSys"
                                 Try
                                     m_ListeZugehoerigerSchienen = Galnelio.Helper.XML.ReadListFromXML(Of SchienenteilGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerSchienen = New List(Of SchienenteilGSys)
+                                    Throw
                                 End Try
                             Case "ArrayOfPVmodulTeilGSys"
                                 Try
                                     m_ListeZugehoerigerPVmodulTeile = Galnelio.Helper.XML.ReadListFromXML(Of PVmodulTeilGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerPVmodulTeile = New List(Of PVmodulTeilGSys)
+                                    Throw
                                 End Try
                             Case "AnKurzerSeiteKlemmbar"
                                 m_AnKurzerSeiteKlemmbar = Galnelio.Helper.XML.XMLStringToBoolean(reader.ReadElementString(), False)
@@ -724,6 +727,7 @@ Namespace GSysDatas
                                     m_ListeZugehoerigerSchienen = Galnelio.Helper.XML.ReadListFromXML(Of SchienenteilGSys)(p_reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerSchienen = New List(Of SchienenteilGSys)
+                                    Throw
                                 End Try
                             Case Else
                                 p_reader.Read()
