@@ -90,4 +90,14 @@ Public Class XmlTests
         Assert.Equal(0.25025D, gelesen.getFlaeche_qm)
     End Sub
 
+    ''' <summary>
+    ''' A module whose orientation or rail cannot be read is reported to the caller, not left
+    ''' half read.
+    ''' </summary>
+    <Fact>
+    Public Sub PVmodulGSys_meldet_was_es_nicht_lesen_kann()
+        Assert.Throws(Of ArgumentException)(Sub() lese("<PVmodulGSys><ID>M1</ID><Modulausrichtung>SCHRAEG</Modulausrichtung></PVmodulGSys>", Sub(r) Call New PVmodulGSys().ReadXml(r)))
+        Assert.Throws(Of InvalidOperationException)(Sub() lese("<PVmodulGSys><ArrayOfSchienenteilGSys><SchienenteilGSys><SchienenteilGSys><ArtDerSchiene>Holzlatte</ArtDerSchiene></SchienenteilGSys></SchienenteilGSys></ArrayOfSchienenteilGSys></PVmodulGSys>", Sub(r) Call New PVmodulGSys().ReadXml(r)))
+    End Sub
+
 End Class
