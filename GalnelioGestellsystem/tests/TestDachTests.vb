@@ -43,4 +43,22 @@ Public Class TestDachTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A plan with nothing in it is written without axes; the axes of a plan span its own mm, here
+    ''' the rafters' coordinates from 0 to 24440, with a tenth of that as margin.
+    ''' </summary>
+    <Fact>
+    Public Sub GraphSerializer_schreibt_Achsen_zum_Plan()
+        Dim datei As String = IO.Path.GetTempFileName()
+        Try
+            Galnelio.Gestellsystem.GraphSerializer.serializeGSysData(New GSysData, datei)
+            Assert.DoesNotContain("[Axes]", IO.File.ReadAllText(datei))
+
+            Galnelio.Gestellsystem.GraphSerializer.serializeGSysData(TestDach.neuesDach(Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM, 1, 1), datei)
+            Assert.Contains("xMax = 26884" & Environment.NewLine, IO.File.ReadAllText(datei))
+        Finally
+            IO.File.Delete(datei)
+        End Try
+    End Sub
+
 End Class
