@@ -43,8 +43,8 @@ Namespace Dachzeichnungselemente
             ' runs on Single values.
             minPointSoFar = New GSysDatas.PunktGSys(Decimal.MaxValue, Decimal.MaxValue)
             For Each pointBreamEnde In p_Rail.ListeEckpunkteVonLinksUnten_m
-                minPointSoFar.X = CDec(Math.Min(minPointSoFar.X, CType(pointBreamEnde.X, Single)))
-                minPointSoFar.Y = CDec(Math.Min(minPointSoFar.Y, CType(pointBreamEnde.Y, Single)))
+                minPointSoFar.X = CDec(Math.Min(minPointSoFar.X, pointBreamEnde.X))
+                minPointSoFar.Y = CDec(Math.Min(minPointSoFar.Y, pointBreamEnde.Y))
             Next
 
             Return minPointSoFar
@@ -56,8 +56,8 @@ Namespace Dachzeichnungselemente
             ' With no corner points, both coordinates stay at Decimal.MinValue.
             maxPointSoFar = New GSysDatas.PunktGSys(Decimal.MinValue, Decimal.MinValue)
             For Each pointBreamEnde In p_Rail.ListeEckpunkteVonLinksUnten_m
-                maxPointSoFar.X = CDec(Math.Max(maxPointSoFar.X, CType(pointBreamEnde.X, Single)))
-                maxPointSoFar.Y = CDec(Math.Max(maxPointSoFar.Y, CType(pointBreamEnde.Y, Single)))
+                maxPointSoFar.X = CDec(Math.Max(maxPointSoFar.X, pointBreamEnde.X))
+                maxPointSoFar.Y = CDec(Math.Max(maxPointSoFar.Y, pointBreamEnde.Y))
             Next
 
             Return maxPointSoFar
