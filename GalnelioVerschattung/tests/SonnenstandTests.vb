@@ -37,6 +37,17 @@ Public Class SonnenstandTests
         Assert.InRange(h, 74.0, 74.7)
     End Sub
 
+    ' Auckland, 15 January 2020, 12:00 summer time (zone +13, 23:00 UT the day before): the sun
+    ' stands north-east, about 57.6° and 65.0°.
+    <Fact>
+    Public Sub SolPosInAZoneBeyondTwelveHours()
+        Dim az As Double
+        Dim h As Double
+        SonnenstandsalgorithmusEnum.SOLPOS.SunPosition(az, h, New Date(2020, 1, 15, 12, 0, 0), -36.85, 174.76, 13)
+        Assert.InRange(az, 57.5, 57.8)
+        Assert.InRange(h, 64.95, 65.1)
+    End Sub
+
     <Fact>
     Public Sub SunlitWindowOfAFlatRoof()
         Dim aufgang As Date
