@@ -25,6 +25,8 @@ Public Class SchattenTests
         Assert.Equal(New PointF(0, 0), punkte(13))
         Assert.Equal(2.0F, punkte(14).Y, 4)
         Assert.Equal(3.0F, punkte(15).Y, 4)
+        ' A sun that stays below the least angle over the roof casts no shadow.
+        Assert.Empty(ModTransformation.berechneSchatten_bogenmass(Math.PI / 4, Math.PI, zd, Math.PI, 0, 0, Math.PI / 3, New Date(2020, 6, 21), box))
     End Sub
 
     ' On a roof tilted 30° to the south the sun at 45° stands 75° above the plane.
