@@ -133,11 +133,8 @@ Partial Public Class Farbskala
         Dim dValue As Double
         Dim dWidthPerUnit As Double
         Dim dLeft As Double
-        Dim rectBuffer As Rectangle
 
         'init
-        rectBuffer = New Rectangle(0, 0, Me.Width, Me.Height)
-
         bitBuffer = New Bitmap(Me.Width, Me.Height)
         gpxBuffer = Graphics.FromImage(bitBuffer)
 
