@@ -216,13 +216,16 @@ getAnzahlBfm(p_GSysData, field, False), getSchienenTyp(p_GSysData, field, False)
 
                     If p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y = p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y AndAlso _
                                     p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y >= minDachk.getMinPoint.Y AndAlso _
-                                    p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y <= minDachk.getMaxPoint.Y Then
+                                    p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y <= minDachk.getMaxPoint.Y AndAlso _
+                                    p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X < pModul.getMaxPoint_mm.X AndAlso p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X > pModul.getMinPoint_mm.X Then
 
                         listeSchienenIndizes.Add(i)
                     End If
 
 
                 Next
+
+                If listeSchienenIndizes.Count > 0 Then Return
 
                 'Erzeugung der verbindenden Schiene
                 Dim tempSchiene As SchienenteilGSys
@@ -328,10 +331,11 @@ getAnzahlBfm(p_GSysData, field, False), getSchienenTyp(p_GSysData, field, False)
 
                 For i = 0 To p_GSysData.ListeSchienen.Count - 1
                     ' Collects vertical rails whose X lies within the structure's X range, limits
-                    ' included.
+                    ' included, and whose Y span overlaps the module's.
                     If p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X = p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X AndAlso _
                         p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X >= minDachk.getMinPoint.X AndAlso _
-                        p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X <= minDachk.getMaxPoint.X Then
+                        p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X <= minDachk.getMaxPoint.X AndAlso _
+                        p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y < pModul.getMaxPoint_mm.Y AndAlso p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y > pModul.getMinPoint_mm.Y Then
 
                         'Schiene erweitern
                         listeSchienenIndizes.Add(i)
@@ -339,6 +343,8 @@ getAnzahlBfm(p_GSysData, field, False), getSchienenTyp(p_GSysData, field, False)
                     End If
                 Next
 
+
+                If listeSchienenIndizes.Count > 0 Then Return
 
                 'Erzeugung der verbindenden Schiene
                 Dim tempSchiene As SchienenteilGSys
@@ -443,7 +449,8 @@ getAnzahlBfm(p_GSysData, field, True), getSchienenTyp(p_GSysData, field, True))
 
                     If p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X = p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X AndAlso _
                         p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X >= minDachk.getMinPoint.X AndAlso _
-                        p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X <= minDachk.getMaxPoint.X Then
+                        p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X <= minDachk.getMaxPoint.X AndAlso _
+                        p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y < pModul.getMaxPoint_mm.Y AndAlso p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y > pModul.getMinPoint_mm.Y Then
 
                         'Schiene erweitern
                         listeSchienenIndizes.Add(i)
@@ -451,6 +458,8 @@ getAnzahlBfm(p_GSysData, field, True), getSchienenTyp(p_GSysData, field, True))
                     End If
                 Next
 
+
+                If listeSchienenIndizes.Count > 0 Then Return
 
                 'Erzeugung der verbindenden Schiene
                 Dim tempSchiene As SchienenteilGSys
@@ -551,13 +560,14 @@ getAnzahlBfm(p_GSysData, field, True), getSchienenTyp(p_GSysData, field, True))
                     ' This is an exact Decimal comparison with the structure's middle Y. A
                     ' horizontal rail that is offset by any amount is not matched here.
                     If p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y = p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.Y AndAlso _
-                        p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y = (minDachk.getMinPoint.Y + minDachk.getMaxPoint.Y) / 2 Then
+                        p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.Y = (minDachk.getMinPoint.Y + minDachk.getMaxPoint.Y) / 2 AndAlso _
+                        p_GSysData.ListeSchienen.Item(i).Startpunkt_mm.X < pModul.getMaxPoint_mm.X AndAlso p_GSysData.ListeSchienen.Item(i).Endpunkt_mm.X > pModul.getMinPoint_mm.X Then
 
                         'Schiene erweitern
                         listeSchienenIndizes.Add(i)
                     End If
                 Next
-
+                If listeSchienenIndizes.Count > 0 Then Return
 
                 Dim tempSchiene As SchienenteilGSys
                 ' Horizontal rail along the middle Y of the structure above the field, spanning
