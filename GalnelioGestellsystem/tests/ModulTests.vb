@@ -46,6 +46,23 @@ Public Class ModulTests
     End Sub
 
     ''' <summary>
+    ''' Where the roof zones leave a gap under a module whose corners all lie in zones, the module
+    ''' goes to the modules with faulty statics.
+    ''' </summary>
+    <Fact>
+    Public Sub split_meldet_die_Luecke_zwischen_Dachbereichen()
+        Dim data As New GSysData
+        Dim zonen As New List(Of GrafikElementGSys) From {
+            New RechteckGSys(New PunktGSys(0, 0), New PunktGSys(0, 1000), New PunktGSys(5000, 1000), New PunktGSys(5000, 0), 1.3D),
+            New RechteckGSys(New PunktGSys(0, 1200), New PunktGSys(0, 5000), New PunktGSys(5000, 5000), New PunktGSys(5000, 1200), 1.35D)}
+        Dim pvModule As New List(Of PVmodulGSys) From {TestDach.modul("A", 1000, 500, 1000, 1700)}
+
+        ModuleAufsplitten.split(pvModule, zonen, data)
+
+        Assert.Equal(pvModule, data.ListePVmoduleMitFehlerhafterStatik)
+    End Sub
+
+    ''' <summary>
     ''' A roof triangle cuts off the module's corner (0,0) along x + y = 4: the module gets two
     ''' triangles and two rectangles, the first triangle being the cut-off corner.
     ''' </summary>
