@@ -135,4 +135,37 @@ Public Class SchienenTests
         Assert.Equal(New PunktGSys(18000, 0), verbunden(1).Startpunkt_mm)
     End Sub
 
+    ''' <summary>
+    ''' On purlins the insert system spreads its base rails evenly over the field, no farther apart
+    ''' than 1200 mm: a field 2020 mm wide gets three.
+    ''' </summary>
+    <Fact>
+    Public Sub EINLEGESYSTEM_auf_Pfetten_haelt_den_Schienenabstand()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLEGESYSTEM, 1, 2)
+        data.Dachdaten.ListeDachkonstruktion.Clear()
+        For y As Decimal = 360 To 8600 Step 800
+            data.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {
+                New PunktGSys(0, y), New PunktGSys(0, y + 80), New PunktGSys(25000, y + 80), New PunktGSys(25000, y)}))
+        Next
+
+        SchienenFunktionen.SchienenHinzufuegen(data)
+
+        Assert.Equal("Q:1950,1500-4070,1500 Q:1950,3200-4070,3200 G:2000,1500-2000,3200 G:4020,1500-4020,3200 G:3010,1500-3010,3200", beschreibe(data))
+    End Sub
+
+    ''' <summary>
+    ''' The field's right edge lies 460 mm past the rafter at X 3600: its rails reach the rafter at
+    ''' 4400, where each row gets its own base rail, and extending a module there again adds none.
+    ''' </summary>
+    <Fact>
+    Public Sub Verlaengern_legt_je_Reihe_eine_Schiene_auf_den_Sparren()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLEGESYSTEM, 2, 2)
+        SchienenFunktionen.SchienenHinzufuegen(data)
+
+        SchienenFunktionen.SchienenAutomatischVerlaengern(data)
+        SchienenFunktionen.SchienenManuelVerlaengern(data.ListeAllerPVmodule(1), SchienenFunktionen.enumRichtungErweiterung.Rechts, data)
+
+        Assert.Equal("Q:1950,1500-4400,1500 Q:1950,3210-4400,3210 Q:1950,4920-4400,4920 G:2000,1500-2000,4920 G:3600,1500-3600,4920 G:2800,1500-2800,4920 G:4400,1500-4400,3200 G:4400,3220-4400,4920", beschreibe(data))
+    End Sub
+
 End Class
