@@ -65,7 +65,7 @@ Public Module BefestigungsMittelFunktionen
                 Dim ende As Decimal = CType(p_Schiene.GetGraphicsPath_mm.GetBounds.X + p_Schiene.GetGraphicsPath_mm.GetBounds.Width, Decimal)
                 '
                 For laufPos As Decimal = beginn To ende Step abstandsLaenge
-                    Dim punkt As New PunktGSys(CType(laufPos / 1000, Decimal), CType(schwerpunkt.Y / 1000, Decimal))
+                    Dim punkt As New PunktGSys(laufPos / 1000, schwerpunkt.Y / 1000)
                     result.Add(punkt)
                 Next
 
@@ -78,15 +78,15 @@ Public Module BefestigungsMittelFunktionen
                 Dim ende As Decimal = CType(p_Schiene.GetGraphicsPath_mm.GetBounds.Y + p_Schiene.GetGraphicsPath_mm.GetBounds.Height, Decimal)
                 '
                 For laufPos As Decimal = beginn To ende Step abstandsLaenge
-                    Dim punkt As New PunktGSys(CType(schwerpunkt.X / 1000, Decimal), CType(laufPos / 1000, Decimal))
+                    Dim punkt As New PunktGSys(schwerpunkt.X / 1000, laufPos / 1000)
                     result.Add(punkt)
                 Next
             Else
                 Dim rechteckDA As RechteckGSys
-                rechteckDA = New RechteckGSys(New PunktGSys(CType(da.ListeEckpunkte_mm(0).X / 1000, Decimal), CType(da.ListeEckpunkte_mm(0).Y / 1000, Decimal)), _
-                                              New PunktGSys(CType(da.ListeEckpunkte_mm(1).X / 1000, Decimal), CType(da.ListeEckpunkte_mm(1).Y / 1000, Decimal)), _
-                                              New PunktGSys(CType(da.ListeEckpunkte_mm(2).X / 1000, Decimal), CType(da.ListeEckpunkte_mm(2).Y / 1000, Decimal)), _
-                                              New PunktGSys(CType(da.ListeEckpunkte_mm(3).X / 1000, Decimal), CType(da.ListeEckpunkte_mm(3).Y / 1000, Decimal)))
+                rechteckDA = New RechteckGSys(New PunktGSys(da.ListeEckpunkte_mm(0).X / 1000, da.ListeEckpunkte_mm(0).Y / 1000), _
+                                              New PunktGSys(da.ListeEckpunkte_mm(1).X / 1000, da.ListeEckpunkte_mm(1).Y / 1000), _
+                                              New PunktGSys(da.ListeEckpunkte_mm(2).X / 1000, da.ListeEckpunkte_mm(2).Y / 1000), _
+                                              New PunktGSys(da.ListeEckpunkte_mm(3).X / 1000, da.ListeEckpunkte_mm(3).Y / 1000))
                 Dim liste As List(Of PunktGSys)
                 liste = ModuleAufsplitten.getSchnittpunkt(p_Schiene.toLine(100, 100), da.toLine)
                 '
@@ -289,7 +289,7 @@ Public Module BefestigungsMittelFunktionen
             kraefteJeQM = kraefteJeQM * modulFlaeche
             '
             If sumLaengeSchienen <> 0 Then
-                AbstandSchienenstoesse = CType((kraefteJeQM / CType(sumLaengeSchienen, Decimal)), Decimal)
+                AbstandSchienenstoesse = kraefteJeQM / sumLaengeSchienen
             End If
 
             For i As Integer = 0 To (p_GSysData.ListeSchienen.Count - 1)
@@ -352,17 +352,17 @@ Public Module BefestigungsMittelFunktionen
                     Dim lWork As Double = 0
 
                     ' Schienenlänge abzüglich der beiden Kragarme
-                    lWork = CType(GesamteSchienenLaenge, Double) - CType(2D * KraglaengeSchienensystem, Double)
+                    lWork = GesamteSchienenLaenge - CType(2D * KraglaengeSchienensystem, Double)
 
                     ' Example: 5000 - 2 × 300 = 4400. With spacing 1200, Ceiling(3.67) + 1 = 5
                     ' fasteners, i.e. 4 gaps of 1100.
-                    anzahlBelegung = CType(Ceiling(lWork / CType(ZweiDachsparrenAbstand, Double)) + 1D, Integer)
+                    anzahlBelegung = CType(Ceiling(lWork / ZweiDachsparrenAbstand) + 1D, Integer)
 
                     ' At least one fastener per end, also when the overhangs use up the whole rail
                     ' and lWork is 0 or below.
                     anzahlBelegung = Max(2, anzahlBelegung)
 
-                    If anzahlBelegung > 2 AndAlso (lWork / CType((anzahlBelegung - 1), Double)) > CType(ZweiDachsparrenAbstand, Double) Then
+                    If anzahlBelegung > 2 AndAlso (lWork / CType((anzahlBelegung - 1), Double)) > ZweiDachsparrenAbstand Then
                         anzahlBelegung = anzahlBelegung - 1
                     End If
 
