@@ -174,9 +174,9 @@ Public Module ModulfeldFunktionen
         Public Function getMidpoint() As PunktGSys
             ' Example: start (10, 20), end (0, 0) gives halves 5 and 10, so the midpoint is (5,
             ' 10).
-            Dim startvektor = (Me.Startpunkt.X - Me.Endpunkt.X) / 2
-            Dim endvektor = (Me.Startpunkt.Y - Me.Endpunkt.Y) / 2
-            Return New PunktGSys(Me.Endpunkt.X + startvektor, Me.Endpunkt.Y + endvektor)
+            Dim midX = (Me.Startpunkt.X - Me.Endpunkt.X) / 2
+            Dim midY = (Me.Startpunkt.Y - Me.Endpunkt.Y) / 2
+            Return New PunktGSys(Me.Endpunkt.X + midX, Me.Endpunkt.Y + midY)
         End Function
 
     End Class
