@@ -1,7 +1,7 @@
 Imports Galnelio.Wirtschaftlichkeit.Konverter
 
 ''' <summary>
-''' The credit conditions that the program holds (009's ModWirtschaftlichkeit.ListeKreditKonditionen):
+''' The credit conditions that the program holds (GalnelioWirtschaftlichkeit's ModWirtschaftlichkeit.ListeKreditKonditionen):
 ''' bank, interest, term and repayment-free years with a remark. Neu, Bearbeiten and Löschen keep
 ''' them; the condition chosen in the list is the one that Speichern hands to the page.
 ''' </summary>

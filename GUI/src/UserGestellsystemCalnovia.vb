@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The mounting-system panel of Calnovia, in the plainest layout of the controls that its system
-''' reads: the system type, of the rail layouts of part 006, which calculates it, and the rail
+''' reads: the system type, of the rail layouts of GalnelioGestellsystem, which calculates it, and the rail
 ''' profile from the catalogue.
 ''' </summary>
 Partial Public Class UserGestellsystemCalnovia
@@ -10,7 +10,7 @@ Partial Public Class UserGestellsystemCalnovia
     Public Sub New()
         labGestellsystemTyp = New Galnelio.Controls.LabelLanguage
         comboGestellsystemTyp = New Galnelio.Controls.ComboBoxLanguage With {.DisplayMember = NameOf(Galnelio.Typ.Base.TextKey)}
-        ' the types for which 006 lays rails on the roof's rafters
+        ' the types for which GalnelioGestellsystem lays rails on the roof's rafters
         GestellsystemAnzeige.Zeile(Me, labGestellsystemTyp, NameOf(labGestellsystemTyp), "Gestellsystem", comboGestellsystemTyp, NameOf(comboGestellsystemTyp), {Galnelio.Gestellsystem.Typ.ArtGSys.EINLAGIG_KLEMMSYSTEM, Galnelio.Gestellsystem.Typ.ArtGSys.ZWEILAGIG_KLEMMSYSTEM, Galnelio.Gestellsystem.Typ.ArtGSys.EINLEGESYSTEM, Galnelio.Gestellsystem.Typ.ArtGSys.EINLEGESYSTEM_EINLAGIG})
         labGestellsystemSchiene = New Galnelio.Controls.LabelLanguage
         comboTraegerProfilArt = New Galnelio.Controls.ComboBox
@@ -25,7 +25,7 @@ Partial Public Class UserGestellsystemCalnovia
     End Sub
 
     ''' <summary>
-    ''' The Calnovia system of the type and rail profile chosen, which part 006 lays; without the
+    ''' The Calnovia system of the type and rail profile chosen, which GalnelioGestellsystem lays; without the
     ''' panel's data one without a type.
     ''' </summary>
     Public Function erstelleGestellsystemVonGUI(ByVal p_DatenVonOberflaecheUbernehmen As Boolean) As Global.WelroNo.Dachzeichnung.BaseGestellsystem Implements Galnelio.IUserGestellsystemTyp.erstelleGestellsystemVonGUI

@@ -11,7 +11,7 @@ Public Class WirtschaftlichkeitInit
     Inherits InitKlasse
 
     ''' <summary>
-    ''' Enters in the program's text table the texts that 009 asks for by their own key: the depreciation
+    ''' Enters in the program's text table the texts that GalnelioWirtschaftlichkeit asks for by their own key: the depreciation
     ''' methods, yes and no, the liquidity plan's title, notes and caption row, and the titles and lines of
     ''' the tooltip that names a credit row's credit.
     ''' </summary>

@@ -37,7 +37,7 @@ Public Class ProjektTests
     End Sub
 
     ''' <summary>
-    ''' The navigation's roof drawing page is the page of the PV generator, with its menu over the drawing of 001.
+    ''' The navigation's roof drawing page is the page of the PV generator, with its menu over the drawing of GalnelioDachzeichnung.
     ''' </summary>
     <Fact>
     Public Sub DachzeichnungPageShowsTheRoofDrawingUnderItsMenu()

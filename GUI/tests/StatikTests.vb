@@ -69,8 +69,8 @@ Public Class StatikTests
     End Sub
 
     ''' <summary>
-    ''' One-layer clamps of part 006 on a row of three upright modules over rafters every 800 mm, and
-    ''' two modules 2.1 m high further right: the rails and fastening points that 006 gives when
+    ''' One-layer clamps of GalnelioGestellsystem on a row of three upright modules over rafters every 800 mm, and
+    ''' two modules 2.1 m high further right: the rails and fastening points that GalnelioGestellsystem gives when
     ''' called itself with the gaps of the drawing and twice the rafter spacing between fastening
     ''' points, on the drawing; the tall modules, over whose upper rail (that of the row's field)
     ''' 740 mm reach, are marked for their cantilever (at most 400 mm). The roof and its rafters
@@ -80,7 +80,7 @@ Public Class StatikTests
     ''' says so.
     ''' </summary>
     <Fact>
-    Public Sub StatikMitGestellsystem006_LegtSchienenUndHakenAufDieZeichnung()
+    Public Sub StatikMitGalnelioGestellsystem_LegtSchienenUndHakenAufDieZeichnung()
         Using frm As New FrmMain()
             frm.Show()
             Dim calnovia = DirectCast(ScreensTests.ZeigeSeite(frm, "Gestellsystem Calnovia"), UserGestellsystemCalnovia)
@@ -133,7 +133,7 @@ Public Class StatikTests
 
     ''' <summary>
     ''' A system without its input does nothing and says what is missing: the ballast system without
-    ''' the location's wind zone, part 006 without a system type or on rafters without a width.
+    ''' the location's wind zone, GalnelioGestellsystem without a system type or on rafters without a width.
     ''' </summary>
     <Fact>
     Public Sub StatikOhneEingabe_SagtWasFehlt()

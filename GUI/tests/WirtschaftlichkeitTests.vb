@@ -4,7 +4,7 @@ Imports Galnelio.Wirtschaftlichkeit.Konverter
 Imports Xunit
 Imports Konverter = Galnelio.Wirtschaftlichkeit.Konverter
 
-''' <summary>The economics pages "Wirtschaftlichkeit" and "Eigenverbrauch" and the credit dialog compute with part 009.</summary>
+''' <summary>The economics pages "Wirtschaftlichkeit" and "Eigenverbrauch" and the credit dialog compute with GalnelioWirtschaftlichkeit.</summary>
 Public Class WirtschaftlichkeitTests
 
     Public Sub New()
@@ -39,7 +39,7 @@ Public Class WirtschaftlichkeitTests
     End Sub
 
     <Fact>
-    Public Sub PageFilledAsAUserShowsTheFiguresAndPlanOfPart009()
+    Public Sub PageFilledAsAUserShowsTheFiguresAndPlanOfGalnelioWirtschaftlichkeit()
         Using frm As New FrmMain()
             frm.Show()
             Dim seite = DirectCast(ScreensTests.ZeigeSeite(frm, "Wirtschaftlichkeit"), GUI.Service.UserWirtschaftlichkeitsFinanzierung)
@@ -138,7 +138,7 @@ Public Class WirtschaftlichkeitTests
             seite.comboPeriode1Bis.SelectedItem = 2
             seite.labPeriode2Value.TextValue = Zahl(0.12D)
             seite.comboPeriode2Bis.SelectedItem = 20
-            ' 8 kWp at 950 kWh/kWp: 7,600 kWh a year, from April 0.811 of it (009's shares of the months), at 0.10 EUR in years 1 and 2, at 0.12 EUR from year 3.
+            ' 8 kWp at 950 kWh/kWp: 7,600 kWh a year, from April 0.811 of it (GalnelioWirtschaftlichkeit's shares of the months), at 0.10 EUR in years 1 and 2, at 0.12 EUR from year 3.
             Dim plan As Galnelio.Wirtschaftlichkeit.Data.Project = ModWirtschaftlichkeit.Tabelle.Project
             Assert.Equal({616.36D, 760D, 912D}, {1, 2, 3}.Select(Function(jahr) Math.Round(plan.Income(jahr), 2)))
         End Using
@@ -210,7 +210,7 @@ Public Class WirtschaftlichkeitTests
             Assert.Equal(2011, seite.Projekt.WirtProjektdaten.InbetriebnahmeJahr)
             seite.nudPVLeistung.Value = 100
             seite.giEigenverbrauchsanteil.Value = 5
-            ' 009 shows a fault of its first-year figures in a message box: the box is closed, and the fault shows below.
+            ' GalnelioWirtschaftlichkeit shows a fault of its first-year figures in a message box: the box is closed, and the fault shows below.
             Using uhr As New Timer() With {.Interval = 50}
                 AddHandler uhr.Tick, Sub()
                                          Dim meldung As Form = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(f) f IsNot frm AndAlso f.Visible)

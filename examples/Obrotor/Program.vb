@@ -3,7 +3,7 @@ Imports Obrotor.Ballastberechnung
 Imports Obrotor.Ballastberechnung.Hilfsklasse
 
 ''' <summary>
-''' Beispiel zu 005: Ballast einer Modulposition und Stückliste für die Werte, die als Argumente
+''' Beispiel zu ObrotorBallastberechnung: Ballast einer Modulposition und Stückliste für die Werte, die als Argumente
 ''' Name=Wert übergeben werden. Nicht übergebene Werte behalten die Vorgabe unten.
 ''' </summary>
 Module Program

@@ -3,7 +3,7 @@ Imports Galnelio.Verschattung
 Namespace GUI.PVGenerator
 
     ''' <summary>
-    ''' An obstacle of the roof drawing as part 008's shadow object: the upright body over the
+    ''' An obstacle of the roof drawing as GalnelioVerschattung's shadow object: the upright body over the
     ''' obstacle's outline on the roof, as high as the obstacle stands above the roof.
     ''' </summary>
     Public Class Schattenobjekt

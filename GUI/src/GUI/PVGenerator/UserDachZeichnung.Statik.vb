@@ -12,7 +12,7 @@ Namespace GUI.PVGenerator
     ''' </summary>
     Partial Public Class UserDachZeichnung
 
-        ''' <summary>The modules of the drawing that part 006 found with too long a cantilever.</summary>
+        ''' <summary>The modules of the drawing that GalnelioGestellsystem found with too long a cantilever.</summary>
         Public ReadOnly Property ModuleMitZuLangemKragarm As New List(Of Controls.PVModul)
 
         Private Sub verbindeStatik()
@@ -32,8 +32,8 @@ Namespace GUI.PVGenerator
         End Sub
 
         ''' <summary>
-        ''' Lays p_Gestellsystem on the modules of the roof at the location p_Standort: with part 006
-        ''' on the roof's rafters, or with the system's module field of 004. The rack of an earlier
+        ''' Lays p_Gestellsystem on the modules of the roof at the location p_Standort: with GalnelioGestellsystem
+        ''' on the roof's rafters, or with the system's module field of the program. The rack of an earlier
         ''' calculation goes first. Returns what is missing where the calculation lacks an input,
         ''' else Nothing.
         ''' </summary>
@@ -57,8 +57,8 @@ Namespace GUI.PVGenerator
         End Function
 
         ''' <summary>
-        ''' Part 006: rails over the modules, extended to the rafters, their fastening points and the
-        ''' modules whose cantilever is too long, all in the roof's data (mm in 006, m in the data).
+        ''' GalnelioGestellsystem: rails over the modules, extended to the rafters, their fastening points and the
+        ''' modules whose cantilever is too long, all in the roof's data (mm in GalnelioGestellsystem, m in the data).
         ''' </summary>
         Private Function berechneMitGestellsystem(ByVal p_Gestellsystem As WelroNo.Dachzeichnung.BaseGestellsystem) As String
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
@@ -78,7 +78,7 @@ Namespace GUI.PVGenerator
             Dim umrisse As List(Of RectangleF) = daten.ListePVModule.Select(AddressOf Umriss_mm).ToList()
             gsys.GewaehltesGestellsystem.Klemmabstand_mm = kleinsterAbstand_mm(umrisse, Function(r) r.Left, Function(r) r.Right, Function(r) r.Top)
             gsys.GewaehltesGestellsystem.AbstandZwischenModulreihen_mm = kleinsterAbstand_mm(umrisse, Function(r) r.Top, Function(r) r.Bottom, Function(r) r.Left)
-            ' No control gives the largest distance between two fastening points; 006 takes it as the
+            ' No control gives the largest distance between two fastening points; GalnelioGestellsystem takes it as the
             ' distance across two rafters (ZweiDachsparrenAbstand in bestimmeBefestigungsPunkte), so
             ' it is twice the rafter spacing of the roof's data.
             Dim vertikal As Boolean = Umriss_mm(sparren(0)).Width < Umriss_mm(sparren(0)).Height
@@ -105,7 +105,7 @@ Namespace GUI.PVGenerator
         End Function
 
         ''' <summary>
-        ''' The system's module field of 004 on the drawing's modules: its rails, supports and base
+        ''' The system's module field of the program on the drawing's modules: its rails, supports and base
         ''' rails join the drawing, and the modules carry their ballast against the wind of the
         ''' location's wind zone (the one zone that the module fields read) at the building's height.
         ''' </summary>
@@ -119,7 +119,7 @@ Namespace GUI.PVGenerator
             Dim modul As Controls.PVModul = leinwand.PVModule(0)
             p_Gestellsystem.PVModulLaenge_m = CDec(modul.Bottom_cm - modul.Top_cm) / 100
             p_Gestellsystem.PVModulQuerAusrichtung_m = CDec(modul.Right_cm - modul.Left_cm) / 100
-            ' No control gives the width of a rail: it is the width that part 006 gives a rail
+            ' No control gives the width of a rail: it is the width that GalnelioGestellsystem gives a rail
             ' without one (GesamtSchieneGSys.BreiteDerSchiene_mm).
             p_Gestellsystem.SchienenbreiteEindimensional_m = New GesamtSchieneGSys().BreiteDerSchiene_mm / 1000
             p_Gestellsystem.SchienenbreiteZweindimensional_m = p_Gestellsystem.SchienenbreiteEindimensional_m
@@ -172,7 +172,7 @@ Namespace GUI.PVGenerator
         End Function
 
         ''' <summary>
-        ''' The corners of an item of the roof's data in mm, each once, as 006 takes them (an outline
+        ''' The corners of an item of the roof's data in mm, each once, as GalnelioGestellsystem takes them (an outline
         ''' that closes on its first corner names it twice).
         ''' </summary>
         Private Shared Function inMillimeter(ByVal p_Item As Data.Item) As List(Of PunktGSys)

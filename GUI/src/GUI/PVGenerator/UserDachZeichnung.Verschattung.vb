@@ -8,13 +8,13 @@ Namespace GUI.PVGenerator
     ''' <summary>
     ''' "Jahresschatten" and "Monatsschatten" cast the shadows of the roof's obstacles onto the roof
     ''' during the sunlit hours of each day of the year or the month at the program's location,
-    ''' with part 008, and the drawing shows them in the colour of the sun's height in 008's colour
-    ''' scale; "Legende anzeigen" shows 008's legend of that scale for the period, and "Schatten
+    ''' with GalnelioVerschattung, and the drawing shows them in the colour of the sun's height in GalnelioVerschattung's colour
+    ''' scale; "Legende anzeigen" shows GalnelioVerschattung's legend of that scale for the period, and "Schatten
     ''' entfernen" removes the shadows.
     ''' </summary>
     Partial Public Class UserDachZeichnung
 
-        ''' <summary>Part 008's legend of the sun's heights whose shadows the drawing shows; hidden until the user shows it.</summary>
+        ''' <summary>GalnelioVerschattung's legend of the sun's heights whose shadows the drawing shows; hidden until the user shows it.</summary>
         Public ReadOnly Property LegendeSchatten As New FarbskalaLegende() With {.Dock = DockStyle.Bottom}
 
         Private Sub verbindeVerschattung()
@@ -45,7 +45,7 @@ Namespace GUI.PVGenerator
             If fehlt IsNot Nothing Then MessageBox.Show(Me, fehlt, p_Titel)
         End Sub
 
-        ''' <summary>Removes the shadows from the roof, and the period and its scale from the legend, which shows 008's whole scale of the sun's height again.</summary>
+        ''' <summary>Removes the shadows from the roof, and the period and its scale from the legend, which shows GalnelioVerschattung's whole scale of the sun's height again.</summary>
         Public Sub entferneSchatten()
             Dim daten As Data.Dachzeichnung = Dach.Dachzeichnung
             daten.ListeShadows.Clear()
@@ -75,7 +75,7 @@ Namespace GUI.PVGenerator
             Dim objekte As List(Of Schattenobjekt) = Dach.Dachzeichnung.ListeDachobjekte.Where(Function(o) o.Hoehe_m.GetValueOrDefault() > 0).Select(Function(o) New Schattenobjekt(o, o.Hoehe_m.Value)).ToList()
             If objekte.Count = 0 Then Return "Auf dem Dach steht kein Störobjekt mit einer Höhe, das einen Schatten wirft."
 
-            ' No control chooses among 008's sun-position algorithms; the drawing takes that of DIN 5034-2.
+            ' No control chooses among GalnelioVerschattung's sun-position algorithms; the drawing takes that of DIN 5034-2.
             Dim algorithmus As Sonnenstandsalgorithmus = SonnenstandsalgorithmusEnum.DIN5034TEIL2
             Dim breite As Double = p_Standort.Breitengrad_grad.Value
             Dim laenge As Double = p_Standort.Laengengrad_grad.Value
@@ -122,8 +122,8 @@ Namespace GUI.PVGenerator
         End Function
 
         ''' <summary>
-        ''' The outline of the area that the faces of 008's shadow of an upright body cover: the
-        ''' convex hull of its foot and its cast top (part 002), from its lowest corner and closed.
+        ''' The outline of the area that the faces of GalnelioVerschattung's shadow of an upright body cover: the
+        ''' convex hull of its foot and its cast top (GalnelioGeometrie), from its lowest corner and closed.
         ''' </summary>
         Private Shared Function Umriss(ByVal p_Flaechen As List(Of PointF)) As List(Of PointF)
             Dim ecken As List(Of Geometrie.Data.Point) = p_Flaechen.Distinct().Select(Function(p) New Geometrie.Data.Point(p.X, p.Y)).ToList()

@@ -7,7 +7,7 @@ Namespace GUI.Service
     ''' <summary>
     ''' The page "Eigenverbrauch": the plant's own use of its power. Its inputs go into the
     ''' self-consumption (Eigenstromnutzung) of the program's economics project, which the page
-    ''' "Wirtschaftlichkeit" shares, and its two euro figures are what 009 computes for the first year.
+    ''' "Wirtschaftlichkeit" shares, and its two euro figures are what GalnelioWirtschaftlichkeit computes for the first year.
     ''' </summary>
     Partial Public Class UserWirtschaftlichkeitEigenverbrauch
 

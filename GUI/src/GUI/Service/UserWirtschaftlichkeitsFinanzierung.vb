@@ -9,7 +9,7 @@ Namespace GUI.Service
     ''' <summary>
     ''' The page "Wirtschaftlichkeit": the plant, its costs, taxes, depreciation, financing and
     ''' self-consumption go into the program's economics project (Projekt), whose figures and
-    ''' liquidity plan part 009 computes, as the economics example calls it.
+    ''' liquidity plan GalnelioWirtschaftlichkeit computes, as the economics example calls it.
     ''' </summary>
     Partial Public Class UserWirtschaftlichkeitsFinanzierung
 
@@ -18,8 +18,8 @@ Namespace GUI.Service
         Private ReadOnly m_Anteile As New List(Of Label)
 
         ''' <summary>
-        ''' A new economics project with its parts as 009 creates them; its VAT rate and depreciation
-        ''' period are those of 009's settings, from which its engine project takes them too.
+        ''' A new economics project with its parts as GalnelioWirtschaftlichkeit creates them; its VAT rate and depreciation
+        ''' period are those of GalnelioWirtschaftlichkeit's settings, from which its engine project takes them too.
         ''' </summary>
         Friend Shared Function NeuesProjekt() As Konverter.Projekt
             Dim einstellungen As New Galnelio.Wirtschaftlichkeit.Data.AppSettings(False)
@@ -44,7 +44,7 @@ Namespace GUI.Service
         Public Sub New()
             Dim monate As String() = CultureInfo.CurrentCulture.DateTimeFormat.MonthNames.Take(12).ToArray()
             Dim jahre As Integer() = Enumerable.Range(1, 40).ToArray()
-            ' The years of commissioning for which 009 holds a tariff: its built-in tables and its tariff file.
+            ' The years of commissioning for which GalnelioWirtschaftlichkeit holds a tariff: its built-in tables and its tariff file.
             Dim tarif As New Galnelio.Wirtschaftlichkeit.datacontracts.Einspeiseverguetungsdaten()
             Galnelio.Wirtschaftlichkeit.services.EinspeiseverguetungService.Instance.LeseXmlDateiDerEinspeiseverguetungEin(New IO.FileInfo(Galnelio.Wirtschaftlichkeit.InitKlasse.Init.GetPfadEinspeiseverguetungsdatei()), False, tarif)
             Dim tarifjahre As Object() = New Galnelio.Wirtschaftlichkeit.Data.PaymentEeg(Nothing).GetYears().Concat(
@@ -376,7 +376,7 @@ Namespace GUI.Service
             End If
         End Sub
 
-        ''' <summary>Fills the figures from 009 and shows its liquidity plan.</summary>
+        ''' <summary>Fills the figures from GalnelioWirtschaftlichkeit and shows its liquidity plan.</summary>
         Private Sub Berechnen()
             labInvestitionssumme.Value = Betrag(m_Projekt.GetGesamtbetragMitZuschuessen())
             labUmsatzsteuer.Value = Betrag(m_Projekt.GetUmsatzsteuer())
@@ -395,7 +395,7 @@ Namespace GUI.Service
             labBetriebskosten.Value = Betrag(ModWirtschaftlichkeit.Projekt.RunningCostsLiq(1))
         End Sub
 
-        ''' <summary>009's table is one for the program: it outlives the page that shows it.</summary>
+        ''' <summary>GalnelioWirtschaftlichkeit's table is one for the program: it outlives the page that shows it.</summary>
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             If disposing AndAlso ModWirtschaftlichkeit.Tabelle IsNot Nothing AndAlso ModWirtschaftlichkeit.Tabelle.Parent Is Me Then Controls.Remove(ModWirtschaftlichkeit.Tabelle)
             MyBase.Dispose(disposing)
@@ -439,7 +439,7 @@ Namespace GUI.Service
             Berechnen()
         End Sub
 
-        ''' <summary>The statutory tariff of the plant from 009's tariff file, as the preset tariff.</summary>
+        ''' <summary>The statutory tariff of the plant from GalnelioWirtschaftlichkeit's tariff file, as the preset tariff.</summary>
         Private Sub buEinspeiseverguetungBerechnen_Click(sender As Object, e As EventArgs) Handles buEinspeiseverguetungBerechnen.Click
             Dim verguetung As Decimal = m_Projekt.GetEinspeiseverguetungAufdach_ct_pro_kWh()
             If verguetung = 0 Then

@@ -2,7 +2,7 @@ Namespace Renvotro.GUI
 
     ''' <summary>
     ''' The mounting-system panel of Renvotro, in the plainest layout of the controls that its
-    ''' system reads: the system (Triton Süd, which 004's module field TritonSuedAufstaenderung
+    ''' system reads: the system (Triton Süd, which the program's module field TritonSuedAufstaenderung
     ''' calculates), the rail profile from the catalogue and the tilt of the modules (10° or 15°,
     ''' the tilts of the force-coefficient table).
     ''' </summary>

@@ -42,8 +42,8 @@ Namespace WelroNo.Dachzeichnung
         Public Property Schneelastzone As Integer = 1
         Public Property Gelaendekategorie As Integer = 2
         ''' <summary>
-        ''' Which calculation lays the system on the roof: part 006 (GalnelioGestellsystemDll) with
-        ''' the 006 type GestellsystemTyp, or the system's own module field of 004
+        ''' Which calculation lays the system on the roof: GalnelioGestellsystem (GalnelioGestellsystemDll) with
+        ''' the GalnelioGestellsystem type GestellsystemTyp, or the system's own module field of the program
         ''' (StatischesModulfeld), which ErzeugeModulfeld makes for a roof canvas
         ''' </summary>
         Public Property BerechnungsModus As WelroNo.Gestellsystem.BerechnungsModus = WelroNo.Gestellsystem.BerechnungsModus.unbekannt
@@ -91,9 +91,9 @@ Namespace WelroNo.Dachzeichnung
         End Function
 
         ''' <summary>
-        ''' Ballast against lifting of one module [kg], in the form of part 005's
+        ''' Ballast against lifting of one module [kg], in the form of ObrotorBallastberechnung's
         ''' getBallastGewichtGegenAbheben: γQ × |p_Kraftbeiwert| × velocity pressure × 100 × module
-        ''' area over γG,stb, with 005's factors. 005 subtracts the system's own weight; these systems
+        ''' area over γG,stb, with ObrotorBallastberechnung's factors. ObrotorBallastberechnung subtracts the system's own weight; these systems
         ''' know none, so it is left out (a choice).
         ''' </summary>
         Public Function BallastGegenAbheben_kg(ByVal p_Kraftbeiwert As Double, ByVal p_Windlastzone As Integer, ByVal p_Hoehe_m As Double) As Double
