@@ -157,6 +157,17 @@ Public Class GestellsystemTests
     End Sub
 
     <Fact>
+    Public Sub KlemmenZweilagig_NimmtEinModulMitGebrochenerOberkanteInSeinBand()
+        Dim roof As RoofElemente = Dach()
+        Modul(roof, 0, 0.4F, 170, 100)
+        Dim system As New RALLATIX.Modulfeld.KlemmenZweilagig(roof, New WelroNo.Dachzeichnung.BaseGestellsystem With {.SchienenbreiteZweindimensional_m = 0.04D}) With {
+            .DatenZeichnung = New WelroNo.Dachzeichnung.DatenDachzeichnung With {.BreiteDachkonstruktion_cm = 8}}
+
+        system.setzeGestellsystem()
+        Assert.Equal(0.4F, Assert.Single(system.GrundSchienen).Top_cm, 3)
+    End Sub
+
+    <Fact>
     Public Sub TritonSued_SetztSchienenUndBallastJeZone()
         Dim roof As RoofElemente = Dach(2000)
         For y As Integer = 0 To 5
@@ -205,6 +216,19 @@ Public Class GestellsystemTests
         Assert.Equal(BasisGestellZenlalio.Bereich.Rand, feld(2).Bereich)
         Assert.Equal(BasisGestellZenlalio.Bereich.Rand, feld(8).Bereich)
         Assert.Equal(BasisGestellZenlalio.Bereich.Stoer, feld(14).Bereich)
+    End Sub
+
+    <Fact>
+    Public Sub TricfDuo_UebergehtFremdeModuleEinerEinheit()
+        Dim roof As RoofElemente = Dach()
+        Dim feld As List(Of PVModulTRICF) = TricfFeld(roof, 3, 3)
+        Dim fremd As PVModul = Modul(roof, 300, 0, 100, 100)
+        fremd.ModulNummer = 10
+        Dim einheit As New GeneratorEinheitControl(10, New List(Of PVModul) From {feld(2), fremd})
+
+        Call New Zenlalio.Modulfeld.TRICFduoOstWestAufstaenderung(roof, New BasisGestellZenlalio).setzeGestellsystem()
+
+        Assert.Equal(BasisGestellZenlalio.Bereich.Eck, feld(0).Bereich)
     End Sub
 
     <Fact>

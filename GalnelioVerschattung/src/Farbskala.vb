@@ -133,11 +133,8 @@ Partial Public Class Farbskala
         Dim dValue As Double
         Dim dWidthPerUnit As Double
         Dim dLeft As Double
-        Dim rectBuffer As Rectangle
 
         'init
-        rectBuffer = New Rectangle(0, 0, Me.Width, Me.Height)
-
         bitBuffer = New Bitmap(Me.Width, Me.Height)
         gpxBuffer = Graphics.FromImage(bitBuffer)
 
@@ -153,7 +150,9 @@ Partial Public Class Farbskala
         ' Each strip covers one degree, and dValue / dWidthPerUnit turns the pixel position back
         ' into degrees. Summing a fractional step can stop short of the right edge.
         For dValue = 0 To Farbskala.MaximumSunHeight * dWidthPerUnit Step dWidthPerUnit
-            gpxBuffer.FillRectangle(New SolidBrush(getColor(dValue / dWidthPerUnit, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight)), New RectangleF(CSng(dLeft), 0, CSng(dWidthPerUnit), Me.Height))
+            Using brushStrip As New SolidBrush(getColor(dValue / dWidthPerUnit, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight))
+                gpxBuffer.FillRectangle(brushStrip, New RectangleF(CSng(dLeft), 0, CSng(dWidthPerUnit), Me.Height))
+            End Using
 
             dLeft += dWidthPerUnit
         Next
@@ -161,10 +160,18 @@ Partial Public Class Farbskala
         ' letzte Farbe.. Wert kann derart nicht erreicht werden
         If dLeft < Me.Width Then
             ' Fills any gap left at the right edge with the colour for 90 degrees.
-            gpxBuffer.FillRectangle(New SolidBrush(getColor(Farbskala.MaximumSunHeight, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight)), New RectangleF(CSng(dLeft), 0, CSng(Me.Width - dLeft), Me.Height))
+            Using brushLast As New SolidBrush(getColor(Farbskala.MaximumSunHeight, Farbskala.MinimumSunHeight, Farbskala.MaximumSunHeight))
+                gpxBuffer.FillRectangle(brushLast, New RectangleF(CSng(dLeft), 0, CSng(Me.Width - dLeft), Me.Height))
+            End Using
         End If
 
+        gpxBuffer.Dispose()
+
+        Dim imgOld As Image = Me.BackgroundImage
         Me.BackgroundImage = bitBuffer
+        If imgOld IsNot Nothing Then
+            imgOld.Dispose()
+        End If
 
     End Sub
 

@@ -124,9 +124,10 @@ Public Class ArtikelOption
 			p_reader.ReadEndElement()
 
 		Catch ex As Exception
-			' Errors are only written to the console and not rethrown, so fields read before
+			' Errors are written to the console and passed on to the caller; fields read before
 			' the failure keep their new values and the rest keep their previous ones.
 			Console.WriteLine(ex.Message & vbNewLine & ex.StackTrace)
+			Throw
 		End Try
 	End Sub
 
@@ -250,7 +251,10 @@ Public Class ArtikelOption
 			If opA Is Nothing OrElse opB Is Nothing Then
 				erg = False
 			Else
-				erg = True
+				erg = System.Object.Equals(opA.m_Version_Aktivieren, opB.m_Version_Aktivieren) AndAlso
+					System.Object.Equals(opA.m_Version_Rueckwandblech, opB.m_Version_Rueckwandblech) AndAlso
+					System.Object.Equals(opA.m_Version_Blechaufhaengung, opB.m_Version_Blechaufhaengung) AndAlso
+					System.Object.Equals(opA.m_Version_Reihenverbinder, opB.m_Version_Reihenverbinder)
 			End If
 		End If
 

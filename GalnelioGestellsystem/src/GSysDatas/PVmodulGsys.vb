@@ -214,24 +214,27 @@ Namespace GSysDatas
                                 m_Modulausrichtung = CType([Enum].Parse(GetType(enumModulmontage), reader.ReadElementString()), enumModulmontage)
                             ' These case labels must match the element names that
                             ' Galnelio.Helper.XML writes for each list type. A failed list read
-                            ' leaves an empty list instead of Nothing.
+                            ' leaves an empty list, and the error is passed on to the caller.
                             Case "ArrayOfPunktGSys"
                                 Try
                                     m_ListeEckpunkteModul_mm = Galnelio.Helper.XML.ReadListFromXML(Of PunktGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeEckpunkteModul_mm = New List(Of PunktGSys)
+                                    Throw
                                 End Try
                             Case "ArrayOfSchienenteilGSys"
                                 Try
                                     m_ListeZugehoerigerSchienen = Galnelio.Helper.XML.ReadListFromXML(Of SchienenteilGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerSchienen = New List(Of SchienenteilGSys)
+                                    Throw
                                 End Try
                             Case "ArrayOfPVmodulTeilGSys"
                                 Try
                                     m_ListeZugehoerigerPVmodulTeile = Galnelio.Helper.XML.ReadListFromXML(Of PVmodulTeilGSys)(reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerPVmodulTeile = New List(Of PVmodulTeilGSys)
+                                    Throw
                                 End Try
                             Case "AnKurzerSeiteKlemmbar"
                                 m_AnKurzerSeiteKlemmbar = Galnelio.Helper.XML.XMLStringToBoolean(reader.ReadElementString(), False)
@@ -248,6 +251,7 @@ Namespace GSysDatas
 
                 reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
@@ -465,10 +469,13 @@ Namespace GSysDatas
                 If Not objA.Modulausrichtung = objB.Modulausrichtung Then
                     Return False
                 End If
+                If Not objA.AnKurzerSeiteKlemmbar = objB.AnKurzerSeiteKlemmbar Then
+                    Return False
+                End If
                 ' List(Of T) does not override Equals, so these three checks compare references.
                 ' Two modules are equal only when they share the same list instances, as an
                 ' original and its Copy() do, never when separate lists merely hold equal points.
-                If Not objA.ListeEckpunkteModul_mm.Equals(objB.ListeEckpunkteModul_mm) Then
+                If Not Object.ReferenceEquals(objA.ListeEckpunkteModul_mm, objB.ListeEckpunkteModul_mm) Then
                     Return False
                 End If
                 If Not objA.ListeZugehoerigerSchienen.Equals(objB.ListeZugehoerigerSchienen) Then
@@ -720,6 +727,7 @@ Namespace GSysDatas
                                     m_ListeZugehoerigerSchienen = Galnelio.Helper.XML.ReadListFromXML(Of SchienenteilGSys)(p_reader)
                                 Catch ex As Exception
                                     m_ListeZugehoerigerSchienen = New List(Of SchienenteilGSys)
+                                    Throw
                                 End Try
                             Case Else
                                 p_reader.Read()
@@ -731,6 +739,7 @@ Namespace GSysDatas
 
                 p_reader.ReadEndElement()
             Catch ex As Exception
+                Throw
             End Try
         End Sub
 
