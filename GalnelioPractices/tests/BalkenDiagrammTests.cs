@@ -38,6 +38,27 @@ namespace Galnelio.Practices.Tests
         }
 
         [Fact]
+        public void DiagrammErstellen_DrawsTheScaleLinesForAYearWithNoData()
+        {
+            using (var font = new Font(FontFamily.GenericSansSerif, 8))
+            using (Bitmap bitmap = BalkenDiagramm.DiagrammErstellen(400, 250, Enumerable.Repeat(0.0, 12).ToList(), Color.Red, font, font, "Monat", "kWh"))
+            {
+                // Rows that a line crosses over the right half of the chart: the frame, the x axis and the dotted scale lines.
+                int zeilen = 0;
+                for (int y = 0; y < bitmap.Height; y++)
+                {
+                    int schwarz = 0;
+                    for (int x = 200; x < 380; x++)
+                        if (bitmap.GetPixel(x, y).GetBrightness() < 0.5f)
+                            schwarz++;
+                    if (schwarz > 40)
+                        zeilen++;
+                }
+                Assert.True(zeilen > 12, zeilen + " Zeilen");
+            }
+        }
+
+        [Fact]
         public void DiagrammErstellen_RefusesMoreThanTwelveValues()
         {
             using (var font = new Font(FontFamily.GenericSansSerif, 8))

@@ -34,7 +34,7 @@ namespace Galnelio.Practices.diagramme
                 const int anzahlSkalenteile = 10;
 
                 // Skalenteiler xxxxx0 runden
-                if (maxValue > 0) { maxValue = Math.Round(maxValue / anzahlSkalenteile, 0) * anzahlSkalenteile + anzahlSkalenteile; }
+                if (maxValue >= 0) { maxValue = Math.Round(maxValue / anzahlSkalenteile, 0) * anzahlSkalenteile + anzahlSkalenteile; }
                 else { maxValue = Math.Round(maxValue / anzahlSkalenteile, 0) * anzahlSkalenteile - anzahlSkalenteile; }
 
                 int intAbstand10;
