@@ -244,6 +244,14 @@ Public Class GestellsystemTests
         Assert.NotEmpty(system.Stuetzen)
         Assert.All(system.Stuetzen, Sub(s) Assert.True(feld.Where(Function(m) m.Stuetzen.Contains(s)).Count() <= 1))
         Assert.Equal(72, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Querschiene).Count())
+
+        ' A field wider than high (8 x 3): its third column lies at the edge, not in a corner.
+        Dim breit As RoofElemente = Dach()
+        Dim lang As List(Of PVModulTRICF) = TricfFeld(breit, 8, 3)
+        Dim breitesFeld As New Zenlalio.Modulfeld.TRICFboxOstWestAufstaenderung(breit, New BasisGestellZenlalio With {.SchienenbreiteEindimensional_m = 0.04D, .PVModulLaenge_m = 1, .PVModulQuerAusrichtung_m = 1, .Reihenteilung_m = 2})
+        breitesFeld.setzeGestellsystem()
+        Assert.Equal(BasisGestellZenlalio.Bereich.Rand, lang(2).Bereich)
+        Assert.Equal(BasisGestellZenlalio.Bereich.Rand, breitesFeld.UebersichtBereiche(New Point(3, 1)).Item1)
     End Sub
 
     <Fact>

@@ -87,12 +87,12 @@ Namespace Zenlalio.Modulfeld
                 For modulSchleife = 0 To moduleDerZeile.Count - 1
                     If TypeOf moduleDerZeile(modulSchleife) Is Dachzeichnung.Controls.PVModulTRICF Then
                         Dim pvModul = CType(moduleDerZeile(modulSchleife), Dachzeichnung.Controls.PVModulTRICF)
-                        ' Axes are swapped here: IndexReihe is the position within the line,
-                        ' IndexSpalte the line's position, and AnzahlModuleSenkrecht the number of
-                        ' lines.
+                        ' A line is a column: IndexReihe is the position within the line,
+                        ' IndexSpalte the line's position, AnzahlModuleWaagrecht the number of
+                        ' lines and AnzahlModuleSenkrecht the modules of this line.
                         Dim neu As New BasisGestellZenlalio.Modulfelddaten With {
-                            .AnzahlModuleSenkrecht = zeilen.Count,
-                            .AnzahlModuleWaagrecht = moduleDerZeile.Count,
+                            .AnzahlModuleSenkrecht = moduleDerZeile.Count,
+                            .AnzahlModuleWaagrecht = zeilen.Count,
                             .IndexReihe = modulSchleife + 1,
                             .IndexSpalte = zeilenSchleife + 1}
                         setzeBereich(pvModul, neu)
