@@ -37,7 +37,7 @@ Public Class GestellsystemTests
         Dim feld As New List(Of PVModulTRICF)
         For reihe As Integer = 0 To p_Reihen - 1
             For spalte As Integer = 0 To p_Spalten - 1
-                Dim m As New PVModulTRICF(New PointF(spalte * 100, reihe * 100), 1, p_Dach, New SizeF(100, 100)) With {.ModulNummer = feld.Count + 1, .Ballastierung = New Ballastierung}
+                Dim m As New PVModulTRICF(New PointF(spalte * 100, reihe * 100), 1, p_Dach, New SizeF(100, 100)) With {.ModulNummer = feld.Count + 1}
                 p_Dach.PVModule.Add(m)
                 Dim einheit As New GeneratorEinheitControl(m.ModulNummer, New List(Of PVModul) From {m})
                 feld.Add(m)

@@ -100,13 +100,9 @@ Namespace Zenlalio.Modulfeld
                         Gestellsystem.MaxBallastRandAlternativ = Math.Max(Gestellsystem.MaxBallastRandAlternativ, ballastAlternativ)
                 End Select
 
-                ' Weight and label are filled only if the module already carried a Ballastierung.
-                ' Otherwise the new object gets just the colour.
-                If modul.Ballastierung IsNot Nothing Then
-                    ' Rounded to two decimals, e.g. 12.3456 becomes 12.35.
-                    ballast.Gewicht = Math.Round(ballastWert, 2)
-                    ballast.Beschriftung = uebersetze("")
-                End If
+                ' Rounded to two decimals, e.g. 12.3456 becomes 12.35.
+                ballast.Gewicht = Math.Round(ballastWert, 2)
+                ballast.Beschriftung = uebersetze("")
 
                 ballast.Farbe = farbe
                 ' A new Ballastierung replaces the old one on every run.
