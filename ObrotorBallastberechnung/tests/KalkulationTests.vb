@@ -104,6 +104,11 @@ Public Class KalkulationTests
         ' der Ostseite (5, 4).
         Assert.Equal(Werte(tabellen(1).Zeilen(1)), Werte(tabellen(1).Zeilen(5)))
         Assert.Equal(Werte(tabellen(1).Zeilen(2)), Werte(tabellen(1).Zeilen(4)))
+        ' Die Einzelwerte hängen nur von den gleichen Attikahöhen ab, also spiegeln die Spalten 4 und 5
+        ' die Spalten 2 und 1.
+        For Each zeile As TabellenZeileCpWerte In New Mach1FastWest.Kalkulation(Dach, Modul, Gestell(), 1.2).getEinzelwerte().Zeilen.Values
+            Assert.Equal({zeile.WertSpalte2.Wert, zeile.WertSpalte1.Wert}, {zeile.WertSpalte4.Wert, zeile.WertSpalte5.Wert})
+        Next
     End Sub
 
 End Class

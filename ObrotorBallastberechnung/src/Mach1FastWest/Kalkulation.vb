@@ -1385,7 +1385,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, True, False)), getFarbe(BereichKombiniert.O1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, True, False)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O3, True, False)), getFarbe(BereichKombiniert.O3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O2, True, True)), getFarbe(BereichKombiniert.O2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, True, True)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, True, True)), getFarbe(BereichKombiniert.O1)))
         dictionary.Add(zeile.Zeile, zeile)
 
@@ -1394,7 +1394,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM1, getHimmelsrichtungen(BereichKombiniert.OM1, True, False)), getFarbe(BereichKombiniert.OM1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM2, getHimmelsrichtungen(BereichKombiniert.OM2, True, False)), getFarbe(BereichKombiniert.OM2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM3, getHimmelsrichtungen(BereichKombiniert.OM3, True, False)), getFarbe(BereichKombiniert.OM3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM3, getHimmelsrichtungen(BereichKombiniert.OM2, True, True)), getFarbe(BereichKombiniert.OM2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM2, getHimmelsrichtungen(BereichKombiniert.OM2, True, True)), getFarbe(BereichKombiniert.OM2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM1, getHimmelsrichtungen(BereichKombiniert.OM1, True, True)), getFarbe(BereichKombiniert.OM1)))
         dictionary.Add(zeile.Zeile, zeile)
 
@@ -1402,7 +1402,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M1, getHimmelsrichtungen(BereichKombiniert.M1, True, False)), getFarbe(BereichKombiniert.M1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M2, getHimmelsrichtungen(BereichKombiniert.M2, True, False)), getFarbe(BereichKombiniert.M2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M3, getHimmelsrichtungen(BereichKombiniert.M3, True, False)), getFarbe(BereichKombiniert.M3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M3, getHimmelsrichtungen(BereichKombiniert.M2, True, True)), getFarbe(BereichKombiniert.M2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M2, getHimmelsrichtungen(BereichKombiniert.M2, True, True)), getFarbe(BereichKombiniert.M2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.M1, getHimmelsrichtungen(BereichKombiniert.M1, True, True)), getFarbe(BereichKombiniert.M1)))
         dictionary.Add(zeile.Zeile, zeile)
 
@@ -1410,7 +1410,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM1, getHimmelsrichtungen(BereichKombiniert.OM1, False, False)), getFarbe(BereichKombiniert.OM1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM2, getHimmelsrichtungen(BereichKombiniert.OM2, False, False)), getFarbe(BereichKombiniert.OM2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM3, getHimmelsrichtungen(BereichKombiniert.OM3, False, False)), getFarbe(BereichKombiniert.OM3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM3, getHimmelsrichtungen(BereichKombiniert.OM2, False, True)), getFarbe(BereichKombiniert.OM2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM2, getHimmelsrichtungen(BereichKombiniert.OM2, False, True)), getFarbe(BereichKombiniert.OM2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.OM1, getHimmelsrichtungen(BereichKombiniert.OM1, False, True)), getFarbe(BereichKombiniert.OM1)))
         dictionary.Add(zeile.Zeile, zeile)
 
@@ -1418,7 +1418,7 @@ Public Class Kalkulation
                                             New CpWert(My.Resources.ZWSpalte1Zusaetzlich, 1, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, False, False)), getFarbe(BereichKombiniert.O1)),
                                             New CpWert(My.Resources.ZWSpalte2Zusaetzlich, 2, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, False, False)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte3Zusaetzlich, 3, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O3, False, False)), getFarbe(BereichKombiniert.O3)),
-                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O3, getHimmelsrichtungen(BereichKombiniert.O2, False, True)), getFarbe(BereichKombiniert.O2)),
+                                            New CpWert(My.Resources.ZWSpalte4Zusaetzlich, 4, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O2, getHimmelsrichtungen(BereichKombiniert.O2, False, True)), getFarbe(BereichKombiniert.O2)),
                                             New CpWert(My.Resources.ZWSpalte5Zusaetzlich, 5, DachEinzelWerte.getCpWertAusBereich(BereichKombiniert.O1, getHimmelsrichtungen(BereichKombiniert.O1, False, True)), getFarbe(BereichKombiniert.O1)))
         dictionary.Add(zeile.Zeile, zeile)
 
