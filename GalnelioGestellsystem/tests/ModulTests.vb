@@ -63,6 +63,25 @@ Public Class ModulTests
     End Sub
 
     ''' <summary>
+    ''' A zone strip that holds no module corner (X 1200..1600) is found beside the upright border
+    ''' of its neighbour's piece, and the module gets its pieces.
+    ''' </summary>
+    <Fact>
+    Public Sub split_findet_den_Dachbereich_ohne_Modulecke()
+        Dim data As New GSysData
+        Dim zonen As New List(Of GrafikElementGSys)
+        For Each x As Decimal() In {New Decimal() {0, 1200, 1.3D}, New Decimal() {1200, 1600, 1.35D}, New Decimal() {1600, 5000, 1.3D}}
+            zonen.Add(New RechteckGSys(New PunktGSys(x(0), 0), New PunktGSys(x(0), 5000), New PunktGSys(x(1), 5000), New PunktGSys(x(1), 0), x(2)))
+        Next
+        Dim pvModule As New List(Of PVmodulGSys) From {TestDach.modul("A", 1000, 500, 1000, 1700)}
+
+        ModuleAufsplitten.split(pvModule, zonen, data)
+
+        Assert.Empty(data.ListePVmoduleMitFehlerhafterStatik)
+        Assert.Equal(0.68D, pvModule(0).ListeZugehoerigerPVmodulTeile.FindAll(Function(t) t.HackenPro_qm = 1.35D).Sum(Function(t) t.getFlaeche_qm))
+    End Sub
+
+    ''' <summary>
     ''' A roof triangle cuts off the module's corner (0,0) along x + y = 4: the module gets two
     ''' triangles and two rectangles, the first triangle being the cut-off corner.
     ''' </summary>

@@ -420,7 +420,7 @@ Namespace GSysDatas
             Dim ly As Decimal = 0
             Dim ry As Decimal = 0
 
-            If linie.getSteigung() = Decimal.MaxValue Then
+            If linie.StartPunkt.X = linie.EndPunkt.X Then
                 lx = p_Ausgangspunkt.X + p_Abstand
                 rx = p_Ausgangspunkt.X - p_Abstand
                 ly = p_Ausgangspunkt.Y
