@@ -106,6 +106,22 @@ Public Class SchienenTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' An upright and a crosswise field on the rafters: the upright field's rafters carry base rails
+    ''' under its own rows only, the crosswise field gets its rails across the rafters.
+    ''' </summary>
+    <Fact>
+    Public Sub ZWEILAGIG_legt_die_Grundschienen_je_Feld()
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.ZWEILAGIG_KLEMMSYSTEM, 1, 3)
+        For i As Integer = 0 To 1
+            data.ListeAllerPVmodule.Add(TestDach.modul("Q" & i, 9000 + i * 1720, 5000, 1700, 1000))
+        Next
+
+        SchienenFunktionen.SchienenHinzufuegen(data)
+
+        Assert.EndsWith("G:2000,1500-2000,3200 G:4400,1500-4400,3200 G:2800,1500-2800,3200 G:3600,1500-3600,3200 G:9000,5050-12440,5050 G:9000,5950-12440,5950 G:9000,5500-12440,5500", beschreibe(data))
+    End Sub
+
     <Fact>
     Public Sub SchienenManuelVerlaengern_nach_rechts_bis_zum_Sparren()
         Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLEGESYSTEM, 1, 2)

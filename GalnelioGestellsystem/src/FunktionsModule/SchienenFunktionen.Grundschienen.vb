@@ -127,8 +127,7 @@ Partial Public Module SchienenFunktionen
                             zundAktuelleSchiene += 1
                         Loop
                         'finden ob neue Grundschienen gesetzt werden müssen. Anhand des SchnittBereiches und der vorhandenen Grundschienen.
-                        For Each modulfeld In p_Felder
-                            For Each modullreihe In modulfeld.getModulReihenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
+                            For Each modullreihe In feld.getModulReihenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
 
                                 'nachsehen, ob die oberste Grundschiene näher am oberen Punkt ist als der Abstand von x_Abstand_fehlenderSchienen, falls ja wird auch unten Grundschiene benötigt
                                 Dim oberstesElement As GesamtSchieneGSys = Nothing
@@ -193,7 +192,6 @@ Partial Public Module SchienenFunktionen
                                     fuegeGrundschieneHinzu(r_GSysData, (dachknoahePunkt.getMinPoint.X + dachknoahePunkt.getMaxPoint.X) * 0.5, modullreihe.MinPoint_mm.Y, (dachknoahePunkt.getMinPoint.X + dachknoahePunkt.getMaxPoint.X) * 0.5, modullreihe.MaxPoint_mm.Y)
                                 End If
                             Next
-                        Next
                     End If
                 Else
                     ' The inset of the two outer rails from the field edges is the smaller of
