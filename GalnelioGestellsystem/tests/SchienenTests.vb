@@ -122,6 +122,32 @@ Public Class SchienenTests
         Assert.EndsWith("G:2000,1500-2000,3200 G:4400,1500-4400,3200 G:2800,1500-2800,3200 G:3600,1500-3600,3200 G:9000,5050-12440,5050 G:9000,5950-12440,5950 G:9000,5500-12440,5500", beschreibe(data))
     End Sub
 
+    ''' <summary>
+    ''' A crosswise field with a module left out beside an upright field, on rafters or purlins: its
+    ''' columns at the gap get their base rails across, the upright field's columns none.
+    ''' </summary>
+    <Theory>
+    <InlineData(True, "G:9000,5050-14140,5050 G:9000,6970-14140,6970 G:9000,6010-14140,6010 G:10720,5950-12420,5950")>
+    <InlineData(False, "G:9000,5200-14140,5200 G:9000,6800-14140,6800 G:9000,6000-14140,6000")>
+    Public Sub ZWEILAGIG_legt_am_Loch_nur_Schienen_des_Feldes(ByVal p_Sparren As Boolean, ByVal p_Erwartet As String)
+        Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.ZWEILAGIG_KLEMMSYSTEM, 1, 3)
+        If Not p_Sparren Then
+            data.Dachdaten.ListeDachkonstruktion.Clear()
+            For y As Decimal = 360 To 8600 Step 800
+                data.Dachdaten.ListeDachkonstruktion.Add(New DachKonstruktionGSys(New List(Of PunktGSys) From {
+                    New PunktGSys(0, y), New PunktGSys(0, y + 80), New PunktGSys(25000, y + 80), New PunktGSys(25000, y)}))
+            Next
+        End If
+        For i As Integer = 0 To 5
+            If i <> 4 Then data.ListeAllerPVmodule.Insert(0, TestDach.modul("Q" & i, 9000 + (i Mod 3) * 1720, 5000 + (i \ 3) * 1020, 1700, 1000))
+        Next
+
+        SchienenFunktionen.SchienenHinzufuegen(data)
+
+        data.ListeSchienen.RemoveAll(Function(s) s.ArtDerSchiene <> enumArtDerSchiene.Grundschiene OrElse s.Startpunkt_mm.X = s.Endpunkt_mm.X)
+        Assert.Equal(p_Erwartet, beschreibe(data))
+    End Sub
+
     <Fact>
     Public Sub SchienenManuelVerlaengern_nach_rechts_bis_zum_Sparren()
         Dim data As GSysData = TestDach.neuesDach(Typ.ArtGSys.EINLEGESYSTEM, 1, 2)

@@ -341,8 +341,7 @@ Partial Public Module SchienenFunktionen
                     '##### wenn aber Durchstiege (Module) unterm Modulfeld befinden, muss dafür ebenfalls gesorgt werden, dass die Schiene keine Module durchquert. Bei Grundschnienen allemal.
                     If Not feld.listeLoecher Is Nothing AndAlso feld.listeLoecher.Count > 0 Then
 
-                        For Each modulfeld In p_Felder
-                            For Each modulreihe In modulfeld.getModulSpaltenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
+                            For Each modulreihe In feld.getModulSpaltenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
 
                                 Dim linkesElement As GesamtSchieneGSys = Nothing
                                 Dim rechtesElement As GesamtSchieneGSys = Nothing
@@ -397,7 +396,6 @@ Partial Public Module SchienenFunktionen
                                     fuegeGrundschieneHinzu(r_GSysData, modulreihe.MinPoint_mm.X, modulreihe.MinPoint_mm.Y + schienenVerkuerzung, modulreihe.MaxPoint_mm.X, modulreihe.MinPoint_mm.Y + schienenVerkuerzung)
                                 End If
                             Next
-                        Next
                     End If
                 Else
                     ' For a landscape field on a non-rafter roof, horizontal rails run across the
@@ -448,8 +446,7 @@ Partial Public Module SchienenFunktionen
                         Loop
                         'finden ob neue Grundschienen gesetzt werden müssen. Anhand des SchnittBereiches und der vorhandenen Grundschienen.
                         If Not feld.listeLoecher Is Nothing AndAlso feld.listeLoecher.Count > 0 Then
-                            For Each modulfeld In p_Felder
-                                For Each modulspalte In modulfeld.getModulSpaltenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
+                                For Each modulspalte In feld.getModulSpaltenSortiert(abstand_Grundschiene_Modulfeld, abstand_Modulreihe)
 
                                     'nachsehen, ob die oberste Grundschiene näher am oberen Punkt ist als der Abstand von x_Abstand_fehlenderSchienen, falls ja wird auch unten Grundschiene benötigt
                                     Dim oberstesElement As GesamtSchieneGSys = Nothing
@@ -501,7 +498,6 @@ Partial Public Module SchienenFunktionen
                                         fuegeGrundschieneHinzu(r_GSysData, modulspalte.MinPoint_mm.X, (dachknoahePunkt.getMinPoint.Y + dachknoahePunkt.getMaxPoint.Y) * 0.5, modulspalte.MaxPoint_mm.X, (dachknoahePunkt.getMinPoint.Y + dachknoahePunkt.getMaxPoint.Y) * 0.5)
                                     End If
                                 Next
-                            Next
                         End If
                     End If
                 End If
