@@ -688,5 +688,17 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(5000m, 2), werte);
             Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(daten.Project.CapitalValue(), 2), werte);
         }
+
+        [Fact]
+        public void ALoansRemainingDebtIsTheOneOfTheLiquidityPlanAndNoneBeforeItsPayout()
+        {
+            var projekt = TestInit.Projekt(1, 5000m);
+            projekt.WirtFinanzierung.KreditListe[0].Jahr = 2;
+            var p = projekt.GetDataProject(false);
+            var kredit = p.Financing.GetCredit(0);
+            Assert.Equal(0m, kredit.GetRestschuld(1, 1));
+            // One year's repayment after the payout, as in the project's liquidity plan.
+            Assert.Equal(4602.48m, Math.Round(kredit.GetRestschuld(3, 1), 2));
+        }
     }
 }

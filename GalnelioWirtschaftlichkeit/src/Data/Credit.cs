@@ -675,10 +675,16 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 			// two handled here always give 0.
 			if (this.condition.ConditionTyp == CreditConditionTyp.Kredit)
 			{
-				if (year > this.year + this.Condition.GetVariant(0).Period + this.Condition.GetVariant(1).Period)
+				// A loan has no home-savings schedule: its remaining debt is the one that the
+				// project's amortisation tables give the liquidity plan, 0 outside its term.
+				for (lLoop = 0; lLoop < ((Financing)this.Parent).CreditCount; lLoop++)
 				{
-					return result;
+					if (((Financing)this.Parent).GetCredit(lLoop) == this)
+					{
+						return ((Project)this.Parent.Parent).CreditResidualDebt(lLoop, year);
+					}
 				}
+				return result;
 			}
 			else if (this.condition.ConditionTyp == CreditConditionTyp.Bausparer)
 			{
