@@ -700,5 +700,23 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             // One year's repayment after the payout, as in the project's liquidity plan.
             Assert.Equal(4602.48m, Math.Round(kredit.GetRestschuld(3, 1), 2));
         }
+
+        [Fact]
+        public void AFreshTaxBlockIsSavedAndReadIntoAProject()
+        {
+            var text = new StringWriter();
+            var writer = new XmlTextWriter(text);
+            writer.WriteStartElement("Tax");
+            new Tax().Write(writer);
+            writer.WriteEndElement();
+            writer.Flush();
+            var reader = new XmlTextReader(new StringReader(text.ToString()));
+            reader.MoveToContent();
+            reader.ReadStartElement("Tax");
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            p.Tax.Read(reader);
+            Assert.Equal(0m, p.Tax.VAT);
+            Assert.Equal(5, p.Tax.SpecDeprDivisionCount);
+        }
     }
 }

@@ -113,7 +113,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data {
 		/// </summary>
 		private decimal businessTax2;
 
-		public Tax() {
+		public Tax()
+			: this(null) {
 		}
 
 		/// <summary>
