@@ -718,5 +718,23 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Equal(0m, p.Tax.VAT);
             Assert.Equal(5, p.Tax.SpecDeprDivisionCount);
         }
+
+        [Fact]
+        public void AFreshPlantIsSavedAndReadIntoAProject()
+        {
+            var text = new StringWriter();
+            var writer = new XmlTextWriter(text);
+            writer.WriteStartElement("Installation");
+            new Installation(InstallationType.ClearanceSurface).Write(writer);
+            writer.WriteEndElement();
+            writer.Flush();
+            var reader = new XmlTextReader(new StringReader(text.ToString()));
+            reader.MoveToContent();
+            reader.ReadStartElement("Installation");
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            p.Installation.Read(reader);
+            Assert.Equal(InstallationType.ClearanceSurface, p.Installation.Type);
+            Assert.Equal(0m, p.Installation.Size);
+        }
     }
 }

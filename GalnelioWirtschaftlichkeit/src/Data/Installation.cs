@@ -126,10 +126,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// </summary>
         /// <param name="pType">Typ der Solaranlage</param>
         public Installation( InstallationType pType )
-            : base()
+            : this(null)
         {
-            // Only the type is set. The detail tables and cost objects are not created here, so
-            // Read, Write and IsModified depend on them being assigned elsewhere.
             type = pType;
         }
 
@@ -137,7 +135,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// Legt eine neue Instanz der Installation-Klasse an.
         /// </summary>
         public Installation()
-            : base()
+            : this(null)
         {
         }
 
@@ -219,9 +217,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// </summary>
         public override bool IsModified
         {
-            // True if this object or either cost object has changed. This assumes investmentCosts
-            // and runningCosts are non-null; nothing shown here assigns them, so they must be set
-            // elsewhere before this is read.
+            // True if this object or either cost object has changed.
             get { return (isModified || investmentCosts.IsModified || runningCosts.IsModified); }
         }
 
