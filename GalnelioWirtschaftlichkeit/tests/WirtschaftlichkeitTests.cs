@@ -266,6 +266,18 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheInternalRateIsFoundWhereTheStartRateIsTheRootOrThereIsNone()
+        {
+            // 103 after one year for 100 is exactly 3 %, the rate the search starts at.
+            Assert.Equal(3m, Math.Round(Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(100m, new[] { 103m }, 0.000000000001m), 6));
+            // Five payments and no outlay have no rate: the search gives up at once instead of
+            // running on for minutes.
+            var rechnung = System.Threading.Tasks.Task.Run(() => Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(0m, new[] { 100m, 100m, 100m, 100m, 100m }, 0.000000000001m));
+            Assert.Equal(0, System.Threading.Tasks.Task.WaitAny(new[] { rechnung }, 10000));
+            Assert.IsType<OverflowException>(rechnung.Exception.InnerException);
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

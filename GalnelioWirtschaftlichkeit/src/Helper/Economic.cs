@@ -32,7 +32,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
             decimal q = 0, qNeu = 0, f = 0, f1 = 0, f2 = 0;
             decimal kw1 = 0, kw2 = 0, zinsNeu = 0, zins1 = 0, zins2 = 0, zinsAlt = 0;
             bool fertig;
-            int schritte;
+            int schritte = 0;
 
             // Kapitalwert beim Startzins von 3 %
             zins1 = 0.03m;
@@ -45,11 +45,15 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
 
             // Zins suchen, bei dem der Kapitalwert das Vorzeichen wechselt
             zins2 = zins1;
-            // Steps the rate by one point toward the sign change of the net present value. If no
-            // rate changes the sign (for example, when all payments and the capital have the same
-            // sign), this loop never ends.
+            // Steps the rate by one point toward the sign change of the net present value; a value
+            // of exactly 0 at the start rate ends the search at the next step. If no rate changes
+            // the sign, the search down ends at -100 % (division by zero) and the search up after
+            // as many steps as the Newton loop takes at most, counted over all the searches below
+            // (OverflowException).
             do
             {
+                if (++schritte > 21474)
+                    throw new OverflowException();
                 if (kw1 > 0)
                     zins2 += 0.01m;
                 else
@@ -58,7 +62,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
                 for (int i = 1; i <= anzahl; i++)
                     kw2 += p_ArrZahlungen[i - 1] / (decimal)Math.Pow((double)(zins2 + 1), i);
                 kw2 = -1 * p_Eigenkapital + kw2;
-            } while (!((kw1 > 0 && kw2 < 0) || (kw1 < 0 && kw2 > 0)));
+            } while (!((kw1 >= 0 && kw2 < 0) || (kw1 <= 0 && kw2 > 0)));
 
             // Sekantenschritt
             zinsAlt = zins2;
@@ -76,6 +80,8 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
 
             do
             {
+                if (++schritte > 21474)
+                    throw new OverflowException();
                 // Unlike the other bracketing loops, this one steps upward by 0.1 instead of 0.01.
                 if (kw1 > 0)
                     zins2 += 0.1m;
@@ -85,10 +91,10 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
                 for (int i = 1; i <= anzahl; i++)
                     kw2 += p_ArrZahlungen[i - 1] / (decimal)Math.Pow((double)(zins2 + 1), i);
                 kw2 = -1 * p_Eigenkapital + kw2;
-            } while (!((kw1 > 0 && kw2 < 0) || (kw1 < 0 && kw2 > 0)));
+            } while (!((kw1 >= 0 && kw2 < 0) || (kw1 <= 0 && kw2 > 0)));
 
-            // Secant interpolation between zins1 and zins2. The loop above only exits once kw1 and
-            // kw2 have opposite signs, so kw1 - kw2 is never zero here.
+            // Secant interpolation between zins1 and zins2. The loop above only exits once kw2 is
+            // not 0 and kw1 is 0 or of the other sign, so kw1 - kw2 is never zero here.
             zinsNeu = zins2 - ((zins1 - zins2) / (kw1 - kw2)) * kw2;
             q = 1 + zinsNeu;
 
@@ -126,6 +132,8 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
                 zins2 = zins1;
                 do
                 {
+                    if (++schritte > 21474)
+                        throw new OverflowException();
                     if (kw1 > 0)
                         zins2 += 0.01m;
                     else
@@ -134,7 +142,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
                     for (int i = 1; i <= anzahl; i++)
                         kw2 += p_ArrZahlungen[i - 1] / (decimal)Math.Pow((double)(zins2 + 1), i);
                     kw2 = -1 * p_Eigenkapital + kw2;
-                } while (!((kw1 > 0 && kw2 < 0) || (kw1 < 0 && kw2 > 0)));
+                } while (!((kw1 >= 0 && kw2 < 0) || (kw1 <= 0 && kw2 > 0)));
 
                 zinsAlt = zins2;
                 if (Math.Abs(kw1) <= Math.Abs(kw2))
@@ -149,6 +157,8 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
 
                 do
                 {
+                    if (++schritte > 21474)
+                        throw new OverflowException();
                     if (kw1 > 0)
                         zins2 += 0.01m;
                     else
@@ -157,7 +167,7 @@ namespace Galnelio.Wirtschaftlichkeit.Helper
                     for (int i = 1; i <= anzahl; i++)
                         kw2 += p_ArrZahlungen[i - 1] / (decimal)Math.Pow((double)(zins2 + 1), i);
                     kw2 = -1 * p_Eigenkapital + kw2;
-                } while (!((kw1 > 0 && kw2 < 0) || (kw1 < 0 && kw2 > 0)));
+                } while (!((kw1 >= 0 && kw2 < 0) || (kw1 <= 0 && kw2 > 0)));
 
                 zinsNeu = zins2 - ((zins1 - zins2) / (kw1 - kw2)) * kw2;
                 q = 1 + zinsNeu;
