@@ -278,6 +278,25 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheInternalRateIsTheRateAtWhichTheAccountEndsAtZero()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtFinanzierung.Kalkulationszinsfuss = 4m;
+            projekt.WirtFinanzierung.Habenzinsfuss = 2m;
+            var p = projekt.GetDataProject(false);
+            decimal ikv = p.CapitalIKV();
+            // The financing's rates stay as they were.
+            Assert.Equal(4m, p.Financing.Interest);
+            Assert.True(p.Financing.HasCreditInterest);
+            // The search stops at the first step past the rate that leaves the account at zero.
+            p.Financing.HasCreditInterest = false;
+            p.Financing.Interest = (ikv - 0.01m) * 100;
+            Assert.True(p.AccountBalanceAfterIntTax(p.LastYear) > 0);
+            p.Financing.Interest = ikv * 100;
+            Assert.True(p.AccountBalanceAfterIntTax(p.LastYear) <= 0);
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

@@ -19,8 +19,15 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         /// <returns></returns>
         public decimal IrrSimulation()
         {
-            decimal i = this.Financing.Interest;
+            // i is the rate as a fraction; the account runs at i for every balance while the
+            // search lasts (Financing.Interest in percent, no separate credit rate), and the
+            // financing's own rates are restored at the end.
+            decimal interest = this.Financing.Interest;
+            bool hasCreditInterest = this.Financing.HasCreditInterest;
+            decimal i = interest / 100m;
             bool found = false;
+
+            this.Financing.HasCreditInterest = false;
 
             // Search direction: a positive balance in the last year pushes the rate up, a negative
             // one pushes it down. The first step is 0.0001 either way.
@@ -41,8 +48,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
             // 10 %, otherwise 0.0001.
             for (int count = 0; count < 100 && !found; count++)
             {
-                // The balance is read again each round. Any change to i only shows up if
-                // AccountBalanceAfterIntTax depends on state that i updates.
+                // The balance is read again each round at the rate i; setting the rate drops the
+                // cached balances.
+                this.Financing.Interest = i * 100m;
                 balance = AccountBalanceAfterIntTax(LastYear);   // Satz für Anfang des letzten Jahres
 
                 if (balance > 0)
@@ -86,6 +94,10 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     }
                 }
             }
+
+            // restore the financing's rates
+            this.Financing.HasCreditInterest = hasCreditInterest;
+            this.Financing.Interest = interest;
 
             // If the loop ends without convergence, the value after the last step is returned.
             return i;
