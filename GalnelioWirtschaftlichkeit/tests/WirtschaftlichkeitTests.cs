@@ -297,6 +297,22 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheReturnOnInvestmentTakesTheLastYearUndiscounted()
+        {
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.Nutzungsdauer = 1;
+            projekt.WirtFinanzierung.Kalkulationszinsfuss = 5m;
+            var p = projekt.GetDataProject(false);
+            Assert.Equal(2, p.LastYear);
+            Func<int, decimal> wert = y => p.Balance(y) + p.Residual(y) + p.Deconstruction(y) - p.TaxPayment(y);
+            // April to March: the first year's value earns 5 % for the three months of the last
+            // year, whose own value counts as it is.
+            decimal endwert = wert(1) * (1 + 0.05m * 3 / 12) + wert(2);
+            double erwartet = Math.Pow((double)(endwert / p.InvestmentCosts()), 1 / (double)p.Duration()) * 100;
+            Assert.Equal(erwartet, (double)p.DynamicROI(), 6);
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

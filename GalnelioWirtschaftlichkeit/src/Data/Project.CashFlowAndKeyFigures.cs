@@ -130,8 +130,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                          + this.Deconstruction(y) 
                          - this.TaxPayment(y);
                 // Compounding starts at y + 1 so a year's value earns no interest in its own year.
-                // For the last year the loop is empty and the value is added unchanged.
-                val += this.CompoundInterest(yearValue, y + 1, this.LastYear);
+                // The last year's value is added unchanged (CompoundInterest would discount it).
+                val += y < this.LastYear ? this.CompoundInterest(yearValue, y + 1, this.LastYear) : yearValue;
             }
             
             return val;
