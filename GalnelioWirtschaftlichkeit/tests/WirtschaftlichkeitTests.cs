@@ -313,6 +313,21 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void AFaultInTheProjectDataIsPassedOnToTheReader()
+        {
+            // Two tariffs of the older layout for the same year: the second cannot be stored.
+            const string xml = "<Projektdaten>"
+                + "<MES_KropinianBKWLeistungskennzahlen> <Satz Verguetung=\"28.74\"/> </MES_KropinianBKWLeistungskennzahlen>"
+                + "<MES_KropinianBKWLeistungskennzahlen> <Satz Verguetung=\"27.33\"/> </MES_KropinianBKWLeistungskennzahlen></Projektdaten>";
+            var daten = new K.Projektdaten();
+            using (var reader = XmlReader.Create(new StringReader(xml)))
+            {
+                reader.MoveToContent();
+                Assert.Throws<ArgumentException>(() => daten.ReadXml(reader));
+            }
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

@@ -451,6 +451,7 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 			}
 			catch(Exception)
 			{
+				throw;
 			}
 		}
 
@@ -519,8 +520,8 @@ namespace Galnelio.Wirtschaftlichkeit.Konverter
 											for (readIndex = start; readIndex < number; readIndex++ ) 
 											{
 												// Hashtable.Add throws on a key already present.
-												// That exception reaches the catch in ReadXml and
-												// ends reading, with the fields read so far kept.
+												// That exception ends reading and goes on to the
+												// caller of ReadXml.
 												this.Verguetungsdetail.Add(readIndex,EinspeiseverguetungVoreinstellungen);
 											}
 										}
