@@ -328,6 +328,23 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheYearlySelfUseQuotasStartAtKeyZeroForTheFirstYear()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2012;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
+            };
+            projekt.WirtEigenstromnutzung.DirektverbrauchDetail = new System.Collections.Hashtable { { 0, 30m } };
+            var p = projekt.GetDataProject(false);
+            // Before 2014 the feed-in quota is what the first year's 30 % leave.
+            Assert.Equal(70m, p.EinspeiseQuote(1));
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

@@ -461,8 +461,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     if (jahresWerteVorhanden)
                     {
                         // Before 2014 the feed-in quota is whatever the direct-marketing share
-                        // leaves over, in percent. Example: 30 gives 70.
-                        return 100 - (decimal)Eigenstromnutzung.DirektverbrauchDetail[p_Year];
+                        // leaves over, in percent. Example: 30 gives 70. The yearly values are
+                        // kept from key 0 for year 1.
+                        return 100 - (decimal)Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1];
                     }
 
                     return 100 - Eigenstromnutzung.DirektvermarktungsQuote;
