@@ -132,14 +132,14 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
 			IProzentualeVerteilungDerProduziertenEnergie result; 
 
-			// A per-year list is used only when it holds at least p_Year entries; it is indexed by
-			// p_Year directly, so entry 0 is never read.
+			// A per-year list is used only when it holds at least p_Year entries; year p_Year is
+			// kept under key p_Year - 1.
 			if (eigenstromnutzung.DirektverbrauchDetail != null
 				&& eigenstromnutzung.DirektverbrauchDetail.Count > 0
 				&& eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
 			{
 				double maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
-				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchDetail[p_Year], (double)eigenstromnutzung.DirektvermarktungsQuote);
+				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchDetail[p_Year - 1], (double)eigenstromnutzung.DirektvermarktungsQuote);
 			}
 			else
 			{

@@ -336,9 +336,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return 0;
             }
 
-            // The yearly values are only used when the list holds at least p_Year entries. Because
-            // the list is indexed with p_Year itself, the highest year reads one entry past the
-            // count check.
+            // The yearly values are only used when the list holds at least p_Year entries; year
+            // p_Year is kept under key p_Year - 1.
             if (Eigenstromnutzung.DirektverbrauchDetail != null
                 && Eigenstromnutzung.DirektverbrauchDetail.Count > 0
                 && Eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
@@ -351,7 +350,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(einspeiseQuote,
                                                                          Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                              ? (double)
-                                                                               Eigenstromnutzung.DirektverbrauchDetail[p_Year]
+                                                                               Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                              : 0,
                                                                          (double)
                                                                          Eigenstromnutzung.DirektvermarktungsQuote);
@@ -431,7 +430,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                             services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
                                                                                  Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
                                                                                      ? (double)
-                                                                                       Eigenstromnutzung.DirektverbrauchDetail[p_Year]
+                                                                                       Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                                      : 0,
                                                                                  (double)
                                                                                  Eigenstromnutzung.DirektvermarktungsQuote);
