@@ -345,6 +345,33 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheYearlySelfUseQuotasSplitTheProductionFromTwentyFifteen()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2015;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                Direktverbrauch = true,
+                DirektverbrauchJahr = 2015,
+                DirektverbrauchsQuote = 30m,
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
+            };
+            // 20 % own use in the first year, one point more each year, up to 39 % in the 20th.
+            var quoten = new System.Collections.Hashtable();
+            for (int jahr = 1; jahr <= 20; jahr++)
+                quoten.Add(jahr - 1, 19m + jahr);
+            projekt.WirtEigenstromnutzung.DirektverbrauchDetail = quoten;
+            var p = projekt.GetDataProject(false);
+            Assert.Equal(20m, p.DirektverbauchsQuote(1));
+            Assert.Equal(80m, p.EinspeiseQuote(1));
+            Assert.Equal(39m, p.DirektverbauchsQuote(20));
+            Assert.Equal(61m, p.EinspeiseQuote(20));
+            Assert.Equal(0m, p.DirektvermarktungsQuote(20));
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);

@@ -139,7 +139,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 				&& eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
 			{
 				double maxEinspeiseQuote = MaxEinspeiseQuote(p_Year);
-				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)eigenstromnutzung.DirektverbrauchDetail[p_Year - 1], (double)eigenstromnutzung.DirektvermarktungsQuote);
+				result = services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote, (double)(decimal)eigenstromnutzung.DirektverbrauchDetail[p_Year - 1], (double)eigenstromnutzung.DirektvermarktungsQuote);
 			}
 			else
 			{

@@ -349,7 +349,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 var jahresProfil =
                     services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(einspeiseQuote,
                                                                          Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
-                                                                             ? (double)
+                                                                             ? (double)(decimal)
                                                                                Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                              : 0,
                                                                          (double)
@@ -429,7 +429,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         var profil =
                             services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
                                                                                  Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
-                                                                                     ? (double)
+                                                                                     ? (double)(decimal)
                                                                                        Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                                      : 0,
                                                                                  (double)
