@@ -430,6 +430,18 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void ALoansRemainingDebtIsTheOneOfTheLiquidityPlanAndNoneBeforeItsPayout()
+        {
+            var projekt = TestInit.Projekt(1, 5000m);
+            projekt.WirtFinanzierung.KreditListe[0].Jahr = 2;
+            var p = projekt.GetDataProject(false);
+            var kredit = p.Financing.GetCredit(0);
+            Assert.Equal(0m, kredit.GetRestschuld(1, 1));
+            // One year's repayment after the payout, as in the project's liquidity plan.
+            Assert.Equal(4602.48m, Math.Round(kredit.GetRestschuld(3, 1), 2));
+        }
+
+        [Fact]
         public void SelfConsumptionSplitsTheProduction()
         {
             var projekt = TestInit.Projekt(1, 0);
@@ -603,6 +615,22 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             q.Read(reader);
             Assert.Equal(p.Installation.Size, q.Installation.Size);
             Assert.Equal(p.Liquidity(5), q.Liquidity(5));
+        }
+
+        [Fact]
+        public void AFreshTaxBlockAndPlantAreSavedAndReadIntoAProject()
+        {
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            var reader = Geschrieben("Tax", new Tax().Write);
+            reader.ReadStartElement("Tax");
+            p.Tax.Read(reader);
+            Assert.Equal(0m, p.Tax.VAT);
+            Assert.Equal(5, p.Tax.SpecDeprDivisionCount);
+            reader = Geschrieben("Installation", new Installation(InstallationType.ClearanceSurface).Write);
+            reader.ReadStartElement("Installation");
+            p.Installation.Read(reader);
+            Assert.Equal(InstallationType.ClearanceSurface, p.Installation.Type);
+            Assert.Equal(0m, p.Installation.Size);
         }
     }
 
@@ -793,54 +821,6 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
                 }
             Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(5000m, 2), werte);
             Assert.Contains(Galnelio.Wirtschaftlichkeit.Controls.DocDataControl.Decimal2String(daten.Project.CapitalValue(), 2), werte);
-        }
-
-        [Fact]
-        public void ALoansRemainingDebtIsTheOneOfTheLiquidityPlanAndNoneBeforeItsPayout()
-        {
-            var projekt = TestInit.Projekt(1, 5000m);
-            projekt.WirtFinanzierung.KreditListe[0].Jahr = 2;
-            var p = projekt.GetDataProject(false);
-            var kredit = p.Financing.GetCredit(0);
-            Assert.Equal(0m, kredit.GetRestschuld(1, 1));
-            // One year's repayment after the payout, as in the project's liquidity plan.
-            Assert.Equal(4602.48m, Math.Round(kredit.GetRestschuld(3, 1), 2));
-        }
-
-        [Fact]
-        public void AFreshTaxBlockIsSavedAndReadIntoAProject()
-        {
-            var text = new StringWriter();
-            var writer = new XmlTextWriter(text);
-            writer.WriteStartElement("Tax");
-            new Tax().Write(writer);
-            writer.WriteEndElement();
-            writer.Flush();
-            var reader = new XmlTextReader(new StringReader(text.ToString()));
-            reader.MoveToContent();
-            reader.ReadStartElement("Tax");
-            var p = TestInit.Projekt(1, 0).GetDataProject(false);
-            p.Tax.Read(reader);
-            Assert.Equal(0m, p.Tax.VAT);
-            Assert.Equal(5, p.Tax.SpecDeprDivisionCount);
-        }
-
-        [Fact]
-        public void AFreshPlantIsSavedAndReadIntoAProject()
-        {
-            var text = new StringWriter();
-            var writer = new XmlTextWriter(text);
-            writer.WriteStartElement("Installation");
-            new Installation(InstallationType.ClearanceSurface).Write(writer);
-            writer.WriteEndElement();
-            writer.Flush();
-            var reader = new XmlTextReader(new StringReader(text.ToString()));
-            reader.MoveToContent();
-            reader.ReadStartElement("Installation");
-            var p = TestInit.Projekt(1, 0).GetDataProject(false);
-            p.Installation.Read(reader);
-            Assert.Equal(InstallationType.ClearanceSurface, p.Installation.Type);
-            Assert.Equal(0m, p.Installation.Size);
         }
     }
 }
