@@ -37,7 +37,7 @@ Public Class GestellsystemTests
         Dim feld As New List(Of PVModulTRICF)
         For reihe As Integer = 0 To p_Reihen - 1
             For spalte As Integer = 0 To p_Spalten - 1
-                Dim m As New PVModulTRICF(New PointF(spalte * 100, reihe * 100), 1, p_Dach, New SizeF(100, 100)) With {.ModulNummer = feld.Count + 1, .Ballastierung = New Ballastierung}
+                Dim m As New PVModulTRICF(New PointF(spalte * 100, reihe * 100), 1, p_Dach, New SizeF(100, 100)) With {.ModulNummer = feld.Count + 1}
                 p_Dach.PVModule.Add(m)
                 Dim einheit As New GeneratorEinheitControl(m.ModulNummer, New List(Of PVModul) From {m})
                 feld.Add(m)
@@ -244,6 +244,14 @@ Public Class GestellsystemTests
         Assert.NotEmpty(system.Stuetzen)
         Assert.All(system.Stuetzen, Sub(s) Assert.True(feld.Where(Function(m) m.Stuetzen.Contains(s)).Count() <= 1))
         Assert.Equal(72, system.Schienen.Where(Function(s) s.ArtDerSchiene = enumArtDerSchiene.Querschiene).Count())
+
+        ' A field wider than high (8 x 3): its third column lies at the edge, not in a corner.
+        Dim breit As RoofElemente = Dach()
+        Dim lang As List(Of PVModulTRICF) = TricfFeld(breit, 8, 3)
+        Dim breitesFeld As New Zenlalio.Modulfeld.TRICFboxOstWestAufstaenderung(breit, New BasisGestellZenlalio With {.SchienenbreiteEindimensional_m = 0.04D, .PVModulLaenge_m = 1, .PVModulQuerAusrichtung_m = 1, .Reihenteilung_m = 2})
+        breitesFeld.setzeGestellsystem()
+        Assert.Equal(BasisGestellZenlalio.Bereich.Rand, lang(2).Bereich)
+        Assert.Equal(BasisGestellZenlalio.Bereich.Rand, breitesFeld.UebersichtBereiche(New Point(3, 1)).Item1)
     End Sub
 
     <Fact>

@@ -266,6 +266,112 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
         }
 
         [Fact]
+        public void TheInternalRateIsFoundWhereTheStartRateIsTheRootOrThereIsNone()
+        {
+            // 103 after one year for 100 is exactly 3 %, the rate the search starts at.
+            Assert.Equal(3m, Math.Round(Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(100m, new[] { 103m }, 0.000000000001m), 6));
+            // Five payments and no outlay have no rate: the search gives up at once instead of
+            // running on for minutes.
+            var rechnung = System.Threading.Tasks.Task.Run(() => Galnelio.Wirtschaftlichkeit.Helper.Economic.ikv_prozent(0m, new[] { 100m, 100m, 100m, 100m, 100m }, 0.000000000001m));
+            Assert.Equal(0, System.Threading.Tasks.Task.WaitAny(new[] { rechnung }, 10000));
+            Assert.IsType<OverflowException>(rechnung.Exception.InnerException);
+        }
+
+        [Fact]
+        public void TheInternalRateIsTheRateAtWhichTheAccountEndsAtZero()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtFinanzierung.Kalkulationszinsfuss = 4m;
+            projekt.WirtFinanzierung.Habenzinsfuss = 2m;
+            var p = projekt.GetDataProject(false);
+            decimal ikv = p.CapitalIKV();
+            // The financing's rates stay as they were.
+            Assert.Equal(4m, p.Financing.Interest);
+            Assert.True(p.Financing.HasCreditInterest);
+            // The search stops at the first step past the rate that leaves the account at zero.
+            p.Financing.HasCreditInterest = false;
+            p.Financing.Interest = (ikv - 0.01m) * 100;
+            Assert.True(p.AccountBalanceAfterIntTax(p.LastYear) > 0);
+            p.Financing.Interest = ikv * 100;
+            Assert.True(p.AccountBalanceAfterIntTax(p.LastYear) <= 0);
+        }
+
+        [Fact]
+        public void TheReturnOnInvestmentTakesTheLastYearUndiscounted()
+        {
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtProjektdaten.Nutzungsdauer = 1;
+            projekt.WirtFinanzierung.Kalkulationszinsfuss = 5m;
+            var p = projekt.GetDataProject(false);
+            Assert.Equal(2, p.LastYear);
+            Func<int, decimal> wert = y => p.Balance(y) + p.Residual(y) + p.Deconstruction(y) - p.TaxPayment(y);
+            // April to March: the first year's value earns 5 % for the three months of the last
+            // year, whose own value counts as it is.
+            decimal endwert = wert(1) * (1 + 0.05m * 3 / 12) + wert(2);
+            double erwartet = Math.Pow((double)(endwert / p.InvestmentCosts()), 1 / (double)p.Duration()) * 100;
+            Assert.Equal(erwartet, (double)p.DynamicROI(), 6);
+        }
+
+        [Fact]
+        public void AFaultInTheProjectDataIsPassedOnToTheReader()
+        {
+            // Two tariffs of the older layout for the same year: the second cannot be stored.
+            const string xml = "<Projektdaten>"
+                + "<MES_KropinianBKWLeistungskennzahlen> <Satz Verguetung=\"28.74\"/> </MES_KropinianBKWLeistungskennzahlen>"
+                + "<MES_KropinianBKWLeistungskennzahlen> <Satz Verguetung=\"27.33\"/> </MES_KropinianBKWLeistungskennzahlen></Projektdaten>";
+            var daten = new K.Projektdaten();
+            using (var reader = XmlReader.Create(new StringReader(xml)))
+            {
+                reader.MoveToContent();
+                Assert.Throws<ArgumentException>(() => daten.ReadXml(reader));
+            }
+        }
+
+        [Fact]
+        public void TheYearlySelfUseQuotasStartAtKeyZeroForTheFirstYear()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2012;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
+            };
+            projekt.WirtEigenstromnutzung.DirektverbrauchDetail = new System.Collections.Hashtable { { 0, 30m } };
+            var p = projekt.GetDataProject(false);
+            // Before 2014 the feed-in quota is what the first year's 30 % leave.
+            Assert.Equal(70m, p.EinspeiseQuote(1));
+        }
+
+        [Fact]
+        public void TheYearlySelfUseQuotasSplitTheProductionFromTwentyFifteen()
+        {
+            var projekt = TestInit.Projekt(1, 0);
+            projekt.WirtProjektdaten.InbetriebnahmeJahr = 2015;
+            projekt.WirtEigenstromnutzung = new K.Eigenstromnutzung
+            {
+                Direktverbrauch = true,
+                DirektverbrauchJahr = 2015,
+                DirektverbrauchsQuote = 30m,
+                KostenArtNetzbezug = K.Typ.KostenartTyp.Netto,
+                VStAbzugsberechtigt = K.Typ.JaNeinTyp.Ja,
+                PersonenIdentitaet = K.Typ.JaNeinTyp.Ja
+            };
+            // 20 % own use in the first year, one point more each year, up to 39 % in the 20th.
+            var quoten = new System.Collections.Hashtable();
+            for (int jahr = 1; jahr <= 20; jahr++)
+                quoten.Add(jahr - 1, 19m + jahr);
+            projekt.WirtEigenstromnutzung.DirektverbrauchDetail = quoten;
+            var p = projekt.GetDataProject(false);
+            Assert.Equal(20m, p.DirektverbauchsQuote(1));
+            Assert.Equal(80m, p.EinspeiseQuote(1));
+            Assert.Equal(39m, p.DirektverbauchsQuote(20));
+            Assert.Equal(61m, p.EinspeiseQuote(20));
+            Assert.Equal(0m, p.DirektvermarktungsQuote(20));
+        }
+
+        [Fact]
         public void CreditPayoutInterestAndRepaymentOfAProject()
         {
             var p = TestInit.Projekt(1, 5000m).GetDataProject(false);
@@ -321,6 +427,18 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             Assert.Equal(500m, p.CreditAmortisation(0, 10));
             Assert.Equal(25m, p.CreditInterest(0, 10));
             Assert.Equal(0m, p.CreditResidualDebt(0, 10));
+        }
+
+        [Fact]
+        public void ALoansRemainingDebtIsTheOneOfTheLiquidityPlanAndNoneBeforeItsPayout()
+        {
+            var projekt = TestInit.Projekt(1, 5000m);
+            projekt.WirtFinanzierung.KreditListe[0].Jahr = 2;
+            var p = projekt.GetDataProject(false);
+            var kredit = p.Financing.GetCredit(0);
+            Assert.Equal(0m, kredit.GetRestschuld(1, 1));
+            // One year's repayment after the payout, as in the project's liquidity plan.
+            Assert.Equal(4602.48m, Math.Round(kredit.GetRestschuld(3, 1), 2));
         }
 
         [Fact]
@@ -497,6 +615,22 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             q.Read(reader);
             Assert.Equal(p.Installation.Size, q.Installation.Size);
             Assert.Equal(p.Liquidity(5), q.Liquidity(5));
+        }
+
+        [Fact]
+        public void AFreshTaxBlockAndPlantAreSavedAndReadIntoAProject()
+        {
+            var p = TestInit.Projekt(1, 0).GetDataProject(false);
+            var reader = Geschrieben("Tax", new Tax().Write);
+            reader.ReadStartElement("Tax");
+            p.Tax.Read(reader);
+            Assert.Equal(0m, p.Tax.VAT);
+            Assert.Equal(5, p.Tax.SpecDeprDivisionCount);
+            reader = Geschrieben("Installation", new Installation(InstallationType.ClearanceSurface).Write);
+            reader.ReadStartElement("Installation");
+            p.Installation.Read(reader);
+            Assert.Equal(InstallationType.ClearanceSurface, p.Installation.Type);
+            Assert.Equal(0m, p.Installation.Size);
         }
     }
 

@@ -336,9 +336,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return 0;
             }
 
-            // The yearly values are only used when the list holds at least p_Year entries. Because
-            // the list is indexed with p_Year itself, the highest year reads one entry past the
-            // count check.
+            // The yearly values are only used when the list holds at least p_Year entries; year
+            // p_Year is kept under key p_Year - 1.
             if (Eigenstromnutzung.DirektverbrauchDetail != null
                 && Eigenstromnutzung.DirektverbrauchDetail.Count > 0
                 && Eigenstromnutzung.DirektverbrauchDetail.Count >= p_Year)
@@ -350,8 +349,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 var jahresProfil =
                     services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(einspeiseQuote,
                                                                          Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
-                                                                             ? (double)
-                                                                               Eigenstromnutzung.DirektverbrauchDetail[p_Year]
+                                                                             ? (double)(decimal)
+                                                                               Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                              : 0,
                                                                          (double)
                                                                          Eigenstromnutzung.DirektvermarktungsQuote);
@@ -430,8 +429,8 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                         var profil =
                             services.MarktintegrationsmodelService.Instance.CalcProzentualeVerteilungDerProduziertenEnergie(maxEinspeiseQuote,
                                                                                  Eigenstromnutzung.Direktverbrauch && DirektverbauchsQuote(p_Year) > 0
-                                                                                     ? (double)
-                                                                                       Eigenstromnutzung.DirektverbrauchDetail[p_Year]
+                                                                                     ? (double)(decimal)
+                                                                                       Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1]
                                                                                      : 0,
                                                                                  (double)
                                                                                  Eigenstromnutzung.DirektvermarktungsQuote);
@@ -461,8 +460,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                     if (jahresWerteVorhanden)
                     {
                         // Before 2014 the feed-in quota is whatever the direct-marketing share
-                        // leaves over, in percent. Example: 30 gives 70.
-                        return 100 - (decimal)Eigenstromnutzung.DirektverbrauchDetail[p_Year];
+                        // leaves over, in percent. Example: 30 gives 70. The yearly values are
+                        // kept from key 0 for year 1.
+                        return 100 - (decimal)Eigenstromnutzung.DirektverbrauchDetail[p_Year - 1];
                     }
 
                     return 100 - Eigenstromnutzung.DirektvermarktungsQuote;
