@@ -11,7 +11,12 @@ Public Class BedarfsListeTests
         Dim liste As New BedarfsListe(New List(Of BedarfslisteItem) From {New BedarfslisteItem(11, 4, 2.5D), New BedarfslisteItem(12, 1, 1D)},
                                       New List(Of BedarfslisteItem) From {New BedarfslisteItem(21, 6, 1D)},
                                       New List(Of BedarfslisteItem), 3, 2, 5, 40, 6, 7, 8, 14, 1)
-        Assert.True(BedarfsListe.Equals(liste, liste.Copy()))
+        Dim kopie As BedarfsListe = liste.Copy()
+        Assert.True(BedarfsListe.Equals(liste, kopie))
+        kopie.ListeQuerMontageSchienen.RemoveAt(0)
+        kopie.ListeMittelQuerSchienen.Add(New BedarfslisteItem(31, 2, 1D))
+        Assert.Equal(2, liste.ListeQuerMontageSchienen.Count)
+        Assert.Empty(liste.ListeMittelQuerSchienen)
 
         Dim serializer As New XmlSerializer(GetType(BedarfsListe))
         Dim text As New StringWriter()

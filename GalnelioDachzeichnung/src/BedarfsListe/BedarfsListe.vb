@@ -66,14 +66,14 @@ Namespace BedarfsListe
         End Sub
 
         ''' <summary>
-        ''' The counters are copied as values, but the three lists are passed to the new instance by
-        ''' reference. Adding or removing items through one instance is therefore visible through
-        ''' the other.
+        ''' The counters are copied as values and each list as a new list (Nothing stays Nothing), so
+        ''' adding or removing items through one instance leaves the other unchanged. The items
+        ''' themselves are shared.
         ''' </summary>
         Public Function Copy() As BedarfsListe
-            Return New BedarfsListe(Me.m_ListeQuerMontageSchienen, _
-                                    Me.m_ListeGrundMontageSchienen, _
-                                    Me.m_ListeMittelQuerSchienen, _
+            Return New BedarfsListe(If(Me.m_ListeQuerMontageSchienen Is Nothing, Nothing, New List(Of BedarfslisteItem)(Me.m_ListeQuerMontageSchienen)), _
+                                    If(Me.m_ListeGrundMontageSchienen Is Nothing, Nothing, New List(Of BedarfslisteItem)(Me.m_ListeGrundMontageSchienen)), _
+                                    If(Me.m_ListeMittelQuerSchienen Is Nothing, Nothing, New List(Of BedarfslisteItem)(Me.m_ListeMittelQuerSchienen)), _
                                     Me.m_AnzahlDerSchnittpunkteDerSchienen, _
                                     Me.m_AnzahlDerSchnittpunkteMittelschieneGrundschiene, _
                                     Me.m_AnzahlAufstaenderungsStuetzen_St, _
