@@ -536,6 +536,23 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             projekt.WirtBetriebskosten.Versicherung = 100m;
             Assert.Equal(300m, projekt.GetDataProject(false).RunningCostsLiq(1));
         }
+
+        [Fact]
+        public void TheOneOffCostsAreChargedOnceOverYearZeroAndTheFirstYear()
+        {
+            var projekt = TestInit.Projekt(4, 0);
+            projekt.WirtBetriebskosten.Versicherung = 120m;
+            var p = projekt.GetDataProject(false);
+            p.Installation.RunningCosts.Netzanschluss = 900m;
+            p.Installation.RunningCosts.Einrichtung = 300m;
+            decimal direkt = 0, jaehrlich = 0;
+            for (int year = 0; year <= p.LastYear; year++)
+            {
+                direkt += p.RunningCostsLiqDirektverbrauch(year);
+                jaehrlich += p.RunningCosts(year);
+            }
+            Assert.Equal(1200m, direkt - jaehrlich);
+        }
     }
 
     public class ProjektdateiTests

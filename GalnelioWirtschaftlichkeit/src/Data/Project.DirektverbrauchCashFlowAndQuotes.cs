@@ -174,9 +174,9 @@ namespace Galnelio.Wirtschaftlichkeit.Data
 
             if (year == 1)
             {
-                // In year 1 the one-off costs are charged in full, while the yearly costs are
-                // prorated with the same factor as year 0.
-                return einmaligeKosten + kosten * (13 - MonthBegin()) / 12;
+                // Year 1 carries the share of the one-off costs that year 0 left, so they are
+                // charged once in all, while the yearly costs are prorated with year 0's factor.
+                return einmaligeKosten * (MonthBegin() - 1) / 12 + kosten * (13 - MonthBegin()) / 12;
             }
 
             if (year == LastYear)

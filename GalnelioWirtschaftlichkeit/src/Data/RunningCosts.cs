@@ -303,12 +303,12 @@ namespace Galnelio.Wirtschaftlichkeit.Data
         }
 
         /// <summary>
-        /// One-off costs of the grid connection, booked in the first year.
+        /// One-off costs of the grid connection, booked once over year 0 and the first year.
         /// </summary>
         public decimal Netzanschluss { get; set; }
 
         /// <summary>
-        /// One-off costs of setting up (commissioning) the plant, booked in the first year.
+        /// One-off costs of setting up (commissioning) the plant, booked once over year 0 and the first year.
         /// </summary>
         public decimal Einrichtung { get; set; }
 
