@@ -545,12 +545,14 @@ namespace Galnelio.Wirtschaftlichkeit.Tests
             var p = projekt.GetDataProject(false);
             p.Installation.RunningCosts.Netzanschluss = 900m;
             p.Installation.RunningCosts.Einrichtung = 300m;
-            decimal direkt = 0, jaehrlich = 0;
+            decimal liq = 0, direkt = 0, jaehrlich = 0;
             for (int year = 0; year <= p.LastYear; year++)
             {
+                liq += p.RunningCostsLiq(year);
                 direkt += p.RunningCostsLiqDirektverbrauch(year);
                 jaehrlich += p.RunningCosts(year);
             }
+            Assert.Equal(1200m, liq - jaehrlich);
             Assert.Equal(1200m, direkt - jaehrlich);
         }
     }

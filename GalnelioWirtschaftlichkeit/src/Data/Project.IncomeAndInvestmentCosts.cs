@@ -48,7 +48,7 @@ namespace Galnelio.Wirtschaftlichkeit.Data
                 return einmaligeKosten * (13m - MonthBegin()) / 12;
             //Kosten des 1.Jahres
             else if (year == 1)
-                return einmaligeKosten + runningCosts * (13m - MonthBegin()) / 12;
+                return einmaligeKosten * (MonthBegin() - 1) / 12 + runningCosts * (13m - MonthBegin()) / 12;
             else
                 return RunningCosts(year);
         }
